@@ -1,0 +1,92 @@
+Imports System.IO
+Imports System.Runtime.Serialization.Formatters.Binary
+Public Class cSerialize
+    Public Function DeserializeObject() As Col
+        Dim Deserializer As New BinaryFormatter()
+        Dim AR As Col
+        Dim Source As New FileStream("MyFile.bin", FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+        Try
+           AR = DirectCast(Deserializer.Deserialize(Source), Col)
+        Finally
+            Source.Close()
+        End Try
+        Return AR
+    End Function
+
+
+    Public Sub SerializeObject(ByVal filename As String, ByVal AR As Col)
+        Dim Serializer As New BinaryFormatter
+        Dim Dest As New FileStream("MyFile.bin", FileMode.Create, FileAccess.Write, FileShare.ReadWrite)
+        Serializer.Serialize(Dest, AR)
+        Dest.Close()
+    End Sub
+
+    Public Sub SerializeRectCurv(ByVal filename As String, _
+                                 ByVal oRectCurv As cRectanglesAndCurvesCollection)
+        Try
+            Dim Serializer As New BinaryFormatter
+            Dim Dest As New FileStream(filename, FileMode.Create, FileAccess.Write, FileShare.ReadWrite)
+            Serializer.Serialize(Dest, oRectCurv)
+            Dest.Close()
+        Catch ex As Exception
+            Throw ex
+        End Try
+    End Sub
+
+    Public Function DeserializeRectCurv(ByVal Filename As String) As cRectanglesAndCurvesCollection
+        Try
+            Dim Deserializer As New BinaryFormatter()
+            Dim obj As Object
+            Dim Source As New FileStream(Filename, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+            obj = Deserializer.Deserialize(Source)
+            Source.Close()
+            Return CType(obj, cRectanglesAndCurvesCollection)
+        Catch ex As Exception
+            Throw ex
+        Finally
+
+        End Try
+    End Function
+
+    Public Function DeserializeRectCurvMID(ByVal Filename As String) As cRectanglesAndCurvesCollectionMID
+        Try
+            Dim Deserializer As New BinaryFormatter()
+            Dim obj As Object
+            Dim Source As New FileStream(Filename, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+            obj = Deserializer.Deserialize(Source)
+            Source.Close()
+            Return CType(obj, cRectanglesAndCurvesCollectionMID)
+        Catch ex As Exception
+            Throw ex
+        Finally
+
+        End Try
+    End Function
+
+    Public Sub SerializeObject(ByVal filename As String, ByVal obj As Object)
+        Try
+            Dim Serializer As New BinaryFormatter
+            Dim Dest As New FileStream(filename, FileMode.Create, FileAccess.Write, FileShare.ReadWrite)
+            Serializer.Serialize(Dest, obj)
+            Dest.Close()
+        Catch ex As Exception
+            Throw ex
+        End Try
+    End Sub
+
+    Public Function DeserializeObject(ByVal Filename As String) As Object
+        Try
+            Dim Deserializer As New BinaryFormatter()
+            Dim obj As Object
+            Dim Source As New FileStream(Filename, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+            obj = Deserializer.Deserialize(Source)
+            Source.Close()
+            Return obj
+        Catch ex As Exception
+            Throw ex
+        Finally
+
+        End Try
+    End Function
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class ctlIstorikoIatrikoVold
+    Inherits MeldeRio.ctlIstorikoBase
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class ctlIstorikoPerio
+    Inherits MeldeRio.ctlIstorikoBase
+
+End Class

@@ -1,0 +1,31 @@
+Public Class ctlYesNoLabelDateMemo
+
+
+    Private Sub DateEdit1_EditValueChanged(sender As Object, e As System.EventArgs) Handles DateEditMain.EditValueChanged
+        Highlighted = Not DateEditMain.EditValue Is Nothing
+        NotifyParentForDataChanged(Me, e)
+    End Sub
+
+    Public Overrides Function ShouldHighlightControl() As Boolean
+        ' The base check already covers the label and memo, so any of the three highlights.
+        Return MyBase.ShouldHighlightControl() Or Not DateEditMain.EditValue Is Nothing
+    End Function
+
+    Public Overrides Sub LoadData(record As System.Data.IDataReader)
+        MyBase.LoadData(record)
+
+        ' A NULL date leaves the editor's current value untouched.
+        If Not record.IsDBNull(record.GetOrdinal(Name & "_DATE1")) Then
+            DateEditMain.EditValue = CDate(record(Name & "_DATE1"))
+        End If
+    End Sub
+
+    Public Overrides Function GetDataParameters() As System.Collections.Generic.List(Of System.Data.IDbDataParameter)
+        Dim params As List(Of IDbDataParameter) = MyBase.GetDataParameters()
+        ' Added after the base label and memo parameters, so the date comes last in the list.
+        Dim newPar As New FirebirdSql.Data.FirebirdClient.FbParameter("@" & Name & "_DATE1", CType(DateEditMain.EditValue, Object))
+        params.Add(newPar)
+
+        Return params
+    End Function
+End Class

@@ -1,0 +1,50 @@
+Partial Class frmAsthenis
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LookUpTK As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LookUpEpagelma As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LookUpSistisas As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents chPaymentRecall As System.Windows.Forms.CheckBox
+    Friend WithEvents NumPaymentRecallDays As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents lblPaymentRecall2 As System.Windows.Forms.Label
+    Friend WithEvents lblPaymentRecall1 As System.Windows.Forms.Label
+    Friend WithEvents LookUpMitronimo As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents lblTheraponIatros As System.Windows.Forms.Label
+    Friend WithEvents cboTheraponIatros As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cboTreatmentCategory As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cboTreatmentWork As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents CtlPatientTreatment1 As MeldeRio.ctlPatientTreatment
+    Friend WithEvents txtAMKA As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents btnDiscount As System.Windows.Forms.Button
+    Friend WithEvents TabPageIstorikoAdv As System.Windows.Forms.TabPage
+    Friend WithEvents CtlIstorikoAstheni1 As MeldeRio.ctlIstorikoAstheni
+    Friend WithEvents GridRandevouV2 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridRandevouViewV2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents colID As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colAptEnarksi As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colAptLiksi As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colAptSimioseis As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIDAstheni As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colAptKatastasi As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colAptArVivlAsthenwn As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridRecallsV2 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridRecallsViewV2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents colRecallsHost As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colRecallsHostID As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colRecallsID As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colRecallsRecallDate As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colRecallsRecalled As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colRecallsRecallNotes As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridCharges As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridChargesView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents colChragesID As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colChragesTransactionDate As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colChragesTheValue As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colChragesRelatedTreatmentID As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colChragesNotes As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colChragesHost As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colChragesHostID As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridPayments As DevExpress.XtraGrid.GridControl
+End Class

@@ -1,0 +1,50 @@
+Partial Class frmAsthenis
+    Inherits System.Windows.Forms.Form
+
+	Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+	Friend WithEvents PicCanvas As System.Windows.Forms.PictureBox
+    Friend WithEvents ChRecall As CheckBox
+    Friend WithEvents lblRecall2 As Label
+    Friend WithEvents lblRecall1 As Label
+    Friend WithEvents RandevouOleDbDataAdapter As System.Data.OleDb.OleDbDataAdapter
+	Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents cboFylo As ComboBox
+    Friend WithEvents OleDbSelectCommand1 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents OleDbInsertCommand1 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents OleDbUpdateCommand1 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents OleDbDeleteCommand1 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents Randevou1 As Randevou
+    Friend WithEvents ChargesOleDbDataAdapter As System.Data.OleDb.OleDbDataAdapter
+    Friend WithEvents OleDbSelectCommand2 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents ChargesDataSet1 As ChargesDataSet
+    Friend WithEvents PaymentsOleDbDataAdapter As System.Data.OleDb.OleDbDataAdapter
+    Friend WithEvents OleDbSelectCommand3 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents PaymentsDataset1 As PaymentsDataset
+    Friend WithEvents RecallsOleDbDataAdapter As System.Data.OleDb.OleDbDataAdapter
+    Friend WithEvents OleDbSelectCommand4 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents RecallsDataset As RecallsDataset
+    Friend WithEvents OleDbSelectCommand5 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents RecallsDataSet21 As RecallsDataSet2
+    Friend WithEvents RecallsOleDBDataAdapter2 As System.Data.OleDb.OleDbDataAdapter
+    Friend WithEvents OleDbConnection1 As System.Data.OleDb.OleDbConnection
+    Friend WithEvents lblNextRandevou As Label
+    Friend WithEvents lblLastRandevou As Label
+    Friend WithEvents lblFirstRandevou As Label
+    Friend WithEvents btnDeleteRandevou As Button
+    Friend WithEvents cboAsfalistikoTameio As ComboBox
+    Friend WithEvents frmAsthenis_Fill_Panel As Panel
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Label16 As Label
+    Friend WithEvents _TelephonesCtl_Toolbars_Dock_Area_Left As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _TelephonesCtl_Toolbars_Dock_Area_Right As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _TelephonesCtl_Toolbars_Dock_Area_Top As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _TelephonesCtl_Toolbars_Dock_Area_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents lblToothInfo As Label
+    Friend WithEvents Label18 As Label
+    Friend WithEvents picPanel As Panel
+    Friend WithEvents txtHlikiaAstheni As TextBox
+    Friend WithEvents lblIatrikoIstoriko As Label
+    Friend WithEvents lblOdontIstoriko As Label
+    Friend WithEvents txtAFM As TextBox
+    Friend WithEvents Label19 As Label
+End Class

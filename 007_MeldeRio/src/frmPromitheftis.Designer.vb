@@ -1,0 +1,54 @@
+Partial Class frmPromitheftis
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblPerTil1 As TelephonesCtl.TelephonesCtl
+    Friend WithEvents lblPerTil4 As TelephonesCtl.TelephonesCtl
+    Friend WithEvents lblPerTil2 As TelephonesCtl.TelephonesCtl
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents txtParageliesTotal As System.Windows.Forms.TextBox
+    Friend WithEvents btnDeleteCharge As System.Windows.Forms.Button
+    Friend WithEvents btnNewCharge As System.Windows.Forms.Button
+    Friend WithEvents btnDeletePayment As System.Windows.Forms.Button
+    Friend WithEvents btnNewPayment As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtChargesSum As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtPaymentsSum As System.Windows.Forms.TextBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents txtChargesPaymentsSum As System.Windows.Forms.TextBox
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents btnParalavesDelete As System.Windows.Forms.Button
+    Friend WithEvents txtParalavesTotal As System.Windows.Forms.TextBox
+    Friend WithEvents btnParalavesAdd As System.Windows.Forms.Button
+    Friend WithEvents btnParageliesAdd As System.Windows.Forms.Button
+    Friend WithEvents btnParageliesDelete As System.Windows.Forms.Button
+    Friend WithEvents btnParalavi As System.Windows.Forms.Button
+    Friend WithEvents OleDbConnection1 As System.Data.OleDb.OleDbConnection
+    Friend WithEvents OleDbYlikaDataAdapter As System.Data.OleDb.OleDbDataAdapter
+    Friend WithEvents OleDbSelectCommand1 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents YlikaDataSet1 As MeldeRio.YlikaDataSet
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents DGYlika As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents btnDeleteYliko As System.Windows.Forms.Button
+    Friend WithEvents btnNeoYliko As System.Windows.Forms.Button
+    Friend WithEvents DGParagelies As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents ParageliesOleDbDataAdapter1 As System.Data.OleDb.OleDbDataAdapter
+    Friend WithEvents OleDbSelectCommand2 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents ParageliesDataSet11 As MeldeRio.ParageliesDataSet1
+    Friend WithEvents DGParalaves As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents ParalavesOleDbDataAdapter1 As System.Data.OleDb.OleDbDataAdapter
+    Friend WithEvents OleDbSelectCommand3 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents ParalavesDataSet11 As MeldeRio.ParalavesDataSet1
+    Friend WithEvents DGCharges As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents DGPayments As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents PromitheftiXrewseisOleDbDataAdapter As System.Data.OleDb.OleDbDataAdapter
+    Friend WithEvents PromitheftiXrewseisDataSet1 As MeldeRio.PromitheftiXrewseisDataSet
+    Friend WithEvents PromitheftiPlirwmesOleDbDataAdapter As System.Data.OleDb.OleDbDataAdapter
+    Friend WithEvents OleDbSelectCommand5 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents PromitheftiPlirwmesDataSet1 As MeldeRio.PromitheftiPlirwmesDataSet
+    Friend WithEvents OleDbSelectCommand4 As System.Data.OleDb.OleDbCommand
+End Class

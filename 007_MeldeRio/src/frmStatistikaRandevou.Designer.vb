@@ -1,0 +1,200 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmStatistikaRandevou
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents UltraChart1 As Infragistics.Win.UltraWinChart.UltraChart
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cboPeriodos As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents cboEtos As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents cboMinas As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents cboKatastRandev As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents cboGrafima As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmStatistikaRandevou))
+        Dim Appearance1 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance2 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance3 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance4 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance5 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Me.UltraChart1 = New Infragistics.Win.UltraWinChart.UltraChart
+        Me.cboPeriodos = New Infragistics.Win.UltraWinEditors.UltraComboEditor
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.cboEtos = New Infragistics.Win.UltraWinEditors.UltraComboEditor
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.cboMinas = New Infragistics.Win.UltraWinEditors.UltraComboEditor
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.cboKatastRandev = New Infragistics.Win.UltraWinEditors.UltraComboEditor
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.cboGrafima = New Infragistics.Win.UltraWinEditors.UltraComboEditor
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.Button1 = New System.Windows.Forms.Button
+        Me.SuspendLayout()
+        '
+        'UltraChart1
+        '
+        resources.ApplyResources(Me.UltraChart1, "UltraChart1")
+        Me.UltraChart1.Axis.X.Extent = 10
+        Me.UltraChart1.Axis.X.Labels.ItemFormatString = "<DATA_VALUE:00.00>"
+        Me.UltraChart1.Axis.X.MajorGridLines.Visible = False
+        Me.UltraChart1.Axis.X.TickmarkInterval = 0.0R
+        Me.UltraChart1.Axis.Y.Extent = 60
+        Me.UltraChart1.Axis.Y.Labels.ItemFormatString = "<DATA_VALUE:0>"
+        Me.UltraChart1.Axis.Y.MajorGridLines.AlphaLevel = CType(120, Byte)
+        Me.UltraChart1.Axis.Y.MajorGridLines.Color = System.Drawing.Color.DarkGray
+        Me.UltraChart1.Axis.Y.TickmarkInterval = 0.0R
+        Me.UltraChart1.Axis.Z.Extent = 50
+        Me.UltraChart1.Axis.Z.TickmarkInterval = 0.0R
+        Me.UltraChart1.Legend.BorderThickness = 0
+        Me.UltraChart1.Legend.Location = Infragistics.UltraChart.Shared.Styles.LegendLocation.Top
+        Me.UltraChart1.Legend.Margins.Bottom = 1
+        Me.UltraChart1.Legend.Margins.Top = 63
+        Me.UltraChart1.Legend.Visible = True
+        Me.UltraChart1.Name = "UltraChart1"
+        Me.UltraChart1.TitleBottom.Text = ""
+        Me.UltraChart1.TitleTop.Extent = 13
+        Me.UltraChart1.TitleTop.HorizontalAlign = System.Drawing.StringAlignment.Center
+        Me.UltraChart1.TitleTop.Margins.Bottom = 1
+        Me.UltraChart1.TitleTop.Margins.Left = 1
+        Me.UltraChart1.TitleTop.Margins.Right = 20
+        Me.UltraChart1.TitleTop.Margins.Top = 1
+        Me.UltraChart1.TitleTop.VerticalAlign = System.Drawing.StringAlignment.Far
+        '
+        'cboPeriodos
+        '
+        resources.ApplyResources(Me.cboPeriodos, "cboPeriodos")
+        Appearance1.FontData.Bold = CType(resources.GetObject("resource.Bold"), Infragistics.Win.DefaultableBoolean)
+        Appearance1.FontData.Italic = CType(resources.GetObject("resource.Italic"), Infragistics.Win.DefaultableBoolean)
+        Appearance1.FontData.Name = resources.GetString("resource.Name")
+        Appearance1.FontData.SizeInPoints = CType(resources.GetObject("resource.SizeInPoints"), Single)
+        Appearance1.FontData.Strikeout = CType(resources.GetObject("resource.Strikeout"), Infragistics.Win.DefaultableBoolean)
+        Appearance1.FontData.Underline = CType(resources.GetObject("resource.Underline"), Infragistics.Win.DefaultableBoolean)
+        Me.cboPeriodos.Appearance = Appearance1
+        Me.cboPeriodos.DropDownStyle = Infragistics.Win.DropDownStyle.DropDownList
+        Me.cboPeriodos.Name = "cboPeriodos"
+        '
+        'Label1
+        '
+        resources.ApplyResources(Me.Label1, "Label1")
+        Me.Label1.Name = "Label1"
+        '
+        'cboEtos
+        '
+        resources.ApplyResources(Me.cboEtos, "cboEtos")
+        Appearance2.FontData.Bold = CType(resources.GetObject("resource.Bold1"), Infragistics.Win.DefaultableBoolean)
+        Appearance2.FontData.Italic = CType(resources.GetObject("resource.Italic1"), Infragistics.Win.DefaultableBoolean)
+        Appearance2.FontData.Name = resources.GetString("resource.Name1")
+        Appearance2.FontData.SizeInPoints = CType(resources.GetObject("resource.SizeInPoints1"), Single)
+        Appearance2.FontData.Strikeout = CType(resources.GetObject("resource.Strikeout1"), Infragistics.Win.DefaultableBoolean)
+        Appearance2.FontData.Underline = CType(resources.GetObject("resource.Underline1"), Infragistics.Win.DefaultableBoolean)
+        Me.cboEtos.Appearance = Appearance2
+        Me.cboEtos.DropDownStyle = Infragistics.Win.DropDownStyle.DropDownList
+        Me.cboEtos.Name = "cboEtos"
+        '
+        'Label2
+        '
+        resources.ApplyResources(Me.Label2, "Label2")
+        Me.Label2.Name = "Label2"
+        '
+        'cboMinas
+        '
+        resources.ApplyResources(Me.cboMinas, "cboMinas")
+        Appearance3.FontData.Bold = CType(resources.GetObject("resource.Bold2"), Infragistics.Win.DefaultableBoolean)
+        Appearance3.FontData.Italic = CType(resources.GetObject("resource.Italic2"), Infragistics.Win.DefaultableBoolean)
+        Appearance3.FontData.Name = resources.GetString("resource.Name2")
+        Appearance3.FontData.SizeInPoints = CType(resources.GetObject("resource.SizeInPoints2"), Single)
+        Appearance3.FontData.Strikeout = CType(resources.GetObject("resource.Strikeout2"), Infragistics.Win.DefaultableBoolean)
+        Appearance3.FontData.Underline = CType(resources.GetObject("resource.Underline2"), Infragistics.Win.DefaultableBoolean)
+        Me.cboMinas.Appearance = Appearance3
+        Me.cboMinas.DropDownStyle = Infragistics.Win.DropDownStyle.DropDownList
+        Me.cboMinas.Name = "cboMinas"
+        '
+        'Label3
+        '
+        resources.ApplyResources(Me.Label3, "Label3")
+        Me.Label3.Name = "Label3"
+        '
+        'cboKatastRandev
+        '
+        resources.ApplyResources(Me.cboKatastRandev, "cboKatastRandev")
+        Appearance4.FontData.Bold = CType(resources.GetObject("resource.Bold3"), Infragistics.Win.DefaultableBoolean)
+        Appearance4.FontData.Italic = CType(resources.GetObject("resource.Italic3"), Infragistics.Win.DefaultableBoolean)
+        Appearance4.FontData.Name = resources.GetString("resource.Name3")
+        Appearance4.FontData.SizeInPoints = CType(resources.GetObject("resource.SizeInPoints3"), Single)
+        Appearance4.FontData.Strikeout = CType(resources.GetObject("resource.Strikeout3"), Infragistics.Win.DefaultableBoolean)
+        Appearance4.FontData.Underline = CType(resources.GetObject("resource.Underline3"), Infragistics.Win.DefaultableBoolean)
+        Me.cboKatastRandev.Appearance = Appearance4
+        Me.cboKatastRandev.DropDownStyle = Infragistics.Win.DropDownStyle.DropDownList
+        Me.cboKatastRandev.Name = "cboKatastRandev"
+        '
+        'Label4
+        '
+        resources.ApplyResources(Me.Label4, "Label4")
+        Me.Label4.Name = "Label4"
+        '
+        'cboGrafima
+        '
+        resources.ApplyResources(Me.cboGrafima, "cboGrafima")
+        Appearance5.FontData.Bold = CType(resources.GetObject("resource.Bold4"), Infragistics.Win.DefaultableBoolean)
+        Appearance5.FontData.Italic = CType(resources.GetObject("resource.Italic4"), Infragistics.Win.DefaultableBoolean)
+        Appearance5.FontData.Name = resources.GetString("resource.Name4")
+        Appearance5.FontData.SizeInPoints = CType(resources.GetObject("resource.SizeInPoints4"), Single)
+        Appearance5.FontData.Strikeout = CType(resources.GetObject("resource.Strikeout4"), Infragistics.Win.DefaultableBoolean)
+        Appearance5.FontData.Underline = CType(resources.GetObject("resource.Underline4"), Infragistics.Win.DefaultableBoolean)
+        Me.cboGrafima.Appearance = Appearance5
+        Me.cboGrafima.DropDownStyle = Infragistics.Win.DropDownStyle.DropDownList
+        Me.cboGrafima.Name = "cboGrafima"
+        '
+        'Label5
+        '
+        resources.ApplyResources(Me.Label5, "Label5")
+        Me.Label5.Name = "Label5"
+        '
+        'Button1
+        '
+        resources.ApplyResources(Me.Button1, "Button1")
+        Me.Button1.Name = "Button1"
+        '
+        'frmStatistikaRandevou
+        '
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.cboGrafima)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.cboKatastRandev)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.cboMinas)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.cboEtos)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.cboPeriodos)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.UltraChart1)
+        Me.Name = "frmStatistikaRandevou"
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class

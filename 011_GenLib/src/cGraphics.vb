@@ -1,0 +1,2 @@
+Public Class cGraphics
+End Class

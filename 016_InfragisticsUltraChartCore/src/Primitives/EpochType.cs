@@ -1,0 +1,19 @@
+namespace Infragistics.UltraChart.Core.Primitives
+{
+	/// <summary>
+	/// Values appear to be set in on/off pairs; their order gives the underlying integers, so
+	/// reordering changes any stored number.
+	/// </summary>
+	public enum EpochType 
+	{
+		None,
+
+		DeviceInit,
+		ObjectWise,
+		FaceWise,
+		FaceCullingOn,
+		FaceCullingOff,
+		WireframeOn,
+		WireframeOff
+	}
+}

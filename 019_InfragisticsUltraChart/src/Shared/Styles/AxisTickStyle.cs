@@ -1,0 +1,11 @@
+namespace Infragistics.UltraChart.Shared.Styles
+{
+	/// <summary>
+	/// Percentage spacing uses DefaultAxisTickDistanceDefaultPercentage.
+	/// </summary>
+	public enum AxisTickStyle
+	{
+		DataInterval 		= 0,
+		Percentage 			= 1
+	}
+}

@@ -1,0 +1,14 @@
+namespace Infragistics.UltraChart.Shared.Styles
+{
+	/// <summary>
+	/// The layer a label is drawn on.
+	/// </summary>
+	public enum LabelRenderLocation
+	{
+		TitleLayer, 
+		GridLayer, 
+		ChartLayer,
+		AdornmentLayer,
+        Axis
+	}
+}

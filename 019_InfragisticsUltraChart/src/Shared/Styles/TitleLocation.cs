@@ -1,0 +1,12 @@
+namespace Infragistics.UltraChart.Shared.Styles {
+/// <summary>
+/// Edge of the chart where a title sits.
+/// </summary>
+public enum TitleLocation
+{
+	Top,
+	Left,
+	Right,
+	Bottom
+}
+}

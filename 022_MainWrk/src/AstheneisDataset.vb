@@ -1,0 +1,6 @@
+Partial Class AstheneisDataset
+    Partial Public Class AstheneisDataTable
+
+    End Class
+
+End Class

@@ -1,0 +1,6 @@
+Public Interface ITreatmentWork
+    ''' <summary>
+    ''' Callers can assign the selected treatment work as well as read it.
+    ''' </summary>
+    Property SelectedTreatmentWork() As cTreatmentWork
+End Interface
