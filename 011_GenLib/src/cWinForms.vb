@@ -26,7 +26,7 @@ Public Class cWinForms
     ''' Must be set before any call. Keys are the form's Name followed by a constant, for example
     ''' frmMainLocation.
     ''' </summary>
-    Public Settings As Configuration.SettingsBase
+    Public Settings As System.Configuration.SettingsBase
 
     Public Sub LoadFormPosition(ByVal frm As Form)
         ' Errors are swallowed, so a missing or mistyped setting leaves the form as designed.
