@@ -198,7 +198,7 @@ Public Class Firebird_DBFace
       oConn.ConnectionString = ObjDB.Connection.ConnectionString
 
       ' Refuses new attachments and waits up to 5 seconds for existing ones.
-      fbDatabase.DatabaseShutdown(FbShutdownMode.DenyAttachment, 5)
+      fbDatabase.DatabaseShutdown(FbShutdownMode.DenyConnection, 5)
    End Sub
 
    Public Function GetNewIdentity(ByRef ObjDB As cData, Optional ByVal Generator As String = "") As Integer Implements IDBFace.GetNewIdentity
@@ -225,7 +225,7 @@ Public Class Firebird_DBFace
 
    Public Function ActiveUsers(ByVal ObjDB As cData) As System.Collections.ArrayList Implements IDBFace.ActiveUsers
       Dim fbDatabaseInfo As New FbDatabaseInfo(ObjDB.Connection)
-      Return fbDatabaseInfo.ActiveUsers
+      Return New ArrayList(fbDatabaseInfo.GetActiveUsers())
    End Function
 
    ''' <summary>
@@ -244,7 +244,8 @@ Public Class Firebird_DBFace
       ' Parse returns the statement count, so an empty script executes nothing.
       If myFbScript.Parse > 0 Then
          Dim fbBatch As FbBatchExecution
-         fbBatch = New FbBatchExecution(ObjDB.Connection, myFbScript)
+         fbBatch = New FbBatchExecution(ObjDB.Connection)
+         fbBatch.AppendSqlStatements(myFbScript)
          fbBatch.Execute(True)
       End If
    End Sub

@@ -23,7 +23,7 @@ Public Module SharedFunctions
             mDataAdater1.Dispose()
 
             If Not myTable Is Nothing Then
-               Dim mDataAdapter2 As New FirebirdSql.Data.FirebirdClient.FbDataAdapter(String.Format("SELECT * FROM {0}", TargetTables(tblCounter)), TargetDB.Connection)
+               Dim mDataAdapter2 As New FirebirdSql.Data.FirebirdClient.FbDataAdapter(String.Format("SELECT * FROM {0}", TargetTables(tblCounter)), CType(TargetDB.Connection, FirebirdSql.Data.FirebirdClient.FbConnection))
                Dim mCommandBuilder As New FirebirdSql.Data.FirebirdClient.FbCommandBuilder(mDataAdapter2)
                mDataAdapter2.InsertCommand = mCommandBuilder.GetInsertCommand
                mDataAdapter2.Update(myTable)

@@ -17,7 +17,7 @@ Public Class MSAccessDB_DBFace
         Return ConnectionFace
     End Function
 
-    Public Function GetDataAdapter(ByVal strSQL As String, ByVal Connection As System.Data.IDbConnection) As System.Data.IDbDataAdapter Implements DataWrk.IDBFace.GetDataAdapter
+    Public Function GetDataAdapter(ByVal strSQL As String, ByRef Connection As System.Data.IDbConnection) As System.Data.IDbDataAdapter Implements DataWrk.IDBFace.GetDataAdapter
         ' The connection must come from this class's GetConnection; any other type fails the cast.
         Dim myOleDbConnection As OleDbConnection = CType(Connection, OleDbConnection)
         Dim DataAdapterFace As System.Data.IDbDataAdapter
@@ -25,14 +25,14 @@ Public Class MSAccessDB_DBFace
         Return DataAdapterFace
     End Function
 
-    Public Sub UpdateDataset(ByVal Dataset As System.Data.DataSet, ByVal myDataAdapter As System.Data.IDataAdapter) Implements DataWrk.IDBFace.UpdateDataset
+    Public Function UpdateDataset(ByRef Dataset As System.Data.DataSet, ByVal myDataAdapter As System.Data.IDataAdapter) As Integer Implements DataWrk.IDBFace.UpdateDataset
         ' Creating the builder attaches it to the adapter, so Update gets generated insert, update
         ' and delete commands even though the variable is never read. The adapter's select must
         ' return a key column.
         Dim MyCmdBuilder As OleDbCommandBuilder = New System.Data.OleDb.OleDbCommandBuilder(CType(myDataAdapter, OleDbDataAdapter))
         'this reloads the MSAccessDB build-in indexes that otherwise go missing after an sql delete statement with 'where in' syntax
-        myDataAdapter.Update(Dataset)
-    End Sub
+        Return myDataAdapter.Update(Dataset)
+    End Function
 
     Public Function GetDateSQLChar() As String Implements DataWrk.IDBFace.GetDateSQLChar
         'Used for queries as in "Where entryDate=#10/31/2008#"
@@ -49,7 +49,7 @@ Public Class MSAccessDB_DBFace
     ''' <summary>
     ''' Does nothing, so no compacted file is produced for Access.
     ''' </summary>
-    Public Sub PackDatabase(ByVal sourceDB As String, ByVal CompactedDB As String, ByVal callerApp As String) Implements DataWrk.IDBFace.PackDatabase
+    Public Sub PackDatabase(ByVal sourceDB As String, ByVal CompactedDB As String, ByVal callerApp As String, ByRef ObjDB As DataWrk.cData) Implements DataWrk.IDBFace.PackDatabase
 
     End Sub
 End Class
@@ -69,7 +69,7 @@ Public Class VistaDB_DBFace
         Return ConnectionFace
     End Function
 
-    Public Function GetDataAdapter(ByVal strSQL As String, ByVal Connection As System.Data.IDbConnection) As System.Data.IDbDataAdapter Implements DataWrk.IDBFace.GetDataAdapter
+    Public Function GetDataAdapter(ByVal strSQL As String, ByRef Connection As System.Data.IDbConnection) As System.Data.IDbDataAdapter Implements DataWrk.IDBFace.GetDataAdapter
         ' The connection must come from this class's GetConnection; any other type fails the cast.
         Dim myVistaDBConnection As VistaDB.Provider.VistaDBConnection = CType(Connection, VistaDB.Provider.VistaDBConnection)
         Dim DataAdapterFace As System.Data.IDbDataAdapter
@@ -77,12 +77,12 @@ Public Class VistaDB_DBFace
         Return DataAdapterFace
     End Function
 
-    Public Sub UpdateDataset(ByVal Dataset As System.Data.DataSet, ByVal myDataAdapter As System.Data.IDataAdapter) Implements DataWrk.IDBFace.UpdateDataset
+    Public Function UpdateDataset(ByRef Dataset As System.Data.DataSet, ByVal myDataAdapter As System.Data.IDataAdapter) As Integer Implements DataWrk.IDBFace.UpdateDataset
         ' Creating the builder attaches it to the adapter, so Update gets generated insert, update
         ' and delete commands even though the variable is never read.
         Dim MyCmdBuilder As VistaDB.Provider.VistaDBCommandBuilder = New VistaDB.Provider.VistaDBCommandBuilder(CType(myDataAdapter, VistaDB.Provider.VistaDBDataAdapter))
-        myDataAdapter.Update(Dataset)
-    End Sub
+        Return myDataAdapter.Update(Dataset)
+    End Function
 
     ''' <summary>
     ''' Dates are quoted as strings here, as in "Where entryDate='10/31/2008'".
@@ -101,7 +101,7 @@ Public Class VistaDB_DBFace
     ''' <summary>
     ''' CompactedDB and callerApp are not used; the pack works on sourceDB.
     ''' </summary>
-    Public Sub PackDatabase(ByVal sourceDB As String, ByVal CompactedDB As String, ByVal callerApp As String) Implements DataWrk.IDBFace.PackDatabase
+    Public Sub PackDatabase(ByVal sourceDB As String, ByVal CompactedDB As String, ByVal callerApp As String, ByRef ObjDB As DataWrk.cData) Implements DataWrk.IDBFace.PackDatabase
 
         Try
 

@@ -32,7 +32,7 @@ Public Class cBridgesCollection
         End Set
     End Property
 
-    Public Sub LoadObjectsInCollection(ByVal LoadHidden As Boolean)
+    Public Sub LoadObjectsInCollection(Optional ByVal LoadHidden As Boolean = False)
         Dim Bridge As cBridge
 
         ' Cleared first so that a reload replaces the list instead of appending.
