@@ -197,6 +197,59 @@ namespace Infragistics.UltraChart.Render
       g.TranslateTransform(t.bounds.Left + txtSize.Width / 2, t.bounds.Top + txtSize.Height / 2, MatrixOrder.Append);
     }
 
+    /// <summary>
+    /// Draws the text in its bounds, or, when the bounds are empty, around their location as the
+    /// alignment asks (Near: starts there, Center: centred on it, Far: ends there).
+    /// </summary>
+    public override void Draw(Primitive p, Graphics g)
+    {
+      Text t = (Text)p;
+      if (t.labelStyle == null)
+        t.labelStyle = new LabelStyle();
+      LabelStyle ls = t.labelStyle;
+      if (t.Envelope != null)
+        rb.Draw(t.Envelope, g);
+      if (ls.FontSizeBestFit)
+        ScaleFontBestFit(t, g);
+      StringFormat format = new StringFormat();
+      format.Alignment = ls.HorizontalAlign;
+      format.LineAlignment = ls.VerticalAlign;
+      if (!ls.WrapText)
+        format.FormatFlags |= StringFormatFlags.NoWrap;
+      if (!ls.ClipText)
+        format.FormatFlags |= StringFormatFlags.NoClip;
+      int angle = 0;
+      switch (ls.Orientation)
+      {
+        case TextOrientation.VerticalLeftFacing: case TextOrientation.Rotate270: angle = -90; break;
+        case TextOrientation.VerticalRightFacing: case TextOrientation.Downward: angle = 90; break;
+      }
+      GraphicsState state = g.Save();
+      using (Brush brush = new SolidBrush(ls.FontColor))
+      {
+        if (t.bounds.Width == 0 && t.bounds.Height == 0)
+        {
+          SizeF size = g.MeasureString(t.GetTextString(), ls.Font);
+          int[] ha = h[(int)ls.HorizontalAlign], va = v[(int)ls.VerticalAlign];
+          float x = -(ha[0] * size.Width + ha[1] * size.Width / 2), y = -(va[0] * size.Height + va[1] * size.Height / 2);
+          format.Alignment = format.LineAlignment = StringAlignment.Near;
+          g.TranslateTransform(t.bounds.X, t.bounds.Y);
+          g.RotateTransform(angle);
+          g.DrawString(t.GetTextString(), ls.Font, brush, x, y, format);
+        }
+        else
+        {
+          Rectangle rect = t.bounds;
+          if (angle == -90)
+            rect = CreateLeftFacingText(g, t, format);
+          else if (angle == 90)
+            rect = CreateRightFacingText(g, t, format);
+          g.DrawString(t.GetTextString(), ls.Font, brush, rect, format);
+        }
+      }
+      g.Restore(state);
+    }
+
     static RenderBox rb = new RenderBox();
 
     static int[][] h = new int[][]{new int[2], new int[]{0, 1}, new int[]{1, 0}};

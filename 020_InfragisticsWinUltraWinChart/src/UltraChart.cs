@@ -350,7 +350,7 @@ namespace Infragistics.Win.UltraWinChart
 
 				// Printing is always one page. Chart_PrintPage sets HasMorePages to false.
 				doc.PrintPage += new PrintPageEventHandler(Chart_PrintPage);
-				doc.Print();
+				using (PrintPreviewDialog preview = new PrintPreviewDialog()) { preview.Document = doc; preview.ShowDialog(); }
 			}
 			catch (InvalidPrinterException ex)
 			{

@@ -16,6 +16,7 @@ namespace Infragistics.UltraChart.Core.Layers
 	/// </summary>
 	public class AdornmentLayer : Layer
 	{
+		public AdornmentLayer(IChartComponent component, ChartCore core) : base(component, core) { }
 		// point info for the LAST mouse event
 		public Point mousePoint			= new Point();
 

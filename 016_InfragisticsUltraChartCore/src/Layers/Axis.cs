@@ -16,6 +16,7 @@ namespace Infragistics.UltraChart.Core.Layers
 	/// </summary>
 	public class Axis:Layer
 	{
+		public Axis(IChartComponent component, ChartCore core, AxisNumber axisNumber) : base(component, core) { this.axisNumber = axisNumber; }
 		// (default value) width of major tick in px
 		public static int majorTickWidth = 5;
 		// (default value) width of minor tick in px

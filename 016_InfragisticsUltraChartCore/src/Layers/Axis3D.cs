@@ -15,6 +15,7 @@ namespace Infragistics.UltraChart.Core.Layers
 	/// 
 	public class Axis3D : ChartLayer3D
 	{
+		public Axis3D(IChartComponent component, ChartCore core, AxisNumber axisNumber) : base(component, core) { this.axisNumber = axisNumber; }
 		public int ItemCount;
 		public int InsetCount;
 		public int InterSeriesSpacing;

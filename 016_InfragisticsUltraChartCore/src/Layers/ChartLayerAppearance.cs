@@ -26,6 +26,7 @@ namespace Infragistics.UltraChart.Core.Layers
 		/// ItemColumnLabeling allows the values on the axis to be x, y, plus the name of a particular item in the series.
 		/// </summary>
 		ItemColumnLabeling,
+		Numeric = NumericData,
 	}
 
 	/// <summary>
@@ -48,6 +49,7 @@ namespace Infragistics.UltraChart.Core.Layers
 		/// <summary>
 		/// For DateData instances
 		/// </summary>
-		DateData
+		DateData,
+		SetData = GroupBySeries, LabelAxis = GroupBySeries
 	}
 }

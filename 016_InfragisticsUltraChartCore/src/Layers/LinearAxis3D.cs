@@ -108,7 +108,7 @@ namespace Infragistics.UltraChart.Core.Layers
 						// the numeric value is formatted.
 						if (this.labelArray != null && this.labelArray.Length > (int)value)
 						{
-							this.ChartCore.Environment[DefaultConstants.EnvItemLabel] 
+							ChartCore.Environment[DefaultConstants.EnvItemLabel] 
 								= labelArray[(int)value];
 						}
 						else
@@ -116,7 +116,7 @@ namespace Infragistics.UltraChart.Core.Layers
 							ChartCore.Environment[DefaultConstants.EnvDataValue] = (double)value;
 						}
 						
-						this.ChartCore.Environment["LABEL_RENDER_LOCATION"] = LabelRenderLocation.AxisLine;
+						ChartCore.Environment["LABEL_RENDER_LOCATION"] = LabelRenderLocation.AxisLine;
 						this.DrawLabel(scene, p, LabelFormatter.ReplaceKeywords(this.itemLabelFormat));	
 					}
 
@@ -138,7 +138,7 @@ namespace Infragistics.UltraChart.Core.Layers
 						
 						if (this.labelArray != null && this.labelArray.Length > (int)value)
 						{
-							this.ChartCore.Environment[DefaultConstants.EnvItemLabel] =
+							ChartCore.Environment[DefaultConstants.EnvItemLabel] =
 								labelArray[(int)value];
 						}
 						else
@@ -146,7 +146,7 @@ namespace Infragistics.UltraChart.Core.Layers
 							ChartCore.Environment[DefaultConstants.EnvDataValue] = (double)value;
 						}
 						
-						this.ChartCore.Environment["LABEL_RENDER_LOCATION"] = LabelRenderLocation.AxisLine;
+						ChartCore.Environment["LABEL_RENDER_LOCATION"] = LabelRenderLocation.AxisLine;
 						this.DrawLabel(scene, p, LabelFormatter.ReplaceKeywords(this.itemLabelFormat));	
 					}
 					value +=  data_increment;

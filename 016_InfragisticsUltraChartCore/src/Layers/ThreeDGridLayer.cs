@@ -1,7 +1,6 @@
 using System;
 using System.Drawing;
 
-using Infragistics.UltraChart.Core.Shared;
 using Infragistics.UltraChart.Core.Renderer;
 using Infragistics.UltraChart.Core.Primitives;
 using Infragistics.UltraChart.Core.Util;

@@ -90,14 +90,13 @@ namespace Infragistics.UltraChart.Core.Layers
 		}
 		protected override void CalculateInnerBounds()
 		{
-			// The title extents are worked out here, but the inner bounds stay equal to the outer
-			// bounds.
+			// The chart area is what the visible title panels leave free.
 			int topExtent = titlePanels[0].IsVisible() ?	titlePanels[0].GetExtent() : 0;
 			int leftExtent = titlePanels[1].IsVisible() ?	titlePanels[1].GetExtent() : 0;
 			int rightExtent = titlePanels[2].IsVisible() ?	titlePanels[2].GetExtent() : 0;
 			int bottomExtent = titlePanels[3].IsVisible() ? titlePanels[3].GetExtent() : 0;
 			
-			innerBounds = outerBounds;
+			innerBounds = new Rectangle(outerBounds.X + leftExtent, outerBounds.Y + topExtent, outerBounds.Width - leftExtent - rightExtent, outerBounds.Height - topExtent - bottomExtent);
 		}
 
 		public Color GetBackgroundColor()

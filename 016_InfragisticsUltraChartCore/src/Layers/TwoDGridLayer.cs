@@ -1,3 +1,4 @@
+using System.Drawing;
 using Infragistics.UltraChart.Shared.Styles;
 using Infragistics.UltraChart.Resources;
 using Infragistics.UltraChart.Resources.Appearance;
@@ -129,6 +130,55 @@ namespace Infragistics.UltraChart.Core.Layers
 				appearance.Labels.SeriesFormatString = Yaxis.seriesLabelFormat;
 
                 appearance.SetNoUpdate(false);
+			}
+		}
+
+		/// <summary>
+		/// The plot area is what the axes leave of the grid: the vertical axis takes its extent on
+		/// the left, the horizontal one its extent at the bottom.
+		/// </summary>
+		protected override void CalculateInnerBounds()
+		{
+			int left = Yaxis == null ? 0 : Yaxis.GetExtent(), bottom = Xaxis == null ? 0 : Xaxis.GetExtent();
+			innerBounds = new Rectangle(outerBounds.X + left, outerBounds.Y, outerBounds.Width - left, outerBounds.Height - bottom);
+		}
+
+		/// <summary>
+		/// Lays each axis along its edge of the plot area (left to right, bottom to top) with the
+		/// data range and item spacing the chart layer draws with, then lets the axes draw.
+		/// </summary>
+		public override void FillSceneGraph(SceneGraph scene)
+		{
+			base.FillSceneGraph(scene);
+			CalculateInnerBounds();
+			Rectangle r = innerBounds;
+			ChartAppearance ca = component.GetChartAppearance(chartType == ChartType.BarChart ? ChartAppearanceTypes.BarChart : ChartAppearanceTypes.ColumnChart);
+			LayoutAxis(Xaxis, new Rectangle(r.X, r.Bottom, r.Width, outerBounds.Bottom - r.Bottom), new Point(r.Left, r.Bottom), new Point(r.Right, r.Bottom), r.Top, r.Bottom, ca);
+			LayoutAxis(Yaxis, new Rectangle(outerBounds.X, r.Y, r.X - outerBounds.X, r.Height), new Point(r.Left, r.Bottom), new Point(r.Left, r.Top), r.Left, r.Right, ca);
+			Xaxis.FillSceneGraph(scene);
+			Yaxis.FillSceneGraph(scene);
+		}
+
+		private void LayoutAxis(Axis axis, Rectangle bounds, Point start, Point end, int span1, int span2, ChartAppearance ca)
+		{
+			axis.SetBounds(bounds);
+			axis.SetData(data);
+			axis.StartPoint = axis.axisLineStart = start;
+			axis.EndPoint = axis.axisLineEnd = end;
+			axis.Span1 = span1;
+			axis.Span2 = span2;
+			axis.DataMin = data.GetDataMin();
+			axis.DataMax = data.GetDataMax();
+			axis.AddStyle(AxisStyle.MathStyleLinear | AxisStyle.MajorTickVisible);
+			if (ca is ColumnChartAppearance)
+			{
+				axis.interSeriesSpacing = ((ColumnChartAppearance)ca).SeriesSpacing;
+				axis.interItemSpacing = ((ColumnChartAppearance)ca).ColumnSpacing;
+			}
+			else if (ca is BarChartAppearance)
+			{
+				axis.interSeriesSpacing = ((BarChartAppearance)ca).SeriesSpacing;
+				axis.interItemSpacing = ((BarChartAppearance)ca).BarSpacing;
 			}
 		}
 	}

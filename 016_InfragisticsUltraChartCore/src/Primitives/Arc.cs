@@ -57,6 +57,9 @@ namespace Infragistics.UltraChart.Core.Primitives
 			this.startAngle = startAngle;
 			this.angleSweep = angleSweep;
 		}
+		/// <summary>An arc of the circle of the given radius around a centre point.</summary>
+		public Arc(Point center, int radius, float startAngle, float angleSweep) : this(new Point(center.X - radius, center.Y - radius), new Point(2 * radius, 2 * radius), startAngle, angleSweep) { }
+		public Arc(Point center, int radius, float startAngle, float angleSweep, LineStyle style) : this(new Point(center.X - radius, center.Y - radius), new Point(2 * radius, 2 * radius), startAngle, angleSweep, style) { }
 		#endregion Construction/Destruction
 	}
 }

@@ -38,6 +38,8 @@ namespace Infragistics.UltraChart.Core.Primitives
 		{
 			this.rect = rect;
 		}
+		public Box(Point location, int width, int height) : this(new Rectangle(location.X, location.Y, width, height)) { }
+		public Box(LineStyle style) : base(style) { }
 		#endregion Construction/Destruction
 
 		#region Overrides

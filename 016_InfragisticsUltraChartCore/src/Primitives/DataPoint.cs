@@ -25,6 +25,7 @@ namespace Infragistics.UltraChart.Core.Primitives
 		///	</summary>
 		/// <param name="p"/>
 		public DataPoint(Point p) {point = p;}
+		public DataPoint(int x, int y) : this(new Point(x, y)) { }
 		#endregion Construction/Destruction
 
 		#region Overrides

@@ -26,6 +26,8 @@ namespace Infragistics.UltraChart.Core.Primitives
 			this.p1 = p1;
 			this.p2 = p2;
 		}
+		/// <summary>A circle of the given radius around a centre point.</summary>
+		public Ellipse(Point center, int radius) : this(new Point(center.X - radius, center.Y - radius), new Point(2 * radius, 2 * radius)) { }
 		#endregion Construction/Destruction
 
 		#region Overrides

@@ -14,6 +14,7 @@ namespace Infragistics.UltraChart.Core.Primitives
 		FaceCullingOn,
 		FaceCullingOff,
 		WireframeOn,
-		WireframeOff
+		WireframeOff,
+		Device = DeviceInit, NewObjects = ObjectWise, NewTrip = FaceWise, CullOn = FaceCullingOn, CullOff = FaceCullingOff, WireFrameOn = WireframeOn, WireFrameOff = WireframeOff, Bounds
 	}
 }

@@ -20,6 +20,9 @@ namespace Infragistics.UltraChart.Core.Primitives
 
 		/// <summary>Get clipping bounding rectangle.</summary>
 		/// <returns>The current clipping bounding rectangle.</returns>
+		/// <summary>Asks the renderer to drop any clipping.</summary>
+		public void ResetClip() { resetClip = true; }
+
 		public Rectangle GetClipBounds()
 		{
 			return clipBounds;

@@ -44,6 +44,7 @@ namespace Infragistics.UltraChart.Core.Primitives
 			this.icon = icon;
 			this.iconSize = iconSize;
 		}
+		public Symbol(SymbolIcon icon, SymbolIconSize iconSize) { this.icon = icon; this.iconSize = iconSize; }
 		#endregion
 
 	}

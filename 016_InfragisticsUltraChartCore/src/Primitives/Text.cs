@@ -33,6 +33,9 @@ namespace Infragistics.UltraChart.Core.Primitives
 			this.textString = text;
 			this.labelStyle = style;
 		}
+		/// <summary>Text placed around a point as its style's alignment says (empty bounds at the point).</summary>
+		public Text(Point location, string text) : this(location, text, new LabelStyle()) { }
+		public Text(Point location, string text, LabelStyle style) : this(new Rectangle(location, Size.Empty), text, style) { }
 		#endregion Construction/Destruction
 
 		#region Instance Methods

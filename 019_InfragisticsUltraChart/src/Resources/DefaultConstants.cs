@@ -26,30 +26,30 @@ namespace Infragistics.UltraChart.Resources
 
 		//CUSTOM DEFAULTS
 		// for axis label formatting
-		public static readonly string EnvItemLabel = "<ITEM_LABEL>";
+		public static readonly string EnvItemLabel = "ITEM_LABEL";
 		/// <summary>
 		/// Tokens in angle brackets are replaced in label and tooltip formats; text after a colon
 		/// inside the brackets is a .NET format string, as in "&lt;DATA_VALUE:#0.0&gt;".
 		/// </summary>
-		public static readonly string EnvDataValue = "<DATA_VALUE>";
+		public static readonly string EnvDataValue = "DATA_VALUE";
 		#region Data record properties
 
-		public static readonly string EnvDataValue2 = "<DATA_VALUE2>";
+		public static readonly string EnvDataValue2 = "DATA_VALUE2";
 		#endregion
-		public static readonly string EnvPercentValue = "<PERCENT_VALUE>";
-		public static readonly string EnvSeriesLabel = "<SERIES_LABEL>";
-		public static readonly string EnvTodayDate = "<TODAY_DATE>";
-		public static readonly string EnvTodayDatetime = "<TODAY_DATETIME>";
-		public static readonly string EnvDataRow = "<DATA_ROW>";
-		public static readonly string EnvDataColumn = "<DATA_COLUMN>";
+		public static readonly string EnvPercentValue = "PERCENT_VALUE";
+		public static readonly string EnvSeriesLabel = "SERIES_LABEL";
+		public static readonly string EnvTodayDate = "TODAY_DATE";
+		public static readonly string EnvTodayDatetime = "TODAY_DATETIME";
+		public static readonly string EnvDataRow = "DATA_ROW";
+		public static readonly string EnvDataColumn = "DATA_COLUMN";
 		#region Binned data in SOM
-		public static readonly string ENV_DATA_VALUE_X = "<DATA_VALUE_X>";
-		public static readonly string ENV_DATA_VALUE_Y = "<DATA_VALUE_Y>";
-		public static readonly string ENV_DATA_VALUE_RADIUS  = "<DATA_VALUE_RADIUS>";
+		public static readonly string ENV_DATA_VALUE_X = "DATA_VALUE_X";
+		public static readonly string ENV_DATA_VALUE_Y = "DATA_VALUE_Y";
+		public static readonly string ENV_DATA_VALUE_RADIUS  = "DATA_VALUE_RADIUS";
 		/// <summary>
 		/// Holds the same token as EnvDataValue, so both names match the same placeholder.
 		/// </summary>
-		public static readonly string ENV_DATA_VALUE = "<DATA_VALUE>";
+		public static readonly string ENV_DATA_VALUE = "DATA_VALUE";
 		#endregion		//general
 		public static readonly ChartType DefaultChartType = ChartType.ColumnChart;
 		public static readonly Color DefaultBorderColor = Color.DarkBlue;
@@ -71,7 +71,7 @@ namespace Infragistics.UltraChart.Resources
 		public static readonly int DefaultTextRotationAngle = 0;
 		
 		//Validation constants
-		public static readonly int DefaultMarginsMax = 40;
+		public static readonly int DefaultMarginsMax = 100;
 
 		//title constants
 		public static readonly int DefaultTopTitleHeight = 0;
@@ -164,13 +164,10 @@ namespace Infragistics.UltraChart.Resources
 		/// Value labels show one decimal place; a value of 3.14159 renders as "3.1".
 		/// </summary>
 		public static readonly string DefaultValueLabelFormat = "<DATA_VALUE:#0.0>";
-		/// <summary>
-		/// A null format means no format has been set for this label kind.
-		/// </summary>
-		public static readonly string DefaultAxisLabelFormatData = null;
-		public static readonly string DefaultAxisLabelFormatItem = null;
-		public static readonly string DefaultAxisLabelFormatItemData = null;
-		public static readonly string DefaultAxisLabelFormatSeries = null;
+		public static readonly string DefaultAxisLabelFormatData = "<DATA_VALUE:#0.0>";
+		public static readonly string DefaultAxisLabelFormatItem = "<ITEM_LABEL>";
+		public static readonly string DefaultAxisLabelFormatItemData = "<ITEM_LABEL> <DATA_VALUE:#0.0>";
+		public static readonly string DefaultAxisLabelFormatSeries = "<SERIES_LABEL>";
 		public static readonly AxisItemLabelFormat DefaultAxisLabelItemFormat = AxisItemLabelFormat.ItemLabel;
 		public static readonly AxisSeriesLabelFormat DefaultAxisLabelSeriesFormat = AxisSeriesLabelFormat.SeriesLabel;
 		public static readonly Font DefaultAxisLabelFont = new Font("Arial",8, GraphicsUnit.Pixel);

@@ -32,6 +32,8 @@ namespace Infragistics.UltraChart.Resources.Appearance
         View3D,
         Candle,
         Background,
-        Axis
+        Axis,
+		AreaChart = Area, BarChart = Bar, BarChart3D = Bar3D, BubbleChart = Bubble, CandleChart = Candle, ColorModel = Color, ColorAppearance = Color, ColumnChart = Column, ColumnChart3D = Column3D, DataSource = Data, HeatMapChart = HeatMap, LineChart = Line, Linear = Line, PieChart = Pie, PieChartAppearance = Pie, ScatterChart = Scatter, ChartGrid = Axis, ThreeDGrid = Axis, Chart3DAppearance = View3D, TitleTopLeft = TitleTop,
+		XAxis = AxisX, X_Axis = AxisX, PrimaryXAxis = AxisX, AxisPrimaryCategory = AxisX, YAxis = AxisY, Y_Axis = AxisY, AxisPrimaryValue = AxisY, SecondaryYAxis = AxisY, SecondaryXAxis = AxisZ, XAxis2 = AxisZ, Y2_Axis = AxisZ
 	}
 }

@@ -9,6 +9,7 @@ namespace Infragistics.UltraChart.Shared.Styles
 		ItemLabel,
 		DataValue,
 		LabelAndData,
-		Custom
+		Custom,
+		UseAxisItemLabels
 	}
 }

@@ -7,6 +7,7 @@ namespace Infragistics.UltraChart.Shared.Styles
 	{
 		X_Axis = 0,
 		Y_Axis = 1,
-		Z_Axis = 2
+		Z_Axis = 2,
+		X = X_Axis, Y = Y_Axis, Z = Z_Axis
 	}
 }

@@ -6,6 +6,7 @@ namespace Infragistics.UltraChart.Shared.Styles
 	public enum AxisTickStyle
 	{
 		DataInterval 		= 0,
-		Percentage 			= 1
+		Percentage 			= 1,
+		SmartInterval
 	}
 }

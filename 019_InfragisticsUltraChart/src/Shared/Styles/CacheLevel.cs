@@ -8,6 +8,7 @@ namespace Infragistics.UltraChart.Shared.Styles
 		SceneGraphLevelCache	= 0, 
 		ImageLevelCache			= 1,
 		LayerLevelCache			= 2,
-		AdornmentLayerCache		= 3
+		AdornmentLayerCache		= 3,
+		NO_CHART, LAYOUT, DATA, ALL
 	}
 }

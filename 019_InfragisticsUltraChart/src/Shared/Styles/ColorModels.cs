@@ -10,6 +10,7 @@ namespace Infragistics.UltraChart.Shared.Styles
 		PureRandom,
 		Wireframe,
 		CustomLinear,
-		CustomRandom
+		CustomRandom,
+		AutomaticColors = Wireframe, DataArea, Logarithmic, Exponential_CustomB, Logarithmic_CustomB, CustomPalette, CustomSkin = CustomPalette
 	}
 }

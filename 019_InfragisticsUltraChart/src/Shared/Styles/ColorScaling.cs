@@ -11,6 +11,7 @@ namespace Infragistics.UltraChart.Shared.Styles
 		Increasing,
 		Decreasing,
 		Oscillating,
-		Random
+		Random,
+		Lighter = Increasing, Darker = Decreasing, LightDark = Oscillating
 	}
 }

@@ -6,6 +6,7 @@ namespace Infragistics.UltraChart.Shared.Styles
     public enum ImageFitStyle
 	{
 		Tiled,
-        StretchedFit
+        StretchedFit,
+        AsIs = Tiled, Stretch = StretchedFit
 	}
 }

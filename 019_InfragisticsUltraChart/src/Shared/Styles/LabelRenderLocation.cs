@@ -9,6 +9,7 @@ namespace Infragistics.UltraChart.Shared.Styles
 		GridLayer, 
 		ChartLayer,
 		AdornmentLayer,
-        Axis
+        Axis,
+        AboveLayers, AxisLine, AxisName, BelowLayers, Center, Legend, ToolTip
 	}
 }

@@ -13,6 +13,7 @@ namespace Infragistics.UltraChart.Shared.Styles
 		RoundAnchor			= 5,
 		Square				= 6,
 		SquareAnchor		= 7,
-		Triangle			= 8
+		Triangle			= 8,
+		Arrow = ArrowAnchor, Diamond = DiamondAnchor, UltraChartInternal
 	}
 }

@@ -15,6 +15,7 @@ namespace Infragistics.UltraChart.Shared.Styles {
 		Square,
 		Circle,
 		Diamond,
-		UpsideDownTriangle
+		UpsideDownTriangle,
+		Auto, HollowSquare, Invalid, None
 	}
 }

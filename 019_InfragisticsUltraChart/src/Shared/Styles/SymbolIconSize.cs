@@ -8,6 +8,7 @@ namespace Infragistics.UltraChart.Shared.Styles
 		Auto = -1,
 		Small = 5,
 		Medium = 11,
-		Large =17
+		Large =17,
+		SizeSmall = Small, SizeMedium = Medium, SizeNormal = Medium, SizeLarge = Large, ExtraLarge = 23, None = 0
 	}
 }

@@ -7,6 +7,7 @@ namespace Infragistics.UltraChart.Shared.Styles
 	{
 		VerticalLeftFacing,
 		VerticalRightFacing,
-		Horizontal
+		Horizontal,
+		HorizontalLeftFacing, Unrotated, Vertical, Rotate270, Downward
 	}
 }

@@ -7,6 +7,7 @@ public enum TitleLocation
 	Top,
 	Left,
 	Right,
-	Bottom
+	Bottom,
+	TopLeft = Top, TOP = Top, LEFT = Left, RIGHT = Right, BOTTOM = Bottom
 }
 }

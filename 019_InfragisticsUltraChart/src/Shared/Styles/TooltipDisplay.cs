@@ -6,6 +6,6 @@ namespace Infragistics.UltraChart.Shared.Styles {
 	{
 		Never,
 		MouseMove,
-		MouseClick
+		MouseClick, OnMouseHover, DataPointSelection
 	}
 }

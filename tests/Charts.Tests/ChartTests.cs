@@ -1,0 +1,182 @@
+using System;
+using System.Collections;
+using System.Data;
+using System.Drawing;
+using System.Linq;
+using Infragistics.UltraChart.Core;
+using Infragistics.UltraChart.Core.Primitives;
+using Infragistics.UltraChart.Render;
+using Infragistics.UltraChart.Resources;
+using Infragistics.UltraChart.Resources.Appearance;
+using Infragistics.UltraChart.Shared.Events;
+using Infragistics.UltraChart.Shared.Styles;
+using Xunit;
+
+namespace Charts.Tests
+{
+    /// <summary>
+    /// One test per chart type the statistics screens draw, set up the way frmStatistikaRandevou
+    /// sets up UltraChart1 (yearly statistics: one row per month, four status columns, legend,
+    /// top title, custom palette). UltraChart's constructor asks LicenseManager for a licence,
+    /// which is refused, so the chart engine is driven through ChartHost, which wires the same
+    /// appearance objects, ChartCore and ChartRender as UltraChart and exposes the same members.
+    /// </summary>
+    public class ChartTests
+    {
+        static readonly string[] Legenda = { "Completed", "Pending", "No-show", "Overall" };
+        static readonly string[] Mines = { "Jan", "Feb", "Mar", "Apr", "May", "June", "July", "Aug", "Sep", "Oct", "Nov", "Dec" };
+
+        static DataTable YearlyStatistics()
+        {
+            DataTable t = new DataTable();
+            t.Columns.Add("MINAS", typeof(string));
+            foreach (string c in new[] { "PRAGMATOPOIITHIKAN", "EKKREMOUN", "DEN_PROSILTHAN", "OLA" }) t.Columns.Add(c, typeof(int));
+            for (int m = 0; m < 12; m++) t.Rows.Add((m + 1).ToString(), 10 + m, m % 4, m % 3, 10 + m + m % 4 + m % 3);
+            return t;
+        }
+
+        static ChartHost SetUp(ChartType type)
+        {
+            ChartHost chart = new ChartHost(800, 500);
+            chart.ResetData();
+            chart.Tooltips.Format = TooltipStyle.DataValue;
+            chart.Tooltips.FormatString = "<DATA_VALUE:0>";
+            chart.Legend.Visible = true;
+            chart.Data.SwapRowsAndColumns = type == ChartType.LineChart;
+            chart.ChartType = type;
+            chart.Legend.Location = type == ChartType.BarChart ? LegendLocation.Bottom : LegendLocation.Top;
+            chart.Axis.X.Extent = type == ChartType.BarChart ? 50 : 1;
+            if (type == ChartType.BarChart) chart.Axis.Y.Labels.Orientation = TextOrientation.HorizontalLeftFacing;
+            else chart.Axis.Y.Labels.ItemFormatString = "<DATA_VALUE:#.#>";
+            chart.TitleTop.Visible = true;
+            chart.TitleTop.Text = "Appointments 2026";
+            chart.ColorModel.ModelStyle = ColorModels.CustomSkin;
+            chart.Data.DataSource = YearlyStatistics();
+            chart.Data.DataBind();
+            for (int c = 1; c <= 4; c++) chart.Data.IncludeColumn(c, true);
+            chart.Data.SetColumnLabels(Legenda);
+            chart.Data.SetRowLabels(Mines);
+            chart.ColorModel.CustomPalette = new[] { Color.Green, Color.Red, Color.Orange, Color.Blue };
+            return chart;
+        }
+
+        static string[] Texts(SceneGraph scene)
+        {
+            return scene.Cast<Primitive>().OfType<Text>().Select(t => t.GetTextString()).ToArray();
+        }
+
+        [Fact]
+        public void ColumnChart_DrawsOneColumnPerMonthAndStatus_WithLegendAndTitle()
+        {
+            ChartHost chart = SetUp(ChartType.ColumnChart);
+            SceneGraph scene = chart.Draw();
+            Box[] columns = scene.Cast<Primitive>().OfType<Box>().Where(b => b.row >= 0 && b.column >= 0).ToArray();
+            Assert.Equal(12 * 4, columns.Length);
+            Box julyOverall = columns.Single(b => b.row == 6 && b.column == 3);
+            Box janOverall = columns.Single(b => b.row == 0 && b.column == 3);
+            Assert.True(julyOverall.rect.Height > janOverall.rect.Height);
+            Assert.Equal(Color.Blue.ToArgb(), julyOverall.fillColor.ToArgb());
+            Assert.Subset(Texts(scene).ToList().ToHashSet(), Legenda.Concat(new[] { "Appointments 2026" }).ToHashSet());
+        }
+
+        [Fact]
+        public void BarChart_DrawsOneBarPerMonthAndStatus_WithMonthLabels()
+        {
+            ChartHost chart = SetUp(ChartType.BarChart);
+            SceneGraph scene = chart.Draw();
+            Box[] bars = scene.Cast<Primitive>().OfType<Box>().Where(b => b.row >= 0 && b.column >= 0).ToArray();
+            Assert.Equal(12 * 4, bars.Length);
+            Assert.True(bars.Single(b => b.row == 11 && b.column == 3).rect.Width > bars.Single(b => b.row == 0 && b.column == 3).rect.Width);
+            Assert.Subset(Texts(scene).ToList().ToHashSet(), Mines.Concat(new[] { "Appointments 2026" }).ToHashSet());
+        }
+
+        [Fact]
+        public void LineChart_DrawsOneLinePerStatusAcrossTheMonths()
+        {
+            ChartHost chart = SetUp(ChartType.LineChart);
+            SceneGraph scene = chart.Draw();
+            Polyline[] lines = scene.Cast<Primitive>().OfType<Polyline>().ToArray();
+            Assert.Equal(4, lines.Length);
+            Assert.All(lines, l => Assert.Equal(12, l.points.Length));
+            Assert.Subset(Texts(scene).ToList().ToHashSet(), Legenda.Concat(Mines).ToHashSet());
+            Assert.NotNull(chart.Render());
+        }
+    }
+
+    /// <summary>
+    /// The chart engine wired as UltraChart wires it (appearances, ChartCore, ChartRender), with
+    /// UltraChart's member names, for drawing without a control.
+    /// </summary>
+    public class ChartHost : IChartComponent
+    {
+        readonly BorderAppearance border;
+        readonly View3DAppearance view3d;
+        readonly TitleAppearance[] titles = new TitleAppearance[4];
+        readonly ChartTypeAppearance[] types = new ChartTypeAppearance[Enum.GetValues(typeof(ChartType)).Length];
+        readonly ChartCore core;
+        readonly ChartRender render;
+        readonly int width, height;
+
+        public ChartHost(int width, int height)
+        {
+            this.width = width; this.height = height;
+            border = new BorderAppearance(this); Axis = new ChartGridAppearance(this); Legend = new LegendAppearance(this);
+            ColorModel = new ColorAppearance(this); view3d = new View3DAppearance(this);
+            foreach (TitleLocation l in new[] { TitleLocation.Top, TitleLocation.Left, TitleLocation.Right, TitleLocation.Bottom })
+                titles[(int)l] = new TitleAppearance(this, l);
+            Data = new DataAppearance(this); Tooltips = new WinTooltipAppearance(this);
+            types[(int)ChartType.ColumnChart] = new ColumnChartAppearance(this);
+            types[(int)ChartType.BarChart] = new BarChartAppearance(this);
+            types[(int)ChartType.LineChart] = new LineChartAppearance(this);
+            core = new ChartCore(this);
+            core.SetSize(width, height);
+            render = new ChartRender(this);
+        }
+
+        public ChartGridAppearance Axis { get; private set; }
+        public LegendAppearance Legend { get; private set; }
+        public ColorAppearance ColorModel { get; private set; }
+        public DataAppearance Data { get; set; }
+        public WinTooltipAppearance Tooltips { get; private set; }
+        public TitleAppearance TitleTop { get { return titles[(int)TitleLocation.Top]; } }
+        public ChartType ChartType { get { return core.ChartType; } set { core.ChartType = value; } }
+        public void ResetData() { Data = new DataAppearance(this); }
+
+        public SceneGraph Draw() { core.Dirty = true; core.DrawChart(); return core.SceneGraph; }
+        public Image Render() { Draw(); render.RenderChart(core.SceneGraph, width, height); return render.ChartImage; }
+
+        void IChartComponent.ResizeAll() { core.ResizeAllLayers(); }
+        void IChartComponent.Invalidate(CacheLevel cacheLevel) { if (core != null) core.Dirty = true; }
+        ChartDataEventArgs IChartComponent.GetChartInfoFromPoint(Point point) { return core.GetChartInfoFromPrimitive(core.GetChartPrimitiveFromPoint(point)); }
+        void IChartComponent.OnAppearanceChanged() { }
+        bool IChartComponent.IsDesignMode() { return false; }
+        object IChartComponent.GetDataRef() { return Data.DataSource; }
+        void IChartComponent.ResetDemoData() { core.ResetDemoData(); }
+        object IChartComponent.GetComponentInfo() { return null; }
+
+        ChartAppearance IChartComponent.GetChartAppearance(ChartAppearanceTypes t)
+        {
+            switch (t)
+            {
+                case ChartAppearanceTypes.AxisX: return Axis.X;
+                case ChartAppearanceTypes.AxisY: return Axis.Y;
+                case ChartAppearanceTypes.AxisZ: return Axis.Z;
+                case ChartAppearanceTypes.ColumnChart: return types[(int)ChartType.ColumnChart];
+                case ChartAppearanceTypes.BarChart: return types[(int)ChartType.BarChart];
+                case ChartAppearanceTypes.LineChart: return types[(int)ChartType.LineChart];
+                case ChartAppearanceTypes.Border: return border;
+                case ChartAppearanceTypes.ColorModel: return ColorModel;
+                case ChartAppearanceTypes.Data: return Data;
+                case ChartAppearanceTypes.Legend: return Legend;
+                case ChartAppearanceTypes.TitleTop: return titles[0];
+                case ChartAppearanceTypes.TitleLeft: return titles[1];
+                case ChartAppearanceTypes.TitleRight: return titles[2];
+                case ChartAppearanceTypes.TitleBottom: return titles[3];
+                case ChartAppearanceTypes.Tooltip: return Tooltips;
+                case ChartAppearanceTypes.View3D: return view3d;
+                case ChartAppearanceTypes.ChartGrid: return Axis;
+                default: return null;
+            }
+        }
+    }
+}
