@@ -158,7 +158,6 @@ namespace DevExpress.XtraGrid.Views.Base
         }
         public GridColumnCollection Columns { get; private set; }
         public GridColumnSortInfoCollection SortInfo { get; private set; }
-        public string ActiveFilterString { get; set; } = "";
 
         public event EventHandler<FocusedRowChangedEventArgs> FocusedRowChanged;
         public event EventHandler<FocusedColumnChangedEventArgs> FocusedColumnChanged;
@@ -202,8 +201,16 @@ namespace DevExpress.XtraGrid.Views.Base
             if (sender != list) { ((IBindingList)sender).ListChanged -= OnListChanged; return; }
             if (e.ListChangedType == ListChangedType.ItemChanged && (editRow != null || newRow != null)) { Repaint(); return; }
             if (addingNew || (newRow != null && e.ListChangedType == ListChangedType.ItemAdded)) return;
-            RefreshData();
+            // a fill raises one change per row: rebuild once, when the rows are next read or after the fill
+            var c = GridControl;
+            if (c != null && c.IsHandleCreated && updateLock == 0)
+            {
+                if (!pendingRefresh) { pendingRefresh = true; c.BeginInvoke(new Action(EnsureFresh)); }
+            }
+            else RefreshData();
         }
+        bool pendingRefresh;
+        protected void EnsureFresh() { if (pendingRefresh) RefreshData(); }
         public void PopulateColumns()
         {
             if (props == null) return;
@@ -212,8 +219,8 @@ namespace DevExpress.XtraGrid.Views.Base
                 if (!typeof(IList).IsAssignableFrom(p.PropertyType) || p.PropertyType == typeof(byte[]))
                     Columns.Add(new GridColumn { FieldName = p.Name, Name = "col" + p.Name, VisibleIndex = i++ });
         }
-        public int DataRowCount { get { return dataRows.Count; } }
-        public virtual int RowCount { get { return entries.Count; } }
+        public int DataRowCount { get { EnsureFresh(); return dataRows.Count; } }
+        public virtual int RowCount { get { EnsureFresh(); return entries.Count; } }
 
         public override void BeginUpdate() { updateLock++; }
         public override void EndUpdate() { if (--updateLock <= 0) { updateLock = 0; RefreshData(); } }
@@ -222,6 +229,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public override void RefreshData()
         {
             if (updateLock > 0) return;
+            pendingRefresh = false;
             int prevFocus = FocusedRowHandle;
             object prevItem = GetRow(prevFocus);
             int prevCount = entries.Count;
@@ -300,17 +308,18 @@ namespace DevExpress.XtraGrid.Views.Base
         }
 
         // ---------- row handles ----------
-        public bool IsDataRow(int rowHandle) { return rowHandle >= 0 && rowHandle < dataRows.Count; }
-        public bool IsGroupRow(int rowHandle) { return groupRows.ContainsKey(rowHandle); }
+        public bool IsDataRow(int rowHandle) { EnsureFresh(); return rowHandle >= 0 && rowHandle < dataRows.Count; }
+        public bool IsGroupRow(int rowHandle) { EnsureFresh(); return groupRows.ContainsKey(rowHandle); }
         public bool IsNewItemRow(int rowHandle) { return rowHandle == GridControl.NewItemRowHandle; }
         public bool IsValidRowHandle(int rowHandle) { return IsDataRow(rowHandle) || IsGroupRow(rowHandle) || (IsNewItemRow(rowHandle) && newRow != null); }
         public int GetDataSourceRowIndex(int rowHandle) { return IsDataRow(rowHandle) ? dataRows[rowHandle] : IsNewItemRow(rowHandle) && newRow != null ? list.IndexOf(newRow) : -1; }
-        public int GetRowHandle(int listSourceRowIndex) { int h; return listToHandle.TryGetValue(listSourceRowIndex, out h) ? h : InvalidRowHandle; }
+        public int GetRowHandle(int listSourceRowIndex) { EnsureFresh(); int h; return listToHandle.TryGetValue(listSourceRowIndex, out h) ? h : InvalidRowHandle; }
         public int GetFocusedDataSourceRowIndex() { return GetDataSourceRowIndex(FocusedRowHandle); }
         public object GetGroupRowValue(int rowHandle) { Entry g; return groupRows.TryGetValue(rowHandle, out g) ? g.GroupValue : null; }
         public int GetDataRowHandleByGroupRowHandle(int rowHandle) { Entry g; return groupRows.TryGetValue(rowHandle, out g) ? g.FirstDataHandle : InvalidRowHandle; }
         public object GetRow(int rowHandle)
         {
+            EnsureFresh();
             if (IsDataRow(rowHandle)) return list[dataRows[rowHandle]];
             if (IsNewItemRow(rowHandle)) return newRow;
             return null;
@@ -513,7 +522,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public virtual void ClearSelection() { }
 
         // ---------- filter ----------
-        public void ClearColumnsFilter() { ActiveFilterString = ""; SetFindText(""); ColumnFilterChanged?.Invoke(this, EventArgs.Empty); }
+        public void ClearColumnsFilter() { SetFindText(""); ColumnFilterChanged?.Invoke(this, EventArgs.Empty); }
         internal void SetFindText(string text) { text = (text ?? "").Trim(); if (text == findText) return; findText = text; RefreshData(); }
 
         // ---------- layout ----------
@@ -583,13 +592,6 @@ namespace DevExpress.XtraGrid.Views.Base
         /// <summary>Writes the shown rows as an Excel (SpreadsheetML 2003) workbook.</summary>
         public void ExportToXls(string filePath, object options) { WriteSpreadsheet(filePath, GetPrintableRows()); }
         public void ExportToXls(string filePath) { ExportToXls(filePath, null); }
-        public void ExportToXlsx(string filePath, object options) { ExportToXls(filePath, options); }
-        public void ExportToXlsx(string filePath) { ExportToXls(filePath, null); }
-        {
-            var sb = new StringBuilder();
-            foreach (var r in GetPrintableRows()) sb.AppendLine(string.Join(";", Array.ConvertAll(r, s => "\"" + (s ?? "").Replace("\"", "\"\"") + "\"")));
-            File.WriteAllText(filePath, sb.ToString(), Encoding.UTF8);
-        }
         internal static void WriteSpreadsheet(string filePath, List<string[]> rows)
         {
             var ws = new XmlWriterSettings { Indent = true, Encoding = new UTF8Encoding(false) };

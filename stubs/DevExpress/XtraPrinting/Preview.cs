@@ -8,28 +8,32 @@ using System.Windows.Forms;
 
 namespace DevExpress.XtraPrinting.Control
 {
+    /// <summary>Shows a PrintingSystem's pages one under the other (drawn here, so no printer is needed), with a small tool strip.</summary>
     public class PrintControl : UserControl
     {
-        readonly PrintPreviewControl preview = new PrintPreviewControl { Dock = DockStyle.Fill, AutoZoom = false, Zoom = 1.0, UseAntiAlias = true };
+        readonly PageView view = new PageView { Dock = DockStyle.Fill };
         readonly ToolStrip tools = new ToolStrip { Dock = DockStyle.Top, GripStyle = ToolStripGripStyle.Hidden };
         readonly ToolStripLabel pageLabel = new ToolStripLabel();
         PrintingSystem ps;
 
         public PrintControl()
         {
-            Controls.Add(preview);
+            Controls.Add(view);
             Controls.Add(tools);
-            tools.Items.Add(new ToolStripButton("Print", null, (s, e) => ps?.PrintDlg()));
-            tools.Items.Add(new ToolStripButton("Page setup", null, (s, e) => ps?.ExecCommand(PrintingSystemCommand.PageSetup, null)));
-            tools.Items.Add(new ToolStripButton("Export", null, (s, e) => Export()));
+            tools.Items.Add(new ToolStripButton("Print", null, (s, e) => Guard(() => ps?.PrintDlg())));
+            tools.Items.Add(new ToolStripButton("Page setup", null, (s, e) => Guard(() => ps?.ExecCommand(PrintingSystemCommand.PageSetup, null))));
+            tools.Items.Add(new ToolStripButton("Export", null, (s, e) => Guard(Export)));
             tools.Items.Add(new ToolStripSeparator());
             tools.Items.Add(new ToolStripButton("-", null, (s, e) => Zoom = Math.Max(0.1f, Zoom / 1.25f)));
             tools.Items.Add(new ToolStripButton("+", null, (s, e) => Zoom = Math.Min(5f, Zoom * 1.25f)));
             tools.Items.Add(new ToolStripSeparator());
-            tools.Items.Add(new ToolStripButton("<", null, (s, e) => { if (preview.StartPage > 0) preview.StartPage--; ShowPage(); }));
+            tools.Items.Add(new ToolStripButton("<", null, (s, e) => view.GoTo(view.CurrentPage - 1)));
             tools.Items.Add(pageLabel);
-            tools.Items.Add(new ToolStripButton(">", null, (s, e) => { if (ps != null && preview.StartPage < ps.Pages.Count - 1) preview.StartPage++; ShowPage(); }));
+            tools.Items.Add(new ToolStripButton(">", null, (s, e) => view.GoTo(view.CurrentPage + 1)));
+            view.PageChanged += (s, e) => ShowPage();
         }
+
+        void Guard(Action a) { try { a(); } catch (Exception ex) { MessageBox.Show(this, ex.Message); } }
 
         public PrintingSystem PrintingSystem
         {
@@ -43,15 +47,8 @@ namespace DevExpress.XtraPrinting.Control
             }
         }
 
-        void DocumentChanged(object sender, EventArgs e)
-        {
-            preview.Document = ps?.Pages.Count > 0 ? ps.Document : null;
-            preview.StartPage = 0;
-            preview.InvalidatePreview();
-            ShowPage();
-        }
-
-        void ShowPage() => pageLabel.Text = ps == null ? "" : (preview.StartPage + 1) + " / " + ps.Pages.Count;
+        void DocumentChanged(object sender, EventArgs e) { view.PrintingSystem = ps; ShowPage(); }
+        void ShowPage() => pageLabel.Text = ps == null || ps.Pages.Count == 0 ? "" : (view.CurrentPage + 1) + " / " + ps.Pages.Count;
 
         void Export()
         {
@@ -69,10 +66,66 @@ namespace DevExpress.XtraPrinting.Control
             }
         }
 
-        public float Zoom { get => (float)preview.Zoom; set => preview.Zoom = value <= 0 ? 1 : value; }
+        public float Zoom { get => view.Zoom; set => view.Zoom = value <= 0 ? 1 : value; }
         public bool IsMetric { get; set; }
-        public int SelectedPageIndex { get => preview.StartPage; set => preview.StartPage = value; }
+        public int SelectedPageIndex { get => view.CurrentPage; set => view.GoTo(value); }
         public ToolStrip ToolStrip => tools;
+    }
+
+    /// <summary>Scrolling list of rendered pages.</summary>
+    internal class PageView : ScrollableControl
+    {
+        const int Gap = 12;
+        PrintingSystem ps;
+        float zoom = 1f;
+        readonly System.Collections.Generic.Dictionary<int, Bitmap> cache = new System.Collections.Generic.Dictionary<int, Bitmap>();
+        public event EventHandler PageChanged;
+
+        public PageView() { AutoScroll = true; DoubleBuffered = true; BackColor = Color.DimGray; }
+
+        public PrintingSystem PrintingSystem { get => ps; set { ps = value; Reset(); } }
+        public float Zoom { get => zoom; set { zoom = value; Reset(); } }
+        int Dpi => Math.Max(10, (int)(96 * zoom));
+        Size PageSizePx => ps == null ? Size.Empty : new Size(ps.PageSize.Width * Dpi / 100, ps.PageSize.Height * Dpi / 100);
+        public int CurrentPage => ps == null || ps.Pages.Count == 0 ? 0 : Math.Min(ps.Pages.Count - 1, -AutoScrollPosition.Y / (PageSizePx.Height + Gap));
+
+        void Reset()
+        {
+            foreach (var b in cache.Values) b.Dispose();
+            cache.Clear();
+            var n = ps?.Pages.Count ?? 0;
+            AutoScrollMinSize = new Size(PageSizePx.Width + 2 * Gap, n * (PageSizePx.Height + Gap) + Gap);
+            Invalidate();
+            PageChanged?.Invoke(this, EventArgs.Empty);
+        }
+
+        public void GoTo(int page)
+        {
+            if (ps == null || ps.Pages.Count == 0) return;
+            page = Math.Max(0, Math.Min(ps.Pages.Count - 1, page));
+            AutoScrollPosition = new Point(-AutoScrollPosition.X, page * (PageSizePx.Height + Gap));
+            Invalidate();
+            PageChanged?.Invoke(this, EventArgs.Empty);
+        }
+
+        protected override void OnScroll(ScrollEventArgs se) { base.OnScroll(se); Invalidate(); PageChanged?.Invoke(this, EventArgs.Empty); }
+        protected override void OnMouseWheel(MouseEventArgs e) { base.OnMouseWheel(e); Invalidate(); PageChanged?.Invoke(this, EventArgs.Empty); }
+
+        protected override void OnPaint(PaintEventArgs e)
+        {
+            base.OnPaint(e);
+            if (ps == null) return;
+            var size = PageSizePx;
+            int x = Math.Max(Gap, (ClientSize.Width - size.Width) / 2) + AutoScrollPosition.X;
+            for (int i = 0; i < ps.Pages.Count; i++)
+            {
+                int y = Gap + i * (size.Height + Gap) + AutoScrollPosition.Y;
+                if (y > ClientSize.Height || y + size.Height < 0) continue;
+                if (!cache.TryGetValue(i, out var bmp)) cache[i] = bmp = ps.RenderPage(i, Dpi);
+                e.Graphics.DrawImage(bmp, new Rectangle(x, y, size.Width, size.Height));
+                e.Graphics.DrawRectangle(Pens.Black, x, y, size.Width, size.Height);
+            }
+        }
     }
 }
 

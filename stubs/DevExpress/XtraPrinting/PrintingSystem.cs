@@ -213,7 +213,7 @@ namespace DevExpress.XtraPrinting
 
         public void ShowPreview() { PreviewDialog().Show(); }
         public DialogResult ShowPreviewDialog() { using (var d = PreviewDialog()) return d.ShowDialog(); }
-        PrintPreviewDialog PreviewDialog() => new PrintPreviewDialog { Document = Document, Width = 900, Height = 700, UseAntiAlias = true };
+        Preview.PrintPreviewFormEx PreviewDialog() => new Preview.PrintPreviewFormEx { PrintingSystem = this };
 
         /// <summary>All the text of the document, page by page, one line per row of items.</summary>
         public string GetText(string separator)
