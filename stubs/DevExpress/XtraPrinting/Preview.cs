@@ -68,8 +68,6 @@ namespace DevExpress.XtraPrinting.Control
 
         public float Zoom { get => view.Zoom; set => view.Zoom = value <= 0 ? 1 : value; }
         public bool IsMetric { get; set; }
-        public int SelectedPageIndex { get => view.CurrentPage; set => view.GoTo(value); }
-        public ToolStrip ToolStrip => tools;
     }
 
     /// <summary>Scrolling list of rendered pages.</summary>

@@ -72,7 +72,6 @@ namespace DevExpress.XtraPrinting
         public void EndInit() { }
 
         public void SetCommandVisibility(PrintingSystemCommand command, CommandVisibility visibility) { commands[command] = visibility; }
-        public CommandVisibility GetCommandVisibility(PrintingSystemCommand command) => commands.TryGetValue(command, out var v) ? v : CommandVisibility.All;
 
         public void ExecCommand(PrintingSystemCommand command, object[] args)
         {
@@ -229,19 +228,13 @@ namespace DevExpress.XtraPrinting
         }
 
         public void ExportToText(string path) => File.WriteAllText(path, GetText("\t"), Encoding.UTF8);
-        public void ExportToText(Stream stream) => WriteText(stream, GetText("\t"));
         public void ExportToCsv(string path) => File.WriteAllText(path, GetText(";"), Encoding.UTF8);
-        public void ExportToXls(string path) => ExportToText(path);
-        public void ExportToXlsx(string path) => ExportToText(path);
-        public void ExportToRtf(string path) => ExportToText(path);
-        public void ExportToPdf(string path) => ExportToText(path);
         public void ExportToHtml(string path) => ExportToMht(path);
         public void ExportToMht(string path)
         {
             var body = System.Net.WebUtility.HtmlEncode(GetText("\t"));
             File.WriteAllText(path, "<html><head><meta charset=\"utf-8\"></head><body><pre>" + body + "</pre></body></html>", Encoding.UTF8);
         }
-        static void WriteText(Stream s, string text) { var b = Encoding.UTF8.GetBytes(text); s.Write(b, 0, b.Length); }
 
         public Bitmap RenderPage(int index, int dpi)
         {
@@ -271,7 +264,6 @@ namespace DevExpress.XtraPrinting
             all.Save(stream, options.Format ?? ImageFormat.Png);
         }
         public void ExportToImage(string path, ImageExportOptions options) { using (var f = File.Create(path)) ExportToImage(f, options); }
-        public void ExportToImage(string path) => ExportToImage(path, new ImageExportOptions());
     }
 
     /// <summary>Prints a component (a grid through IPrintable, any other control as its picture) onto a PrintingSystem.</summary>
@@ -280,7 +272,6 @@ namespace DevExpress.XtraPrinting
         PrintingSystem ps;
         public PrintableComponentLink() { }
         public PrintableComponentLink(IContainer container) : this() { container?.Add(this); }
-        public PrintableComponentLink(PrintingSystem printingSystem) : this() { PrintingSystem = printingSystem; }
 
         public IComponent Component { get; set; }
         public DevExpress.Utils.ImageCollection ImageCollection { get; } = new DevExpress.Utils.ImageCollection();
@@ -334,15 +325,10 @@ namespace DevExpress.XtraPrinting
         static void AddRow(DocumentPage page, string[] cells, float x, float y, float w, float h, Font f)
         {
             for (int c = 0; c < cells.Length; c++)
-                page.Items.Add(new PrintItem { Bounds = new RectangleF(x + c * w, y, w, h), Text = cells[c] ?? "", Font = f, Borders = BorderSide.All, BorderColor = Color.Gray, Padding = new PaddingInfo(2, 2, 1, 1), WordWrap = false, Alignment = TextAlignment.MiddleLeft });
+                page.Items.Add(new PrintItem { Bounds = new RectangleF(x + c * w, y, w, h), Text = cells[c] ?? "", Font = f, Borders = BorderSide.All, BorderColor = Color.Gray, Padding = new PaddingInfo(2, 2, 1, 1, 100f), WordWrap = false, Alignment = TextAlignment.MiddleLeft });
         }
 
-        public void ShowPreview() => PrintingSystem.ShowPreview();
-        public void ShowPreviewDialog() => PrintingSystem.ShowPreviewDialog();
         public void ShowRibbonPreview(object lookAndFeel) => PrintingSystem.ShowPreview();
-        public void ShowRibbonPreviewDialog(object lookAndFeel) => PrintingSystem.ShowPreviewDialog();
-        public void Print(string printerName) => PrintingSystem.Print(printerName);
-        public void PrintDlg() => PrintingSystem.PrintDlg();
 
         /// <summary>Paper size in hundredths of an inch.</summary>
         public static Size PaperSize(PaperKind kind, bool landscape)

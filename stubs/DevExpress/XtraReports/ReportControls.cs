@@ -140,23 +140,18 @@ namespace DevExpress.XtraReports.UI
         public XRBindingCollection DataBindings { get; } = new XRBindingCollection();
         public StyleUsing StylePriority { get; } = new StyleUsing();
         public StyleUsing ParentStyleUsing { get; } = new StyleUsing();
-        public List<FormattingRule> FormattingRules { get; } = new List<FormattingRule>();
         public string StyleName { get; set; } = "";
         public string OddStyleName { get; set; } = "";
         public string EvenStyleName { get; set; } = "";
 
         public virtual Point Location { get; set; }
         public virtual Size Size { get; set; } = new Size(100, 23);
-        public PointF LocationF { get => Location; set => Location = Point.Round(value); }
-        public PointF LocationFloat { get => Location; set => Location = Point.Round(value); }
         public SizeF SizeF { get => Size; set => Size = System.Drawing.Size.Round(value); }
         public int Left { get => Location.X; set => Location = new Point(value, Location.Y); }
         public int Top { get => Location.Y; set => Location = new Point(Location.X, value); }
         public virtual int Width { get => Size.Width; set => Size = new Size(value, Size.Height); }
         public virtual int Height { get => Size.Height; set => Size = new Size(Size.Width, value); }
-        public float WidthF { get => Width; set => Width = (int)Math.Round(value); }
         public float HeightF { get => Height; set => Height = (int)Math.Round(value); }
-        public RectangleF BoundsF => new RectangleF(Location, Size);
         public float Dpi { get; set; } = 100f;
 
         public bool Visible { get; set; } = true;
@@ -239,7 +234,6 @@ namespace DevExpress.XtraReports.UI
     public class XRPictureBox : XRControl
     {
         public Image Image { get; set; }
-        public string ImageUrl { get; set; } = "";
         public ImageSizeMode Sizing { get; set; }
         internal override void ApplyBindings(XtraReport report)
         {
@@ -264,16 +258,15 @@ namespace DevExpress.XtraReports.UI
     {
         public PageInfo PageInfo { get; set; } = PageInfo.NumberOfTotal;
         public string Format { get; set; } = "";
-        public int StartPageNumber { get; set; } = 1;
         internal string Compose(int page, int total)
         {
             switch (PageInfo)
             {
                 case PageInfo.DateTime: return string.Format(string.IsNullOrEmpty(Format) ? "{0:d}" : Format, DateTime.Now);
-                case PageInfo.Number: return string.Format(string.IsNullOrEmpty(Format) ? "{0}" : Format, page + StartPageNumber - 1);
+                case PageInfo.Number: return string.Format(string.IsNullOrEmpty(Format) ? "{0}" : Format, page);
                 case PageInfo.UserName: return string.Format(string.IsNullOrEmpty(Format) ? "{0}" : Format, Environment.UserName);
                 case PageInfo.None: return Text;
-                default: return string.Format(string.IsNullOrEmpty(Format) ? "{0} / {1}" : Format, page + StartPageNumber - 1, total);
+                default: return string.Format(string.IsNullOrEmpty(Format) ? "{0} / {1}" : Format, page, total);
             }
         }
     }
@@ -327,7 +320,7 @@ namespace DevExpress.XtraReports.UI
         public new void AddRange(IEnumerable<XRTableRow> rs) { foreach (var r in rs) Add(r); }
     }
 
-    public class XRTable : XRControl
+    public class XRTable : XRControl, ISupportInitialize
     {
         public XRTable() { Rows = new XRTableRowCollection(this); }
         public XRTableRowCollection Rows { get; }
@@ -396,7 +389,7 @@ namespace DevExpress.XtraReports.UI
         public XRColumnSortOrder SortOrder { get; set; } = XRColumnSortOrder.Ascending;
     }
 
-    public class GroupBand : Band { public int Level { get; set; } public bool RepeatEveryPage { get; set; } }
+    public class GroupBand : Band { public int Level { get; set; } }
     public class GroupHeaderBand : GroupBand { public List<GroupField> GroupFields { get; } = new List<GroupField>(); }
     public class GroupFooterBand : GroupBand { public bool PrintAtBottom { get; set; } }
 }

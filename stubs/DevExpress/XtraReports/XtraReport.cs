@@ -24,18 +24,16 @@ namespace DevExpress.XtraReports.UI
         List<object> rows = new List<object>();
         int current = -1;
         bool landscape;
-        PaperKind paperKind = PaperKind.A4;
 
-        public XtraReport() { Bands = new BandCollection(this); Size = new Size(827, 1169); }
+        public XtraReport() { Bands = new BandCollection(this); }
 
         public BandCollection Bands { get; }
         public object DataSource { get; set; }
         public string DataMember { get; set; } = "";
-        public object DataAdapter { get; set; }
         public Margins Margins { get; set; } = new Margins(100, 100, 100, 100);
         public int PageWidth { get; set; } = 827;
         public int PageHeight { get; set; } = 1169;
-        public PaperKind PaperKind { get => paperKind; set { paperKind = value; var s = PrintableComponentLink.PaperSize(value, landscape); PageWidth = s.Width; PageHeight = s.Height; } }
+        public PaperKind PaperKind { get; set; } = PaperKind.A4;
         public bool Landscape
         {
             get => landscape;
@@ -43,13 +41,10 @@ namespace DevExpress.XtraReports.UI
         }
         public string Version { get; set; } = "";
         public ScriptLanguage ScriptLanguage { get; set; }
-        public string ScriptReferences { get; set; }
         public XRControlStyleSheet StyleSheet { get; } = new XRControlStyleSheet();
         public List<FormattingRule> FormattingRuleSheet { get; } = new List<FormattingRule>();
         public ExportOptions ExportOptions { get; } = new ExportOptions();
         public Watermark Watermark => PrintingSystem.Watermark;
-        public string DisplayName { get; set; } = "";
-        public bool ShowPrintMarginsWarning { get; set; } = true;
         internal ReportPrintTool PrintTool { get; set; }
 
         public PrintingSystem PrintingSystem => ps ?? (ps = new PrintingSystem());
@@ -314,24 +309,13 @@ namespace DevExpress.XtraReports.UI
         ReportPrintTool Tool => PrintTool ?? new ReportPrintTool(this);
         public void ShowPreview() { CreateDocument(); Tool.ShowPreview(); }
         public void ShowPreviewDialog() { CreateDocument(); Tool.ShowPreviewDialog(); }
-        public void ShowRibbonPreview() => ShowPreview();
-        public void ShowRibbonPreviewDialog() => ShowPreviewDialog();
         public void Print() { CreateDocument(); PrintingSystem.Print(); }
         public void Print(string printerName) { CreateDocument(); PrintingSystem.Print(printerName); }
         public DialogResult PrintDialog() { CreateDocument(); return PrintingSystem.PrintDlg(); }
 
         void EnsureDocument() { if (PrintingSystem.Pages.Count == 0) CreateDocument(); }
         public void ExportToImage(Stream stream, ImageExportOptions options) { EnsureDocument(); PrintingSystem.ExportToImage(stream, options); }
-        public void ExportToImage(string path, ImageExportOptions options) { EnsureDocument(); PrintingSystem.ExportToImage(path, options); }
-        public void ExportToImage(string path) { EnsureDocument(); PrintingSystem.ExportToImage(path); }
-        public void ExportToPdf(string path) { EnsureDocument(); PrintingSystem.ExportToPdf(path); }
         public void ExportToText(string path) { EnsureDocument(); PrintingSystem.ExportToText(path); }
-        public void ExportToCsv(string path) { EnsureDocument(); PrintingSystem.ExportToCsv(path); }
-        public void ExportToXls(string path) { EnsureDocument(); PrintingSystem.ExportToXls(path); }
-        public void ExportToXlsx(string path) { EnsureDocument(); PrintingSystem.ExportToXlsx(path); }
-        public void ExportToRtf(string path) { EnsureDocument(); PrintingSystem.ExportToRtf(path); }
-        public void ExportToHtml(string path) { EnsureDocument(); PrintingSystem.ExportToHtml(path); }
-        public void ExportToMht(string path) { EnsureDocument(); PrintingSystem.ExportToMht(path); }
     }
 
     /// <summary>Shows a report in a preview window (PreviewForm) or prints it.</summary>
@@ -355,8 +339,6 @@ namespace DevExpress.XtraReports.UI
         }
         public void ShowPreview() { if (Report.PrintingSystem.Pages.Count == 0) Report.CreateDocument(); PreviewForm.Show(); }
         public void ShowPreviewDialog() { if (Report.PrintingSystem.Pages.Count == 0) Report.CreateDocument(); PreviewForm.ShowDialog(); }
-        public void ShowRibbonPreview() => ShowPreview();
-        public void ShowRibbonPreviewDialog() => ShowPreviewDialog();
         public void Print() => Report.Print();
         public void Print(string printerName) => Report.Print(printerName);
         public DialogResult PrintDialog() => Report.PrintDialog();

@@ -34,13 +34,6 @@ namespace DevExpress.XtraScheduler.Exchange
         public abstract long SourceObjectCount { get; }
     }
 
-    public abstract class AppointmentExporter : AppointmentExchanger
-    {
-        protected AppointmentExporter(SchedulerStorage storage) : base(storage) { }
-        public override long SourceObjectCount => Storage.Appointments.Count;
-        public abstract void Export();
-    }
-
     public abstract class AppointmentImporter : AppointmentExchanger
     {
         protected AppointmentImporter(SchedulerStorage storage) : base(storage) { }
@@ -77,11 +70,6 @@ namespace DevExpress.XtraScheduler.Exchange
     {
         protected AppointmentExportSynchronizer(SchedulerStorage storage) : base(storage) { }
         public override long SourceObjectCount => Storage.Appointments.Count;
-    }
-
-    public abstract class AppointmentImportSynchronizer : AppointmentSynchronizer
-    {
-        protected AppointmentImportSynchronizer(SchedulerStorage storage) : base(storage) { }
     }
 }
 
@@ -215,29 +203,6 @@ namespace DevExpress.XtraScheduler.Outlook
         }
     }
 
-    /// <summary>Import synchronization: calendar items are copied into the storage (new ones added, linked ones updated).</summary>
-    public class OutlookImportSynchronizer : AppointmentImportSynchronizer, ISupportCalendarFolders
-    {
-        public OutlookImportSynchronizer(SchedulerStorage storage) : base(storage) { }
-        public string CalendarFolderName { get; set; } = "";
-        public override long SourceObjectCount => OutlookCalendarStore.Load().Count(i => i.Folder == OutlookCalendarStore.Folder(CalendarFolderName));
-
-        public override void Synchronize()
-        {
-            foreach (var item in OutlookCalendarStore.Load().Where(i => i.Folder == OutlookCalendarStore.Folder(CalendarFolderName)))
-            {
-                var apt = Storage.Appointments.Items.FirstOrDefault(a => GetForeignId(a) == item.EntryID);
-                var op = apt == null ? SynchronizeOperation.Create : SynchronizeOperation.Replace;
-                if (!RaiseSynchronizing(new OutlookAppointmentSynchronizingEventArgs(apt, item, op))) continue;
-                if (apt == null) { apt = new Appointment(); Fill(apt, item); Storage.Appointments.Add(apt); SetForeignId(apt, item.EntryID); }
-                else { apt.BeginUpdate(); Fill(apt, item); apt.EndUpdate(); }
-                RaiseSynchronized(apt);
-            }
-        }
-
-        internal static void Fill(Appointment a, OutlookAppointmentItem i) { a.Start = i.Start; a.End = i.End; a.Subject = i.Subject; a.Description = i.Body; a.Location = i.Location; a.AllDay = i.AllDayEvent; }
-    }
-
     public class OutlookImporter : AppointmentImporter, ISupportCalendarFolders
     {
         public OutlookImporter(SchedulerStorage storage) : base(storage) { }
@@ -248,25 +213,9 @@ namespace DevExpress.XtraScheduler.Outlook
             foreach (var item in OutlookCalendarStore.Load().Where(i => i.Folder == OutlookCalendarStore.Folder(CalendarFolderName)))
             {
                 var a = new Appointment();
-                OutlookImportSynchronizer.Fill(a, item);
+                a.Start = item.Start; a.End = item.End; a.Subject = item.Subject; a.Description = item.Body; a.Location = item.Location; a.AllDay = item.AllDayEvent;
                 Storage.Appointments.Add(a);
             }
-        }
-    }
-
-    public class OutlookExporter : AppointmentExporter, ISupportCalendarFolders
-    {
-        public OutlookExporter(SchedulerStorage storage) : base(storage) { }
-        public string CalendarFolderName { get; set; } = "";
-        public override void Export()
-        {
-            var all = OutlookCalendarStore.Load();
-            foreach (var a in Storage.Appointments.Items)
-            {
-                var i = new OutlookAppointmentItem { Folder = OutlookCalendarStore.Folder(CalendarFolderName), Start = a.Start, End = a.End, Subject = a.Subject, Body = a.Description, Location = a.Location, AllDayEvent = a.AllDay };
-                i.Save(); all.Add(i);
-            }
-            OutlookCalendarStore.Save(all);
         }
     }
 }

@@ -19,7 +19,6 @@ namespace DevExpress.XtraScheduler
         public Appointment Appointment { get; }
         public bool Handled { get; set; }
         public bool ReadOnly { get; set; }
-        public bool OpenRecurrenceForm { get; set; }
         public DialogResult DialogResult { get; set; }
     }
     public delegate void AppointmentFormEventHandler(object sender, AppointmentFormEventArgs e);
@@ -38,7 +37,6 @@ namespace DevExpress.XtraScheduler
         public SchedulerViewType Type { get; }
         public bool Enabled { get; set; } = true;
         public string DisplayName { get; set; } = "";
-        public int ResourcesPerPage { get; set; }
         public SchedulerGroupType GroupType { get => owner.GroupType; set => owner.GroupType = value; }
     }
 
@@ -47,8 +45,6 @@ namespace DevExpress.XtraScheduler
         internal DayView(SchedulerControl o, SchedulerViewType t = SchedulerViewType.Day) : base(o, t) { }
         public int DayCount { get; set; } = 1;
         public TimeSpan TimeScale { get; set; } = TimeSpan.FromMinutes(30);
-        public TimeSpan TopRowTime { get; set; } = TimeSpan.FromHours(8);
-        public bool ShowWorkTimeOnly { get; set; }
         public TimeOfDayInterval WorkTime { get; } = new TimeOfDayInterval(TimeSpan.FromHours(8), TimeSpan.FromHours(21));
     }
     public class WorkWeekView : DayView { internal WorkWeekView(SchedulerControl o) : base(o, SchedulerViewType.WorkWeek) { DayCount = 5; } }
@@ -63,7 +59,7 @@ namespace DevExpress.XtraScheduler
 
     public class AppointmentBaseCollection : List<Appointment> { }
 
-    public class SchedulerControl : Control
+    public class SchedulerControl : Control, ISupportInitialize
     {
         SchedulerStorage storage;
         DateTime start = DateTime.Today;
@@ -71,7 +67,7 @@ namespace DevExpress.XtraScheduler
         SchedulerGroupType groupType;
         readonly VScrollBar scroll = new VScrollBar { Dock = DockStyle.Right };
         const int HeaderHeight = 36, TimeWidth = 52;
-        Appointment dragApt; Point dragFrom; DateTime dragStart; object dragResource; bool dragged;
+        Appointment dragApt; Point dragFrom, lastDown; DateTime dragStart; object dragResource; bool dragged;
 
         public SchedulerControl()
         {
@@ -99,18 +95,17 @@ namespace DevExpress.XtraScheduler
         public AppointmentBaseCollection SelectedAppointments { get; } = new AppointmentBaseCollection();
         public TimeInterval SelectedInterval { get; private set; } = new TimeInterval(DateTime.Today.AddHours(9), TimeSpan.FromMinutes(30));
         public Resource SelectedResource { get; private set; }
-        public object OptionsCustomization { get; } = new object();
         public DateNavigator DateNavigator { get; internal set; }
 
         public event AppointmentFormEventHandler EditAppointmentFormShowing;
         public event AppointmentEventHandler InitNewAppointment;
         public event EventHandler VisibleIntervalChanged, SelectionChanged, ActiveViewChanged;
 
+        public void BeginInit() { }
+        public void EndInit() { }
         public void BeginUpdate() => SuspendLayout();
         public void EndUpdate() { ResumeLayout(); Invalidate(); }
         public void RefreshData() { storage?.RefreshData(); Invalidate(); }
-        public void GoToToday() => Start = DateTime.Today;
-        public void GoToDate(DateTime date) => Start = date;
 
         // ---- what is shown ----
         DateTime FirstDay
@@ -244,6 +239,7 @@ namespace DevExpress.XtraScheduler
         }
 
         protected override void OnResize(EventArgs e) { base.OnResize(e); Invalidate(); }
+        protected override void OnHandleCreated(EventArgs e) { base.OnHandleCreated(e); storage?.Fetch(VisibleInterval); }
         protected override void OnMouseWheel(MouseEventArgs e)
         {
             scroll.Value = Math.Max(scroll.Minimum, Math.Min(scroll.Maximum - scroll.LargeChange + 1, scroll.Value - Math.Sign(e.Delta) * 2));
@@ -253,6 +249,7 @@ namespace DevExpress.XtraScheduler
         protected override void OnMouseDown(MouseEventArgs e)
         {
             Focus();
+            lastDown = e.Location;
             base.OnMouseDown(e);
             var apt = HitAppointment(e.Location);
             SelectedAppointments.Clear();
@@ -292,7 +289,7 @@ namespace DevExpress.XtraScheduler
         protected override void OnDoubleClick(EventArgs e)
         {
             base.OnDoubleClick(e);
-            var p = PointToClient(MousePosition);
+            var p = lastDown;
             var apt = HitAppointment(p);
             if (apt != null) { ShowEditAppointmentForm(apt); return; }
             if (!HitSlot(p, out var slot, out var res) || storage == null) return;
@@ -323,13 +320,12 @@ namespace DevExpress.XtraScheduler
             using (var f = new UI.PlainAppointmentForm(new UI.AppointmentFormController(this, apt))) f.ShowDialog(FindForm());
             Invalidate();
         }
-        public void ShowEditAppointmentForm(Appointment apt, bool openRecurrenceForm) => ShowEditAppointmentForm(apt);
     }
 
     /// <summary>A month calendar that shows the dates of its SchedulerControl and moves it to the date picked.</summary>
-    public class DateNavigator : Control
+    public class DateNavigator : Control, ISupportInitialize
     {
-        readonly MonthCalendar calendar = new MonthCalendar { MaxSelectionCount = 1, Dock = DockStyle.Fill };
+        readonly MonthCalendar calendar = new MonthCalendar { MaxSelectionCount = 1, Font = new Font(FontFamily.GenericSansSerif, 8f) };
         SchedulerControl scheduler;
 
         public DateNavigator()
@@ -357,12 +353,11 @@ namespace DevExpress.XtraScheduler
         public DateTime EndDate => calendar.GetDisplayRange(false).End;
         public DateTime DateTime { get => calendar.SelectionStart; set => calendar.SelectionStart = value; }
         public DateTime SelectionStart => calendar.SelectionStart;
-        public DateTime SelectionEnd => calendar.SelectionEnd;
-        public bool ShowWeekNumbers { get => calendar.ShowWeekNumbers; set => calendar.ShowWeekNumbers = value; }
-        public bool ShowTodayButton { get => calendar.ShowToday; set => calendar.ShowToday = value; }
         public event EventHandler DateTimeChanged, EditDateModified;
         protected virtual void OnDateTimeChanged() { DateTimeChanged?.Invoke(this, EventArgs.Empty); EditDateModified?.Invoke(this, EventArgs.Empty); }
         public void RefreshData() => Invalidate();
+        public void BeginInit() { }
+        public void EndInit() { }
     }
 }
 
@@ -391,10 +386,6 @@ namespace DevExpress.XtraScheduler.UI
         public ResourceIdCollection ResourceIds => EditedAppointmentCopy.ResourceIds;
         public DateTime Start { get => EditedAppointmentCopy.Start; set => EditedAppointmentCopy.Start = value; }
         public DateTime End { get => EditedAppointmentCopy.End; set => EditedAppointmentCopy.End = value; }
-        public DateTime DisplayStart { get => Start; set => Start = value; }
-        public DateTime DisplayEnd { get => End; set => End = value; }
-        public DateTime EditedAppointmentStartDate { get => Start.Date; set => Start = value.Date + Start.TimeOfDay; }
-        public TimeSpan EditedAppointmentStartTime { get => Start.TimeOfDay; set => Start = Start.Date + value; }
         public bool CanDeleteAppointment => !IsNewAppointment;
 
         public virtual bool IsAppointmentChanged() => !EditedAppointmentCopy.SameAs(SourceAppointment);
@@ -439,7 +430,7 @@ namespace DevExpress.XtraScheduler.UI
     }
 
     /// <summary>Check list of the storage's resources: ticking shows or hides a resource in the scheduler.</summary>
-    public class ResourcesCheckedListBoxControl : UserControl
+    public class ResourcesCheckedListBoxControl : UserControl, ISupportInitialize
     {
         readonly CheckedListBox list = new CheckedListBox { Dock = DockStyle.Fill, CheckOnClick = true, IntegralHeight = false };
         SchedulerControl scheduler;
@@ -488,6 +479,8 @@ namespace DevExpress.XtraScheduler.UI
         public event EventHandler SelectedIndexChanged;
         public int SelectedIndex { get => list.SelectedIndex; set { if (value < list.Items.Count) list.SelectedIndex = value; } }
         public int ItemCount => list.Items.Count;
+        public void BeginInit() { }
+        public void EndInit() { }
         public void BeginUpdate() => list.BeginUpdate();
         public void EndUpdate() { list.EndUpdate(); Fill(); }
     }

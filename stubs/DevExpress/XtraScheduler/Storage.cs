@@ -85,7 +85,6 @@ namespace DevExpress.XtraScheduler
         public string Caption { get; set; } = "";
         public string Color { get; set; } = "";
         public string Image { get; set; } = "";
-        public string ParentId { get; set; } = "";
     }
 
     public class Appointment
@@ -122,8 +121,6 @@ namespace DevExpress.XtraScheduler
         public ResourceIdCollection ResourceIds { get; } = new ResourceIdCollection();
         public CustomFieldCollection CustomFields { get; } = new CustomFieldCollection();
         public bool IsRecurring => Type != AppointmentType.Normal;
-        public bool IsBase => true;
-        public bool HasReminder => false;
 
         /// <summary>The data row (or object) this appointment was read from.</summary>
         public object GetRow(ISchedulerStorageBase storage) => row;
@@ -266,7 +263,6 @@ namespace DevExpress.XtraScheduler
         public AppointmentMappingInfo Mappings { get; } = new AppointmentMappingInfo();
         public AppointmentLabelCollection Labels { get; } = new AppointmentLabelCollection();
         public AppointmentStatusCollection Statuses { get; } = new AppointmentStatusCollection();
-        public bool ResourceSharing { get; set; }
         public AppointmentCollection Items { get { owner.EnsureLoaded(); return items; } }
         public int Count => Items.Count;
         public Appointment this[int index] => Items[index];
@@ -277,7 +273,6 @@ namespace DevExpress.XtraScheduler
         public void AddRange(Appointment[] apts) { foreach (var a in apts) Add(a); }
         public void Remove(Appointment apt) => owner.DeleteAppointment(apt);
         public bool Contains(Appointment apt) => Items.Contains(apt);
-        public Appointment GetAppointmentById(object id) => Items.FirstOrDefault(a => Equals(a.Id, id));
     }
 
     public class ResourceStorage : PersistentStorageBase
@@ -309,7 +304,6 @@ namespace DevExpress.XtraScheduler
     {
         public FetchAppointmentsEventArgs(TimeInterval interval) { Interval = interval; }
         public TimeInterval Interval { get; }
-        public bool ForceReloadAppointments { get; set; }
     }
 
     public class TimeInterval
@@ -319,7 +313,6 @@ namespace DevExpress.XtraScheduler
         public DateTime Start { get; set; }
         public DateTime End { get; set; }
         public TimeSpan Duration => End - Start;
-        public bool IntersectsWith(TimeInterval o) => Start < o.End && o.Start < End;
         public bool Contains(DateTime d) => d >= Start && d < End;
     }
 
@@ -333,7 +326,6 @@ namespace DevExpress.XtraScheduler
 
         public AppointmentStorage Appointments { get; }
         public ResourceStorage Resources { get; }
-        public bool EnableReminders { get; set; }
 
         public event PersistentObjectsEventHandler AppointmentsInserted, AppointmentsChanged, AppointmentsDeleted;
         public event PersistentObjectCancelEventHandler AppointmentInserting, AppointmentChanging, AppointmentDeleting;
@@ -451,13 +443,9 @@ namespace DevExpress.XtraScheduler
             writing = true;
             try
             {
-            if (list is DataView dv) { var rv = dv.AddNew(); a.row = rv; }
-            else if (list != null && !list.IsFixedSize && !list.IsReadOnly)
-            {
-                var type = list.GetType().GetInterfaces().Where(i => i.IsGenericType && i.GetGenericTypeDefinition() == typeof(IList<>)).Select(i => i.GetGenericArguments()[0]).FirstOrDefault();
+                var type = list?.GetType().GetInterfaces().Where(i => i.IsGenericType && i.GetGenericTypeDefinition() == typeof(IList<>)).Select(i => i.GetGenericArguments()[0]).FirstOrDefault();
                 if (list is IBindingList bl && bl.AllowNew) a.row = bl.AddNew();
-                else if (type != null && type.GetConstructor(Type.EmptyTypes) != null) { a.row = Activator.CreateInstance(type); list.Add(a.row); }
-            }
+                else if (list != null && !list.IsFixedSize && !list.IsReadOnly && type?.GetConstructor(Type.EmptyTypes) != null) { a.row = Activator.CreateInstance(type); list.Add(a.row); }
             }
             finally { writing = false; }
             a.storage = this;
@@ -499,9 +487,7 @@ namespace DevExpress.XtraScheduler
 
         // ---- Outlook exchange ----
         public AppointmentExportSynchronizer CreateOutlookExportSynchronizer() => new Outlook.OutlookExportSynchronizer(this);
-        public AppointmentImportSynchronizer CreateOutlookImportSynchronizer() => new Outlook.OutlookImportSynchronizer(this);
         public AppointmentImporter CreateOutlookImporter() => new Outlook.OutlookImporter(this);
-        public AppointmentExporter CreateOutlookExporter() => new Outlook.OutlookExporter(this);
 
         // ---- row access ----
         internal static object Get(object row, string member) => string.IsNullOrEmpty(member) ? null : GetMember(row, member);
