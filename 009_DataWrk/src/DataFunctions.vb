@@ -206,3 +206,12 @@ Public Class DataFunctions
 #End Region
     Public Delegate Sub StatusMsg(ByVal msg As String)
 End Class
+
+Public Module modDataFunctions
+    Public Function getMySQLDate(ByVal dateIN As Date) As String
+        Return DataFunctions.getMySQLDate(dateIN)
+    End Function
+    Public Function getMySQLDateAndTime(ByVal dateTimeIN As Date) As String
+        Return DataFunctions.getMySQLDateAndTime(dateTimeIN)
+    End Function
+End Module

@@ -6,6 +6,7 @@ Public Interface IDBFace
     End Enum
     Enum CLAUSE
         [FIRST] = 0
+        TOP = FIRST : NO_LOCK = FIRST
     End Enum
     Event ServiceOutput(ByVal Message As String)
 

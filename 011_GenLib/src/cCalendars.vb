@@ -4,6 +4,9 @@ Public Class cCalendars
         Julian = 1
         Orthodox = 2
         Western = 3
+        JulianDate_A = Julian
+        GregorianDate = Orthodox
+        GregorianDate_B = Western
     End Enum
 
     Public Function EasterMallen(ByVal y As Integer, ByVal method As Calendar) As Date

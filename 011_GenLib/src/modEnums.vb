@@ -6,6 +6,9 @@ Public Module modEnums
     Public Enum Validation
         Passed
         Failed
+        OK = Passed : Success = Passed : Succeeded = Passed : Succeed = Passed : Valid = Passed : ValidData = Passed : ValidEntry = Passed : ValidationOK = Passed : ValidationSucceeded = Passed : NO_ERRORS = Passed
+        CannotSave = Failed : ERRORS = Failed : Err = Failed : [Error] = Failed : ErrorExists = Failed : Failed_ErrorsDetected = Failed : FieldMissed = Failed : GenError = Failed : Invalid = Failed : InvalidData = Failed : InvalidEntry = Failed
+        NotOK = Failed : NotValid = Failed : OutOfRange = Failed : Text_Is_Not_Complete = Failed : ValidationError = Failed : ValidationFailed = Failed : fail = Failed
     End Enum
 
     Public Enum OlBusyStatus

@@ -4,7 +4,7 @@ Option Explicit On
 Imports System.Threading
 Imports System.Net
 Imports System.IO
-Imports System.ComponentModel.ISynchronizeInvoke
+Imports System.ComponentModel
 Imports System.Security.Authentication
 
 Public Class cDownloader

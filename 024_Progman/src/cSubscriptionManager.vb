@@ -11,7 +11,7 @@ Imports Newtonsoft.Json
 Public Class cSubscriptionManager
 	Public Const mTls12 = SslProtocols.Tls12
 	Public Const Tls12 = SecurityProtocolType.Tls12
-	Const PRIRORO_PRODUCTION_URL As String = "https://licensing.example"
+	Const PRIRORO_PRODUCTION_URL As String = "https://127.0.0.1"
 
 #Region " Public Procedures "
 	Public Function SendSubscriptionActivationRequest(subscriptionActivation As cSubscriptionActivation, token As String) As cSubscriptionActivation

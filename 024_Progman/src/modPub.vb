@@ -4,7 +4,7 @@ Imports System.Web.Services
 Imports System.Xml.Serialization
 Imports System.Web
 
-Module modPub
+Public Module modPub
     ''' <summary>
     ''' Shared across the program; Nothing until assigned, so earlier lookups fail.
     ''' </summary>

@@ -25,7 +25,7 @@ Namespace My
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://www.licensing.example/WebServices/TrialActivationWS.asmx"),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1/WebServices/TrialActivationWS.asmx"),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl)>  _
         Public ReadOnly Property Progman_host_rennerix_Register_TrialActivationWS() As String
             Get
