@@ -118,7 +118,7 @@ namespace Infragistics.Win.UltraWinEditors
 		{
 			// Only DropDownList style draws a focus rect. In the editable styles the text box
 			// caret shows focus instead.
-			if ( control.DropDownStyle != Infragistics.Win.UltraWinEditors.DropDownStyle.DropDownList )
+			if ( control.DropDownStyle != DropDownStyle.DropDownList )
 				return false;
 
 			// No focus rect while the list is open.

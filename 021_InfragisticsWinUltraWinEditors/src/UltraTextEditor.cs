@@ -1241,7 +1241,7 @@ namespace Infragistics.Win.UltraWinEditors
 	/// 	Embeddable editor control owner. Derives from <see cref="EmbeddableEditorOwnerBase">EmbeddableEditorOwnerBase</see> 
 	/// 	and provides the editor with property value and appearance information.
 	/// </summary>
-	public class EditorWithTextOwner : Infragistics.Win.TextEditorControlOwnerBase
+	public class EditorWithTextOwner : TextEditorControlOwnerBase
 	{
 		#region Constructor
 
@@ -1253,7 +1253,7 @@ namespace Infragistics.Win.UltraWinEditors
 		{
 			// Null is rejected here, though the base constructor has already taken the control.
 			if ( control == null )
-				throw new System.ArgumentException(Shared.SR.GetString("LE_V2_Exception_3") );
+				throw new System.ArgumentException(SR.GetString("LE_V2_Exception_3") );
 
 			this.control = control;
 			this.editor = control.ControlEditor;

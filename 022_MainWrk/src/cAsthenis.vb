@@ -318,8 +318,8 @@ Public Class cAsthenis
                 Til2 = r.Item("Til2")
                 Til3 = r.Item("Til3")
                 PaymentRemind = ConvertDBNull(Of Boolean)(r.Item("PAYMENT_REMIND"), False)
-                ChargesTotal = ConvertDBNull(Of Decimal)(r.Item("CHARGES_TOTAL"))
-                PaymentsTotal = ConvertDBNull(Of Decimal)(r.Item("PAYMENTS_TOTAL"))
+                ChargesTotal = ConvertDBNull(Of Decimal)(r.Item("CHARGES_TOTAL"), 0D)
+                PaymentsTotal = ConvertDBNull(Of Decimal)(r.Item("PAYMENTS_TOTAL"), 0D)
                 r.Close()
             End If
         End Using

@@ -37,7 +37,7 @@ Public Class cOdontotexnitiErgasia
 
     End Sub
 
-    Shadows Sub Modify()
+    Shadows Sub Modify() Implements IObjectDataWorks.Modify
         Dim objDatafunctions As New DataFunctions
 
         ' The row is located by ID. ID itself is never updated.
@@ -58,7 +58,7 @@ Public Class cOdontotexnitiErgasia
 
     End Sub
 
-    Shadows Sub LoadObjectWithData(ByVal strID As String)
+    Shadows Sub LoadObjectWithData(ByVal strID As String) Implements IObjectDataWorks.LoadObjectWithData
 
         Dim strSQL As String = "SELECT * FROM OdontotexnitiErgasies WHERE ID = '" & DataFunctions.GetStrForSQL(strID) & "'"
         Dim rdr As IDataReader

@@ -15,7 +15,7 @@ Public Class cPerioExam
 
         Dim dap As System.Data.IDataAdapter = Me.objDB.GetDataAdapter(strSQL)
         dap.TableMappings.Add("Table", "PerioExams")
-        Dim ds As New DataWrk.dsPerio
+        Dim ds As New dsPerio
         Dim NewRow As dsPerio.PerioExamsRow = ds.PerioExams.NewPerioExamsRow
         With NewRow
             ' The key comes from GetNewID, not from the database, and is copied back to Me.ID once
@@ -39,7 +39,7 @@ Public Class cPerioExam
         Dim strSQL As String = "SELECT * FROM PerioExams WHERE ID=" & Me.ID
         Dim dap As System.Data.IDataAdapter = Me.objDB.GetDataAdapter(strSQL)
         dap.TableMappings.Add("Table", "PerioExams")
-        Dim ds As New DataWrk.dsPerio
+        Dim ds As New dsPerio
         dap.Fill(ds)
         ' Throws if the exam row no longer exists.
         Dim NewRow As dsPerio.PerioExamsRow = ds.PerioExams(0)

@@ -341,7 +341,7 @@ Public Class cProvider
 
         ' FIRST 1 is Firebird's row limit; one administrator row is enough. The Using closes the
         ' reader even on the early return.
-        Sql = "SELECT FIRST 1 ROLE FROM PROVIDERS WHERE ROLE = " & CInt(UserRole.Administrator)
+        Sql = "SELECT FIRST 1 ROLE FROM PROVIDERS WHERE ROLE = " & cUserRole.ADMINISTRATOR_ROLE_DB_ID
 
         rd = objDB.GetDataReader(Sql)
 

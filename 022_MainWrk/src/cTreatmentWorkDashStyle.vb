@@ -12,7 +12,7 @@ Imports System.Drawing.Imaging
 ''' </summary>
 Public Class cTreatmentWorkDashStyle
 
-    Private mID As Global.modEnums.TreatmentDashStyle
+    Private mID As modEnums.TreatmentDashStyle
     Private mstrDescription As String
     Private mDashImage As Image
 

@@ -39,7 +39,7 @@ Public Class cTreatmentWorkDashStyleCollection
 
         Dim oCtreatmentDashStyle As New cTreatmentWorkDashStyle
         oCtreatmentDashStyle.Description = "Solid"
-        oCtreatmentDashStyle.ID = Global.modEnums.TreatmentDashStyle.Solid
+        oCtreatmentDashStyle.ID = modEnums.TreatmentDashStyle.Solid
         oCtreatmentDashStyle.LoadSampleDash(Drawing.Drawing2D.DashStyle.Solid)
         Me.Add(oCtreatmentDashStyle)
 
@@ -47,25 +47,25 @@ Public Class cTreatmentWorkDashStyleCollection
         ' same item.
         oCtreatmentDashStyle = New cTreatmentWorkDashStyle
         oCtreatmentDashStyle.Description = "Dot"
-        oCtreatmentDashStyle.ID = Global.modEnums.TreatmentDashStyle.Dot
+        oCtreatmentDashStyle.ID = modEnums.TreatmentDashStyle.Dot
         oCtreatmentDashStyle.LoadSampleDash(Drawing.Drawing2D.DashStyle.Dot)
         Me.Add(oCtreatmentDashStyle)
 
         oCtreatmentDashStyle = New cTreatmentWorkDashStyle
         oCtreatmentDashStyle.Description = "Dash"
-        oCtreatmentDashStyle.ID = Global.modEnums.TreatmentDashStyle.Dash
+        oCtreatmentDashStyle.ID = modEnums.TreatmentDashStyle.Dash
         oCtreatmentDashStyle.LoadSampleDash(Drawing.Drawing2D.DashStyle.Dash)
         Me.Add(oCtreatmentDashStyle)
 
         oCtreatmentDashStyle = New cTreatmentWorkDashStyle
         oCtreatmentDashStyle.Description = "DashDot"
-        oCtreatmentDashStyle.ID = Global.modEnums.TreatmentDashStyle.DashDot
+        oCtreatmentDashStyle.ID = modEnums.TreatmentDashStyle.DashDot
         oCtreatmentDashStyle.LoadSampleDash(Drawing.Drawing2D.DashStyle.DashDot)
         Me.Add(oCtreatmentDashStyle)
 
         oCtreatmentDashStyle = New cTreatmentWorkDashStyle
         oCtreatmentDashStyle.Description = "DashDotDot"
-        oCtreatmentDashStyle.ID = Global.modEnums.TreatmentDashStyle.DashDotDot
+        oCtreatmentDashStyle.ID = modEnums.TreatmentDashStyle.DashDotDot
         oCtreatmentDashStyle.LoadSampleDash(Drawing.Drawing2D.DashStyle.DashDotDot)
         Me.Add(oCtreatmentDashStyle)
 

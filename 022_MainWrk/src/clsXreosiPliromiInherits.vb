@@ -32,7 +32,7 @@ Public Class cXreosiPliromiInherits
 
     Public Property Notes() As String
 
-    Public Property Host() As Global.modEnums.Hosts
+    Public Property Host() As modEnums.Hosts
     Public Property HostID() As String
 
     Public Property ObjDB() As DataWrk.cData
