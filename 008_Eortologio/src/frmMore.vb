@@ -394,7 +394,7 @@ Public Class frmMore
             CallerFrm.PaintMonthDays()
 
             LoadLangAndDataCombos(Me.cboLanguage, Me.cboDatabase)
-            CallerFrm.FillfrmEortologio(CallerFrm.UltraCalendarInfo1.ActiveDay.Date)
+            CallerFrm.FillfrmEortologio(CallerFrm.dtpDate.Value.Date)
             ' Refilling the combos fires SelectedIndexChanged and so DataChanged. Save is
             ' therefore disabled again only after that refill.
             btnSave.Enabled = False

@@ -10,7 +10,7 @@ Public Class cUpdater
     Private PubfrmStatus As Updater.frmStatus
 
     Public Enum UpdaterResult
-        Success
+        Successful
         ManyConnectedUsers
     End Enum
 
@@ -148,7 +148,7 @@ Public Class cUpdater
             ' StartXML is ByRef, so the caller's reference is cleared too.
             StartXML = Nothing
 
-            Return UpdaterResult.Success
+            Return UpdaterResult.Successful
 
         Catch ex As Exception
             Throw ex

@@ -28,11 +28,11 @@ Public Class frmUpdateInstaller
             ' 1.
             UpdateOk = True
             Environment.ExitCode = 0
-            Application.Exit()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Application.Exit))
 
         Catch ex As Exception
             If pShowErrors = True Then MessageBox.Show(ex.ToString)
-            Application.Exit()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Application.Exit))
         End Try
     End Sub
 
