@@ -1,7 +1,7 @@
 Imports System.Globalization
 Imports System.Windows.Forms
 Public Class cErrorHandling
-    Public Sub ShowBadError(ByVal ex As Exception, ByVal strCustomMsg As String)
+    Public Sub ShowBadError(ByVal ex As Exception, Optional ByVal strCustomMsg As String = "")
         Dim strErrorSubject As String
         If CultureInfo.CurrentUICulture.Name.StartsWith("el") Then
             strErrorSubject = "Σφάλμα εκτέλεσης"

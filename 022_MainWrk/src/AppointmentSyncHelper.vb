@@ -93,6 +93,7 @@ Public Class AppointmentSyncHelper
     Public Enum Operation
         Deleted = 0
         Created = 1
+        Insert = Created
     End Enum
 
 #Region " Methods "

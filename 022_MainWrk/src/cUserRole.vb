@@ -13,6 +13,8 @@ Public Class cUserRole
     Public Enum EsodaEksodaRights
         Full = 0
         Limited = 1
+        CanViewUpToSixtyDaysBack = Limited
+        CANNOT_VIEW_ACCESS_RIGHT = 2
     End Enum
 
     Private objDB As cData

@@ -449,7 +449,7 @@ namespace DevExpress.XtraBars
         public int DockCol { get; set; }
         public Point FloatLocation { get; set; }
         public Size FloatSize { get; set; }
-        public Point Offset { get; set; }
+        public int Offset { get; set; }
         public int BarItemHorzIndent { get; set; }
         public int BarItemVertIndent { get; set; }
         public BarOptions OptionsBar { get; private set; }

@@ -263,6 +263,8 @@ namespace DevExpress.XtraEditors
         public SpinEdit() { EditValue = 0m; }
         protected override RepositoryItem CreateRepositoryItem() { return new RepositoryItemSpinEdit(); }
         public new RepositoryItemSpinEdit Properties { get { return (RepositoryItemSpinEdit)base.Properties; } }
+        public event EventHandler ValueChanged;
+        protected override void OnEditValueChanged() { base.OnEditValueChanged(); var h = ValueChanged; if (h != null) h(this, EventArgs.Empty); }
         public decimal Value
         {
             get { try { return EditValue == null || EditValue is DBNull ? 0m : Convert.ToDecimal(EditValue); } catch { return 0m; } }

@@ -340,7 +340,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         public void MoveLast() { if (entries.Count > 0) FocusedRowHandle = entries[entries.Count - 1].Handle; }
         public void MoveNext() { int i = HandleToRowIndex(FocusedRowHandle); if (i + 1 < (dgv == null ? 0 : dgv.RowCount)) FocusedRowHandle = RowIndexToHandle(i + 1); }
         public void MovePrev() { int i = HandleToRowIndex(FocusedRowHandle); if (i > 0) FocusedRowHandle = RowIndexToHandle(i - 1); }
-        public void MakeRowVisible(int rowHandle) { int i = HandleToRowIndex(rowHandle); if (dgv != null && i >= 0 && i < dgv.RowCount) try { dgv.FirstDisplayedScrollingRowIndex = i; } catch (InvalidOperationException) { } }
+        public void MakeRowVisible(int rowHandle, bool invalidate = false) { int i = HandleToRowIndex(rowHandle); if (dgv != null && i >= 0 && i < dgv.RowCount) try { dgv.FirstDisplayedScrollingRowIndex = i; } catch (InvalidOperationException) { } }
         public void ExpandGroupRow(int rowHandle) { }
         public void ExpandAllGroups() { }
 

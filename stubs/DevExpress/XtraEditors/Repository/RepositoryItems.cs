@@ -58,7 +58,7 @@ namespace DevExpress.XtraEditors.Repository
         public string NullText { get; set; }
         public bool ExportMode { get; set; }
         public DefaultBoolean AllowHtmlDraw { get; set; }
-        public int EditValueChangedFiringDelay { get; set; }
+        public static int EditValueChangedFiringDelay { get; set; }
         public virtual string EditorTypeName { get { return GetType().Name.Replace("RepositoryItem", ""); } }
         public BaseEdit OwnerEdit { get; internal set; }
         public bool IsLoading { get { return updateCount > 0; } }
@@ -74,7 +74,12 @@ namespace DevExpress.XtraEditors.Repository
         protected internal void OnPropertiesChanged() { if (updateCount > 0) return; var h = PropertiesChanged; if (h != null) h(this, EventArgs.Empty); }
 
         /// <summary>Creates an editor of this kind that uses these settings.</summary>
-        public virtual BaseEdit CreateEditor() { var e = NewEditor(); e.AssignProperties(this); return e; }
+        public virtual BaseEdit CreateEditor()
+        {
+            var reg = Registrator.EditorRegistrationInfo.Default.Editors[EditorTypeName];
+            var e = reg != null && reg.EditorType != null ? (BaseEdit)Activator.CreateInstance(reg.EditorType) : NewEditor();
+            e.AssignProperties(this); return e;
+        }
         protected internal virtual BaseEdit NewEditor() { return new TextEdit(); }
 
         /// <summary>Text shown for a value outside an editor (grid cells, bar items).</summary>
