@@ -1,6 +1,5 @@
 Imports MainWrk
 Imports DataWrk
-Imports GenLib
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid
 Imports DevExpress.XtraGrid.Views.Base

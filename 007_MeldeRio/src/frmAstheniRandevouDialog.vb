@@ -47,7 +47,7 @@ Public Class frmAstheniRandevouDialog
         End Set
     End Property
 
-    Property EpilegmenosAsthenis(Optional ByVal intCaller As Integer = 0) As cAsthenis Implements IEpilogiAstheni.EpilegmenosAsthenis
+    Property EpilegmenosAsthenis(Optional ByVal intCaller As Integer = 0) As cAsthenis
         Get
             EpilegmenosAsthenis = m_EpilegmenosAsthenis
         End Get
@@ -88,7 +88,7 @@ Public Class frmAstheniRandevouDialog
                 ' no longer shows the deleted appointment.
                 For Each i In PubFormsCollection
                     If i.Name = strName Then
-                        CType(i, frmAsthenis).LoadRandevou()
+                        CType(i, frmAsthenis).LoadRandevou(True)
                     End If
                 Next
 
@@ -137,7 +137,7 @@ Public Class frmAstheniRandevouDialog
                     Me.Randevou.Liksi = CDate(txtLiksi.Text).ToString
 
                     PubFrmAsthenisRandevou.InsertAppointmentInCalendar(Me.Randevou, False, Nothing)
-                    PubFrmAsthenisRandevou.EpilegmenosAsthenis = Me.EpilegmenosAsthenis
+                    PubFrmAsthenisRandevou.EpilegmenosAsthenis(Source.Internal) = Me.EpilegmenosAsthenis
                 End If
 
             Else
@@ -152,7 +152,7 @@ Public Class frmAstheniRandevouDialog
                     ' fails.
                     PubFrmAsthenisRandevou.UltraCalendarInfo1.EventManager.SetEnabled(Infragistics.Win.UltraWinSchedule.CalendarInfoEventIds.AppointmentChanged, False)
                     PubFrmAsthenisRandevou.InsertAppointmentInCalendar(Me.Randevou, True, Me.Appointment)
-                    PubFrmAsthenisRandevou.EpilegmenosAsthenis = Me.EpilegmenosAsthenis
+                    PubFrmAsthenisRandevou.EpilegmenosAsthenis(Source.Internal) = Me.EpilegmenosAsthenis
                 End If
             End If
 
@@ -160,7 +160,7 @@ Public Class frmAstheniRandevouDialog
             Dim strName As String = "frmAsthenis"
             For Each i In PubFormsCollection
                 If i.Name = strName Then
-                    CType(i, frmAsthenis).LoadRandevou()
+                    CType(i, frmAsthenis).LoadRandevou(True)
                 End If
             Next
 
@@ -335,7 +335,7 @@ Public Class frmAstheniRandevouDialog
         Dim oAst As New cAsthenis(PubObjDB)
         ' If the patient cannot be loaded, for example when IDAstheni is "-1", the dialog shows
         ' the "select patient" prompt.
-        If oAst.LipsiStixeiwn(Me.Randevou.IDAstheni, False) Then
+        If oAst.LipsiStixeiwn(Me.Randevou.IDAstheni) Then
             Me.EpilegmenosAsthenis = oAst
         Else
             Me.EpilegmenosAsthenis = Nothing

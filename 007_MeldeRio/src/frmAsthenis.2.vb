@@ -39,7 +39,7 @@ Partial Public Class frmAsthenis
     Private mvarDataSaved As Boolean = True                                         'Data have been saved flag
     Private m_LoadPerioExams As Boolean = True
     Public objToothWork As New cTreatmentWork(PubObjDB)                                'object toothtreatment
-    Public objTreat As New cTreatmentDesigner(rm)                                      'form for patient movements like charges payments
+    Public WithEvents objTreat As New cTreatmentDesigner(rm)                                      'form for patient movements like charges payments
     Public flagAsthenisObjectLoaded As Boolean = False
     ''' <summary>
     ''' Declared WithEvents so the receiver's events can be handled here with Handles clauses.

@@ -159,7 +159,7 @@ Partial Public Class frmAsthenis
             ' When another form opened this one to pick a patient, the saved patient is handed
             ' back and the form closes.
             If Not CallerReturnPatient Is Nothing Then
-                CallerReturnPatient.EpilegmenosAsthenis = objAsthenis
+                CallerReturnPatient.EpilegmenosAsthenis(Source.Asthenis) = objAsthenis
                 Me.Close()
             End If
         Catch ex As Exception

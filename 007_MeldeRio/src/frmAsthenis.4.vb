@@ -78,15 +78,15 @@ Partial Public Class frmAsthenis
                     ' Each tab is loaded once per form. The flag is set only after both loads
                     ' succeed, so a load that throws is tried again on the next visit.
                     If tabRandevouEidopoiiseis = False Then
-                        LoadRecalls()
-                        LoadRandevou()
+                        LoadRecalls(True)
+                        LoadRandevou(True)
                         tabRandevouEidopoiiseis = True
                     End If
 
                 Case "TabPage4"  'Λογαριασμοί
                     If Not tabLogariasmoi Then
                         LoadCharges()
-                        LoadPayments()
+                        LoadPayments(True)
                         tabLogariasmoi = True
                     End If
 
@@ -319,7 +319,7 @@ Partial Public Class frmAsthenis
         End If
     End Sub
 
-    Public Sub LoadRandevou(Optional ByVal ReloadAllRecalls As Boolean = True) Implements IRandevou.LoadRandevou
+    Public Sub LoadRandevou(ByVal ReloadAllRecalls As Boolean) Implements IRandevou.LoadRandevou
         Dim strSQL As String
         Dim dsTemp As DataSet
         Dim oAstheniRandevou As cAstheniRandevou
@@ -353,7 +353,7 @@ Partial Public Class frmAsthenis
 
         ' Εμφανίζει το πρώτο, το τελευταίο και το επόμενο ραντεβού
         oAstheniRandevou = New cAstheniRandevou
-        oAstheniRandevou.oObjDB = Me.PubObjDB
+        oAstheniRandevou.oObjDB = PubObjDB
         lblFirstRandevou.Text = oAstheniRandevou.FirstRandevou(PatientID)
         lblLastRandevou.Text = oAstheniRandevou.LastRandevou(PatientID)
         lblNextRandevou.Text = oAstheniRandevou.NextRandevou(PatientID)
@@ -373,8 +373,8 @@ Partial Public Class frmAsthenis
         ' διαγραφεί και να καθαριστούν από το Frmrecall
         If ReloadAllRecalls AndAlso objAsthenis.Remind Then
 
-            If Me.PubFrmRecalls IsNot Nothing Then
-                Me.PubFrmRecalls.UpdateGridData(False)
+            If PubFrmRecalls IsNot Nothing Then
+                PubFrmRecalls.UpdateGridData(False)
             End If
 
         End If
@@ -390,7 +390,7 @@ Partial Public Class frmAsthenis
         GridRandevouV2.EndUpdate()
     End Sub
 
-    Public Sub LoadRecalls(Optional ByVal ReloadAllRecalls As Boolean = True) Implements IRecalls.LoadRecalls
+    Public Sub LoadRecalls(ByVal ReloadAllRecalls As Boolean) Implements IRecalls.LoadRecalls
         Dim strSQL As String
         Dim dsTemp As DataSet
 
@@ -414,8 +414,8 @@ Partial Public Class frmAsthenis
         End If
 
         ' Ξαναφορτώνει τα Recalls γιατί μπορεί να έχουν προστεθεί νέα recall ή να έχουν διαγραφεί και να καθαριστούν από το Frmrecall
-        If ReloadAllRecalls AndAlso (Me.PubFrmRecalls IsNot Nothing) Then
-            Me.PubFrmRecalls.UpdateGridData(False)
+        If ReloadAllRecalls AndAlso (PubFrmRecalls IsNot Nothing) Then
+            PubFrmRecalls.UpdateGridData(False)
         End If
 
     End Sub
@@ -427,27 +427,27 @@ Partial Public Class frmAsthenis
             ' Status values outside these cases keep the grid's default text and colour.
             Select Case CInt(e.CellValue)
 
-                Case AppointmentSataus.Completed
+                Case KatastasiRandevou.Completed
 
                     e.Appearance.ForeColor = System.Drawing.Color.Green
                     e.DisplayText = rm.GetString("COMPLETED")  '5. Συντελεσμένα
 
-                Case AppointmentSataus.Pending
+                Case KatastasiRandevou.Pending
 
                     e.Appearance.ForeColor = System.Drawing.Color.Red
                     e.DisplayText = rm.GetString("PENDING")  '4. Εκκρεμή
 
-                Case AppointmentSataus.NoArrive
+                Case KatastasiRandevou.NoArrive
 
                     e.Appearance.ForeColor = System.Drawing.Color.Orange
                     e.DisplayText = rm.GetString("NO_ARRIVE")  '1. Μη Προσέλευση
                     Exit Sub
 
-                Case AppointmentSataus.NoPatientNote 'Μη Ασθενή - 3  
+                Case KatastasiRandevou.Note 'Μη Ασθενή - 3  
                     e.Appearance.ForeColor = System.Drawing.Color.Gray
                     e.DisplayText = rm.GetString("NOTE")  '3. Σημείωση
 
-                Case AppointmentSataus.FromOutlook 'apo Outlook - 4
+                Case KatastasiRandevou.Outlook 'apo Outlook - 4
 
                     e.Appearance.ForeColor = System.Drawing.Color.CornflowerBlue
                     e.DisplayText = rm.GetString("APO_OUTLOOK") '115 Απο Outlook
@@ -535,7 +535,7 @@ Partial Public Class frmAsthenis
         Try
             strTemp = GridRecallsViewV2.GetFocusedRowCellValue(colRecallsID)
             objRecall.Delete(strTemp)
-            LoadRecalls()
+            LoadRecalls(True)
         Catch ex As Exception
             pubObjErr.ShowBadError(ex, "")
         End Try
@@ -562,7 +562,7 @@ Partial Public Class frmAsthenis
 
             objAstheniRandevou.oObjDB = PubObjDB
             objAstheniRandevou.Delete(strTemp, True)
-            LoadRandevou()
+            LoadRandevou(True)
 
             If Not PubFrmAsthenisRandevou Is Nothing Then
                 ' The scheduler form is refreshed only if it is open.
@@ -671,7 +671,7 @@ Partial Public Class frmAsthenis
     End Sub
 
     Public Sub LoadCharges() Implements IChargesAndPatientTreatment.LoadCharges
-        Dim objCharge As cCharge = New cCharge(Me.PubObjDB)
+        Dim objCharge As cCharge = New cCharge(PubObjDB)
 
         ChargesDataSet1.Clear()
 

@@ -19,7 +19,7 @@ Partial Public Class frmAsthenis
     Implements MainWrk.IRandevou
 
 
-    Public Sub LoadPayments(ByVal ReloadAllRecalls As Boolean)
+    Public Sub LoadPayments(ByVal ReloadAllRecalls As Boolean) Implements MainWrk.IPayments.LoadPayments
         Dim rsPayments As DataSet
         Dim strSQL As String
         Dim objPayment As New MainWrk.cPayment(PubObjDB)
@@ -503,7 +503,7 @@ Partial Public Class frmAsthenis
     End Sub
 
 
-    Public Sub LoadPatientTreatmentsInGrid()
+    Public Sub LoadPatientTreatmentsInGrid() Implements MainWrk.IChargesAndPatientTreatment.LoadPatientTreatmentsInGrid
         ' The grid control gets the drawing's category as its default only when tabPlano is false.
         If Not tabPlano Then
             CtlPatientTreatment1.DefaultTreatmentCategory = objTreat.SelectedTreatmentCategory
@@ -529,7 +529,7 @@ Partial Public Class frmAsthenis
         If SelectedTreatmentWork Is Nothing OrElse SelectedTreatmentWork.ErgasiaFragmou = False Then
             lblToothInfo.Text = PubToothCollection(strToothNumber).ToothDescription
         Else
-            lblToothInfo.Text = cMapsCollection.GetPerioxiFragmouDescription(cTooth.GetPermamentToothID(strToothNumber), rm)
+            lblToothInfo.Text = cMapsCollection.GetPerioxiFragmouDescription(CStr(cTooth.GetPermamentToothID(strToothNumber)), rm)
         End If
     End Sub
 

@@ -15,7 +15,6 @@ Partial Class frmAsthenis
     Friend WithEvents btnNewRecall As System.Windows.Forms.Button
 
 
-    Private WithEvents objTreat As MainWrk.cTreatmentDesigner
     Friend WithEvents NumRecallDays As DevExpress.XtraEditors.SpinEdit
     Friend WithEvents TabPageEikonesSimeioseis As System.Windows.Forms.TabPage
     Friend WithEvents ImageCollection1 As DevExpress.Utils.ImageCollection

@@ -33,7 +33,7 @@ Public Class frmAsthenisRandevou
 
         ' Add any initialization after the InitializeComponent() call.
 
-        LoadRandevou()
+        LoadRandevou(True)
 
     End Sub
 
@@ -421,7 +421,7 @@ Public Class frmAsthenisRandevou
     ''' intCaller is ignored. The value is also copied to the shared PubEpilegmenosAsthenis. Nothing
     ''' shows the select-patient prompt instead of a name.
     ''' </summary>
-    Public Property EpilegmenosAsthenis(ByVal intCaller As Integer) As cAsthenis Implements MainWrk.IEpilogiAstheni.EpilegmenosAsthenis
+    Public Property EpilegmenosAsthenis(ByVal intCaller As MainWrk.modEnums.Source) As cAsthenis Implements MainWrk.IEpilogiAstheni.EpilegmenosAsthenis
         Get
             EpilegmenosAsthenis = m_EpilegmenosAsthenis
         End Get
@@ -442,7 +442,7 @@ Public Class frmAsthenisRandevou
     ''' Monday to Friday working hours from the Randevou config section. Errors are shown, and
     ''' EndUpdate always runs.
     ''' </summary>
-    Public Sub LoadRandevou() Implements IRandevou.LoadRandevou
+    Public Sub LoadRandevou(ByVal ReloadAllRecalls As Boolean) Implements IRandevou.LoadRandevou
 
 
         Dim oColAR As cAsthenwnRandevouCollection, oAR As cAstheniRandevou, dteMinHour As Date, dteMaxHour As Date
@@ -644,13 +644,13 @@ Public Class frmAsthenisRandevou
         For Each frm In PubFormsCollection
             If frm.Name = strFormName Then
                 If Not CType(frm, frmAsthenis).NewRecord Then
-                    CType(frm, IRandevou).LoadRandevou()
+                    CType(frm, IRandevou).LoadRandevou(True)
                 End If
             End If
         Next
 
         If Not PubFrmRecalls Is Nothing Then
-            PubFrmRecalls.LoadRecalls()
+            PubFrmRecalls.UpdateGridData(False)
 
         End If
 
@@ -852,7 +852,7 @@ Public Class frmAsthenisRandevou
 
         If LoadRandevouOnMouseUpFlag Then
             LoadRandevouOnMouseUpFlag = False
-            LoadRandevou()
+            LoadRandevou(True)
         End If
 
         RandevouLocked = False
@@ -1162,7 +1162,6 @@ Public Class frmAsthenisRandevou
         Dim o = New frmAstheniRandevouOptions
         o.FillFormWithObjectData()
         o.StartPosition = FormStartPosition.CenterParent
-        o.ofrmAstheneisRandevou = Me
         o.DataSaved = True
         o.ShowDialog()
 
@@ -1327,7 +1326,7 @@ Public Class frmAsthenisRandevou
                             ' Both arrays grow together, so each movable event's name stays at the
                             ' same index as its MOVABLE_EVENT title.
                             ReDim Preserve strFields(strFields.GetUpperBound(0) + 1)
-                            strFields(strFields.GetUpperBound(0)) = t.Name()
+                            strFields(strFields.GetUpperBound(0)) = t.Name
                             ReDim Preserve strTitles(strTitles.GetUpperBound(0) + 1)
                             strTitles(strTitles.GetUpperBound(0)) = rm.GetString("MOVABLE_EVENT")
                         Next

@@ -14,7 +14,7 @@ Partial Public Class frmEpiloges
         PubFrmEpiloges = Nothing
     End Sub
 
-    Property LoadDatabaseObjects As Boolean
+    Property LoadDatabaseObjects As Boolean = True
     Sub LoadSettings()
         Dim oBtn As Boolean
 
@@ -195,6 +195,5 @@ Partial Public Class frmEpiloges
 
     End Sub
 
-    Private Property LoadingSettingsForFirstTime As Boolean
     Private Property PracticeInfo As MainWrk.cPracticeInfo
 End Class

@@ -54,10 +54,6 @@ Partial Public Class frmEpiloges
     ''' </summary>
     Private Property LoadingSettingsForFirstTime As Boolean = True
 
-    ''' <summary>
-    ''' This starts True for every new instance of the form.
-    ''' </summary>
-    Private _loadDatabaseObjects As Boolean = True
 
 #End Region
 

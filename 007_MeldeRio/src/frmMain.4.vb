@@ -341,6 +341,7 @@ Partial Public Class frmMain
                     If PubfrmEortologio Is Nothing Then
                         'init code
                         Eortologio.modPub.PubErr = PubObjErr
+                        Eortologio.modPub.rm = rm
                         Eortologio.modPub.PubAppPath = pubEortologioFile.Directory.ToString
                         Eortologio.modPub.CreateSettingsFile()
                         Eortologio.modPub.PubSettings = New cSettingsControler

@@ -100,7 +100,7 @@ Partial Public Class frmMain
                 EpilegmenosAsthenis(Source.MAIN) = Nothing
             ElseIf e.Button.Kind = DevExpress.XtraEditors.Controls.ButtonPredefines.Redo Then
                 If EpilegmenosAsthenis(Source.MAIN) IsNot Nothing Then
-                    LoadPatient(DirectCast(EpilegmenosAsthenis(Source.MAIN), cAsthenis).ID)
+                    LoadPatient(DirectCast(EpilegmenosAsthenis(Source.MAIN), cAsthenis).ID, True)
                 Else
                     SelectDefaultPatient()
                 End If

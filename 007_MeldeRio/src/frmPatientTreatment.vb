@@ -432,7 +432,7 @@ Public Class frmPatientTreatment
                     objPatientTreatment.Modify()
                     If CallerFrmAsthenis IsNot Nothing Then
                         Me.mCallerFrmAsthenis.TreatmentInit(True, True)
-                        CallerFrmAsthenis.LoadTreeTreatment()
+                        CallerFrmAsthenis.LoadPatientTreatmentsInGrid()
                     End If
 
                     DataSaved = True

@@ -1,5 +1,4 @@
 Imports GenLib
-Imports MainWrk
 
 Public Class frmReportGnwmatefsi
 

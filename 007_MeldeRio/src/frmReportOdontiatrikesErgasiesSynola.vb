@@ -34,9 +34,9 @@ Public Class frmReportOdontiatrikesErgasiesSynola
                 ' must fit in a Short.
                 objData.GetOdontiatrikesErgasiesSynola(CShort(cboKatigoria.SelectedItem.DataValue), Date.MinValue, Date.MaxValue, Report.ReportOdontiatrikesErgasiesSynolaDataset1)
             Else
-                Me.Report.txtPeriodos.Text = Me.rm.GetString("RPT_PERIOD_FROM") & " " & Me.dateApo.Value.ToLongDateString _
-                                            & " " & Me.rm.GetString("RPT_PERIOD_UNTIL") & " " & Me.dateEws.Value.ToLongDateString & ", " _
-                                            & Me.rm.GetString("CATEGORY") & " : " & Me.cboKatigoria.SelectedItem.ToString
+                Me.Report.txtPeriodos.Text = rm.GetString("RPT_PERIOD_FROM") & " " & Me.dateApo.Value.ToLongDateString _
+                                            & " " & rm.GetString("RPT_PERIOD_UNTIL") & " " & Me.dateEws.Value.ToLongDateString & ", " _
+                                            & rm.GetString("CATEGORY") & " : " & Me.cboKatigoria.SelectedItem.ToString
                 objData.GetOdontiatrikesErgasiesSynola(TreatmentCategory.NotFinished, dateApo.Value, dateEws.Value, Report.ReportOdontiatrikesErgasiesSynolaDataset1)
                 Report.txtPeriodos.ForeColor = cboKatigoria.SelectedItem.Appearance.ForeColor
             End If

@@ -294,7 +294,7 @@ Module modMain
 
         sPath = Reflection.Assembly.GetExecutingAssembly().Location
 
-        lPos = sPath.LastIndexOf("\")
+        lPos = sPath.LastIndexOf(IO.Path.DirectorySeparatorChar)
 
         pubAppPath = sPath.Substring(0, lPos)
 
@@ -440,7 +440,7 @@ Module modMain
         pubTmpPath = diProfileAppDataDir.CreateSubdirectory("Temp")
 
         pubPatientImagesPath = pubAppPath & "\Data\Images\Patients\"
-        pubDatabaseLocation = pubAppPath & "\Data\Database.fdb"
+        pubDatabaseLocation = IO.Path.Combine(pubAppPath, "Data", "Database.fdb")
         pubDatabasePath = pubAppPath & "\Data"
 
         pubUpdateFolderPath = My.Computer.FileSystem.CombinePath(diProfileAppDataDir.FullName, "Update")

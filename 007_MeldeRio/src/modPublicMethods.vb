@@ -623,7 +623,7 @@ Module modPublicMethods
                 objProvider = New cProvider()
                 objProvider.objDB = PubObjDB
                 objProvider.ID = ID
-                objProvider.Delete()
+                objProvider.Delete(True)
                 objProvider = Nothing
                 'kane anagenwsi twn resources sto randevou
                 If Not PubFrmAsthenisRandevou Is Nothing Then PubFrmAsthenisRandevou.CtlAppointments1.LoadSchedulerData(ctlAppointments.enumSchedulerData.Resources, True)
@@ -1241,7 +1241,7 @@ Module modPublicMethods
 
         ' apply preselection patient
         If Not Asthenis Is Nothing Then
-            frmProteinomeno.EpilegmenosAsthenis = Asthenis
+            frmProteinomeno.EpilegmenosAsthenis(Source.External) = Asthenis
         Else
             frmProteinomeno.txtProepilegmenosAsthenisClick()
         End If

@@ -977,7 +977,7 @@ Namespace My
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://192.168.32.20/SubscriptionsWS/SubscriptionsWS.asmx")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1/SubscriptionsWS/SubscriptionsWS.asmx")>  _
         Public ReadOnly Property MeldeRio_Local_SubscriptionWS_Subscriptions() As String
             Get
                 Return CType(Me("MeldeRio_Local_SubscriptionWS_Subscriptions"),String)
@@ -1079,7 +1079,7 @@ Namespace My
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost/SubscriptionsWS/ChatWS.asmx")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1/SubscriptionsWS/ChatWS.asmx")>  _
         Public ReadOnly Property MeldeRio_Local_ChatWS_ChatWS() As String
             Get
                 Return CType(Me("MeldeRio_Local_ChatWS_ChatWS"),String)
@@ -1089,7 +1089,7 @@ Namespace My
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://www.rennerix.example/WebServices/ChatWS.asmx")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1/WebServices/ChatWS.asmx")>  _
         Public ReadOnly Property MeldeRio_renneRix_com_Chat_ChatWS() As String
             Get
                 Return CType(Me("MeldeRio_renneRix_com_Chat_ChatWS"),String)
@@ -1099,7 +1099,7 @@ Namespace My
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://www.rennerix.example/WebServices/SubscriptionsWS.asmx")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1/WebServices/SubscriptionsWS.asmx")>  _
         Public ReadOnly Property MeldeRio_rennerix_com_Subscriptions_SubscriptionsWS() As String
             Get
                 Return CType(Me("MeldeRio_rennerix_com_Subscriptions_SubscriptionsWS"),String)
@@ -1327,4 +1327,20 @@ Namespace My
             End Set
         End Property
     End Class
+End Namespace
+
+Namespace My
+    
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module MySettingsProperty
+        
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+        Friend ReadOnly Property Settings() As Global.MeldeRio.My.MySettings
+            Get
+                Return Global.MeldeRio.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace

@@ -1,0 +1,40 @@
+Option Strict Off
+Option Explicit On
+
+'''<summary>Typed DataSet ParalavesDataSet: the table OdontotexnitiParageliesParalave that the grids bind and that Merge fills by name.</summary>
+<Global.System.Serializable(), Global.System.ComponentModel.DesignerCategoryAttribute("code"), Global.System.ComponentModel.ToolboxItem(True)> _
+Partial Public Class ParalavesDataSet
+    Inherits Global.System.Data.DataSet
+
+    Public Sub New()
+        MyBase.New()
+        Me.DataSetName = "ParalavesDataSet"
+        MyBase.Tables.Add(New OdontotexnitiParageliesParalaveDataTable())
+    End Sub
+
+    <Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Content)> _
+    Public ReadOnly Property OdontotexnitiParageliesParalave() As OdontotexnitiParageliesParalaveDataTable
+        Get
+            Return CType(MyBase.Tables("OdontotexnitiParageliesParalave"), OdontotexnitiParageliesParalaveDataTable)
+        End Get
+    End Property
+
+    <Global.System.Serializable()> _
+    Partial Public Class OdontotexnitiParageliesParalaveDataTable
+        Inherits Global.System.Data.DataTable
+
+        Public Sub New()
+            MyBase.New("OdontotexnitiParageliesParalave")
+            Me.Columns.Add("ID", GetType(Integer))
+            Me.Columns.Add("IDYlikou", GetType(Integer))
+            Me.Columns.Add("ImerominiaParagelias", GetType(Date))
+            Me.Columns.Add("ImerominiaParalavis", GetType(Date))
+            Me.Columns.Add("Posotita", GetType(Double))
+            Me.Columns.Add("Price", GetType(Double))
+            Me.Columns.Add("Synolo", GetType(Double))
+            Me.Columns.Add("Simioseis", GetType(String))
+        End Sub
+
+    End Class
+
+End Class
