@@ -441,7 +441,7 @@ Module modMain
 
         pubPatientImagesPath = pubAppPath & "\Data\Images\Patients\"
         pubDatabaseLocation = IO.Path.Combine(pubAppPath, "Data", "Database.fdb")
-        pubDatabasePath = pubAppPath & "\Data"
+        pubDatabasePath = IO.Path.Combine(pubAppPath, "Data")
 
         pubUpdateFolderPath = My.Computer.FileSystem.CombinePath(diProfileAppDataDir.FullName, "Update")
 

@@ -322,6 +322,9 @@ Public Module modEnums
 
     Public Enum ProvoliOdontiatrikwnPraksewn
         ProtinomenesApoXamenesKaiThesi = 0
+        Sxetikes = 0
+        AnaKatigoria = 1
+        OlesPanta = 2
     End Enum
 
     Public Enum TreatDesignErr
