@@ -19,7 +19,7 @@ else
   pidof firebird >/dev/null || /etc/init.d/firebird3.0 start
   set -a; . /etc/firebird/3.0/SYSDBA.password; set +a   # ISC_USER, ISC_PASSWORD
   for _ in 1 2 3 4 5 6 7 8 9 10; do gsec -display >/dev/null 2>&1 && break; sleep 1; done
-  [ -n "$(gsec -display "$user")" ] || gsec -add "$user" -pw "$pass"
+  [ -n "$(gsec -display "$user")" ] || gsec -add "$user" -pw "$pass" -admin yes
   db="$(cfg DatabaseHost):$(cfg DatabaseRemotePath)"
   echo "QUIT;" | isql-fb -q "$db" >/dev/null 2>&1 || create_db "$db"
   unset ISC_USER ISC_PASSWORD

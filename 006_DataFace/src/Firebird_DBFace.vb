@@ -52,10 +52,10 @@ Public Class Firebird_DBFace
 
       'Specify Overwrite Restore when Localhost
       If Not TmpDB Is Nothing AndAlso ConnStrBld.ServerType = FbServerType.Embedded Then
-         ' Replace is used for the temporary file, Create for a server database.
+         ' Replace is used for the temporary file and for a server database (the live one).
          Restore1.Options = FbRestoreFlags.Replace
       Else
-         Restore1.Options = FbRestoreFlags.Create
+         Restore1.Options = FbRestoreFlags.Replace
       End If
 
       AddHandler Restore1.ServiceOutput, AddressOf ServiceOutputDlg
