@@ -45,7 +45,7 @@ Public Class cDocument
             .DocumentBLOB = DocumentBLOB
             .FileNameWithoutExtension = FileNameWithoutExtension
             .FileExtension = FileExtension
-            .isImage = isImage
+            .isImage = If(isImage, 1S, 0S)
         End With
 
         ds.Documents.Rows.Add(dr)
@@ -79,7 +79,7 @@ Public Class cDocument
             .DateAdded = Me.DateAdded
             .FileNameWithoutExtension = Me.FileNameWithoutExtension
             .FileExtension = Me.FileExtension
-            .isImage = Me.isImage
+            .isImage = If(Me.isImage, 1S, 0S)
         End With
 
 

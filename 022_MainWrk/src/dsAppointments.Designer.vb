@@ -50,12 +50,12 @@ Partial Public Class dsAppointments
             Me.columnENARKSI = MyBase.Columns.Add("ENARKSI", GetType(Date))
             Me.columnLIKSI = MyBase.Columns.Add("LIKSI", GetType(Date))
             Me.columnSIMIOSEIS = MyBase.Columns.Add("SIMIOSEIS", GetType(String))
-            Me.columnAUTODELETE = MyBase.Columns.Add("AUTODELETE", GetType(Boolean))
-            Me.columnAUTOKATASTASI = MyBase.Columns.Add("AUTOKATASTASI", GetType(Boolean))
+            Me.columnAUTODELETE = MyBase.Columns.Add("AUTODELETE", GetType(Short))
+            Me.columnAUTOKATASTASI = MyBase.Columns.Add("AUTOKATASTASI", GetType(Short))
             Me.columnKATASTASI = MyBase.Columns.Add("KATASTASI", GetType(Short))
             Me.columnCREATIONTIME = MyBase.Columns.Add("CREATIONTIME", GetType(Date))
             Me.columnLASTMODIFICATIONTIME = MyBase.Columns.Add("LASTMODIFICATIONTIME", GetType(Date))
-            Me.columnALLDAY = MyBase.Columns.Add("ALLDAY", GetType(Boolean))
+            Me.columnALLDAY = MyBase.Columns.Add("ALLDAY", GetType(Short))
             Me.columnRESOURCE_IDS = MyBase.Columns.Add("RESOURCE_IDS", GetType(String))
             Me.columnPROVIDERID = MyBase.Columns.Add("PROVIDERID", GetType(Integer))
             Me.columnOPERATORYID = MyBase.Columns.Add("OPERATORYID", GetType(Integer))
@@ -221,19 +221,19 @@ Partial Public Class dsAppointments
         Public Sub SetSIMIOSEISNull()
             Me(Me.tableASTHENWNRANDEVOU.Columns("SIMIOSEIS")) = Global.System.Convert.DBNull
         End Sub
-        Public Property AUTODELETE() As Boolean
+        Public Property AUTODELETE() As Short
             Get
-                Return CType(Me(Me.tableASTHENWNRANDEVOU.Columns("AUTODELETE")), Boolean)
+                Return CType(Me(Me.tableASTHENWNRANDEVOU.Columns("AUTODELETE")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tableASTHENWNRANDEVOU.Columns("AUTODELETE")) = value
             End Set
         End Property
-        Public Property AUTOKATASTASI() As Boolean
+        Public Property AUTOKATASTASI() As Short
             Get
-                Return CType(Me(Me.tableASTHENWNRANDEVOU.Columns("AUTOKATASTASI")), Boolean)
+                Return CType(Me(Me.tableASTHENWNRANDEVOU.Columns("AUTOKATASTASI")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tableASTHENWNRANDEVOU.Columns("AUTOKATASTASI")) = value
             End Set
         End Property
@@ -267,11 +267,11 @@ Partial Public Class dsAppointments
                 Me(Me.tableASTHENWNRANDEVOU.Columns("LASTMODIFICATIONTIME")) = value
             End Set
         End Property
-        Public Property ALLDAY() As Boolean
+        Public Property ALLDAY() As Short
             Get
-                Return CType(Me(Me.tableASTHENWNRANDEVOU.Columns("ALLDAY")), Boolean)
+                Return CType(Me(Me.tableASTHENWNRANDEVOU.Columns("ALLDAY")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tableASTHENWNRANDEVOU.Columns("ALLDAY")) = value
             End Set
         End Property

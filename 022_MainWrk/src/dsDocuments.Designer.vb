@@ -50,7 +50,7 @@ Partial Public Class dsDocuments
             Me.columnDOCUMENTBLOB = MyBase.Columns.Add("DOCUMENTBLOB", GetType(Byte()))
             Me.columnFILENAMEWITHOUTEXTENSION = MyBase.Columns.Add("FILENAMEWITHOUTEXTENSION", GetType(String))
             Me.columnFILEEXTENSION = MyBase.Columns.Add("FILEEXTENSION", GetType(String))
-            Me.columnISIMAGE = MyBase.Columns.Add("ISIMAGE", GetType(Boolean))
+            Me.columnISIMAGE = MyBase.Columns.Add("ISIMAGE", GetType(Short))
             Me.columnDOCUMENT_BLOB_SIZE = MyBase.Columns.Add("DOCUMENT_BLOB_SIZE", GetType(Long))
             Me.columnOnoma = MyBase.Columns.Add("Onoma", GetType(String))
             Me.columnEponimo = MyBase.Columns.Add("Eponimo", GetType(String))
@@ -206,17 +206,17 @@ Partial Public Class dsDocuments
                 Me(Me.tableDocuments.Columns("FILEEXTENSION")) = value
             End Set
         End Property
-        Public Property ISIMAGE() As Boolean
+        Public Property ISIMAGE() As Short
             Get
-                Return CType(Me(Me.tableDocuments.Columns("ISIMAGE")), Boolean)
+                Return CType(Me(Me.tableDocuments.Columns("ISIMAGE")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tableDocuments.Columns("ISIMAGE")) = value
             End Set
         End Property
         Public Property DOCUMENT_BLOB_SIZE() As Long
             Get
-                Return CType(Me(Me.tableDocuments.Columns("DOCUMENT_BLOB_SIZE")), Long)
+                Return If(Me.IsNull(Me.tableDocuments.Columns("DOCUMENT_BLOB_SIZE")), 0L, CType(Me(Me.tableDocuments.Columns("DOCUMENT_BLOB_SIZE")), Long))
             End Get
             Set(ByVal value As Long)
                 Me(Me.tableDocuments.Columns("DOCUMENT_BLOB_SIZE")) = value

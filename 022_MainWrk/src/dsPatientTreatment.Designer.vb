@@ -78,20 +78,20 @@ Partial Public Class dsPatientTreatment
             Me.columnTreatmentCategory = MyBase.Columns.Add("TreatmentCategory", GetType(Short))
             Me.columnNotes = MyBase.Columns.Add("Notes", GetType(String))
             Me.columnPhoto = MyBase.Columns.Add("Photo", GetType(Byte()))
-            Me.columnAutoXrewsi = MyBase.Columns.Add("AutoXrewsi", GetType(Boolean))
+            Me.columnAutoXrewsi = MyBase.Columns.Add("AutoXrewsi", GetType(Short))
             Me.columnXrwma = MyBase.Columns.Add("Xrwma", GetType(String))
             Me.columnGefyraApo = MyBase.Columns.Add("GefyraApo", GetType(Integer))
             Me.columnGefyraEws = MyBase.Columns.Add("GefyraEws", GetType(Integer))
             Me.columnz_order = MyBase.Columns.Add("z_order", GetType(Integer))
-            Me.columnPanw = MyBase.Columns.Add("Panw", GetType(Boolean))
-            Me.columnKatw = MyBase.Columns.Add("Katw", GetType(Boolean))
-            Me.columnAristera = MyBase.Columns.Add("Aristera", GetType(Boolean))
-            Me.columnDeksia = MyBase.Columns.Add("Deksia", GetType(Boolean))
-            Me.columnKentroA = MyBase.Columns.Add("KentroA", GetType(Boolean))
-            Me.columnKentroD = MyBase.Columns.Add("KentroD", GetType(Boolean))
-            Me.columnAfxenika = MyBase.Columns.Add("Afxenika", GetType(Boolean))
-            Me.columnEpifaneias = MyBase.Columns.Add("Epifaneias", GetType(Boolean))
-            Me.columnVothriou = MyBase.Columns.Add("Vothriou", GetType(Boolean))
+            Me.columnPanw = MyBase.Columns.Add("Panw", GetType(Short))
+            Me.columnKatw = MyBase.Columns.Add("Katw", GetType(Short))
+            Me.columnAristera = MyBase.Columns.Add("Aristera", GetType(Short))
+            Me.columnDeksia = MyBase.Columns.Add("Deksia", GetType(Short))
+            Me.columnKentroA = MyBase.Columns.Add("KentroA", GetType(Short))
+            Me.columnKentroD = MyBase.Columns.Add("KentroD", GetType(Short))
+            Me.columnAfxenika = MyBase.Columns.Add("Afxenika", GetType(Short))
+            Me.columnEpifaneias = MyBase.Columns.Add("Epifaneias", GetType(Short))
+            Me.columnVothriou = MyBase.Columns.Add("Vothriou", GetType(Short))
             Me.columnDescription = MyBase.Columns.Add("Description", GetType(String))
             Me.columnPERIOXI_FRAGMOU = MyBase.Columns.Add("PERIOXI_FRAGMOU", GetType(Short))
             Me.columnEPILOGIGEFYRAS = MyBase.Columns.Add("EPILOGIGEFYRAS", GetType(Boolean))
@@ -171,7 +171,7 @@ Partial Public Class dsPatientTreatment
         Public Sub AddPatientTreatmentRow(ByVal row As PatientTreatmentRow)
             Me.Rows.Add(row)
         End Sub
-        Public Function AddPatientTreatmentRow(ByVal ID As Integer, ByVal PatientID As Integer, ByVal ToothNumber As Short, ByVal TreatmentWork As Integer, ByVal Price As Double, ByVal DateAdded As Date, ByVal TreatmentCategory As Short, ByVal Notes As String, ByVal Photo As Byte(), ByVal AutoXrewsi As Boolean, ByVal Xrwma As String, ByVal GefyraApo As Integer, ByVal GefyraEws As Integer, ByVal z_order As Integer, ByVal Panw As Boolean, ByVal Katw As Boolean, ByVal Aristera As Boolean, ByVal Deksia As Boolean, ByVal KentroA As Boolean, ByVal KentroD As Boolean, ByVal Afxenika As Boolean, ByVal Epifaneias As Boolean, ByVal Vothriou As Boolean, ByVal Description As String, ByVal PERIOXI_FRAGMOU As Short, ByVal EPILOGIGEFYRAS As Boolean, ByVal ERGASIA_FRAGMOY As Boolean, ByVal ALT_TREATMENT_DESCRIPTION As String, ByVal CustomTreatCatAndAltTreatDesc As String) As PatientTreatmentRow
+        Public Function AddPatientTreatmentRow(ByVal ID As Integer, ByVal PatientID As Integer, ByVal ToothNumber As Short, ByVal TreatmentWork As Integer, ByVal Price As Double, ByVal DateAdded As Date, ByVal TreatmentCategory As Short, ByVal Notes As String, ByVal Photo As Byte(), ByVal AutoXrewsi As Short, ByVal Xrwma As String, ByVal GefyraApo As Integer, ByVal GefyraEws As Integer, ByVal z_order As Integer, ByVal Panw As Short, ByVal Katw As Short, ByVal Aristera As Short, ByVal Deksia As Short, ByVal KentroA As Short, ByVal KentroD As Short, ByVal Afxenika As Short, ByVal Epifaneias As Short, ByVal Vothriou As Short, ByVal Description As String, ByVal PERIOXI_FRAGMOU As Short, ByVal EPILOGIGEFYRAS As Boolean, ByVal ERGASIA_FRAGMOY As Boolean, ByVal ALT_TREATMENT_DESCRIPTION As String, ByVal CustomTreatCatAndAltTreatDesc As String) As PatientTreatmentRow
             Dim row As PatientTreatmentRow = CType(Me.NewRow, PatientTreatmentRow)
             row.ItemArray = New Object() {ID, PatientID, ToothNumber, TreatmentWork, Price, DateAdded, TreatmentCategory, Notes, Photo, AutoXrewsi, Xrwma, GefyraApo, GefyraEws, z_order, Panw, Katw, Aristera, Deksia, KentroA, KentroD, Afxenika, Epifaneias, Vothriou, Description, PERIOXI_FRAGMOU, EPILOGIGEFYRAS, ERGASIA_FRAGMOY, ALT_TREATMENT_DESCRIPTION, CustomTreatCatAndAltTreatDesc}
             Me.Rows.Add(row)
@@ -289,11 +289,11 @@ Partial Public Class dsPatientTreatment
         Public Sub SetPhotoNull()
             Me(Me.tablePatientTreatment.Columns("Photo")) = Global.System.Convert.DBNull
         End Sub
-        Public Property AutoXrewsi() As Boolean
+        Public Property AutoXrewsi() As Short
             Get
-                Return CType(Me(Me.tablePatientTreatment.Columns("AutoXrewsi")), Boolean)
+                Return CType(Me(Me.tablePatientTreatment.Columns("AutoXrewsi")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tablePatientTreatment.Columns("AutoXrewsi")) = value
             End Set
         End Property
@@ -329,75 +329,75 @@ Partial Public Class dsPatientTreatment
                 Me(Me.tablePatientTreatment.Columns("z_order")) = value
             End Set
         End Property
-        Public Property Panw() As Boolean
+        Public Property Panw() As Short
             Get
-                Return CType(Me(Me.tablePatientTreatment.Columns("Panw")), Boolean)
+                Return CType(Me(Me.tablePatientTreatment.Columns("Panw")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tablePatientTreatment.Columns("Panw")) = value
             End Set
         End Property
-        Public Property Katw() As Boolean
+        Public Property Katw() As Short
             Get
-                Return CType(Me(Me.tablePatientTreatment.Columns("Katw")), Boolean)
+                Return CType(Me(Me.tablePatientTreatment.Columns("Katw")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tablePatientTreatment.Columns("Katw")) = value
             End Set
         End Property
-        Public Property Aristera() As Boolean
+        Public Property Aristera() As Short
             Get
-                Return CType(Me(Me.tablePatientTreatment.Columns("Aristera")), Boolean)
+                Return CType(Me(Me.tablePatientTreatment.Columns("Aristera")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tablePatientTreatment.Columns("Aristera")) = value
             End Set
         End Property
-        Public Property Deksia() As Boolean
+        Public Property Deksia() As Short
             Get
-                Return CType(Me(Me.tablePatientTreatment.Columns("Deksia")), Boolean)
+                Return CType(Me(Me.tablePatientTreatment.Columns("Deksia")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tablePatientTreatment.Columns("Deksia")) = value
             End Set
         End Property
-        Public Property KentroA() As Boolean
+        Public Property KentroA() As Short
             Get
-                Return CType(Me(Me.tablePatientTreatment.Columns("KentroA")), Boolean)
+                Return CType(Me(Me.tablePatientTreatment.Columns("KentroA")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tablePatientTreatment.Columns("KentroA")) = value
             End Set
         End Property
-        Public Property KentroD() As Boolean
+        Public Property KentroD() As Short
             Get
-                Return CType(Me(Me.tablePatientTreatment.Columns("KentroD")), Boolean)
+                Return CType(Me(Me.tablePatientTreatment.Columns("KentroD")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tablePatientTreatment.Columns("KentroD")) = value
             End Set
         End Property
-        Public Property Afxenika() As Boolean
+        Public Property Afxenika() As Short
             Get
-                Return CType(Me(Me.tablePatientTreatment.Columns("Afxenika")), Boolean)
+                Return CType(Me(Me.tablePatientTreatment.Columns("Afxenika")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tablePatientTreatment.Columns("Afxenika")) = value
             End Set
         End Property
-        Public Property Epifaneias() As Boolean
+        Public Property Epifaneias() As Short
             Get
-                Return CType(Me(Me.tablePatientTreatment.Columns("Epifaneias")), Boolean)
+                Return CType(Me(Me.tablePatientTreatment.Columns("Epifaneias")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tablePatientTreatment.Columns("Epifaneias")) = value
             End Set
         End Property
-        Public Property Vothriou() As Boolean
+        Public Property Vothriou() As Short
             Get
-                Return CType(Me(Me.tablePatientTreatment.Columns("Vothriou")), Boolean)
+                Return CType(Me(Me.tablePatientTreatment.Columns("Vothriou")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tablePatientTreatment.Columns("Vothriou")) = value
             End Set
         End Property

@@ -57,19 +57,19 @@ Partial Public Class dsProviders
             Me.columnPROVIDERTYPE = MyBase.Columns.Add("PROVIDERTYPE", GetType(Integer))
             Me.columnNAME = MyBase.Columns.Add("NAME", GetType(String))
             Me.columnABBREVIATION = MyBase.Columns.Add("ABBREVIATION", GetType(String))
-            Me.columnCHMONDAY = MyBase.Columns.Add("CHMONDAY", GetType(Boolean))
-            Me.columnCHTUESDAY = MyBase.Columns.Add("CHTUESDAY", GetType(Boolean))
-            Me.columnCHWEDNESDAY = MyBase.Columns.Add("CHWEDNESDAY", GetType(Boolean))
-            Me.columnCHTHURSDAY = MyBase.Columns.Add("CHTHURSDAY", GetType(Boolean))
-            Me.columnCHFRIDAY = MyBase.Columns.Add("CHFRIDAY", GetType(Boolean))
-            Me.columnCHSATURDAY = MyBase.Columns.Add("CHSATURDAY", GetType(Boolean))
-            Me.columnCHSUNDAY = MyBase.Columns.Add("CHSUNDAY", GetType(Boolean))
+            Me.columnCHMONDAY = MyBase.Columns.Add("CHMONDAY", GetType(Short))
+            Me.columnCHTUESDAY = MyBase.Columns.Add("CHTUESDAY", GetType(Short))
+            Me.columnCHWEDNESDAY = MyBase.Columns.Add("CHWEDNESDAY", GetType(Short))
+            Me.columnCHTHURSDAY = MyBase.Columns.Add("CHTHURSDAY", GetType(Short))
+            Me.columnCHFRIDAY = MyBase.Columns.Add("CHFRIDAY", GetType(Short))
+            Me.columnCHSATURDAY = MyBase.Columns.Add("CHSATURDAY", GetType(Short))
+            Me.columnCHSUNDAY = MyBase.Columns.Add("CHSUNDAY", GetType(Short))
             Me.columnNOTES = MyBase.Columns.Add("NOTES", GetType(String))
             Me.columnAPPOINTMENTCOLOR = MyBase.Columns.Add("APPOINTMENTCOLOR", GetType(Integer))
-            Me.columnCHDEFAULT = MyBase.Columns.Add("CHDEFAULT", GetType(Boolean))
-            Me.columnCHHIDE = MyBase.Columns.Add("CHHIDE", GetType(Boolean))
+            Me.columnCHDEFAULT = MyBase.Columns.Add("CHDEFAULT", GetType(Short))
+            Me.columnCHHIDE = MyBase.Columns.Add("CHHIDE", GetType(Short))
             Me.columnLISTPOSITION = MyBase.Columns.Add("LISTPOSITION", GetType(Integer))
-            Me.columnNOT_IN_APPOINTMENT = MyBase.Columns.Add("NOT_IN_APPOINTMENT", GetType(Boolean))
+            Me.columnNOT_IN_APPOINTMENT = MyBase.Columns.Add("NOT_IN_APPOINTMENT", GetType(Short))
             Me.columnLAST_NAME = MyBase.Columns.Add("LAST_NAME", GetType(String))
             Me.columnMOBILE_PHONE = MyBase.Columns.Add("MOBILE_PHONE", GetType(String))
             Me.columnLANDLINE_PHONE = MyBase.Columns.Add("LANDLINE_PHONE", GetType(String))
@@ -193,59 +193,59 @@ Partial Public Class dsProviders
                 Me(Me.tablePROVIDERS.Columns("ABBREVIATION")) = value
             End Set
         End Property
-        Public Property CHMONDAY() As Boolean
+        Public Property CHMONDAY() As Short
             Get
-                Return CType(Me(Me.tablePROVIDERS.Columns("CHMONDAY")), Boolean)
+                Return CType(Me(Me.tablePROVIDERS.Columns("CHMONDAY")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tablePROVIDERS.Columns("CHMONDAY")) = value
             End Set
         End Property
-        Public Property CHTUESDAY() As Boolean
+        Public Property CHTUESDAY() As Short
             Get
-                Return CType(Me(Me.tablePROVIDERS.Columns("CHTUESDAY")), Boolean)
+                Return CType(Me(Me.tablePROVIDERS.Columns("CHTUESDAY")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tablePROVIDERS.Columns("CHTUESDAY")) = value
             End Set
         End Property
-        Public Property CHWEDNESDAY() As Boolean
+        Public Property CHWEDNESDAY() As Short
             Get
-                Return CType(Me(Me.tablePROVIDERS.Columns("CHWEDNESDAY")), Boolean)
+                Return CType(Me(Me.tablePROVIDERS.Columns("CHWEDNESDAY")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tablePROVIDERS.Columns("CHWEDNESDAY")) = value
             End Set
         End Property
-        Public Property CHTHURSDAY() As Boolean
+        Public Property CHTHURSDAY() As Short
             Get
-                Return CType(Me(Me.tablePROVIDERS.Columns("CHTHURSDAY")), Boolean)
+                Return CType(Me(Me.tablePROVIDERS.Columns("CHTHURSDAY")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tablePROVIDERS.Columns("CHTHURSDAY")) = value
             End Set
         End Property
-        Public Property CHFRIDAY() As Boolean
+        Public Property CHFRIDAY() As Short
             Get
-                Return CType(Me(Me.tablePROVIDERS.Columns("CHFRIDAY")), Boolean)
+                Return CType(Me(Me.tablePROVIDERS.Columns("CHFRIDAY")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tablePROVIDERS.Columns("CHFRIDAY")) = value
             End Set
         End Property
-        Public Property CHSATURDAY() As Boolean
+        Public Property CHSATURDAY() As Short
             Get
-                Return CType(Me(Me.tablePROVIDERS.Columns("CHSATURDAY")), Boolean)
+                Return CType(Me(Me.tablePROVIDERS.Columns("CHSATURDAY")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tablePROVIDERS.Columns("CHSATURDAY")) = value
             End Set
         End Property
-        Public Property CHSUNDAY() As Boolean
+        Public Property CHSUNDAY() As Short
             Get
-                Return CType(Me(Me.tablePROVIDERS.Columns("CHSUNDAY")), Boolean)
+                Return CType(Me(Me.tablePROVIDERS.Columns("CHSUNDAY")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tablePROVIDERS.Columns("CHSUNDAY")) = value
             End Set
         End Property
@@ -271,19 +271,19 @@ Partial Public Class dsProviders
                 Me(Me.tablePROVIDERS.Columns("APPOINTMENTCOLOR")) = value
             End Set
         End Property
-        Public Property CHDEFAULT() As Boolean
+        Public Property CHDEFAULT() As Short
             Get
-                Return CType(Me(Me.tablePROVIDERS.Columns("CHDEFAULT")), Boolean)
+                Return CType(Me(Me.tablePROVIDERS.Columns("CHDEFAULT")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tablePROVIDERS.Columns("CHDEFAULT")) = value
             End Set
         End Property
-        Public Property CHHIDE() As Boolean
+        Public Property CHHIDE() As Short
             Get
-                Return CType(Me(Me.tablePROVIDERS.Columns("CHHIDE")), Boolean)
+                Return CType(Me(Me.tablePROVIDERS.Columns("CHHIDE")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tablePROVIDERS.Columns("CHHIDE")) = value
             End Set
         End Property
@@ -295,11 +295,11 @@ Partial Public Class dsProviders
                 Me(Me.tablePROVIDERS.Columns("LISTPOSITION")) = value
             End Set
         End Property
-        Public Property NOT_IN_APPOINTMENT() As Boolean
+        Public Property NOT_IN_APPOINTMENT() As Short
             Get
-                Return CType(Me(Me.tablePROVIDERS.Columns("NOT_IN_APPOINTMENT")), Boolean)
+                Return CType(Me(Me.tablePROVIDERS.Columns("NOT_IN_APPOINTMENT")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tablePROVIDERS.Columns("NOT_IN_APPOINTMENT")) = value
             End Set
         End Property

@@ -43,7 +43,7 @@ Partial Public Class dsSeries
             Me.columnSERIAL_NUMBER = MyBase.Columns.Add("SERIAL_NUMBER", GetType(Long))
             Me.columnSERIES_TYPE = MyBase.Columns.Add("SERIES_TYPE", GetType(Short))
             Me.columnE_INVOICE_TYPE = MyBase.Columns.Add("E_INVOICE_TYPE", GetType(Integer))
-            Me.columnDEFAULT = MyBase.Columns.Add("DEFAULT", GetType(Boolean))
+            Me.columnDEFAULT = MyBase.Columns.Add("DEFAULT", GetType(Short))
         End Sub
         Friend Sub InitVars()
             Me.columnID = MyBase.Columns("ID")
@@ -132,11 +132,11 @@ Partial Public Class dsSeries
                 Me(Me.tableSERIES.Columns("ABBREVIATION")) = value
             End Set
         End Property
-        Public Property _DEFAULT() As Boolean
+        Public Property _DEFAULT() As Short
             Get
-                Return CType(Me(Me.tableSERIES.Columns("DEFAULT")), Boolean)
+                Return CType(Me(Me.tableSERIES.Columns("DEFAULT")), Short)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As Short)
                 Me(Me.tableSERIES.Columns("DEFAULT")) = value
             End Set
         End Property
