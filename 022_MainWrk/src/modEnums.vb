@@ -119,18 +119,18 @@ Public Module modEnums
         OTHER_DOCUMENT = 4
     End Enum
 
-    ' Astheneis.Fylo
+    ' Astheneis.Fylo (the patient report reads 2 as male, 1 as female)
     Public Enum Fylo
         Hidden = 0
-        Andras = 1
-        Male = 1
-        Female = 2
+        Andras = 2
+        Male = 2
+        Female = 1
     End Enum
 
     Public Enum ENUM_FYLO
         NA = 0
-        MALE = 1
-        FEMALE = 2
+        MALE = 2
+        FEMALE = 1
     End Enum
 
     Public Enum ChargeType
@@ -196,21 +196,22 @@ Public Module modEnums
         Katw = 1
     End Enum
 
+    ' 0: a tooth with the Epifaneias box alone; 1: one with all three surface boxes.
     Public Enum toothFace
         [single] = 0
         multi = 1
-        FaceMas = 2
-        FaceKopt = 3
-        molar = 4
-        premolar = 5
+        FaceMas = 1
+        FaceKopt = 0
+        molar = 0
+        premolar = 1
     End Enum
 
     ' PerioMeasures.Epifaneia
     Public Enum Epifaneia
         Pareiaka = 0
         Glwssika = 1
-        Delto = 2
-        Eperiostiaio = 3
+        Delto = 1
+        Eperiostiaio = 0
     End Enum
 
     ' PerioMeasures.MetrisiEnum
@@ -220,12 +221,12 @@ Public Module modEnums
         AutoCal = 2
         Furcation = 3
         Mobility = 4
-        Prognosis = 5
-        Diagnosis = 6
+        Prognosis = 6
+        Diagnosis = 5
         Index = 7
         SkippedTooth = 8
-        DontiParaliptai = 9
-        Kataxwrisi = 10
+        DontiParaliptai = 8
+        Kataxwrisi = 7
     End Enum
 
     Public Enum PerioRisk
@@ -331,30 +332,32 @@ Public Module modEnums
         CantAddTreatment = 0
     End Enum
 
+    ' 0: the list window with Add/Edit/Delete; 1: a selection dialog with the Select panel.
     Public Enum ListType
         Normal = 0
         SelectList = 1
-        SelectOnly = 2
-        Selection = 3
-        AddEditDelete = 4
-        DataEdit = 5
-        ReportSelection = 6
-        PatientList = 7
-        Asthenis = 8
-        EpilegmenosAsthenis = 9
-        TreatmentWorkList = 10
-        TreatmentWorkSelector = 11
+        SelectOnly = 1
+        Selection = 1
+        AddEditDelete = 0
+        DataEdit = 0
+        ReportSelection = 1
+        PatientList = 0
+        Asthenis = 1
+        EpilegmenosAsthenis = 1
+        TreatmentWorkList = 0
+        TreatmentWorkSelector = 1
     End Enum
 
+    ' The patient list hands its pick over as List; the reports build on it as frmListAstheneis/External.
     Public Enum Source
         Internal = 0
-        External = 1
+        External = 2
         List = 2
         MAIN = 3
         Close = 4
         Astheneis = 5
         Asthenis = 6
-        frmListAstheneis = 7
+        frmListAstheneis = 2
         frmReportAsthenisLogTreatX = 8
     End Enum
 
