@@ -187,7 +187,9 @@ namespace DevExpress.XtraGrid.Views.Base
             var g = GridControl;
             if (g != null && g.DataSource != null)
             {
-                try { list = ListBindingHelper.GetList(g.DataSource, g.DataMember ?? "") as IList; } catch (ArgumentException) { list = null; }
+                var ds = g.DataSource as System.Data.DataSet;
+                if (string.IsNullOrEmpty(g.DataMember) && ds != null && ds.Tables.Count > 0) list = ds.Tables[0].DefaultView;
+                else try { list = ListBindingHelper.GetList(g.DataSource, g.DataMember ?? "") as IList; } catch (ArgumentException) { list = null; }
                 if (list != null) props = ListBindingHelper.GetListItemProperties(list);
                 var bl = list as IBindingList;
                 if (bl != null) { bl.ListChanged -= OnListChanged; bl.ListChanged += OnListChanged; }
