@@ -185,22 +185,8 @@ Partial Public Class frmAsthenis
         Me.btnDelete = New System.Windows.Forms.Button
         Me.btnSave = New System.Windows.Forms.Button
         Me.btnClose = New System.Windows.Forms.Button
-        Me.RandevouOleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbDeleteCommand1 = New System.Data.OleDb.OleDbCommand
-        Me.OleDbConnection1 = New System.Data.OleDb.OleDbConnection
-        Me.OleDbInsertCommand1 = New System.Data.OleDb.OleDbCommand
-        Me.OleDbSelectCommand1 = New System.Data.OleDb.OleDbCommand
-        Me.OleDbUpdateCommand1 = New System.Data.OleDb.OleDbCommand
         Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.frmAsthenis_Fill_Panel = New System.Windows.Forms.Panel
-        Me.ChargesOleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbSelectCommand2 = New System.Data.OleDb.OleDbCommand
-        Me.PaymentsOleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbSelectCommand3 = New System.Data.OleDb.OleDbCommand
-        Me.RecallsOleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbSelectCommand4 = New System.Data.OleDb.OleDbCommand
-        Me.RecallsOleDBDataAdapter2 = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbSelectCommand5 = New System.Data.OleDb.OleDbCommand
         Me.ImageCollection1 = New DevExpress.Utils.ImageCollection(Me.components)
         Me.RecallsDataset = New RecallsDataset
         Me.PopupMenuTreatment = New DevExpress.XtraBars.PopupMenu(Me.components)
@@ -1701,41 +1687,21 @@ Partial Public Class frmAsthenis
         '
         'RandevouOleDbDataAdapter
         '
-        Me.RandevouOleDbDataAdapter.DeleteCommand = Me.OleDbDeleteCommand1
-        Me.RandevouOleDbDataAdapter.InsertCommand = Me.OleDbInsertCommand1
-        Me.RandevouOleDbDataAdapter.SelectCommand = Me.OleDbSelectCommand1
-        Me.RandevouOleDbDataAdapter.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "AsthenwnRandevou", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("Enarksi", "Enarksi"), New System.Data.Common.DataColumnMapping("Liksi", "Liksi"), New System.Data.Common.DataColumnMapping("Simioseis", "Simioseis"), New System.Data.Common.DataColumnMapping("IDAstheni", "IDAstheni"), New System.Data.Common.DataColumnMapping("Katastasi", "Katastasi")})})
-        Me.RandevouOleDbDataAdapter.UpdateCommand = Me.OleDbUpdateCommand1
         '
         'OleDbDeleteCommand1
         '
-        Me.OleDbDeleteCommand1.CommandText = "DELETE FROM AsthenwnRandevou WHERE (ID = ?) AND (Enarksi = ?) AND (Katastasi = ?)" & _
-            " AND (Liksi = ? OR ? IS NULL AND Liksi IS NULL) AND (Simioseis = ? OR ? IS NULL" & _
-            " AND Simioseis IS NULL)"
-        Me.OleDbDeleteCommand1.Connection = Me.OleDbConnection1
-        Me.OleDbDeleteCommand1.Parameters.AddRange(New System.Data.OleDb.OleDbParameter() {New System.Data.OleDb.OleDbParameter("Original_ID", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "ID", System.Data.DataRowVersion.Original, Nothing), New System.Data.OleDb.OleDbParameter("Original_Enarksi", System.Data.OleDb.OleDbType.DBDate, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "Enarksi", System.Data.DataRowVersion.Original, Nothing), New System.Data.OleDb.OleDbParameter("Original_Katastasi", System.Data.OleDb.OleDbType.SmallInt, 0, System.Data.ParameterDirection.Input, False, CType(5, Byte), CType(0, Byte), "Katastasi", System.Data.DataRowVersion.Original, Nothing), New System.Data.OleDb.OleDbParameter("Original_Liksi", System.Data.OleDb.OleDbType.DBDate, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "Liksi", System.Data.DataRowVersion.Original, Nothing), New System.Data.OleDb.OleDbParameter("Original_Liksi1", System.Data.OleDb.OleDbType.DBDate, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "Liksi", System.Data.DataRowVersion.Original, Nothing), New System.Data.OleDb.OleDbParameter("Original_Simioseis", System.Data.OleDb.OleDbType.VarWChar, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "Simioseis", System.Data.DataRowVersion.Original, Nothing), New System.Data.OleDb.OleDbParameter("Original_Simioseis1", System.Data.OleDb.OleDbType.VarWChar, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "Simioseis", System.Data.DataRowVersion.Original, Nothing)})
         '
         'OleDbConnection1
         '
-        Me.OleDbConnection1.ConnectionString = resources.GetString("OleDbConnection1.ConnectionString")
         '
         'OleDbInsertCommand1
         '
-        Me.OleDbInsertCommand1.CommandText = "INSERT INTO AsthenwnRandevou(ID, Enarksi, Liksi, Simioseis, IDAstheni, Katastasi)" & _
-            " VALUES (?, ?, ?, ?, ?, ?)"
-        Me.OleDbInsertCommand1.Connection = Me.OleDbConnection1
-        Me.OleDbInsertCommand1.Parameters.AddRange(New System.Data.OleDb.OleDbParameter() {New System.Data.OleDb.OleDbParameter("ID", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "ID", System.Data.DataRowVersion.Current, Nothing), New System.Data.OleDb.OleDbParameter("Enarksi", System.Data.OleDb.OleDbType.DBDate, 0, "Enarksi"), New System.Data.OleDb.OleDbParameter("Liksi", System.Data.OleDb.OleDbType.DBDate, 0, "Liksi"), New System.Data.OleDb.OleDbParameter("Simioseis", System.Data.OleDb.OleDbType.VarWChar, 0, "Simioseis"), New System.Data.OleDb.OleDbParameter("IDAstheni", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "IDAstheni", System.Data.DataRowVersion.Current, Nothing), New System.Data.OleDb.OleDbParameter("Katastasi", System.Data.OleDb.OleDbType.SmallInt, 0, System.Data.ParameterDirection.Input, False, CType(5, Byte), CType(0, Byte), "Katastasi", System.Data.DataRowVersion.Current, Nothing)})
         '
         'OleDbSelectCommand1
         '
-        Me.OleDbSelectCommand1.CommandText = "SELECT ID, Enarksi, Liksi, Simioseis, IDAstheni, Katastasi FROM AsthenwnRandevou"
-        Me.OleDbSelectCommand1.Connection = Me.OleDbConnection1
         '
         'OleDbUpdateCommand1
         '
-        Me.OleDbUpdateCommand1.CommandText = resources.GetString("OleDbUpdateCommand1.CommandText")
-        Me.OleDbUpdateCommand1.Connection = Me.OleDbConnection1
-        Me.OleDbUpdateCommand1.Parameters.AddRange(New System.Data.OleDb.OleDbParameter() {New System.Data.OleDb.OleDbParameter("ID", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "ID", System.Data.DataRowVersion.Current, Nothing), New System.Data.OleDb.OleDbParameter("Enarksi", System.Data.OleDb.OleDbType.DBDate, 0, "Enarksi"), New System.Data.OleDb.OleDbParameter("Liksi", System.Data.OleDb.OleDbType.DBDate, 0, "Liksi"), New System.Data.OleDb.OleDbParameter("Simioseis", System.Data.OleDb.OleDbType.VarWChar, 0, "Simioseis"), New System.Data.OleDb.OleDbParameter("IDAstheni", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "IDAstheni", System.Data.DataRowVersion.Current, Nothing), New System.Data.OleDb.OleDbParameter("Katastasi", System.Data.OleDb.OleDbType.SmallInt, 0, System.Data.ParameterDirection.Input, False, CType(5, Byte), CType(0, Byte), "Katastasi", System.Data.DataRowVersion.Current, Nothing), New System.Data.OleDb.OleDbParameter("Original_ID", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(10, Byte), CType(0, Byte), "ID", System.Data.DataRowVersion.Original, Nothing), New System.Data.OleDb.OleDbParameter("Original_Enarksi", System.Data.OleDb.OleDbType.DBDate, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "Enarksi", System.Data.DataRowVersion.Original, Nothing), New System.Data.OleDb.OleDbParameter("Original_Katastasi", System.Data.OleDb.OleDbType.SmallInt, 0, System.Data.ParameterDirection.Input, False, CType(5, Byte), CType(0, Byte), "Katastasi", System.Data.DataRowVersion.Original, Nothing), New System.Data.OleDb.OleDbParameter("Original_Liksi", System.Data.OleDb.OleDbType.DBDate, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "Liksi", System.Data.DataRowVersion.Original, Nothing), New System.Data.OleDb.OleDbParameter("Original_Liksi1", System.Data.OleDb.OleDbType.DBDate, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "Liksi", System.Data.DataRowVersion.Original, Nothing), New System.Data.OleDb.OleDbParameter("Original_Simioseis", System.Data.OleDb.OleDbType.VarWChar, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "Simioseis", System.Data.DataRowVersion.Original, Nothing), New System.Data.OleDb.OleDbParameter("Original_Simioseis1", System.Data.OleDb.OleDbType.VarWChar, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "Simioseis", System.Data.DataRowVersion.Original, Nothing)})
         '
         'frmAsthenis_Fill_Panel
         '
@@ -1749,44 +1715,27 @@ Partial Public Class frmAsthenis
         '
         'ChargesOleDbDataAdapter
         '
-        Me.ChargesOleDbDataAdapter.SelectCommand = Me.OleDbSelectCommand2
-        Me.ChargesOleDbDataAdapter.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "Charges", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("TransactionDate", "TransactionDate"), New System.Data.Common.DataColumnMapping("TheValue", "TheValue"), New System.Data.Common.DataColumnMapping("RelatedTreatmentID", "RelatedTreatmentID"), New System.Data.Common.DataColumnMapping("Notes", "Notes"), New System.Data.Common.DataColumnMapping("Host", "Host"), New System.Data.Common.DataColumnMapping("HostID", "HostID")})})
         '
         'OleDbSelectCommand2
         '
-        Me.OleDbSelectCommand2.CommandText = "SELECT ID, TransactionDate, TheValue, RelatedTreatmentID, Notes, Host, HostID FRO" & _
-            "M Charges"
-        Me.OleDbSelectCommand2.Connection = Me.OleDbConnection1
         '
         'PaymentsOleDbDataAdapter
         '
-        Me.PaymentsOleDbDataAdapter.SelectCommand = Me.OleDbSelectCommand3
-        Me.PaymentsOleDbDataAdapter.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "Payments", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("TransactionDate", "TransactionDate"), New System.Data.Common.DataColumnMapping("TheValue", "TheValue"), New System.Data.Common.DataColumnMapping("Notes", "Notes"), New System.Data.Common.DataColumnMapping("Host", "Host"), New System.Data.Common.DataColumnMapping("HostID", "HostID")})})
         '
         'OleDbSelectCommand3
         '
-        Me.OleDbSelectCommand3.CommandText = "SELECT ID, TransactionDate, TheValue, Notes, Host, HostID FROM Payments"
-        Me.OleDbSelectCommand3.Connection = Me.OleDbConnection1
         '
         'RecallsOleDbDataAdapter
         '
-        Me.RecallsOleDbDataAdapter.SelectCommand = Me.OleDbSelectCommand4
-        Me.RecallsOleDbDataAdapter.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "Recalls", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("RecallDate", "RecallDate"), New System.Data.Common.DataColumnMapping("RecallNotes", "RecallNotes"), New System.Data.Common.DataColumnMapping("Recalled", "Recalled"), New System.Data.Common.DataColumnMapping("Host", "Host"), New System.Data.Common.DataColumnMapping("HostID", "HostID")})})
         '
         'OleDbSelectCommand4
         '
-        Me.OleDbSelectCommand4.CommandText = "SELECT ID, RecallDate, RecallNotes, Recalled, Host, HostID FROM Recalls"
-        Me.OleDbSelectCommand4.Connection = Me.OleDbConnection1
         '
         'RecallsOleDBDataAdapter2
         '
-        Me.RecallsOleDBDataAdapter2.SelectCommand = Me.OleDbSelectCommand5
-        Me.RecallsOleDBDataAdapter2.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "Recalls", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("Host", "Host"), New System.Data.Common.DataColumnMapping("HostID", "HostID"), New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("RecallDate", "RecallDate"), New System.Data.Common.DataColumnMapping("Recalled", "Recalled"), New System.Data.Common.DataColumnMapping("RecallNotes", "RecallNotes")})})
         '
         'OleDbSelectCommand5
         '
-        Me.OleDbSelectCommand5.CommandText = "SELECT Host, HostID, ID, RecallDate, Recalled, RecallNotes FROM Recalls"
-        Me.OleDbSelectCommand5.Connection = Me.OleDbConnection1
         '
         'ImageCollection1
         '

@@ -46,9 +46,6 @@ Partial Class frmListAsfalistikaTameia
         Me.btnShow = New System.Windows.Forms.Button
         Me.btnDelete = New System.Windows.Forms.Button
         Me.btnAdd = New System.Windows.Forms.Button
-        Me.OleDbConnection1 = New System.Data.OleDb.OleDbConnection
-        Me.AsfalTameiaOleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbSelectCommand1 = New System.Data.OleDb.OleDbCommand
         CType(Me.DGListAsfalTameia, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.AsfalTameiaDataSet1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -129,17 +126,12 @@ Partial Class frmListAsfalistikaTameia
         '
         'OleDbConnection1
         '
-        Me.OleDbConnection1.ConnectionString = resources.GetString("OleDbConnection1.ConnectionString")
         '
         'AsfalTameiaOleDbDataAdapter
         '
-        Me.AsfalTameiaOleDbDataAdapter.SelectCommand = Me.OleDbSelectCommand1
-        Me.AsfalTameiaOleDbDataAdapter.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "AsfalistikaTameia", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("Description", "Description"), New System.Data.Common.DataColumnMapping("Sxolia", "Sxolia")})})
         '
         'OleDbSelectCommand1
         '
-        Me.OleDbSelectCommand1.CommandText = "SELECT ID, Description, Sxolia FROM AsfalistikaTameia"
-        Me.OleDbSelectCommand1.Connection = Me.OleDbConnection1
         '
         'frmListAsfalistikaTameia
         '

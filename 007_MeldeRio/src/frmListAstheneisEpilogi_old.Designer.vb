@@ -89,9 +89,6 @@ Partial Class frmListAstheneisEpilogi_old
         Me.BaseListAstheneis1 = New BaseListAstheneis()
         Me.btnClose = New System.Windows.Forms.Button()
         Me.btnEpilogi = New System.Windows.Forms.Button()
-        Me.OleDbBaseListAstheneisDataAdapter = New System.Data.OleDb.OleDbDataAdapter()
-        Me.OleDbSelectCommand1 = New System.Data.OleDb.OleDbCommand()
-        Me.OleDbBaseListAstheneis = New System.Data.OleDb.OleDbConnection()
         Me.DGSearchAstheneis = New Infragistics.Win.UltraWinGrid.UltraGrid()
         Me.BaseSearchAstheneis1 = New BaseSearchAstheneis()
         Me.DGListAstheneis = New Infragistics.Win.UltraWinGrid.UltraGrid()
@@ -120,18 +117,12 @@ Partial Class frmListAstheneisEpilogi_old
         '
         'OleDbBaseListAstheneisDataAdapter
         '
-        Me.OleDbBaseListAstheneisDataAdapter.SelectCommand = Me.OleDbSelectCommand1
-        Me.OleDbBaseListAstheneisDataAdapter.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "Astheneis", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("Onoma", "Onoma"), New System.Data.Common.DataColumnMapping("Eponimo", "Eponimo"), New System.Data.Common.DataColumnMapping("Patronimo", "Patronimo"), New System.Data.Common.DataColumnMapping("Dieftinsi", "Dieftinsi"), New System.Data.Common.DataColumnMapping("NomosPerioxi", "NomosPerioxi"), New System.Data.Common.DataColumnMapping("Poli", "Poli"), New System.Data.Common.DataColumnMapping("TK", "TK"), New System.Data.Common.DataColumnMapping("Epagelma", "Epagelma"), New System.Data.Common.DataColumnMapping("Taftotita", "Taftotita"), New System.Data.Common.DataColumnMapping("Simioseis", "Simioseis")})})
         '
         'OleDbSelectCommand1
         '
-        Me.OleDbSelectCommand1.CommandText = "SELECT ID, Onoma, Eponimo, Patronimo, Dieftinsi, NomosPerioxi, Poli, TK, Epagelma" & _
-            ", Taftotita, Simioseis FROM Astheneis ORDER BY Eponimo, Onoma"
-        Me.OleDbSelectCommand1.Connection = Me.OleDbBaseListAstheneis
         '
         'OleDbBaseListAstheneis
         '
-        Me.OleDbBaseListAstheneis.ConnectionString = resources.GetString("OleDbBaseListAstheneis.ConnectionString")
         '
         'DGSearchAstheneis
         '

@@ -52,9 +52,6 @@ Partial Class frmListFarmaka
         Me.btnShow = New System.Windows.Forms.Button
         Me.btnDelete = New System.Windows.Forms.Button
         Me.btnAdd = New System.Windows.Forms.Button
-        Me.OleDbConnection1 = New System.Data.OleDb.OleDbConnection
-        Me.OleDbDataAdapter1 = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbSelectCommand1 = New System.Data.OleDb.OleDbCommand
         Me.btnSyntagi = New System.Windows.Forms.Button
         CType(Me.DGSearchFarmaka, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.SearchFarmakaDataSet1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -196,17 +193,12 @@ Partial Class frmListFarmaka
         '
         'OleDbConnection1
         '
-        Me.OleDbConnection1.ConnectionString = resources.GetString("OleDbConnection1.ConnectionString")
         '
         'OleDbDataAdapter1
         '
-        Me.OleDbDataAdapter1.SelectCommand = Me.OleDbSelectCommand1
-        Me.OleDbDataAdapter1.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "Farmaka", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("Description", "Description"), New System.Data.Common.DataColumnMapping("Dosologia", "Dosologia"), New System.Data.Common.DataColumnMapping("Simioseis", "Simioseis")})})
         '
         'OleDbSelectCommand1
         '
-        Me.OleDbSelectCommand1.CommandText = "SELECT ID, Description, Dosologia, Simioseis FROM Farmaka"
-        Me.OleDbSelectCommand1.Connection = Me.OleDbConnection1
         '
         'btnSyntagi
         '

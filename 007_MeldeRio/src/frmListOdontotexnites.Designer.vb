@@ -65,9 +65,6 @@ Partial Class frmListOdontotexnites
         Me.SearchOdontotexnitesDataSet1 = New MeldeRio.SearchOdontotexnitesDataSet1
         Me.DGListOdontotexnites = New Infragistics.Win.UltraWinGrid.UltraGrid
         Me.ListOdontotexnitesDataSet1 = New MeldeRio.ListOdontotexnitesDataSet1
-        Me.OleDbConnection1 = New System.Data.OleDb.OleDbConnection
-        Me.OleDbDataAdapter1 = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbSelectCommand1 = New System.Data.OleDb.OleDbCommand
         CType(Me.DGSearchOdontotexnites, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.SearchOdontotexnitesDataSet1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.DGListOdontotexnites, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -198,18 +195,12 @@ Partial Class frmListOdontotexnites
         '
         'OleDbConnection1
         '
-        Me.OleDbConnection1.ConnectionString = resources.GetString("OleDbConnection1.ConnectionString")
         '
         'OleDbDataAdapter1
         '
-        Me.OleDbDataAdapter1.SelectCommand = Me.OleDbSelectCommand1
-        Me.OleDbDataAdapter1.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "Odontotexnites", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("Odontotexnitis", "Odontotexnitis"), New System.Data.Common.DataColumnMapping("Dieftinsi", "Dieftinsi"), New System.Data.Common.DataColumnMapping("Poli", "Poli"), New System.Data.Common.DataColumnMapping("NomosPerioxi", "NomosPerioxi"), New System.Data.Common.DataColumnMapping("Simioseis", "Simioseis")})})
         '
         'OleDbSelectCommand1
         '
-        Me.OleDbSelectCommand1.CommandText = "SELECT ID, Odontotexnitis, Dieftinsi, Poli, NomosPerioxi, Simioseis FROM Odontote" & _
-            "xnites ORDER BY Odontotexnitis"
-        Me.OleDbSelectCommand1.Connection = Me.OleDbConnection1
         '
         'frmListOdontotexnites
         '

@@ -63,9 +63,6 @@ Partial Class frmListPromitheftes
         Me.SearchPromitheftesDataSet1 = New MeldeRio.SearchPromitheftesDataSet
         Me.DGListPromitheftes = New Infragistics.Win.UltraWinGrid.UltraGrid
         Me.ListPromitheftesDataset1 = New MeldeRio.ListPromitheftesDataset
-        Me.OleDbConnection1 = New System.Data.OleDb.OleDbConnection
-        Me.OleDbDataAdapter1 = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbSelectCommand1 = New System.Data.OleDb.OleDbCommand
         CType(Me.DGSearchPromitheftes, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.SearchPromitheftesDataSet1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.DGListPromitheftes, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -208,18 +205,12 @@ Partial Class frmListPromitheftes
         '
         'OleDbConnection1
         '
-        Me.OleDbConnection1.ConnectionString = resources.GetString("OleDbConnection1.ConnectionString")
         '
         'OleDbDataAdapter1
         '
-        Me.OleDbDataAdapter1.SelectCommand = Me.OleDbSelectCommand1
-        Me.OleDbDataAdapter1.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "Promitheftes", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("Promitheftis", "Promitheftis"), New System.Data.Common.DataColumnMapping("Dieftinsi", "Dieftinsi"), New System.Data.Common.DataColumnMapping("Poli", "Poli"), New System.Data.Common.DataColumnMapping("NomosPerioxi", "NomosPerioxi"), New System.Data.Common.DataColumnMapping("Simioseis", "Simioseis")})})
         '
         'OleDbSelectCommand1
         '
-        Me.OleDbSelectCommand1.CommandText = "SELECT ID, Promitheftis, Dieftinsi, Poli, NomosPerioxi, Simioseis FROM Promithef" & _
-            "tes ORDER BY Promitheftis Asc"
-        Me.OleDbSelectCommand1.Connection = Me.OleDbConnection1
         '
         'frmListPromitheftes
         '

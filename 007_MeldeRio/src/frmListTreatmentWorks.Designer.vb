@@ -65,9 +65,6 @@ Partial Class frmListTreatmentWorks
         Me.btnShow = New System.Windows.Forms.Button
         Me.btnDelete = New System.Windows.Forms.Button
         Me.btnAdd = New System.Windows.Forms.Button
-        Me.OleDbConnection1 = New System.Data.OleDb.OleDbConnection
-        Me.OleDbDataAdapter1 = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbSelectCommand1 = New System.Data.OleDb.OleDbCommand
         Me.PanelBottomAddEditDelete = New DevExpress.XtraEditors.PanelControl
         Me.PanelBottomSelect = New DevExpress.XtraEditors.PanelControl
         Me.btnClose = New DevExpress.XtraEditors.SimpleButton
@@ -193,18 +190,12 @@ Partial Class frmListTreatmentWorks
         '
         'OleDbConnection1
         '
-        Me.OleDbConnection1.ConnectionString = resources.GetString("OleDbConnection1.ConnectionString")
         '
         'OleDbDataAdapter1
         '
-        Me.OleDbDataAdapter1.SelectCommand = Me.OleDbSelectCommand1
-        Me.OleDbDataAdapter1.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "TreatmentWorks", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("Description", "Description"), New System.Data.Common.DataColumnMapping("Price", "Price"), New System.Data.Common.DataColumnMapping("WorkCategory", "WorkCategory")})})
         '
         'OleDbSelectCommand1
         '
-        Me.OleDbSelectCommand1.CommandText = "SELECT ID, Description, Price, WorkCategory FROM TreatmentWorks ORDER BY Descrip" & _
-            "tion"
-        Me.OleDbSelectCommand1.Connection = Me.OleDbConnection1
         '
         'PanelBottomAddEditDelete
         '

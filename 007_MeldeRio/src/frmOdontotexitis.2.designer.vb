@@ -154,17 +154,6 @@ Partial Class frmOdontotexitis
         Me.txtChargesSum = New System.Windows.Forms.TextBox
         Me.btnDeleteCharge = New System.Windows.Forms.Button
         Me.btnNewCharge = New System.Windows.Forms.Button
-        Me.OleDbConnection1 = New System.Data.OleDb.OleDbConnection
-        Me.ErgasiesOleDbDataAdapter1 = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbSelectCommand1 = New System.Data.OleDb.OleDbCommand
-        Me.ParageliesOleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbSelectCommand2 = New System.Data.OleDb.OleDbCommand
-        Me.ParalavesOleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbSelectCommand3 = New System.Data.OleDb.OleDbCommand
-        Me.XrewseisOleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbSelectCommand4 = New System.Data.OleDb.OleDbCommand
-        Me.PlirwmesOleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbSelectCommand5 = New System.Data.OleDb.OleDbCommand
         Me.TabControl1.SuspendLayout()
         Me.TabPage1.SuspendLayout()
         Me.TabPage5.SuspendLayout()
@@ -917,62 +906,36 @@ Partial Class frmOdontotexitis
         '
         'OleDbConnection1
         '
-        Me.OleDbConnection1.ConnectionString = resources.GetString("OleDbConnection1.ConnectionString")
         '
         'ErgasiesOleDbDataAdapter1
         '
-        Me.ErgasiesOleDbDataAdapter1.SelectCommand = Me.OleDbSelectCommand1
-        Me.ErgasiesOleDbDataAdapter1.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "OdontotexnitiErgasies", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("Description", "Description"), New System.Data.Common.DataColumnMapping("Price", "Price")})})
         '
         'OleDbSelectCommand1
         '
-        Me.OleDbSelectCommand1.CommandText = "SELECT ID, Description, Price FROM OdontotexnitiErgasies ORDER BY Description"
-        Me.OleDbSelectCommand1.Connection = Me.OleDbConnection1
         '
         'ParageliesOleDbDataAdapter
         '
-        Me.ParageliesOleDbDataAdapter.SelectCommand = Me.OleDbSelectCommand2
-        Me.ParageliesOleDbDataAdapter.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "OdontotexnitiParageliesParalave", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("IDYlikou", "IDYlikou"), New System.Data.Common.DataColumnMapping("ImerominiaParagelias", "ImerominiaParagelias"), New System.Data.Common.DataColumnMapping("Posotita", "Posotita"), New System.Data.Common.DataColumnMapping("Price", "Price"), New System.Data.Common.DataColumnMapping("Synolo", "Synolo"), New System.Data.Common.DataColumnMapping("Simioseis", "Simioseis")})})
         '
         'OleDbSelectCommand2
         '
-        Me.OleDbSelectCommand2.CommandText = "SELECT ID, IDYlikou, ImerominiaParagelias, Posotita, Price, Synolo, Simioseis FRO" & _
-            "M OdontotexnitiParageliesParalave ORDER BY ImerominiaParagelias DESC"
-        Me.OleDbSelectCommand2.Connection = Me.OleDbConnection1
         '
         'ParalavesOleDbDataAdapter
         '
-        Me.ParalavesOleDbDataAdapter.SelectCommand = Me.OleDbSelectCommand3
-        Me.ParalavesOleDbDataAdapter.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "OdontotexnitiParageliesParalave", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("IDYlikou", "IDYlikou"), New System.Data.Common.DataColumnMapping("ImerominiaParagelias", "ImerominiaParagelias"), New System.Data.Common.DataColumnMapping("ImerominiaParalavis", "ImerominiaParalavis"), New System.Data.Common.DataColumnMapping("Posotita", "Posotita"), New System.Data.Common.DataColumnMapping("Price", "Price"), New System.Data.Common.DataColumnMapping("Synolo", "Synolo"), New System.Data.Common.DataColumnMapping("Simioseis", "Simioseis")})})
         '
         'OleDbSelectCommand3
         '
-        Me.OleDbSelectCommand3.CommandText = "SELECT ID, IDYlikou, ImerominiaParagelias, ImerominiaParalavis, Posotita, Price," & _
-            " Synolo, Simioseis FROM OdontotexnitiParageliesParalave ORDER BY ImerominiaParal" & _
-            "avis DESC"
-        Me.OleDbSelectCommand3.Connection = Me.OleDbConnection1
         '
         'XrewseisOleDbDataAdapter
         '
-        Me.XrewseisOleDbDataAdapter.SelectCommand = Me.OleDbSelectCommand4
-        Me.XrewseisOleDbDataAdapter.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "OdontotexnitiXrewseis", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("ImerominiaKataxwrisis", "ImerominiaKataxwrisis"), New System.Data.Common.DataColumnMapping("Poso", "Poso"), New System.Data.Common.DataColumnMapping("Notes", "Notes"), New System.Data.Common.DataColumnMapping("ParalaviID", "ParalaviID")})})
         '
         'OleDbSelectCommand4
         '
-        Me.OleDbSelectCommand4.CommandText = "SELECT ID, ImerominiaKataxwrisis, Poso, Notes, ParalaviID FROM OdontotexnitiXrewse" & _
-            "is ORDER BY ImerominiaKataxwrisis DESC"
-        Me.OleDbSelectCommand4.Connection = Me.OleDbConnection1
         '
         'PlirwmesOleDbDataAdapter
         '
-        Me.PlirwmesOleDbDataAdapter.SelectCommand = Me.OleDbSelectCommand5
-        Me.PlirwmesOleDbDataAdapter.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "OdontotexnitiPlirwmes", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("ImerominiaKataxwrisis", "ImerominiaKataxwrisis"), New System.Data.Common.DataColumnMapping("Poso", "Poso"), New System.Data.Common.DataColumnMapping("Notes", "Notes")})})
         '
         'OleDbSelectCommand5
         '
-        Me.OleDbSelectCommand5.CommandText = "SELECT ID, ImerominiaKataxwrisis, Poso, Notes FROM OdontotexnitiPlirwmes ORDER B" & _
-            "Y ImerominiaKataxwrisis DESC"
-        Me.OleDbSelectCommand5.Connection = Me.OleDbConnection1
         '
         'frmOdontotexitis
         '

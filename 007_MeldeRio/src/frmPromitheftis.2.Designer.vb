@@ -154,17 +154,6 @@ Partial Class frmPromitheftis
         Me.btnClose = New System.Windows.Forms.Button
         Me.btnDelete = New System.Windows.Forms.Button
         Me.btnSave = New System.Windows.Forms.Button
-        Me.OleDbConnection1 = New System.Data.OleDb.OleDbConnection
-        Me.OleDbYlikaDataAdapter = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbSelectCommand1 = New System.Data.OleDb.OleDbCommand
-        Me.ParageliesOleDbDataAdapter1 = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbSelectCommand2 = New System.Data.OleDb.OleDbCommand
-        Me.ParalavesOleDbDataAdapter1 = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbSelectCommand3 = New System.Data.OleDb.OleDbCommand
-        Me.PromitheftiXrewseisOleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbSelectCommand4 = New System.Data.OleDb.OleDbCommand
-        Me.PromitheftiPlirwmesOleDbDataAdapter = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbSelectCommand5 = New System.Data.OleDb.OleDbCommand
         Me.TabControl1.SuspendLayout()
         Me.TabPage1.SuspendLayout()
         Me.TabPage5.SuspendLayout()
@@ -941,61 +930,36 @@ Partial Class frmPromitheftis
         '
         'OleDbConnection1
         '
-        Me.OleDbConnection1.ConnectionString = resources.GetString("OleDbConnection1.ConnectionString")
         '
         'OleDbYlikaDataAdapter
         '
-        Me.OleDbYlikaDataAdapter.SelectCommand = Me.OleDbSelectCommand1
-        Me.OleDbYlikaDataAdapter.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "PromitheftiYlika", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("Description", "Description"), New System.Data.Common.DataColumnMapping("Price", "Price")})})
         '
         'OleDbSelectCommand1
         '
-        Me.OleDbSelectCommand1.CommandText = "SELECT ID, Description, Price FROM PromitheftiYlika"
-        Me.OleDbSelectCommand1.Connection = Me.OleDbConnection1
         '
         'ParageliesOleDbDataAdapter1
         '
-        Me.ParageliesOleDbDataAdapter1.SelectCommand = Me.OleDbSelectCommand2
-        Me.ParageliesOleDbDataAdapter1.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "PromitheftiParageliesParalaves", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("IDYlikou", "IDYlikou"), New System.Data.Common.DataColumnMapping("ImerominiaParagelias", "ImerominiaParagelias"), New System.Data.Common.DataColumnMapping("Posotita", "Posotita"), New System.Data.Common.DataColumnMapping("Price", "Price"), New System.Data.Common.DataColumnMapping("Simioseis", "Simioseis"), New System.Data.Common.DataColumnMapping("Synolo", "Synolo")})})
         '
         'OleDbSelectCommand2
         '
-        Me.OleDbSelectCommand2.CommandText = "SELECT ID, IDYlikou, ImerominiaParagelias, Posotita, Price, Simioseis, Synolo FRO" & _
-            "M PromitheftiParageliesParalaves"
-        Me.OleDbSelectCommand2.Connection = Me.OleDbConnection1
         '
         'ParalavesOleDbDataAdapter1
         '
-        Me.ParalavesOleDbDataAdapter1.SelectCommand = Me.OleDbSelectCommand3
-        Me.ParalavesOleDbDataAdapter1.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "PromitheftiParageliesParalaves", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("IDYlikou", "IDYlikou"), New System.Data.Common.DataColumnMapping("ImerominiaParagelias", "ImerominiaParagelias"), New System.Data.Common.DataColumnMapping("ImerominiaParalavis", "ImerominiaParalavis"), New System.Data.Common.DataColumnMapping("Posotita", "Posotita"), New System.Data.Common.DataColumnMapping("Price", "Price"), New System.Data.Common.DataColumnMapping("Synolo", "Synolo"), New System.Data.Common.DataColumnMapping("Simioseis", "Simioseis")})})
         '
         'OleDbSelectCommand3
         '
-        Me.OleDbSelectCommand3.CommandText = "SELECT ID, IDYlikou, ImerominiaParagelias, ImerominiaParalavis, Posotita, Price, " & _
-            "Synolo, Simioseis FROM PromitheftiParageliesParalaves"
-        Me.OleDbSelectCommand3.Connection = Me.OleDbConnection1
         '
         'PromitheftiXrewseisOleDbDataAdapter
         '
-        Me.PromitheftiXrewseisOleDbDataAdapter.SelectCommand = Me.OleDbSelectCommand4
-        Me.PromitheftiXrewseisOleDbDataAdapter.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "PromitheftiXrewseis", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("ImerominiaKataxwrisis", "ImerominiaKataxwrisis"), New System.Data.Common.DataColumnMapping("Poso", "Poso"), New System.Data.Common.DataColumnMapping("Notes", "Notes"), New System.Data.Common.DataColumnMapping("ParalaviID", "ParalaviID")})})
         '
         'OleDbSelectCommand4
         '
-        Me.OleDbSelectCommand4.CommandText = "SELECT ID, ImerominiaKataxwrisis, Poso, Notes, ParalaviID FROM PromitheftiXrewsei" & _
-            "s ORDER BY ImerominiaKataxwrisis DESC"
-        Me.OleDbSelectCommand4.Connection = Me.OleDbConnection1
         '
         'PromitheftiPlirwmesOleDbDataAdapter
         '
-        Me.PromitheftiPlirwmesOleDbDataAdapter.SelectCommand = Me.OleDbSelectCommand5
-        Me.PromitheftiPlirwmesOleDbDataAdapter.TableMappings.AddRange(New System.Data.Common.DataTableMapping() {New System.Data.Common.DataTableMapping("Table", "PromitheftiPlirwmes", New System.Data.Common.DataColumnMapping() {New System.Data.Common.DataColumnMapping("ID", "ID"), New System.Data.Common.DataColumnMapping("ImerominiaKataxwrisis", "ImerominiaKataxwrisis"), New System.Data.Common.DataColumnMapping("Poso", "Poso"), New System.Data.Common.DataColumnMapping("Notes", "Notes")})})
         '
         'OleDbSelectCommand5
         '
-        Me.OleDbSelectCommand5.CommandText = "SELECT ID, ImerominiaKataxwrisis, Poso, Notes FROM PromitheftiPlirwmes ORDER BY I" & _
-            "merominiaKataxwrisis DESC"
-        Me.OleDbSelectCommand5.Connection = Me.OleDbConnection1
         '
         'frmPromitheftis
         '

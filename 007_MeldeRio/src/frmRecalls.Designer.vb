@@ -25,9 +25,6 @@ Partial Class frmRecalls
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmRecalls))
         Me.RecallsDataset1 = New MeldeRio.RecallsDataset11
-        Me.RecallsDataAdapter = New System.Data.OleDb.OleDbDataAdapter
-        Me.OleDbSelectCommand1 = New System.Data.OleDb.OleDbCommand
-        Me.OleDbConnection1 = New System.Data.OleDb.OleDbConnection
         Me.CtlRecalls1 = New MeldeRio.ctlRecalls
         CType(Me.RecallsDataset1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -40,16 +37,12 @@ Partial Class frmRecalls
         '
         'RecallsDataAdapter
         '
-        Me.RecallsDataAdapter.SelectCommand = Me.OleDbSelectCommand1
         '
         'OleDbSelectCommand1
         '
-        Me.OleDbSelectCommand1.CommandText = resources.GetString("OleDbSelectCommand1.CommandText")
-        Me.OleDbSelectCommand1.Connection = Me.OleDbConnection1
         '
         'OleDbConnection1
         '
-        Me.OleDbConnection1.ConnectionString = resources.GetString("OleDbConnection1.ConnectionString")
         '
         'CtlRecalls1
         '
