@@ -1,0 +1,267 @@
+Imports System.Reflection
+Imports System.Threading
+Imports System.Windows.Forms
+Imports FirebirdSql.Data.FirebirdClient
+Imports MeldeRio
+
+' Test helper: starts MeldeRio behind its licence check, as modMain.Main does after ProgressA,
+' on an STA thread that runs the program's message loop. The steps before the check are the
+' program's own methods, called in Main's order; the licence check itself is not run here.
+Public Class MeldeRioSession
+    Implements IDisposable
+
+    ' Error boxes and unhandled exceptions, and the program's message boxes, that came up; the
+    ' watchdog reads and closes the boxes.
+    Public ReadOnly Errors As New List(Of String)
+    Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly objThread As Thread
+    Private ReadOnly evReady As New ManualResetEventSlim
+    Private ReadOnly strConfigFile As String
+    Private ReadOnly bytConfig As Byte()
+    Private objWatchdog As System.Windows.Forms.Timer
+    Private exStart As Exception
+    Private objUICulture, objCulture As Globalization.CultureInfo
+    Private blnEndLoop As Boolean
+
+    ' objSettings changes the loaded settings (in memory) before the program reads them.
+    Public Sub New(ByVal db As MainWrkDatabase, Optional ByVal objSettings As Action = Nothing)
+        ' The session may write the settings file beside the exe; it is put back when the session ends.
+        strConfigFile = Path.Combine(Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "AppConfig.nini.xml")
+        bytConfig = File.ReadAllBytes(strConfigFile)
+        EnsureEntryAssembly()
+        objThread = New Thread(Sub() Run(db, objSettings)) With {.IsBackground = True, .Name = "UI Thread"}
+        objThread.SetApartmentState(ApartmentState.STA)
+        objThread.Start()
+        If Not evReady.Wait(TimeSpan.FromSeconds(60)) OrElse exStart IsNot Nothing Then
+            blnEndLoop = True
+            File.WriteAllBytes(strConfigFile, bytConfig)
+            Throw New InvalidOperationException("The main window did not open: " & String.Join(" | ", Errors), exStart)
+        End If
+    End Sub
+
+    Public ReadOnly Property LoopEnded As Boolean
+        Get
+            Return Not objThread.IsAlive
+        End Get
+    End Property
+
+    ' Runs f on the UI thread and returns its result. A call from the test thread carries that
+    ' thread's culture along; it runs in the program's, as the program's own events do.
+    Public Function OnUI(Of T)(ByVal f As Func(Of T)) As T
+        Dim objResult As T
+        OnUI(Sub() objResult = f())
+        Return objResult
+    End Function
+
+    Public Sub OnUI(ByVal a As Action)
+        PubFrmMain.Invoke(InCulture(a))
+    End Sub
+
+    ' Posts a to the message loop, for what may open a modal window.
+    Public Sub Post(ByVal a As Action)
+        PubFrmMain.BeginInvoke(InCulture(a))
+    End Sub
+
+    ' The user's click on the bar item named strItem.
+    Public Sub Click(ByVal strItem As String)
+        Post(Sub() FindBarStripItem(PubFrmMain, strItem).PerformClick())
+    End Sub
+
+    Private Function InCulture(ByVal a As Action) As Action
+        Return Sub()
+                   Thread.CurrentThread.CurrentUICulture = objUICulture
+                   Thread.CurrentThread.CurrentCulture = objCulture
+                   a()
+               End Sub
+    End Function
+
+    Private Sub AddError(ByVal strText As String)
+        SyncLock Errors
+            Errors.Add(strText)
+        End SyncLock
+    End Sub
+
+    ' Waits (on the test thread) until cond, run on the UI thread, holds.
+    Public Function WaitFor(ByVal cond As Func(Of Boolean), Optional ByVal intSeconds As Integer = 20) As Boolean
+        Dim dtEnd As Date = Now.AddSeconds(intSeconds)
+        While Now < dtEnd
+            If objThread.IsAlive AndAlso OnUI(cond) Then Return True
+            Thread.Sleep(100)
+        End While
+        Return False
+    End Function
+
+    ' The test host's AppDomain has no entry assembly, where a real start has MeldeRio.exe; the
+    ' program's background workers name themselves after it. Running an empty program once in this
+    ' domain gives the domain one.
+    Private Shared Sub EnsureEntryAssembly()
+        If Assembly.GetEntryAssembly() IsNot Nothing Then Return
+        Dim strDir As String = Path.Combine(Path.GetTempPath(), "melderio-entry-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(strDir)
+        Dim objAssembly = AppDomain.CurrentDomain.DefineDynamicAssembly(New AssemblyName("MeldeRioTestHost"), Emit.AssemblyBuilderAccess.Save, strDir)
+        Dim objType = objAssembly.DefineDynamicModule("MeldeRioTestHost", "MeldeRioTestHost.exe").DefineType("EntryPoint", TypeAttributes.Public)
+        Dim objMain = objType.DefineMethod("Main", MethodAttributes.Public Or MethodAttributes.Static, Nothing, Type.EmptyTypes)
+        objMain.GetILGenerator().Emit(Emit.OpCodes.Ret)
+        objType.CreateType()
+        objAssembly.SetEntryPoint(objMain)
+        objAssembly.Save("MeldeRioTestHost.exe")
+        AppDomain.CurrentDomain.ExecuteAssembly(Path.Combine(strDir, "MeldeRioTestHost.exe"))
+        Directory.Delete(strDir, True)
+    End Sub
+
+    ' Mono's X11 driver sends the quit of Application.ExitThread (without a main form, as Main runs
+    ' its loop) through one window of the process, which serves the first thread that used
+    ' WinForms. The test host runs several UI threads one after the other, so that window is
+    ' handed to this one, as it is to the only UI thread of a real start.
+    Private Shared Sub TakeOverQuitWindow()
+        Dim objX11 As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")
+        If objX11 Is Nothing Then Return
+        Const ANY As BindingFlags = BindingFlags.Static Or BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+        Dim objDriver As Object = objX11.GetMethod("GetInstance", ANY).Invoke(Nothing, Nothing)
+        Dim objHwnd As Type = objX11.Assembly.GetType("System.Windows.Forms.Hwnd")
+        Dim objWindow As Object = objHwnd.GetMethod("ObjectFromHandle", ANY).Invoke(Nothing, {objX11.GetField("FosterParent", ANY).GetValue(objDriver)})
+        objHwnd.GetProperty("Queue", ANY).SetValue(objWindow, objX11.GetMethod("ThreadQueue", ANY).Invoke(objDriver, {Thread.CurrentThread}))
+    End Sub
+
+    Private Shared Function CallProgram(ByVal strModule As String, ByVal strMethod As String) As Object
+        Dim objModule As Type = GetType(frmMain).Assembly.GetType("MeldeRio." & strModule, True)
+        Return objModule.GetMethod(strMethod, BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(Nothing, Nothing)
+    End Function
+
+    Private Sub Run(ByVal db As MainWrkDatabase, ByVal objSettings As Action)
+        Try
+            Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
+            TakeOverQuitWindow()
+            AddHandler Application.ThreadException, Sub(s, e) AddError(e.Exception.ToString())
+            objWatchdog = New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler objWatchdog.Tick, AddressOf CloseErrorBoxes
+            objWatchdog.Start()
+
+            ' A fresh process starts with no window of the program open.
+            For Each objField As FieldInfo In GetType(modPublicVariables).GetFields(BindingFlags.Static Or BindingFlags.Public)
+                If GetType(Form).IsAssignableFrom(objField.FieldType) Then objField.SetValue(Nothing, Nothing)
+            Next
+            PubRestoringDatabase = False
+            PubBackingupDatabase = False
+
+            ' Main before ProgressA (CheckPrevInstance and CheckUpdate set nothing and are left out).
+            rm = Localization.Language.GetResources()
+            PubAppName = "MeldeRio"
+            PubCompanyName = "Example Software House"
+            For Each strStep As String In {"GetApplicationPath", "SetRelativePaths", "CreateObjErr", "CreatePublicObjXML_ObjFrm",
+                                           "AcceptCommandLineParams", "SetUILanguage", "ShowSplashForm"}
+                CallProgram("modMain", strStep)
+            Next
+            If objSettings IsNot Nothing Then objSettings()
+            DevExpress.UserSkins.OfficeSkins.Register()
+            CallProgram("modMain", "LoadEortologio")
+
+            ' CreateDBObject: the program's own connection, pointed (in memory) at the test database.
+            Dim objCS As New FbConnectionStringBuilder(db.objDB.Connection.ConnectionString)
+            With PubObjNINI.Configs("Database")
+                .Set("DatabaseLocation", "remote")
+                .Set("DatabaseHost", objCS.DataSource)
+                .Set("DatabaseRemotePath", objCS.Database)
+                .Set("Connectionstring", "User=" & objCS.UserID & ";Password=" & objCS.Password &
+                     ";DataSource={0};Database={1};ServerType={2};Charset=UTF8;Dialect=3;Pooling=false")
+            End With
+            ' The first-run calendar dialog has been seen on this installation.
+            PubObjNINI.Configs("Randevou").Set("GoogleCalendarFirstTimeSync", False)
+            PubObjDB = New DataWrk.cData With {.DBFace = New DataFace.Firebird_DBFace}
+            If Not CBool(CallProgram("modPublicMethods", "CreateDBConnection")) Then Throw New InvalidOperationException("CreateDBConnection failed")
+            For Each strStep As String In {"LoadGlobalPracticeInfo", "CreateUserRole", "CheckRemainingParams"}
+                CallProgram("modMain", strStep)
+            Next
+
+            ' ProgressA is not run: its licence object stays unopened (no licence file, nothing registered).
+            PubLicense = New GenLib.cProgman With {.Owner = "", .ProductID = "", .PCID = ""}
+
+            ' Main after ProgressA.
+            CallProgram("modMain", "CreatePubCollectionOfAsthenisObject")
+            CallProgram("modMain", "ShowMDI")
+            DevExpress.XtraGrid.Localization.GridLocalizer.Active = New cGridLocalizer
+            DevExpress.Utils.Localization.XtraLocalizer(Of DevExpress.XtraScheduler.Localization.SchedulerStringId).Active = New cSchedulerLocalizer()
+            DevExpress.XtraPrinting.Localization.PreviewLocalizer.Active = New cPrintPreviewLocalizer()
+            CallProgram("modMain", "LoadStartupForms")
+            CallProgram("modMain", "LoadPublicCollections")
+            CallProgram("modMain", "StartAsyncServices")
+
+            objUICulture = Thread.CurrentThread.CurrentUICulture
+            objCulture = Thread.CurrentThread.CurrentCulture
+            PubFrmMain.BeginInvoke(New Action(AddressOf evReady.Set))
+            Application.Run()
+            Cleanup()
+            Application.Exit()
+        Catch ex As Exception
+            exStart = If(TypeOf ex Is TargetInvocationException, ex.InnerException, ex)
+            Cleanup()
+            evReady.Set()
+        Finally
+            If objWatchdog IsNot Nothing Then objWatchdog.Dispose()
+        End Try
+    End Sub
+
+    ' Reads and closes the program's error boxes and message boxes, so that a test goes on (and
+    ' fails with their text) instead of waiting for a click.
+    Private Sub CloseErrorBoxes(ByVal sender As Object, ByVal e As EventArgs)
+        If blnEndLoop Then Application.ExitThread()
+        For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If TypeOf frm Is GenLib.frmError Then
+                AddError(String.Join(" / ", AllControls(frm).Select(Function(c) c.Text).Where(Function(s) s <> "")))
+                frm.Close()
+            ElseIf frm.GetType().Name = "MessageBoxForm" Then
+                Dim objText As FieldInfo = frm.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                SyncLock Messages
+                    Messages.Add(If(objText Is Nothing, frm.Text, CStr(objText.GetValue(frm))))
+                End SyncLock
+                frm.Close()
+            End If
+        Next
+    End Sub
+
+    Public Shared Function AllControls(ByVal objParent As Control) As IEnumerable(Of Control)
+        Return objParent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
+    ' The strip item that the bar stand-in made for a bar item, as the user reaches it: menus are
+    ' opened (which fills them) on the way down and closed again.
+    Public Shared Function FindBarStripItem(ByVal frm As Form, ByVal strItemName As String) As ToolStripItem
+        For Each objStrip As ToolStrip In AllControls(frm).OfType(Of ToolStrip)()
+            Dim t As ToolStripItem = FindIn(objStrip.Items, strItemName)
+            If t IsNot Nothing Then Return t
+        Next
+        Return Nothing
+    End Function
+
+    Private Shared Function FindIn(ByVal objItems As ToolStripItemCollection, ByVal strItemName As String) As ToolStripItem
+        For Each t As ToolStripItem In objItems.Cast(Of ToolStripItem)().ToList()
+            Dim objBarItem = TryCast(t.Tag, DevExpress.XtraBars.BarItem)
+            If objBarItem Is Nothing Then Continue For
+            If objBarItem.Name = strItemName Then Return t
+            Dim objDrop = TryCast(t, ToolStripDropDownItem)
+            If objDrop Is Nothing Then Continue For
+            objDrop.ShowDropDown()
+            Dim objFound As ToolStripItem = FindIn(objDrop.DropDownItems, strItemName)
+            objDrop.HideDropDown()
+            If objFound IsNot Nothing Then Return objFound
+        Next
+        Return Nothing
+    End Function
+
+    ' Closes the main window as the user does and waits for the message loop to end.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Try
+            If objThread.IsAlive AndAlso PubFrmMain IsNot Nothing AndAlso Not PubFrmMain.IsDisposed Then Post(Sub() PubFrmMain.Close())
+            If Not objThread.Join(TimeSpan.FromSeconds(20)) Then
+                Dim strOpen As String = String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.Name))
+                ' The loop is ended all the same (by the watchdog), so that the next session starts as a
+                ' fresh process would.
+                blnEndLoop = True
+                objThread.Join(TimeSpan.FromSeconds(10))
+                Throw New TimeoutException("Closing the main window did not end the program; open: " & strOpen & "; errors: " & String.Join(" | ", Errors))
+            End If
+        Finally
+            File.WriteAllBytes(strConfigFile, bytConfig)
+        End Try
+    End Sub
+End Class
