@@ -270,6 +270,14 @@ Partial Class ctlPerio
         Me.LayoutControlItem1.TextVisible = False
         Me.LayoutToothDescription.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
         Me.LayoutControlGroup1.TextVisible = False
+        Me.LayoutControlGroup1.Size = New System.Drawing.Size(900, 600)
+        Me.LayoutControlNavBar.Size = New System.Drawing.Size(180, 600)
+        Me.SplitterItem1.Location = New System.Drawing.Point(180, 0)
+        Me.SplitterItem1.Size = New System.Drawing.Size(6, 600)
+        Me.LayoutToothDescription.Location = New System.Drawing.Point(186, 0)
+        Me.LayoutToothDescription.Size = New System.Drawing.Size(714, 24)
+        Me.LayoutControlItem1.Location = New System.Drawing.Point(186, 24)
+        Me.LayoutControlItem1.Size = New System.Drawing.Size(714, 576)
         Me.LayoutControlGroup1.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlNavBar, Me.SplitterItem1, Me.LayoutToothDescription, Me.LayoutControlItem1})
         Me.Controls.Add(Me.LayoutControl1)
         Me.Name = "ctlPerio"

@@ -447,6 +447,12 @@ Partial Public Class dsPerio
         Public Sub AddPerioGridRow(ByVal row As PerioGridRow)
             Me.Rows.Add(row)
         End Sub
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New PerioGridRow(builder)
+        End Function
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(PerioGridRow)
+        End Function
     End Class
     Partial Public Class PerioMeasuresDataTable
         Public Sub New()

@@ -326,7 +326,8 @@ namespace DevExpress.XtraGrid.Views.Base
             if (IsNewItemRow(rowHandle)) return newRow;
             return null;
         }
-        public DataRow GetDataRow(int rowHandle) { var v = GetRow(rowHandle) as DataRowView; return v == null ? null : v.Row; }
+        // A group row gives the data row of its first row, whose grouped values it shows.
+        public DataRow GetDataRow(int rowHandle) { var v = GetRow(IsGroupRow(rowHandle) ? GetDataRowHandleByGroupRowHandle(rowHandle) : rowHandle) as DataRowView; return v == null ? null : v.Row; }
         public object GetFocusedRow() { return GetRow(FocusedRowHandle); }
         public DataRow GetFocusedDataRow() { return GetDataRow(FocusedRowHandle); }
         public abstract int FocusedRowHandle { get; set; }

@@ -1,0 +1,55 @@
+Imports System.Windows.Forms
+Imports MeldeRio
+
+' The patient card (frmAsthenis), opened from the patient list as the user does.
+<Collection("MeldeRio main window")>
+Public Class PatientCardTests
+    Implements IClassFixture(Of MainWrkDatabase)
+
+    Private ReadOnly db As MainWrkDatabase
+
+    Public Sub New(ByVal fixture As MainWrkDatabase)
+        db = fixture
+    End Sub
+
+    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
+        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
+    End Function
+
+    Private Shared Function RowOf(ByVal objGrid As DataGridView, ByVal strText As String) As DataGridViewRow
+        Return objGrid.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) strText.Equals(c.Value)))
+    End Function
+
+    <Fact>
+    Public Sub ThePatientCardOpensFromTheListWithThePatientAndSwitchesThroughItsTabs()
+        db.NewPatient("Καρτέλας")
+        Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
+            s.Click("BarPatients")
+            Dim objGrid As DataGridView = Nothing
+            Assert.True(s.WaitFor(Function()
+                                      objGrid = If(PubFrmLstAstheneis Is Nothing, Nothing, MeldeRioSession.AllControls(PubFrmLstAstheneis).OfType(Of DataGridView)().FirstOrDefault())
+                                      Return objGrid IsNot Nothing AndAlso RowOf(objGrid, "Καρτέλας") IsNot Nothing
+                                  End Function), String.Join(" | ", s.Errors))
+            ' The user picks the patient's row and presses Show.
+            s.Post(Sub()
+                       objGrid.CurrentCell = RowOf(objGrid, "Καρτέλας").Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+                       Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
+                   End Sub)
+            Dim frm As frmAsthenis = Nothing
+            Assert.True(s.WaitFor(Function()
+                                      frm = PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault()
+                                      Return frm IsNot Nothing AndAlso frm.Visible
+                                  End Function), String.Join(" | ", s.Errors))
+            Assert.Equal("Καρτέλας", s.OnUI(Function() Named(Of Control)(frm, "LookUpEponimo").Text))
+
+            ' Each tab loads its part of the patient on its first visit.
+            Dim objTabs As TabControl = s.OnUI(Function() Named(Of TabControl)(frm, "TabControl1"))
+            For Each strTab As String In s.OnUI(Function() objTabs.TabPages.Cast(Of TabPage)().Select(Function(t) t.Name).ToArray())
+                s.OnUI(Sub() objTabs.SelectedTab = objTabs.TabPages(strTab))
+                Threading.Thread.Sleep(1000)
+                Assert.True(s.OnUI(Function() objTabs.SelectedTab.Name = strTab AndAlso objTabs.SelectedTab.Controls.Count > 0), strTab)
+            Next
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+End Class
