@@ -147,6 +147,17 @@ namespace Infragistics.Win.UltraWinToolbars
             set { position = value; Dock = value == DockedPosition.Top ? DockStyle.Top : value == DockedPosition.Bottom ? DockStyle.Bottom : value == DockedPosition.Left ? DockStyle.Left : DockStyle.Right; }
         }
         public UltraToolbarsManager ToolbarsManager { get { return manager; } set { manager = value; if (manager != null) manager.AddDockArea(this); } }
+
+        // A dock area is as deep as the toolbars it holds, so an empty one takes no room.
+        protected override void SetBoundsCore(int x, int y, int width, int height, BoundsSpecified specified)
+        {
+            bool side = Dock == DockStyle.Left || Dock == DockStyle.Right;
+            int depth = 0;
+            foreach (Control c in Controls) depth += side ? c.PreferredSize.Width : c.PreferredSize.Height;
+            base.SetBoundsCore(x, y, side ? depth : width, side ? height : depth, specified);
+        }
+        protected override void OnControlAdded(ControlEventArgs e) { base.OnControlAdded(e); SetBoundsCore(Left, Top, Width, Height, BoundsSpecified.Size); }
+        protected override void OnControlRemoved(ControlEventArgs e) { base.OnControlRemoved(e); SetBoundsCore(Left, Top, Width, Height, BoundsSpecified.Size); }
     }
 
     /// <summary>Keeps the tools, shows them in toolbars and context menus, and raises ToolClick.</summary>
