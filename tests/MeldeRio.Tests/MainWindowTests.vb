@@ -81,7 +81,7 @@ Public Class MainWindowTests
     <Theory>
     <InlineData("BarPatients BarAppointments BarRecalls BarContacts BarAppointmentLabels BarImagesAndScan BarEortologio")>
     <InlineData("BarInvoices BarEsodaEksoda BarOdontotexnites BarPromitheftes BarFarmaka BarOdontiatrikesErgasies BarTreatmentCategories BarAsfalistikoiForeis")>
-    <InlineData("BarPlirofories_Iatriou BarEpiloges BarUserPermissions BarBackup BarRestore BarCompact BarExportData BarRithmiseisSyzitisewn BarAbout")>
+    <InlineData("BarPlirofories_Iatriou BarEpiloges BarUserPermissions BarBackup BarRestore BarCompact BarExportData BarRithmiseisSyzitisewn")>
     <InlineData("BarAnaforaProsarmosimi BarAnaforaPistopOdontolEksetasis BarAnaforaGnomatefsi BarAnaforaListaAsthenwn BarAnaforaListaAsthenwnLogariasmwn " &
                 "BarAnaforaListAstheneisXrewseisPlirwmes BarAnaforaListAstheneisRandevou BarAnaforaListAstheneisRandevouGroup BarAnaforaErgasiwnAnaIatro " &
                 "BarAnaforaOdontiatrikesErgasiesSynola BarAnaforaAsfalistikwnTameiwnSynolla BarStatistika_Randevou_Asthenwn BarStatistika_Logariasmwn_Asthenwn")>
