@@ -23,6 +23,10 @@ else
   db="$(cfg DatabaseHost):$(cfg DatabaseRemotePath)"
   echo "QUIT;" | isql-fb -q "$db" >/dev/null 2>&1 || create_db "$db"
   unset ISC_USER ISC_PASSWORD
+  # The server (user firebird) writes the .fbk itself: the manual backup into the all-users data
+  # folder (Mono: /usr/share/<Company>/<Product>/<Version>, for MeldeRio.exe without assembly
+  # info MeldeRio/MeldeRio/0.0.0.0), the automatic one into Backup beside the database.
+  install -d -g firebird -m 775 /usr/share/MeldeRio/MeldeRio/0.0.0.0 "$(dirname "$(cfg DatabaseRemotePath)")/Backup"
 fi
 
 # The install's root (the parent folder) names the program; CheckUpdate reads it at the start.
