@@ -172,7 +172,18 @@ Public Class ctlIstorikoBase
             Using cmd As IDbCommand = PubObjDB.Connection.CreateCommand
                 cmd.CommandText = sSQL
                 If bByPatient Then cmd.Parameters.Add(New FbParameter("@ID_ASTHENI", CInt(m_Asthenis.ID)))
-                Using record As IDataReader = cmd.ExecuteReader
+                Dim tbl As New DataTable
+                Using reader As IDataReader = cmd.ExecuteReader
+                    tbl.Load(reader)
+                End Using
+                ' A column kept under a cut name (ColumnName) is read under the field's full name.
+                For Each fld As ctlFieldBase In GetFields(Me)
+                    For Each p As IDbDataParameter In fld.GetDataParameters()
+                        Dim sName As String = p.ParameterName.TrimStart("@"c)
+                        If ColumnName(sName) <> sName AndAlso tbl.Columns.Contains(ColumnName(sName)) Then tbl.Columns(ColumnName(sName)).ColumnName = sName
+                    Next
+                Next
+                Using record As IDataReader = tbl.CreateDataReader
                     If record.Read Then
                         For Each fld As ctlFieldBase In GetFields(Me)
                             fld.LoadData(record)
@@ -191,6 +202,15 @@ Public Class ctlIstorikoBase
             m_Loading = False
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The column of a field's parameter: Firebird 3 names hold at most 31 characters, so a longer
+    ''' name (the control's name and its suffix) is cut to that length.
+    ''' </summary>
+    Private Shared Function ColumnName(ByVal sParameterName As String) As String
+        Dim sName As String = sParameterName.TrimStart("@"c)
+        Return If(sName.Length > 31, sName.Substring(0, 31), sName)
+    End Function
 
     Private Shared Function ReadColumn(ByVal record As IDataReader, ByVal sColumn As String, ByVal oDefault As Object) As Object
         For i As Integer = 0 To record.FieldCount - 1
@@ -246,7 +266,7 @@ Public Class ctlIstorikoBase
         Dim columns As New List(Of String)
         Dim values As New List(Of String)
         For Each p As IDbDataParameter In dataParams
-            columns.Add(p.ParameterName.TrimStart("@"c))
+            columns.Add(ColumnName(p.ParameterName))
             values.Add(p.ParameterName)
         Next
 

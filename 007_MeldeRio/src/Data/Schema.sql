@@ -674,8 +674,8 @@ CREATE TABLE PROMITHEFTIXREWSEIS (
 );
 -- The history panels (ctlIstoriko*, saved by ctlIstorikoBase): one row per patient (ID and
 -- ID_ASTHENI = the patient's ID) and one column per field control, named after the control and
--- the suffix that its LoadData and GetDataParameters use. ISTORIKO_ODONTIATRIKO lacks the two
--- columns of CtlYesNoLabelRadioDynamic1, whose names pass Firebird 3's 31 characters.
+-- the suffix that its LoadData and GetDataParameters use, cut to Firebird 3's 31 characters
+-- (CtlYesNoLabelRadioDynamic1's two columns).
 CREATE TABLE ISTORIKO_IATRIKO (
     ID INTEGER NOT NULL,
     ID_ASTHENI INTEGER,
@@ -773,6 +773,8 @@ CREATE TABLE ISTORIKO_ODONTIATRIKO (
     CTLYESNOLABEL31_BOOL1 SMALLINT,
     CTLYESNOLABELMEMO2_BOOL1 SMALLINT,
     CTLYESNOLABELMEMO2_MEMO1 BLOB SUB_TYPE TEXT,
+    CTLYESNOLABELRADIODYNAMIC1_BOOL SMALLINT,
+    CTLYESNOLABELRADIODYNAMIC1_INTE INTEGER,
     CONSTRAINT PK_ISTORIKO_ODONTIATRIKO PRIMARY KEY (ID)
 );
 CREATE TABLE ISTORIKO_PERIEMFYT (

@@ -1,0 +1,46 @@
+Imports System.Windows.Forms
+Imports MeldeRio
+
+' The patient's history panels (ctlIstoriko*, on ctlIstorikoBase), as the patient card hosts them.
+<Collection("MeldeRio main window")>
+Public Class HistoryTests
+    Implements IClassFixture(Of MainWrkDatabase)
+
+    Private ReadOnly db As MainWrkDatabase
+
+    Public Sub New(ByVal fixture As MainWrkDatabase)
+        db = fixture
+    End Sub
+
+    Private Shared Function Shown(ByVal objAsthenis As MainWrk.cAsthenis) As ctlIstorikoOdontiatrikoVold
+        Dim ctl As New ctlIstorikoOdontiatrikoVold With {.Asthenis = objAsthenis}
+        Dim frm As New Form
+        frm.Controls.Add(ctl)
+        frm.Show()
+        Application.DoEvents()
+        Return ctl
+    End Function
+
+    Private Shared Function Field(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
+        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
+    End Function
+
+    ' The dental history keeps the answers of the field whose columns pass Firebird's 31 characters.
+    <Fact>
+    Public Sub TheDentalHistorySavesAndReloadsTheAnswersOfThePatient()
+        PubObjDB = db.objDB
+        Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Ιστορικού")
+        Dim ctl As ctlIstorikoOdontiatrikoVold = Shown(objAsthenis)
+        Dim objField As Control = Field(Of Control)(ctl, "CtlYesNoLabelRadioDynamic1")
+        Field(Of DevExpress.XtraEditors.CheckEdit)(objField, "chYes").Checked = True
+        Field(Of DevExpress.XtraEditors.RadioGroup)(objField, "RadioGroup").EditValue = 3
+        Assert.True(ctl.IsDirty)
+        Assert.True(ctl.Save())
+        ctl.FindForm().Close()
+
+        Dim objAgain As Control = Field(Of Control)(Shown(objAsthenis), "CtlYesNoLabelRadioDynamic1")
+        Assert.True(Field(Of DevExpress.XtraEditors.CheckEdit)(objAgain, "chYes").Checked)
+        Assert.Equal(3, CInt(Field(Of DevExpress.XtraEditors.RadioGroup)(objAgain, "RadioGroup").EditValue))
+        objAgain.FindForm().Close()
+    End Sub
+End Class
