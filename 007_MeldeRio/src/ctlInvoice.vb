@@ -92,6 +92,11 @@ Public Class ctlInvoice
         For Each hidden As String In New String() {"ID", "InvoiceID", "TreatmentID", "VatTotal", "ComputedNetTotal"}
             If GridViewLines.Columns(hidden) IsNot Nothing Then GridViewLines.Columns(hidden).Visible = False
         Next
+        ' The line columns take their headers from the program's texts (the discount one without its stars).
+        For Each cap As String() In New String()() {New String() {"ItemDescription", rm.GetString("MedicinesDescription")}, New String() {"ItemNetPrice", rm.GetString("TIMI_MONADAS")},
+                                                    New String() {"Quantity", rm.GetString("QUANTITY")}, New String() {"Discount", rm.GetString("DISCOUNT_WITH_STARS").Trim("*"c, " "c)}, New String() {"NetTotal", rm.GetString("TOTAL")}}
+            If GridViewLines.Columns(cap(0)) IsNot Nothing Then GridViewLines.Columns(cap(0)).Caption = cap(1)
+        Next
         lblTotal.Location = New Point(400, 304)
         Me.Controls.Add(New LabelControl With {.Text = rm.GetString("DG_SIMIOSEIS"), .Location = New Point(10, 304)})
         txtPrintNotes.SetBounds(10, 322, 262, 60)

@@ -64,7 +64,7 @@ namespace DevExpress.XtraGrid
             findPanel = new DevExpress.XtraGrid.Controls.FindControl { Dock = DockStyle.Top, Height = 26, Visible = false };
             FindBox = new TextBox { Dock = DockStyle.Fill };
             findPanel.Controls.Add(FindBox);
-            findPanel.Controls.Add(new Label { Text = "Find:", Dock = DockStyle.Left, Width = 40, TextAlign = ContentAlignment.MiddleLeft });
+            findPanel.Controls.Add(new Label { Text = Localization.GridLocalizer.Active.GetLocalizedString(Localization.GridStringId.Find) + ":", Dock = DockStyle.Left, Width = 52, TextAlign = ContentAlignment.MiddleLeft });
             EmbeddedNavigator = new ControlNavigator { Visible = false, DefaultAction = NavigatorAction };
             Controls.Add(dgv); Controls.Add(findPanel); Controls.Add(EmbeddedNavigator); Controls.Add(vscroll);
             ViewCollection = new ViewRepositoryCollection();
@@ -146,7 +146,8 @@ namespace DevExpress.XtraGrid.Controls
 
 namespace DevExpress.XtraGrid.Localization
 {
-    public enum GridStringId { }
+    /// <summary>Ids of the grid's texts; a member's name is its English text (178 is the number the program's localizer gives the find panel).</summary>
+    public enum GridStringId { Find = 178 }
 
     /// <summary>Texts of the grid; a derived localizer set as Active replaces them.</summary>
     public class GridLocalizer
