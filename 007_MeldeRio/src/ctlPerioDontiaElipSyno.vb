@@ -21,8 +21,8 @@ Public Class ctlPerioDontiaElipSyno
             Me.CtlCboTeethSelectorEleiponta.SetSelectedTeeth(record(Me.Name & "_ELEIPONTA"), True)
         End If
 
-        If Not record.IsDBNull(record.GetOrdinal(Me.Name & "_SYNONSTISMENA")) Then
-            Me.CtlCboTeethSelectorSynostismena.SetSelectedTeeth(record(Me.Name & "_SYNONSTISMENA"), True)
+        If Not record.IsDBNull(record.GetOrdinal(Me.Name & "_SYNOSTISMENA")) Then
+            Me.CtlCboTeethSelectorSynostismena.SetSelectedTeeth(record(Me.Name & "_SYNOSTISMENA"), True)
         End If
     End Sub
 
