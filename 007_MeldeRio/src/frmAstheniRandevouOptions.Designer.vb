@@ -257,13 +257,13 @@ Partial Class frmAstheniRandevouOptions
         Me.Controls.Add(Me.ultraNumEws)
         Me.Controls.Add(Me.ultraNumApo)
         Me.Controls.Add(Me.ultraNumDays)
-        Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.btnClose)
         Me.Controls.Add(Me.btnSave)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.ldlDays)
         Me.Controls.Add(Me.lblEmfanisiRandevou)
+        Me.Controls.Add(Me.GroupBox1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False

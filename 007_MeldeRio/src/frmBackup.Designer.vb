@@ -135,13 +135,13 @@ Partial Class frmBackup
         Me.AcceptButton = Me.cmdCreateBackup
         resources.ApplyResources(Me, "$this")
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.cmdCreateBackup)
         Me.Controls.Add(Me.txtSelectedPath)
         Me.Controls.Add(Me.cmdChooseDestination)
         Me.Controls.Add(Me.ProgressBar)
         Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.GroupBox1)
         Me.Name = "frmBackup"
         Me.ResumeLayout(False)
         Me.PerformLayout()

@@ -70,10 +70,10 @@ Partial Class frmChooseLang
     Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
     Me.Controls.Add(Me.btnCancel)
     Me.Controls.Add(Me.btnSelect)
-    Me.Controls.Add(Me.GroupBox1)
     Me.Controls.Add(Me.Label2)
     Me.Controls.Add(Me.cboLanguage)
     Me.Controls.Add(Me.Label1)
+    Me.Controls.Add(Me.GroupBox1)
     Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
     Me.MaximizeBox = False
     Me.MinimizeBox = False

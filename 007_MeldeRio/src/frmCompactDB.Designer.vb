@@ -62,9 +62,9 @@ Partial Class frmCompactDB
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.cmdClose
         Me.Controls.Add(Me.cmdClose)
-        Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.cmdBeginSympiknwsi)
         Me.Controls.Add(Me.lblBackupInfo)
+        Me.Controls.Add(Me.GroupBox1)
         Me.Name = "frmCompactDB"
         Me.ResumeLayout(False)
 

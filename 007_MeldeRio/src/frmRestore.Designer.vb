@@ -141,10 +141,10 @@ Partial Class frmRestore
         Me.Controls.Add(Me.btnChooseSource)
         Me.Controls.Add(Me.txtSelectedPath)
         Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.btnRestore)
         Me.Controls.Add(Me.ProgressBar)
         Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.GroupBox1)
         Me.Name = "frmRestore"
         Me.ResumeLayout(False)
         Me.PerformLayout()

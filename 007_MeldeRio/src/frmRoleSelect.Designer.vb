@@ -85,10 +85,10 @@ Partial Class frmRoleSelect
         Me.Controls.Add(Me.cboUser)
         Me.Controls.Add(Me.btnTermatismos)
         Me.Controls.Add(Me.btnEpilogi)
-        Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.txtPassword)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.GroupBox1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False

@@ -182,7 +182,6 @@ Partial Class frmRoles
         Me.Controls.Add(Me.chRoles)
         Me.Controls.Add(Me.btnCancel)
         Me.Controls.Add(Me.btnSave)
-        Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.txtGrammS1)
         Me.Controls.Add(Me.txtGrammS2)
         Me.Controls.Add(Me.Label4)
@@ -192,6 +191,7 @@ Partial Class frmRoles
         Me.Controls.Add(Me.txtIatrS2)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.GroupBox1)
         Me.Font = Nothing
         Me.Name = "frmRoles"
         Me.ResumeLayout(False)

@@ -110,10 +110,10 @@ Partial Class frmSyzitiseisOptions
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.btnClose)
         Me.Controls.Add(Me.btnSave)
-        Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.chStartup)
         Me.Controls.Add(Me.txtNickName)
         Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.GroupBox1)
         Me.Font = Nothing
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.Icon = Nothing

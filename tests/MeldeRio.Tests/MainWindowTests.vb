@@ -81,7 +81,7 @@ Public Class MainWindowTests
     <Theory>
     <InlineData("BarPatients BarAppointments BarRecalls BarContacts BarAppointmentLabels BarImagesAndScan BarEortologio")>
     <InlineData("BarInvoices BarEsodaEksoda BarOdontotexnites BarPromitheftes BarFarmaka BarOdontiatrikesErgasies BarTreatmentCategories BarAsfalistikoiForeis")>
-    <InlineData("BarPlirofories_Iatriou BarEpiloges BarUserPermissions BarBackup BarRestore BarCompact BarExportData BarRithmiseisSyzitisewn")>
+    <InlineData("BarPlirofories_Iatriou BarEpiloges BarUserPermissions BarBackup BarRestore BarCompact BarExportData BarRithmiseisSyzitisewn BarAbout")>
     <InlineData("BarAnaforaProsarmosimi BarAnaforaPistopOdontolEksetasis BarAnaforaGnomatefsi BarAnaforaListaAsthenwn BarAnaforaListaAsthenwnLogariasmwn " &
                 "BarAnaforaListAstheneisXrewseisPlirwmes BarAnaforaListAstheneisRandevou BarAnaforaListAstheneisRandevouGroup BarAnaforaErgasiwnAnaIatro " &
                 "BarAnaforaOdontiatrikesErgasiesSynola BarAnaforaAsfalistikwnTameiwnSynolla BarStatistika_Randevou_Asthenwn BarStatistika_Logariasmwn_Asthenwn")>
@@ -123,7 +123,7 @@ Public Class MainWindowTests
                                  If(CantOpen.ContainsKey(strItem), "can't open: " & CantOpen(strItem), strErrors))
                 ' The new windows are closed, a dialog before the screen that opened it.
                 For Each frm As Form In frmNew.Reverse()
-                    s.OnUI(Sub() frm.Close())
+                    If Not s.CloseWindow(frm) Then strFaults.Add(strItem & ": " & frm.Name & " did not close")
                 Next
                 s.OnUI(Sub() Application.DoEvents())
                 If CantOpen.ContainsKey(strItem) Then Continue For

@@ -91,6 +91,18 @@ Public Class MeldeRioSession
         Return False
     End Function
 
+    ' Closes a window of the program and waits until a dialog's modal loop has ended. Mono runs
+    ' the calls of OnUI and Post inside that loop's wait for a window message and the loop ends
+    ' only after one, so a repaint is asked for; a main window closed while the loop still runs
+    ' sends the quit of Application.ExitThread to the dialog, and the program does not end.
+    Public Function CloseWindow(ByVal frm As Form) As Boolean
+        OnUI(Sub() frm.Close())
+        Return WaitFor(Function()
+                           PubFrmMain.Invalidate()
+                           Return Not frm.Modal
+                       End Function)
+    End Function
+
     ' The test host's AppDomain has no entry assembly, where a real start has MeldeRio.exe; the
     ' program's background workers name themselves after it. Running an empty program once in this
     ' domain gives the domain one.
