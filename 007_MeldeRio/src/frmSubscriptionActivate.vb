@@ -16,7 +16,7 @@ Public Class frmSubscriptionActivate
 
     Public Sub New()
         MyBase.New()
-        Dim captions() As String = {"Serial", rm.GetString("NAME"), rm.GetString("NAME")}
+        Dim captions() As String = {"Serial", rm.GetString("NAME"), rm.GetString("DG_EPONYMO")}
         Dim edits() As DevExpress.XtraEditors.TextEdit = {txtSerialNumber, txtFirstName, txtLastName}
         For i As Integer = 0 To 2
             Me.Controls.Add(New DevExpress.XtraEditors.LabelControl With {.Text = captions(i), .Location = New Point(12, 15 + i * 30)})
