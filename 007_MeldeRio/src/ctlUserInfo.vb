@@ -39,15 +39,15 @@ Public Class ctlUserInfo
         Dim y As Integer = 10
         For Each pair As KeyValuePair(Of String, Control) In New KeyValuePair(Of String, Control)() { _
                 New KeyValuePair(Of String, Control)(rm.GetString("NAME"), txtName), _
-                New KeyValuePair(Of String, Control)(rm.GetString("NAME") & " (2)", txtLastName), _
+                New KeyValuePair(Of String, Control)(rm.GetString("DG_EPONYMO"), txtLastName), _
                 New KeyValuePair(Of String, Control)(rm.GetString("ABBREVIATION"), txtAbbreviation), _
-                New KeyValuePair(Of String, Control)(rm.GetString("DOCTOR"), cboProviderType), _
-                New KeyValuePair(Of String, Control)(rm.GetString("USERS_AND_PERMISSIONS"), cboRole), _
-                New KeyValuePair(Of String, Control)("Password", txtPassword), _
-                New KeyValuePair(Of String, Control)("Password (2)", txtPasswordConfirm), _
-                New KeyValuePair(Of String, Control)("Tel. 1", txtMobilePhone), _
-                New KeyValuePair(Of String, Control)("Tel. 2", txtLandline), _
-                New KeyValuePair(Of String, Control)("", cboAppointmentColor)}
+                New KeyValuePair(Of String, Control)(rm.GetString("TYPE"), cboProviderType), _
+                New KeyValuePair(Of String, Control)(rm.GetString("ROLE"), cboRole), _
+                New KeyValuePair(Of String, Control)(rm.GetString("PASSWORD"), txtPassword), _
+                New KeyValuePair(Of String, Control)(rm.GetString("PASSWORD_CONFIRM"), txtPasswordConfirm), _
+                New KeyValuePair(Of String, Control)(rm.GetString("KINITO"), txtMobilePhone), _
+                New KeyValuePair(Of String, Control)(rm.GetString("DG_PHONE"), txtLandline), _
+                New KeyValuePair(Of String, Control)(rm.GetString("APPOINTMENT_COLOR"), cboAppointmentColor)}
             Me.Controls.Add(New LabelControl With {.Text = pair.Key, .Location = New Point(10, y + 3)})
             pair.Value.SetBounds(170, y, 210, 20)
             Me.Controls.Add(pair.Value)
@@ -64,10 +64,10 @@ Public Class ctlUserInfo
             Me.Controls.Add(chDays(i))
         Next
         y += 26
-        chDefault.Text = "Default"
-        chHide.Text = "Hide"
-        chNotInAppointment.Text = "Not in appointments"
-        chActive.Text = "Active"
+        chDefault.Text = rm.GetString("DEFAULT")
+        chHide.Text = rm.GetString("HIDE")
+        chNotInAppointment.Text = rm.GetString("NOT_IN_APPOINTMENTS")
+        chActive.Text = rm.GetString("ACTIVE")
         Dim x As Integer = 10
         For Each ch As CheckEdit In New CheckEdit() {chDefault, chHide, chNotInAppointment, chActive}
             ch.SetBounds(x, y, If(ch Is chNotInAppointment, 150, 90), 20)
@@ -78,7 +78,7 @@ Public Class ctlUserInfo
         txtNotes.SetBounds(10, y, 370, 60)
         btnSave.SetBounds(184, y + 70, 95, 25)
         btnClose.SetBounds(285, y + 70, 95, 25)
-        btnSave.Text = "OK"
+        btnSave.Text = rm.GetString("SAVE")
         btnClose.Text = rm.GetString("CLOSE")
         Me.Controls.AddRange(New Control() {txtNotes, btnSave, btnClose})
         Me.Size = New Size(395, y + 105)

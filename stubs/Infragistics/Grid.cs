@@ -130,7 +130,7 @@ namespace Infragistics.Win.UltraWinGrid
         {
             get
             {
-                if (index == 0 && List.Count == 0) Add(new UltraGridBand("Band 0", -1));
+                if (index == 0 && List.Count == 0) Add(new UltraGridBand("Band 0", -1) { Placeholder = true });
                 return (UltraGridBand)List[index];
             }
         }
@@ -147,7 +147,12 @@ namespace Infragistics.Win.UltraWinGrid
     {
         private readonly UltraGridLayout layout;
         internal BandsSerializer(UltraGridLayout layout) { this.layout = layout; }
-        public void Add(UltraGridBand band) { layout.Bands.Add(band); layout.Grid.Rebind(); }
+        public void Add(UltraGridBand band)
+        {
+            // A band made up because band 0 was asked for before the designer's band came gives way to it.
+            if (layout.Bands.Count == 1 && layout.Bands[0].Placeholder) layout.Bands.List.Clear();
+            layout.Bands.Add(band); layout.Grid.Rebind();
+        }
     }
 
     public class UltraGridBand
@@ -161,6 +166,7 @@ namespace Infragistics.Win.UltraWinGrid
             Override = new UltraGridOverride();
         }
         internal UltraGridLayout Layout;
+        internal bool Placeholder;
         internal UltraGrid Grid { get { return Layout == null ? null : Layout.Grid; } }
         public string Key { get; set; }
         public int Index { get; internal set; }
