@@ -28,7 +28,6 @@ Partial Public Class ParageliesDataSet1
             Me.Columns.Add("ID", GetType(Integer))
             Me.Columns.Add("IDYlikou", GetType(Integer))
             Me.Columns.Add("ImerominiaParagelias", GetType(Date))
-            Me.Columns.Add("ImerominiaParalavis", GetType(Date))
             Me.Columns.Add("Posotita", GetType(Double))
             Me.Columns.Add("Price", GetType(Double))
             Me.Columns.Add("Synolo", GetType(Double))

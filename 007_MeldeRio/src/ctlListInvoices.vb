@@ -76,6 +76,11 @@ Public Class ctlListInvoices
             For Each hidden As String In New String() {"ID", "STATUS"}
                 If GridViewInvoices.Columns(hidden) IsNot Nothing Then GridViewInvoices.Columns(hidden).Visible = False
             Next
+            ' The columns take their headers from the program's texts.
+            For Each cap As String() In New String()() {New String() {"SERIES_ABBREVIATION", "SERIES"}, New String() {"SERIAL_NUMBER", "NUMBER"}, New String() {"ISSUE_DATE", "DG_DATE"},
+                                                        New String() {"PATIENT_FULL_NAME", "FRM_PATIENT_TITLE"}, New String() {"PAYMENT_METHOD_NAME", "PAYMENT_METHOD"}, New String() {"NET_TOTAL", "TOTAL"}, New String() {"STATUS_TEXT", "STATUS"}}
+                If GridViewInvoices.Columns(cap(0)) IsNot Nothing Then GridViewInvoices.Columns(cap(0)).Caption = rm.GetString(cap(1))
+            Next
         Catch ex As Exception
             PubObjErr.ShowBadError(ex, "")
         Finally

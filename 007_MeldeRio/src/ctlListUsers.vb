@@ -64,6 +64,11 @@ Public Class ctlListUsers
             GridCtlUsers.DataSource = PubObjDB.GetDataSet("SELECT P.ID, P.NAME, P.LAST_NAME, P.ABBREVIATION, R.DESCRIPTION AS ROLE_DESCRIPTION, P.MOBILE_PHONE, P.LANDLINE_PHONE " & _
                                                           "FROM PROVIDERS P LEFT JOIN USER_ROLES R ON R.ID = P.ROLE ORDER BY P.LISTPOSITION").Tables(0)
             If GridViewUsers.Columns("ID") IsNot Nothing Then GridViewUsers.Columns("ID").Visible = False
+            ' The columns take their headers from the program's texts.
+            For Each cap As String() In New String()() {New String() {"NAME", "DG_ONOMA"}, New String() {"LAST_NAME", "DG_EPONYMO"}, New String() {"ABBREVIATION", "ABBREVIATION"},
+                                                        New String() {"ROLE_DESCRIPTION", "ROLE"}, New String() {"MOBILE_PHONE", "KINITO"}, New String() {"LANDLINE_PHONE", "DG_PHONE"}}
+                If GridViewUsers.Columns(cap(0)) IsNot Nothing Then GridViewUsers.Columns(cap(0)).Caption = rm.GetString(cap(1))
+            Next
             If id IsNot Nothing Then
                 Dim handle As Integer = GridViewUsers.LocateByValue(0, GridViewUsers.Columns("ID"), id)
                 If handle >= 0 Then GridViewUsers.FocusedRowHandle = handle
