@@ -390,9 +390,9 @@ namespace DevExpress.XtraGrid.Views.Grid
         {
             int h = RowIndexToHandle(e.RowIndex); var c = ColumnAt(e.ColumnIndex);
             if (c == null || IsGroupRow(h)) return;
-            if (h == GridControl.NewItemRowHandle && newRow == null) { AddNewRow(); h = GridControl.NewItemRowHandle; }
             object v = e.Value;
             if (v is string && string.IsNullOrEmpty((string)v)) v = null;
+            if (h == GridControl.NewItemRowHandle && newRow == null) { if (v == null) return; AddNewRow(); h = GridControl.NewItemRowHandle; }
             RaiseCellValueChanging(h, c, v);
             try { SetRowCellValue(h, c, v); dgv.Rows[e.RowIndex].ErrorText = ""; }
             catch (Exception ex) when (ex is FormatException || ex is InvalidCastException || ex is OverflowException || ex is ArgumentException)
@@ -437,8 +437,8 @@ namespace DevExpress.XtraGrid.Views.Grid
         {
             int h = RowIndexToHandle(e.RowIndex); var c = ColumnAt(e.ColumnIndex);
             if (c == null || IsGroupRow(h) || !OptionsBehavior.Editable || !c.OptionsColumn.AllowEdit || !RaiseShowingEditor()) { e.Cancel = true; return; }
-            if (h == GridControl.NewItemRowHandle) { if (newRow == null) AddNewRow(); }
-            else BeginRowEdit(GetRow(h));
+            // the new item row gets its row when a value is first entered
+            if (h != GridControl.NewItemRowHandle) BeginRowEdit(GetRow(h));
             if (c.ColumnEdit != null && !(c.ColumnEdit is RepositoryItemCheckEdit)) { e.Cancel = true; ShowRepositoryEditor(h, c, e.RowIndex, e.ColumnIndex); return; }
             IsEditing = true;
         }
@@ -478,6 +478,7 @@ namespace DevExpress.XtraGrid.Views.Grid
                 if (v is string && ((string)v).Length == 0) v = null;
                 if (!Equals(v, old is DBNull ? null : old))
                 {
+                    if (editorHandle == GridControl.NewItemRowHandle && newRow == null) AddNewRow();
                     RaiseCellValueChanging(editorHandle, editorColumn, v);
                     try { SetRowCellValue(editorHandle, editorColumn, v); }
                     catch (Exception ex) when (ex is FormatException || ex is InvalidCastException || ex is OverflowException || ex is ArgumentException) { ok = false; RaiseInvalidValue(ex, v); }

@@ -201,6 +201,9 @@ namespace DevExpress.XtraGrid.Views.Base
         void OnListChanged(object sender, ListChangedEventArgs e)
         {
             if (sender != list) { ((IBindingList)sender).ListChanged -= OnListChanged; return; }
+            // a list given its source or member later (a BindingSource) has other item properties now
+            if (e.ListChangedType == ListChangedType.Reset || e.ListChangedType >= ListChangedType.PropertyDescriptorAdded) props = ListBindingHelper.GetListItemProperties(list);
+            if (e.ListChangedType == ListChangedType.Reset && newRow != null && list.IndexOf(newRow) < 0) newRow = null; // the list dropped the row being added
             if (e.ListChangedType == ListChangedType.ItemChanged && (editRow != null || newRow != null)) { Repaint(); return; }
             if (addingNew || (newRow != null && e.ListChangedType == ListChangedType.ItemAdded)) return;
             // a fill raises one change per row: rebuild once, when the rows are next read or after the fill

@@ -1,4 +1,4 @@
-// Stand-in for DevExpress XtraLayout: a layout control that places its items' controls at the items' designed bounds (widths follow the control's width) and paints item captions and group frames.
+// Stand-in for DevExpress XtraLayout: a layout control that places its items' controls at the items' designed bounds (widths follow the control's width, hidden items give their rows back, it scrolls) and paints item captions and group frames.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -143,12 +143,12 @@ namespace DevExpress.XtraLayout
     public class LayoutControlGroup : LayoutGroup { }
     public class TabbedControlGroup : LayoutGroup { }
 
-    /// <summary>Places the items' controls at their designed places; widths stretch with the control, collapsed groups give their room to the items below.</summary>
+    /// <summary>Places the items' controls at their designed places; widths stretch with the control, hidden items and collapsed groups give their room to the items below; scrolls when the items need more room.</summary>
     public class LayoutControl : ContainerControl, ISupportInitialize
     {
         LayoutControlGroup root;
         int initCount;
-        public LayoutControl() { root = new LayoutControlGroup { GroupBordersVisible = false, TextVisible = false }; root.OwnerControl = this; SetStyle(ControlStyles.ResizeRedraw | ControlStyles.OptimizedDoubleBuffer | ControlStyles.AllPaintingInWmPaint, true); }
+        public LayoutControl() { root = new LayoutControlGroup { GroupBordersVisible = false, TextVisible = false }; root.OwnerControl = this; base.AutoScroll = true; SetStyle(ControlStyles.ResizeRedraw | ControlStyles.OptimizedDoubleBuffer | ControlStyles.AllPaintingInWmPaint, true); }
         public event LayoutGroupEventHandler GroupExpandChanged;
         public LayoutControlGroup Root { get { return root; } set { if (value == null) return; root = value; root.OwnerControl = this; RequestLayout(); } }
         public LayoutAppearance Appearance { get; } = new LayoutAppearance();
@@ -157,7 +157,8 @@ namespace DevExpress.XtraLayout
         public OptionsView OptionsView { get; } = new OptionsView();
         public LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new LookAndFeel.UserLookAndFeel();
         public object MenuManager { get; set; }
-        public new bool AutoScroll { get { return base.AutoScroll; } set { base.AutoScroll = value; } }
+        /// <summary>True keeps the designed widths (scrolling sideways); the control scrolls down either way.</summary>
+        public new bool AutoScroll { get; set; }
         public void BeginInit() { initCount++; }
         public void EndInit() { if (initCount > 0) initCount--; RequestLayout(); }
         public void BeginUpdate() { initCount++; }
@@ -193,7 +194,11 @@ namespace DevExpress.XtraLayout
             scaleX = root.Size.Width > 0 && ClientSize.Width > 0 ? (float)ClientSize.Width / root.Size.Width : 1;
             if (scaleX < 1 && AutoScroll) scaleX = 1;
             int h = Place(root, Point.Empty, false);
-            root.MinSize = new Size(root.MinSize.Width, h);
+            root.MinSize = new Size(root.Size.Width, h);
+            int bottom = 0; // trailing empty space is not scrolled to
+            foreach (BaseLayoutItem i in root.Items) if (!(i is EmptySpaceItem)) bottom = Math.Max(bottom, i.Shown.Bottom);
+            var extent = new Size(AutoScroll ? root.Size.Width : 0, bottom);
+            if (AutoScrollMinSize != extent) AutoScrollMinSize = extent;
             Invalidate();
         }
         int X(int v) { return (int)Math.Round(v * scaleX); }
@@ -206,29 +211,44 @@ namespace DevExpress.XtraLayout
             int padX = framed ? Math.Max(0, (g.Size.Width - content.Width) / 2) : 0;
             int top = framed ? Math.Max(0, g.Size.Height - content.Height - padX) : 0;
             if (framed && g.TextVisible && top < CaptionHeight) top = CaptionHeight;
-            int collapsedShrink = 0;
-            var shrinks = new List<KeyValuePair<int, int>>();
+            int[] freed = FreedRows(g);
             bool collapsed = !g.Expanded;
             foreach (BaseLayoutItem item in g.Items)
             {
-                int shift = 0;
-                foreach (var s in shrinks) if (item.Location.Y >= s.Key) shift += s.Value;
+                int shift = freed[Math.Max(0, Math.Min(item.Location.Y, freed.Length - 1))];
                 var loc = new Point(origin.X + padX + X(item.Location.X), origin.Y + top + item.Location.Y - shift);
                 var size = new Size(X(item.Size.Width), item.Size.Height);
                 var sg = item as LayoutGroup;
-                if (sg != null)
-                {
-                    int used = Place(sg, loc, hidden || collapsed);
-                    if (used < item.Size.Height) shrinks.Add(new KeyValuePair<int, int>(item.Location.Y + item.Size.Height, item.Size.Height - used));
-                    size.Height = used;
-                }
+                if (sg != null) size.Height = Place(sg, loc, hidden || collapsed);
                 item.Shown = hidden || collapsed || item.IsHidden ? Rectangle.Empty : new Rectangle(loc, size);
                 var ci = item as LayoutControlItem;
                 if (ci != null && ci.Control != null) PlaceControl(ci, hidden || collapsed);
             }
-            if (collapsed) return framed ? CaptionHeight : 0;
-            foreach (var s in shrinks) collapsedShrink += s.Value;
-            return Math.Max(0, g.Size.Height - collapsedShrink);
+            return Used(g);
+        }
+        /// <summary>The height an item takes: none when hidden, a collapsed group its caption, a group less the rows it frees.</summary>
+        int Used(BaseLayoutItem item)
+        {
+            var g = item as LayoutGroup;
+            if (item.IsHidden) return 0;
+            if (g == null) return item.Size.Height;
+            if (!g.Expanded) return g.GroupBordersVisible && g != root ? CaptionHeight : 0;
+            var f = FreedRows(g);
+            return Math.Max(0, g.Size.Height - f[f.Length - 1]);
+        }
+        /// <summary>For each row of a group's content, how many rows above it are freed: rows a hidden or shrunk item gives up that no shown item (other than empty space) uses.</summary>
+        int[] FreedRows(LayoutGroup g)
+        {
+            var state = new int[ContentExtent(g).Height + 1]; // 1 given up, 2 used (empty space only fills)
+            foreach (BaseLayoutItem i in g.Items)
+            {
+                if (i is EmptySpaceItem) continue;
+                int used = Used(i);
+                for (int y = Math.Max(0, i.Location.Y); y < i.Location.Y + i.Size.Height && y < state.Length; y++) state[y] = Math.Max(state[y], y < i.Location.Y + used ? 2 : 1);
+            }
+            var freed = new int[state.Length];
+            for (int y = 1; y < state.Length; y++) freed[y] = freed[y - 1] + (state[y - 1] == 1 ? 1 : 0);
+            return freed;
         }
         static Size ContentExtent(LayoutGroup g)
         {
@@ -245,7 +265,7 @@ namespace DevExpress.XtraLayout
             if (r.IsEmpty || hidden) { c.Visible = false; hiddenByLayout.Add(c); return; }
             if (hiddenByLayout.Remove(c)) c.Visible = true;
             var p = ci.Padding;
-            r = new Rectangle(r.X + p.Left, r.Y + p.Top, Math.Max(0, r.Width - p.Width), Math.Max(0, r.Height - p.Height));
+            r = new Rectangle(r.X + p.Left + AutoScrollPosition.X, r.Y + p.Top + AutoScrollPosition.Y, Math.Max(0, r.Width - p.Width), Math.Max(0, r.Height - p.Height));
             if (ci.TextVisible && !string.IsNullOrEmpty(ci.Text))
             {
                 int tw = ci.TextSize.Width > 0 ? ci.TextSize.Width : TextRenderer.MeasureText(ci.Text, Font).Width;
@@ -264,6 +284,7 @@ namespace DevExpress.XtraLayout
         protected override void OnPaint(PaintEventArgs e)
         {
             base.OnPaint(e);
+            e.Graphics.TranslateTransform(AutoScrollPosition.X, AutoScrollPosition.Y);
             if (root != null) PaintGroup(e.Graphics, root);
         }
         void PaintGroup(Graphics g, LayoutGroup group)
@@ -294,7 +315,7 @@ namespace DevExpress.XtraLayout
                 int th = item.TextSize.Height > 0 ? item.TextSize.Height : Font.Height;
                 Rectangle tr;
                 if (item.TextLocation == Locations.Top) tr = new Rectangle(b.X + p.Left, b.Y + p.Top, b.Width - p.Width, th);
-                else if (ci != null && ci.Control != null && item.TextLocation != Locations.Right && item.TextLocation != Locations.Bottom) tr = new Rectangle(b.X + p.Left, ci.Control.Top, tw, Math.Min(ci.Control.Height, Math.Max(th, 20)));
+                else if (ci != null && ci.Control != null && item.TextLocation != Locations.Right && item.TextLocation != Locations.Bottom) tr = new Rectangle(b.X + p.Left, ci.Control.Top - AutoScrollPosition.Y, tw, Math.Min(ci.Control.Height, Math.Max(th, 20)));
                 else tr = new Rectangle(b.X + p.Left, b.Y + p.Top, tw, b.Height - p.Height);
                 var a = item.AppearanceItemCaption;
                 var flags = TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis | (a.TextOptions.HAlignment == HorzAlignment.Far ? TextFormatFlags.Right : a.TextOptions.HAlignment == HorzAlignment.Center ? TextFormatFlags.HorizontalCenter : TextFormatFlags.Left);
@@ -305,7 +326,7 @@ namespace DevExpress.XtraLayout
         protected override void OnMouseClick(MouseEventArgs e)
         {
             base.OnMouseClick(e);
-            var g = GroupCaptionAt(root, e.Location);
+            var g = GroupCaptionAt(root, new Point(e.X - AutoScrollPosition.X, e.Y - AutoScrollPosition.Y));
             if (g != null && g.ExpandButtonVisible) g.Expanded = !g.Expanded;
         }
         LayoutGroup GroupCaptionAt(LayoutGroup group, Point pt)
