@@ -52,4 +52,38 @@ Public Class PatientCardTests
             Assert.Empty(s.Errors)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub APatientsTreatmentShowsWithItsDescriptionInTheCardsTreatmentsTab()
+        Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Θεραπειών")
+        Dim objWork As New MainWrk.cTreatmentWork(db.objDB) With {.Description = "Απονεύρωση", .DesignStyle = "0", .Price = "10", .XrwmaYparxousa = "0", .XrwmaPlano = "0", .XrwmaAllou = "0",
+            .TransparentGemismatos = "0", .TransparentPerigrammatos = "0", .SxedioBrushDashColor = "0", .YparxousaBrushDashColor = "0", .AllouBrushDashColor = "0",
+            .SxedioPerigrammaColor = "0", .YparxousaPerigrammaColor = "0", .AllouPerigrammaColor = "0", .BrushDashColorTrancparency = "0"}
+        objWork.Prosthiki()
+        Dim objTreatment As New MainWrk.cPatientTreatment With {.oDB = db.objDB, .PatientID = objAsthenis.ID, .ToothNumber = "11", .TreatmentWork = objWork.ID,
+            .Price = "10", .DateAdded = Now, .Notes = "", .Xrwma = "", .GefyraApo = "-1", .GefyraEws = "-1", .z_order = "1"}
+        objTreatment.Insert()
+        Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
+            s.Click("BarPatients")
+            Dim objGrid As DataGridView = Nothing
+            Assert.True(s.WaitFor(Function()
+                                      objGrid = If(PubFrmLstAstheneis Is Nothing, Nothing, MeldeRioSession.AllControls(PubFrmLstAstheneis).OfType(Of DataGridView)().FirstOrDefault())
+                                      Return objGrid IsNot Nothing AndAlso RowOf(objGrid, "Θεραπειών") IsNot Nothing
+                                  End Function), String.Join(" | ", s.Errors))
+            s.Post(Sub()
+                       objGrid.CurrentCell = RowOf(objGrid, "Θεραπειών").Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+                       Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
+                   End Sub)
+            Dim frm As frmAsthenis = Nothing
+            Assert.True(s.WaitFor(Function()
+                                      frm = PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault()
+                                      Return frm IsNot Nothing AndAlso frm.Visible
+                                  End Function), String.Join(" | ", s.Errors))
+            ' The treatments tab loads the patient's treatments into its grid, whose row shows the description.
+            Dim objTreatments As DataGridView = s.OnUI(Function() MeldeRioSession.AllControls(Named(Of Control)(frm, "GridCtlTreat")).OfType(Of DataGridView)().First())
+            s.OnUI(Sub() Named(Of TabControl)(frm, "TabControl1").SelectedTab = Named(Of TabPage)(frm, "TabPage6"))
+            Assert.True(s.WaitFor(Function() RowOf(objTreatments, "Απονεύρωση") IsNot Nothing), "no row shows the description " & String.Join(" | ", s.Errors))
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
 End Class
