@@ -68,6 +68,18 @@ Public Class RepositoryItemCategoryPopupContainerEdit
     Public Property DisplayMember() As String
     Public Property ValueMember() As String
 
+    ''' <summary>
+    ''' A category ID shows as the DisplayMember of its row in DataSource.
+    ''' </summary>
+    Public Overrides Function GetDisplayText(ByVal format As DevExpress.Utils.FormatInfo, ByVal editValue As Object) As String
+        If TypeOf m_DataSource Is DataTable AndAlso editValue IsNot Nothing AndAlso Not IsDBNull(editValue) Then
+            For Each r As DataRow In CType(m_DataSource, DataTable).Rows
+                If r.RowState <> DataRowState.Deleted AndAlso r(ValueMember).ToString() = editValue.ToString() Then Return r(DisplayMember).ToString()
+            Next
+        End If
+        Return MyBase.GetDisplayText(format, editValue)
+    End Function
+
     Public Overrides Sub Assign(ByVal item As RepositoryItem)
         MyBase.Assign(item)
         Dim source As RepositoryItemCategoryPopupContainerEdit = TryCast(item, RepositoryItemCategoryPopupContainerEdit)

@@ -210,7 +210,7 @@ namespace DevExpress.XtraEditors
         }
         /// <summary>Plain text editors change their value on every key; typed editors on leaving.</summary>
         protected virtual bool ParsesWhileTyping { get { return true; } }
-        protected void CommitText()
+        protected internal void CommitText()
         {
             if (!dirtyText) return;
             dirtyText = false;

@@ -509,7 +509,7 @@ namespace DevExpress.XtraEditors
         protected override void ParseEditorValue() { }
         protected override string FormatForBox(object value)
         {
-            var t = Properties.RaiseQueryDisplayText(this, value, Properties.GetDisplayTextBase(value));
+            var t = Properties.GetDisplayText(value);
             var h = QueryDisplayText; if (h == null) return t;
             var a = new QueryDisplayTextEventArgs(value, t); h(this, a); return a.DisplayText;
         }

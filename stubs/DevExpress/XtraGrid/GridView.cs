@@ -162,7 +162,7 @@ namespace DevExpress.XtraGrid.Views.Grid
             dgv.VirtualMode = true;
             dgv.CellValueNeeded += OnCellValueNeeded;
             dgv.CellValuePushed += OnCellValuePushed;
-            dgv.CellFormatting += OnCellFormatting;
+            dgv.CellFormatting += OnCellFormatting; dgv.CellPainting += OnCellPainting;
             dgv.CurrentCellChanged += OnCurrentCellChanged;
             dgv.CellBeginEdit += OnCellBeginEdit;
             dgv.CellEndEdit += OnCellEndEdit;
@@ -185,7 +185,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         internal override void Detach()
         {
             if (dgv == null) return;
-            dgv.CellValueNeeded -= OnCellValueNeeded; dgv.CellValuePushed -= OnCellValuePushed; dgv.CellFormatting -= OnCellFormatting;
+            dgv.CellValueNeeded -= OnCellValueNeeded; dgv.CellValuePushed -= OnCellValuePushed; dgv.CellFormatting -= OnCellFormatting; dgv.CellPainting -= OnCellPainting;
             dgv.CurrentCellChanged -= OnCurrentCellChanged; dgv.CellBeginEdit -= OnCellBeginEdit; dgv.CellEndEdit -= OnCellEndEdit;
             dgv.EditingControlShowing -= OnEditingControlShowing; dgv.RowValidating -= OnRowValidating; dgv.CellMouseClick -= OnCellMouseClick;
             dgv.ColumnHeaderMouseClick -= OnHeaderClick; dgv.ColumnWidthChanged -= OnColumnWidthChanged; dgv.CurrentCellDirtyStateChanged -= OnDirtyStateChanged;
@@ -210,6 +210,7 @@ namespace DevExpress.XtraGrid.Views.Grid
             try
             {
                 var cols = VisibleColumnsInOrder();
+                if (groupCount > 0 && SortInfo.Count > 0) cols.Remove(SortInfo[0].Column); // a grouped column shows in its group rows
                 shownCols.Clear(); shownCols.AddRange(cols);
                 dgv.Columns.Clear();
                 foreach (var c in cols)
@@ -383,8 +384,19 @@ namespace DevExpress.XtraGrid.Views.Grid
         {
             var sorts = SortInfo.Count > 0 ? SortInfo[0].Column : null;
             object v = GetGroupRowValue(h);
-            string t = sorts == null ? Convert.ToString(v) : GetDisplayText(-1, sorts, v);
-            return (sorts != null ? sorts.Caption + ": " : "") + t;
+            return sorts == null ? Convert.ToString(v) : GetDisplayText(GetDataSourceRowIndex(GetDataRowHandleByGroupRowHandle(h)), sorts, v);
+        }
+        void OnCellPainting(object s, DataGridViewCellPaintingEventArgs e)
+        {
+            // a group row's text runs across the whole row
+            int h = RowIndexToHandle(e.RowIndex);
+            if (e.ColumnIndex < 0 || !IsGroupRow(h)) return;
+            bool sel = (e.State & DataGridViewElementStates.Selected) != 0;
+            using (var b = new SolidBrush(sel ? e.CellStyle.SelectionBackColor : e.CellStyle.BackColor)) e.Graphics.FillRectangle(b, e.CellBounds.X, e.CellBounds.Y, e.CellBounds.Width, e.CellBounds.Height - 1);
+            var clip = e.Graphics.Clip; e.Graphics.SetClip(e.CellBounds, System.Drawing.Drawing2D.CombineMode.Intersect);
+            var r = new Rectangle((dgv.RowHeadersVisible ? dgv.RowHeadersWidth : 0) - dgv.HorizontalScrollingOffset + 2, e.CellBounds.Y, dgv.ClientSize.Width, e.CellBounds.Height);
+            TextRenderer.DrawText(e.Graphics, GroupText(h), e.CellStyle.Font, r, sel ? e.CellStyle.SelectionForeColor : e.CellStyle.ForeColor, TextFormatFlags.VerticalCenter | TextFormatFlags.NoPrefix);
+            e.Graphics.Clip = clip; e.Handled = true;
         }
         void OnCellValuePushed(object s, DataGridViewCellValueEventArgs e)
         {
@@ -412,7 +424,7 @@ namespace DevExpress.XtraGrid.Views.Grid
             if (IsGroupRow(h))
             {
                 app.Assign(Appearance.GroupRow);
-                if (CustomDrawGroupRow != null && e.ColumnIndex == 0) CustomDrawGroupRow(this, new RowObjectCustomDrawEventArgs(h, app));
+                if (CustomDrawGroupRow != null) CustomDrawGroupRow(this, new RowObjectCustomDrawEventArgs(h, app));
                 if (app.Font == null) app.Font = new Font(dgv.Font, FontStyle.Bold);
             }
             else
@@ -474,6 +486,7 @@ namespace DevExpress.XtraGrid.Views.Grid
             bool ok = true;
             if (post)
             {
+                (ed as DevExpress.XtraEditors.TextEdit)?.CommitText();
                 object v = ed.EditValue, old = GetRowCellValue(editorHandle, editorColumn);
                 if (v is string && ((string)v).Length == 0) v = null;
                 if (!Equals(v, old is DBNull ? null : old))

@@ -183,6 +183,7 @@ namespace DevExpress.XtraLayout
         float scaleX = 1;
         int CaptionHeight { get { return Font.Height + 8; } }
         bool laying;
+        int fill;
         void DoLayout()
         {
             if (root == null || laying) return;
@@ -193,8 +194,11 @@ namespace DevExpress.XtraLayout
         {
             scaleX = root.Size.Width > 0 && ClientSize.Width > 0 ? (float)ClientSize.Width / root.Size.Width : 1;
             if (scaleX < 1 && AutoScroll) scaleX = 1;
+            fill = 0;
             int h = Place(root, Point.Empty, false);
             root.MinSize = new Size(root.Size.Width, h);
+            fill = Math.Max(0, ClientSize.Height - h);
+            if (fill > 0) Place(root, Point.Empty, false);
             int bottom = 0; // trailing empty space is not scrolled to
             foreach (BaseLayoutItem i in root.Items) if (!(i is EmptySpaceItem)) bottom = Math.Max(bottom, i.Shown.Bottom);
             var extent = new Size(AutoScroll ? root.Size.Width : 0, bottom);
@@ -217,7 +221,7 @@ namespace DevExpress.XtraLayout
             {
                 int shift = freed[Math.Max(0, Math.Min(item.Location.Y, freed.Length - 1))];
                 var loc = new Point(origin.X + padX + X(item.Location.X), origin.Y + top + item.Location.Y - shift);
-                var size = new Size(X(item.Size.Width), item.Size.Height);
+                var size = new Size(X(item.Size.Width), Used(item));
                 var sg = item as LayoutGroup;
                 if (sg != null) size.Height = Place(sg, loc, hidden || collapsed);
                 item.Shown = hidden || collapsed || item.IsHidden ? Rectangle.Empty : new Rectangle(loc, size);
@@ -231,6 +235,8 @@ namespace DevExpress.XtraLayout
         {
             var g = item as LayoutGroup;
             if (item.IsHidden) return 0;
+            var ci = item as LayoutControlItem; // an item drawn taller than the screen counts at its control's minimum and takes the room the view has spare
+            if (ci != null && ci.Control != null && ci.SizeConstraintsType == SizeConstraintsType.Default && item.Size.Height > SystemInformation.WorkingArea.Height) return Math.Min(item.Size.Height, ci.Control.MinimumSize.Height + item.Padding.Height + fill);
             if (g == null) return item.Size.Height;
             if (!g.Expanded) return g.GroupBordersVisible && g != root ? CaptionHeight : 0;
             var f = FreedRows(g);

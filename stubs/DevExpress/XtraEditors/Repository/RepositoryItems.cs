@@ -435,7 +435,6 @@ namespace DevExpress.XtraEditors.Repository
         internal object RaiseQueryResultValue(object sender, object value) { var h = Src<RepositoryItemPopupContainerEdit>().QueryResultValue; if (h == null) return value; var a = new QueryResultValueEventArgs(value); h(sender, a); return a.Value; }
         internal string RaiseQueryDisplayText(object sender, object value, string text) { var h = Src<RepositoryItemPopupContainerEdit>().QueryDisplayText; if (h == null) return text; var a = new QueryDisplayTextEventArgs(value, text); h(sender, a); return a.DisplayText; }
         public override string GetDisplayText(FormatInfo format, object editValue) { return RaiseQueryDisplayText(this, editValue, base.GetDisplayText(format, editValue)); }
-        internal string GetDisplayTextBase(object editValue) { return base.GetDisplayText(DisplayFormat, editValue); }
         PopupContainerControl popupControl;
         public override void Assign(RepositoryItem item)
         {
