@@ -20,9 +20,9 @@ namespace DevExpress.XtraPrinting.Control
         {
             Controls.Add(view);
             Controls.Add(tools);
-            tools.Items.Add(new ToolStripButton("Print", null, (s, e) => Guard(() => ps?.PrintDlg())));
-            tools.Items.Add(new ToolStripButton("Page setup", null, (s, e) => Guard(() => ps?.ExecCommand(PrintingSystemCommand.PageSetup, null))));
-            tools.Items.Add(new ToolStripButton("Export", null, (s, e) => Guard(Export)));
+            tools.Items.Add(new ToolStripButton(Caption(Localization.PreviewStringId.Print, "Print"), null, (s, e) => Guard(() => ps?.PrintDlg())));
+            tools.Items.Add(new ToolStripButton(Caption(Localization.PreviewStringId.PageSetup, "Page setup"), null, (s, e) => Guard(() => ps?.ExecCommand(PrintingSystemCommand.PageSetup, null))));
+            tools.Items.Add(new ToolStripButton(Caption(Localization.PreviewStringId.Export, "Export"), null, (s, e) => Guard(Export)));
             tools.Items.Add(new ToolStripSeparator());
             tools.Items.Add(new ToolStripButton("-", null, (s, e) => Zoom = Math.Max(0.1f, Zoom / 1.25f)));
             tools.Items.Add(new ToolStripButton("+", null, (s, e) => Zoom = Math.Min(5f, Zoom * 1.25f)));
@@ -31,6 +31,13 @@ namespace DevExpress.XtraPrinting.Control
             tools.Items.Add(pageLabel);
             tools.Items.Add(new ToolStripButton(">", null, (s, e) => view.GoTo(view.CurrentPage + 1)));
             view.PageChanged += (s, e) => ShowPage();
+        }
+
+        /// <summary>The active localizer's caption for id; the English text where it gives none of its own.</summary>
+        static string Caption(Localization.PreviewStringId id, string english)
+        {
+            string text = Localization.PreviewLocalizer.Active.GetLocalizedString(id);
+            return text == id.ToString() ? english : text;
         }
 
         void Guard(Action a) { try { a(); } catch (Exception ex) { MessageBox.Show(this, ex.Message); } }
@@ -166,7 +173,8 @@ namespace DevExpress.XtraPrinting.Preview
 
 namespace DevExpress.XtraPrinting.Localization
 {
-    public enum PreviewStringId { None = 0 }
+    /// <summary>Ids of the preview's captions (the numbers the program's localizer gives them).</summary>
+    public enum PreviewStringId { None = 0, Print = 10, PageSetup = 14, Export = 44 }
 
     /// <summary>Gives the preview's captions; the program overrides GetLocalizedString for its language.</summary>
     public class PreviewLocalizer : DevExpress.Utils.Localization.XtraLocalizer<PreviewStringId>
