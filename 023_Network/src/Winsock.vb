@@ -62,7 +62,9 @@ Public Class Winsock
             Closed(sock)
             Exit Sub
         End If
-        Dim data(count - 1) As Byte
+        ' One byte more than received, as Dim data(count) gives: the chat (cIRC.DataArrive) takes a
+        ' chunk as complete when its last LF is at the second-to-last position.
+        Dim data(count) As Byte
         Array.Copy(mBuffer, data, count)
         RaiseEvent onDataArrival(data, count)
         BeginReceive(sock)
