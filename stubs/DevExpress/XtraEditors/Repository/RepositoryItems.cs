@@ -400,6 +400,7 @@ namespace DevExpress.XtraEditors.Repository
     public class RepositoryItemColorEdit : RepositoryItemPopupBase
     {
         public bool StoreColorAsInteger { get; set; }
+        public override void Assign(RepositoryItem item) { base.Assign(item); var c = item as RepositoryItemColorEdit; if (c != null) StoreColorAsInteger = c.StoreColorAsInteger; }
         protected internal override BaseEdit NewEditor() { return new ColorEdit(); }
         public override string GetDisplayText(FormatInfo format, object editValue)
         {
