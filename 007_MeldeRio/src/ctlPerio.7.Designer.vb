@@ -257,6 +257,7 @@ Partial Class ctlPerio
         Me.MultiEditorRowProperties45 = siteProperties(43)
         Me.VPerioGrid.Rows.AddRange(New DevExpress.XtraVerticalGrid.Rows.BaseRow() {Me.PROGNWSI_ANW_PAR, Me.DIAGNWSI_ANW_PAR, Me.MOBILITY_ANW_PAR, Me.FURC_ANW_PAR, Me.AUTOCAL_ANW_PAR, Me.RECESSION_ANW_PAR, Me.PD_ANW_PAR, Me.TEETH_ANW, Me.PD_ANW_GLWS, Me.RECESSION_ANW_GLWS, Me.AUTOCAL_ANW_GLWS, Me.FURC_ANW_GLWS, Me.FURC_KATW_GLWS, Me.AUTOCAL_KATW_GLWS, Me.RECESSION_KATW_GLWS, Me.PD_KATW_GLWS, Me.TEETH_KATW, Me.PD_KATW_PAR, Me.RECESSION_KATW_PAR, Me.AUTOCAL_KATW_PAR, Me.FURC_KATW_PAR, Me.MOBILITY_KATW_PAR, Me.DIAGNWSI_KATW_PAR, Me.PROGNWSI_KATW_PAR})
         Me.VPerioGrid.Name = "VPerioGrid"
+        Me.VPerioGrid.DataMember = "PerioGrid"
 
         ' Nav bar left, splitter, grid right; the tooth description above the grid
         Me.LayoutControl1.Controls.Add(Me.NavBarControl1)

@@ -168,6 +168,8 @@ namespace DevExpress.XtraReports.UI
                     if (ends && f.Visible) PlaceBand(f, SummaryScopeFor(hasHeader ? f.Level : int.MaxValue));
                 }
             }
+            // A report without a data source prints its Detail once.
+            if (list == null && detail != null) PlaceBand(detail, SummaryScopeFor(-1));
             if (rows.Count == 0) foreach (var f in footers.Where(f => f.Visible)) PlaceBand(f, SummaryScopeReport);
             var rf = BandOf<ReportFooterBand>();
             if (rf != null)
