@@ -313,7 +313,7 @@ namespace DevExpress.XtraGrid.Views.Base
         }
 
         // ---------- row handles ----------
-        public bool IsDataRow(int rowHandle) { EnsureFresh(); return rowHandle >= 0 && rowHandle < dataRows.Count; }
+        public bool IsDataRow(int rowHandle) { EnsureFresh(); return rowHandle >= 0 && rowHandle < dataRows.Count && list != null && dataRows[rowHandle] < list.Count; } // a list emptied within Begin/EndUpdate has fewer rows than the map
         public bool IsGroupRow(int rowHandle) { EnsureFresh(); return groupRows.ContainsKey(rowHandle); }
         public bool IsNewItemRow(int rowHandle) { return rowHandle == GridControl.NewItemRowHandle; }
         public bool IsValidRowHandle(int rowHandle) { return IsDataRow(rowHandle) || IsGroupRow(rowHandle) || (IsNewItemRow(rowHandle) && newRow != null); }
@@ -349,7 +349,7 @@ namespace DevExpress.XtraGrid.Views.Base
             CustomUnboundColumnData?.Invoke(this, e);
             return e.Value;
         }
-        protected object GetListValue(int listIndex, GridColumn c) { return GetItemValue(list[listIndex], listIndex, c); }
+        protected object GetListValue(int listIndex, GridColumn c) { return listIndex < list.Count ? GetItemValue(list[listIndex], listIndex, c) : null; }
         public object GetRowCellValue(int rowHandle, GridColumn column)
         {
             if (IsGroupRow(rowHandle)) return GetGroupRowValue(rowHandle);
