@@ -14,6 +14,8 @@ Public Class MeldeRioSession
     ' watchdog reads and closes the boxes.
     Public ReadOnly Errors As New List(Of String)
     Public ReadOnly Messages As New List(Of String)
+    ' Set by a test so that the watchdog answers the next question box Yes, as the user does.
+    Public AnswerYes As Boolean
     Private ReadOnly objThread As Thread
     Private ReadOnly evReady As New ManualResetEventSlim
     Private ReadOnly strConfigFile As String
@@ -226,7 +228,13 @@ Public Class MeldeRioSession
                 SyncLock Messages
                     Messages.Add(If(objText Is Nothing, frm.Text, CStr(objText.GetValue(frm))))
                 End SyncLock
-                frm.Close()
+                Dim objYes As Button = If(AnswerYes, AllControls(frm).OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Yes"), Nothing)
+                If objYes IsNot Nothing Then
+                    AnswerYes = False
+                    objYes.PerformClick()
+                Else
+                    frm.Close()
+                End If
             End If
         Next
     End Sub

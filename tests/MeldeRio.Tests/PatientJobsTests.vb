@@ -82,17 +82,9 @@ Public Class PatientJobsTests
         Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
             Dim frm As frmAsthenis = ShowPatient(s, "Διαγραφής")
             ListReady(s)
-            ' The user answers Yes to the confirmation box; the handler runs as soon as the box's loop
-            ' is idle, before the session's watchdog closes the box (which answers No).
-            Dim objYes As EventHandler = Sub()
-                                             Dim objBox As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
-                                             If objBox IsNot Nothing Then MeldeRioSession.AllControls(objBox).OfType(Of Button)().First(Function(b) b.Text = "Yes").PerformClick()
-                                         End Sub
-            s.Post(Sub()
-                       AddHandler Application.Idle, objYes
-                       Named(Of Button)(frm, "btnDelete").PerformClick()
-                       RemoveHandler Application.Idle, objYes
-                   End Sub)
+            ' The user answers Yes to the confirmation box.
+            s.AnswerYes = True
+            s.Post(Sub() Named(Of Button)(frm, "btnDelete").PerformClick())
             Assert.True(s.WaitFor(Function() frm.IsDisposed), String.Join(" | ", s.Messages))
             Assert.False(New MainWrk.cAsthenis(db.objDB).LipsiStixeiwn(objAsthenis.ID))
             Assert.Empty(s.Errors)
