@@ -123,10 +123,10 @@ Partial Class ctlPerio
         Me.btnParalipsiDontiou.Text = "X"
         Me.btnNewExam.Text = "+"
         Me.btnDeleteExam.Text = "-"
-        Me.btnPlaque.Text = "Plaque"
-        Me.btnCalculus.Text = "Calculus"
-        Me.btnBleeding.Text = "Bleeding"
-        Me.btnSuppuration.Text = "Suppuration"
+        Me.btnPlaque.Text = rm.GetString("PERIO_PLAQUE")
+        Me.btnCalculus.Text = rm.GetString("PERIO_CALCULUS")
+        Me.btnBleeding.Text = rm.GetString("PERIO_BLEEDING")
+        Me.btnSuppuration.Text = rm.GetString("PERIO_SUPPURATION")
         Me.LabelControl2.Text = "PD >="
         Me.LabelControl3.Text = "REC >="
         Me.LabelControl4.Text = "CAL >="
@@ -140,22 +140,22 @@ Partial Class ctlPerio
         PlaceInColumn(Me.NavBarGroupControlContainer3, Me.lstPerioExams, Me.btnNewExam, Me.btnDeleteExam)
         PlaceInColumn(Me.NavBarGroupControlContainer4, Me.LabelControl2, Me.SpinPDRed, Me.txtRedPDSum, Me.LabelControl3, Me.SpinRecessionRed, Me.txtRecessionRedSum, Me.LabelControl4, Me.SpinCALRed, Me.txtCALRedSum, Me.LabelControl5, Me.SpinFurcationRed, Me.txtFurcationRedSum, Me.LabelControl6, Me.SpinMobilityRed, Me.txtMobilityRedSum, Me.LabelControl7, Me.LabelControl8)
         Me.lstPerioExams.Height = 120
-        Me.NavBarGroupPerioDataEntry.Caption = "Data entry"
+        Me.NavBarGroupPerioDataEntry.Caption = rm.GetString("PERIO_DATA_ENTRY")
         Me.NavBarGroupPerioDataEntry.GroupStyle = DevExpress.XtraNavBar.NavBarGroupStyle.ControlContainer
         Me.NavBarGroupPerioDataEntry.ControlContainer = Me.NavBarGroupControlContainer1
         Me.NavBarGroupPerioDataEntry.Expanded = True
         Me.NavBarControl1.Controls.Add(Me.NavBarGroupControlContainer1)
-        Me.NavBarGroupPerioEpiprostheta.Caption = "Plaque / bleeding"
+        Me.NavBarGroupPerioEpiprostheta.Caption = rm.GetString("PERIO_PLAQUE_BLEEDING")
         Me.NavBarGroupPerioEpiprostheta.GroupStyle = DevExpress.XtraNavBar.NavBarGroupStyle.ControlContainer
         Me.NavBarGroupPerioEpiprostheta.ControlContainer = Me.NavBarGroupControlContainer2
         Me.NavBarGroupPerioEpiprostheta.Expanded = True
         Me.NavBarControl1.Controls.Add(Me.NavBarGroupControlContainer2)
-        Me.NavBarGroupPerioExams.Caption = "Exams"
+        Me.NavBarGroupPerioExams.Caption = rm.GetString("PERIO_EXAMS")
         Me.NavBarGroupPerioExams.GroupStyle = DevExpress.XtraNavBar.NavBarGroupStyle.ControlContainer
         Me.NavBarGroupPerioExams.ControlContainer = Me.NavBarGroupControlContainer3
         Me.NavBarGroupPerioExams.Expanded = True
         Me.NavBarControl1.Controls.Add(Me.NavBarGroupControlContainer3)
-        Me.NavBarGroupPerioMetriseisMeKokkino.Caption = "Red flags"
+        Me.NavBarGroupPerioMetriseisMeKokkino.Caption = rm.GetString("PERIO_RED_FLAGS")
         Me.NavBarGroupPerioMetriseisMeKokkino.GroupStyle = DevExpress.XtraNavBar.NavBarGroupStyle.ControlContainer
         Me.NavBarGroupPerioMetriseisMeKokkino.ControlContainer = Me.NavBarGroupControlContainer4
         Me.NavBarGroupPerioMetriseisMeKokkino.Expanded = True
