@@ -16,6 +16,8 @@ Public Class MeldeRioSession
     Public ReadOnly Messages As New List(Of String)
     ' Set by a test so that the watchdog answers the next question box Yes, as the user does.
     Public AnswerYes As Boolean
+    ' The dialogs seen by the watchdog (UI thread only).
+    Private ReadOnly objDialogs As New HashSet(Of Form)
     Private ReadOnly objThread As Thread
     Private ReadOnly evReady As New ManualResetEventSlim
     Private ReadOnly strConfigFile As String
@@ -220,6 +222,7 @@ Public Class MeldeRioSession
     Private Sub CloseErrorBoxes(ByVal sender As Object, ByVal e As EventArgs)
         If blnEndLoop Then Application.ExitThread()
         For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If frm.Modal Then objDialogs.Add(frm)
             If TypeOf frm Is GenLib.frmError Then
                 AddError(String.Join(" / ", AllControls(frm).Select(Function(c) c.Text).Where(Function(s) s <> "")))
                 frm.Close()
@@ -271,7 +274,14 @@ Public Class MeldeRioSession
     ' Closes the main window as the user does and waits for the message loop to end.
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
-            If objThread.IsAlive AndAlso PubFrmMain IsNot Nothing AndAlso Not PubFrmMain.IsDisposed Then Post(Sub() PubFrmMain.Close())
+            If objThread.IsAlive AndAlso PubFrmMain IsNot Nothing AndAlso Not PubFrmMain.IsDisposed Then
+                ' A dialog that was just closed keeps its modal loop until the next window message (see CloseWindow).
+                WaitFor(Function()
+                            PubFrmMain.Invalidate()
+                            Return Not objDialogs.Any(Function(f) f.Modal)
+                        End Function, 10)
+                Post(Sub() PubFrmMain.Close())
+            End If
             If Not objThread.Join(TimeSpan.FromSeconds(20)) Then
                 Dim strOpen As String = String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.Name))
                 ' The loop is ended all the same (by the watchdog), so that the next session starts as a
