@@ -1,5 +1,6 @@
 Imports System.Windows.Forms
 Imports DevExpress.XtraScheduler
+Imports FirebirdSql.Data.FirebirdClient
 Imports MeldeRio
 
 ' The appointment book and the recall worklist, driven from the main menu.
@@ -26,12 +27,22 @@ Public Class AppointmentJobsTests
             Function(r) r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) TypeOf c.Value Is String AndAlso CStr(c.Value).Contains(strText)))
     End Function
 
+    Private Function Scalar(ByVal strSQL As String, ByVal objValue As Object) As Object
+        Using cmd As New FbCommand(strSQL, CType(db.objDB.Connection, FbConnection))
+            cmd.Parameters.AddWithValue("@V", objValue)
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
     <Fact>
     Public Sub TheAppointmentBookShowsAnAppointmentUnderItsDoctorAndStoresOneMadeInItsEditForm()
         Dim objRandevou As New MainWrk.cAstheniRandevou With {.oObjDB = db.objDB, .IDAstheni = db.NewPatient("Ραντεβού").ID, .Simioseis = "",
             .Enarksi = Today.AddHours(10).ToString("yyyy-MM-dd HH:mm:ss"), .Liksi = Today.AddHours(10.5).ToString("yyyy-MM-dd HH:mm:ss")}
         objRandevou.Insert()
-        db.Scalar("UPDATE ASTHENWNRANDEVOU SET PROVIDERID = 200 WHERE ID = @p0", CInt(objRandevou.ID))
+        Using cmd As New FbCommand("UPDATE ASTHENWNRANDEVOU SET PROVIDERID = 200 WHERE ID = @ID", CType(db.objDB.Connection, FbConnection))
+            cmd.Parameters.AddWithValue("@ID", CInt(objRandevou.ID))
+            cmd.ExecuteNonQuery()
+        End Using
         Using s As New MeldeRioSession(db, AddressOf NoStartupScreens)
             s.Click("BarAppointments")
             Dim objScheduler As SchedulerControl = Nothing
@@ -59,7 +70,7 @@ Public Class AppointmentJobsTests
                        MeldeRioSession.AllControls(frmEdit).OfType(Of Button)().First(Function(b) b.DialogResult = DialogResult.OK).PerformClick()
                    End Sub)
             Assert.True(s.WaitFor(Function() Not frmEdit.Visible))
-            Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM ASTHENWNRANDEVOU WHERE CAST(SIMIOSEIS AS VARCHAR(100)) = @p0", "Έλεγχος εμφυτεύματος")))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM ASTHENWNRANDEVOU WHERE CAST(SIMIOSEIS AS VARCHAR(100)) = @V", "Έλεγχος εμφυτεύματος")))
             Assert.Empty(s.Errors)
         End Using
     End Sub

@@ -21,22 +21,26 @@ Public Class HistoryTests
         Return ctl
     End Function
 
+    Private Shared Function Field(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
+        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
+    End Function
+
     ' The dental history keeps the answers of the field whose columns pass Firebird's 31 characters.
     <Fact>
     Public Sub TheDentalHistorySavesAndReloadsTheAnswersOfThePatient()
         PubObjDB = db.objDB
         Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Ιστορικού")
         Dim ctl As ctlIstorikoOdontiatrikoVold = Shown(objAsthenis)
-        Dim objField As Control = MeldeRioSession.Named(Of Control)(ctl, "CtlYesNoLabelRadioDynamic1")
-        MeldeRioSession.Named(Of DevExpress.XtraEditors.CheckEdit)(objField, "chYes").Checked = True
-        MeldeRioSession.Named(Of DevExpress.XtraEditors.RadioGroup)(objField, "RadioGroup").EditValue = 3
+        Dim objField As Control = Field(Of Control)(ctl, "CtlYesNoLabelRadioDynamic1")
+        Field(Of DevExpress.XtraEditors.CheckEdit)(objField, "chYes").Checked = True
+        Field(Of DevExpress.XtraEditors.RadioGroup)(objField, "RadioGroup").EditValue = 3
         Assert.True(ctl.IsDirty)
         Assert.True(ctl.Save())
         ctl.FindForm().Close()
 
-        Dim objAgain As Control = MeldeRioSession.Named(Of Control)(Shown(objAsthenis), "CtlYesNoLabelRadioDynamic1")
-        Assert.True(MeldeRioSession.Named(Of DevExpress.XtraEditors.CheckEdit)(objAgain, "chYes").Checked)
-        Assert.Equal(3, CInt(MeldeRioSession.Named(Of DevExpress.XtraEditors.RadioGroup)(objAgain, "RadioGroup").EditValue))
+        Dim objAgain As Control = Field(Of Control)(Shown(objAsthenis), "CtlYesNoLabelRadioDynamic1")
+        Assert.True(Field(Of DevExpress.XtraEditors.CheckEdit)(objAgain, "chYes").Checked)
+        Assert.Equal(3, CInt(Field(Of DevExpress.XtraEditors.RadioGroup)(objAgain, "RadioGroup").EditValue))
         objAgain.FindForm().Close()
     End Sub
 End Class

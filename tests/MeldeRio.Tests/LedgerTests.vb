@@ -1,4 +1,5 @@
 Imports System.Windows.Forms
+Imports FirebirdSql.Data.FirebirdClient
 Imports MeldeRio
 
 ' The ledger (frmEsodaEksoda), opened from the main menu: its entries and its pivot of the amounts.
@@ -15,11 +16,19 @@ Public Class LedgerTests
         Return MeldeRioSession.AllControls(frm).OfType(Of DataGridView)().Where(Function(g) g.Parent.Name = strGrid).SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)()).
             SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)()).Select(Function(c) Convert.ToString(c.FormattedValue)).ToArray()
     End Function
+    Private Sub Insert(ByVal strSQL As String, ByVal ParamArray objValues As Object())
+        Using objCommand As New FbCommand(strSQL, CType(db.objDB.Connection, FbConnection))
+            For i As Integer = 0 To objValues.Length - 1
+                objCommand.Parameters.AddWithValue("@p" & i, objValues(i))
+            Next
+            objCommand.ExecuteNonQuery()
+        End Using
+    End Sub
     <Fact>
     Public Sub TheLedgerShowsAnEntrysCategoryByItsNameAndThePivotSumsTheAmounts()
-        db.Scalar("INSERT INTO ESODA_EKSODA_CATEGORIES (ID, CATEGORY, TYPE) VALUES (@p0, @p1, 1)", 4801, "Ενοίκιο")
+        Insert("INSERT INTO ESODA_EKSODA_CATEGORIES (ID, CATEGORY, TYPE) VALUES (@p0, @p1, 1)", 4801, "Ενοίκιο")
         For Each intID As Integer In {4802, 4803}
-            db.Scalar("INSERT INTO ESODA_EKSODA (ID, TRANSACTION_DATE, CATEGORY, ESODA_AMOUNT, EKSODA_AMOUNT, NOTES) VALUES (@p0, CURRENT_TIMESTAMP, 4801, 0, @p1, '')", intID, If(intID = 4802, 120, 230))
+            Insert("INSERT INTO ESODA_EKSODA (ID, TRANSACTION_DATE, CATEGORY, ESODA_AMOUNT, EKSODA_AMOUNT, NOTES) VALUES (@p0, CURRENT_TIMESTAMP, 4801, 0, @p1, '')", intID, If(intID = 4802, 120, 230))
         Next
         Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
             s.Click("BarEsodaEksoda")

@@ -56,16 +56,6 @@ Public Class MainWrkDatabase
         Throw New FileNotFoundException("007_MeldeRio/src/Data/Schema.sql not found above the test folder")
     End Function
 
-    ' Runs strSQL with objValues as its parameters @p0, @p1, ... and returns the first value it gives.
-    Public Function Scalar(ByVal strSQL As String, ByVal ParamArray objValues As Object()) As Object
-        Using objCommand As New FbCommand(strSQL, CType(objDB.Connection, FbConnection))
-            For i As Integer = 0 To objValues.Length - 1
-                objCommand.Parameters.AddWithValue("@p" & i, objValues(i))
-            Next
-            Return objCommand.ExecuteScalar()
-        End Using
-    End Function
-
     Public Function NewPatient(ByVal strEponimo As String) As cAsthenis
         Dim objAsthenis As New cAsthenis(objDB)
         objAsthenis.Onoma = "Ελένη"

@@ -242,11 +242,6 @@ Public Class MeldeRioSession
         Next
     End Sub
 
-    ' The control of objParent named strName.
-    Public Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
-        Return AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
-    End Function
-
     Public Shared Function AllControls(ByVal objParent As Control) As IEnumerable(Of Control)
         Return objParent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function

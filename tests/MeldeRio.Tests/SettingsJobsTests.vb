@@ -1,5 +1,6 @@
 Imports System.Reflection
 Imports System.Windows.Forms
+Imports FirebirdSql.Data.FirebirdClient
 Imports MeldeRio
 
 ' Practice details, options and users, reached from the main menu as the user does.
@@ -13,6 +14,10 @@ Public Class SettingsJobsTests
         db = fixture
     End Sub
 
+    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
+        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
+    End Function
+
     Private Shared Function NoList() As Action
         Return Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False)
     End Function
@@ -23,8 +28,8 @@ Public Class SettingsJobsTests
             s.Click("BarPlirofories_Iatriou")
             Assert.True(s.WaitFor(Function() PubFrmPractice IsNot Nothing AndAlso PubFrmPractice.Visible), String.Join(" | ", s.Errors))
             s.OnUI(Sub()
-                       MeldeRioSession.Named(Of TextBox)(PubFrmPractice, "txtEidikotita").Text = "Ενδοδοντολόγος"
-                       MeldeRioSession.Named(Of Button)(PubFrmPractice, "btnSave").PerformClick()
+                       Named(Of TextBox)(PubFrmPractice, "txtEidikotita").Text = "Ενδοδοντολόγος"
+                       Named(Of Button)(PubFrmPractice, "btnSave").PerformClick()
                    End Sub)
             Dim objInfo As New MainWrk.cPracticeInfo(db.objDB)
             objInfo.LoadPracticeInfoData()
@@ -40,8 +45,8 @@ Public Class SettingsJobsTests
             s.Click("BarEpiloges")
             Assert.True(s.WaitFor(Function() PubFrmEpiloges IsNot Nothing AndAlso PubFrmEpiloges.Visible), String.Join(" | ", s.Errors))
             s.OnUI(Sub()
-                       MeldeRioSession.Named(Of CheckBox)(PubFrmEpiloges, "chPaymentRecall").Checked = Not blnBefore
-                       MeldeRioSession.Named(Of Button)(PubFrmEpiloges, "btnSave").PerformClick()
+                       Named(Of CheckBox)(PubFrmEpiloges, "chPaymentRecall").Checked = Not blnBefore
+                       Named(Of Button)(PubFrmEpiloges, "btnSave").PerformClick()
                    End Sub)
             Dim objSaved As New Nini.Config.XmlConfigSource(Path.Combine(Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "AppConfig.nini.xml"))
             Assert.Equal(Not blnBefore, objSaved.Configs("Settings").GetBoolean("PaymentsRecall", blnBefore))
@@ -69,7 +74,11 @@ Public Class SettingsJobsTests
                        CType(frm.AcceptButton, Button).PerformClick()
                    End Sub)
             Assert.True(s.WaitFor(Function() Not frm.Visible), String.Join(" | ", s.Errors))
-            Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM PROVIDERS WHERE NAME = @p0 AND LAST_NAME = @p1", "Ελένη", "Χρηστίδου")))
+            Using objCommand As New FbCommand("SELECT COUNT(*) FROM PROVIDERS WHERE NAME = @p0 AND LAST_NAME = @p1", CType(db.objDB.Connection, FbConnection))
+                objCommand.Parameters.AddWithValue("@p0", "Ελένη")
+                objCommand.Parameters.AddWithValue("@p1", "Χρηστίδου")
+                Assert.Equal(1, Convert.ToInt32(objCommand.ExecuteScalar()))
+            End Using
             Assert.Contains("Χρηστίδου", s.OnUI(Function() MeldeRioSession.AllControls(PubFrmUserPermissions).OfType(Of DataGridView)().SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)()).
                 SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)()).Select(Function(c) Convert.ToString(c.Value)).ToArray()))
             Assert.Empty(s.Errors)
@@ -91,7 +100,7 @@ Public Class SettingsJobsTests
                                           objPage = MeldeRioSession.AllControls(PubFrmMain).OfType(Of TabPage)().FirstOrDefault(Function(p) p.Text.StartsWith("#MeldeRio"))
                                           Return objPage IsNot Nothing AndAlso MeldeRioSession.AllControls(objPage).OfType(Of ListBox)().Single().Items.Cast(Of Object)().Any(Function(u) u.ToString().TrimStart("@"c) = strNick)
                                       End Function), String.Join(" | ", s.Errors))
-                Assert.Equal(rm.GetString("DISCONNECT"), s.OnUI(Function() MeldeRioSession.Named(Of Button)(PubFrmMain, "btnStatusDisconnect").Text))
+                Assert.Equal(rm.GetString("DISCONNECT"), s.OnUI(Function() Named(Of Button)(PubFrmMain, "btnStatusDisconnect").Text))
                 s.OnUI(Sub()
                            Dim txtMessage As TextBox = MeldeRioSession.AllControls(objPage).OfType(Of TextBox)().Single()
                            txtMessage.Text = "Kalimera"
@@ -103,7 +112,7 @@ Public Class SettingsJobsTests
                     strLine = objReader.ReadLine()
                 End While
                 s.Click("BarSyndesiSyzitiseis")
-                Assert.True(s.WaitFor(Function() MeldeRioSession.Named(Of Button)(PubFrmMain, "btnStatusDisconnect").Text = rm.GetString("CONNECT")))
+                Assert.True(s.WaitFor(Function() Named(Of Button)(PubFrmMain, "btnStatusDisconnect").Text = rm.GetString("CONNECT")))
                 Assert.Empty(s.Errors)
             End Using
         End Using
