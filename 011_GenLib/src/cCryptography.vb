@@ -54,6 +54,8 @@ Public Class cCryptography
         Dim OutputStream As MemoryStream
         Dim DecryptedMessage As String
 
+        ' No data decrypts to no text, as on .NET (Mono's decryptor throws on an empty final block).
+        If Value = "" Then Return ""
         bKey = Encoding.UTF8.GetBytes(GetStringForKey(Key, 8))
         bIV = Encoding.UTF8.GetBytes(GetStringForKey(IV, 8))
         oDecryptor = EncryptionServiceProvider.CreateDecryptor(bKey, bIV)

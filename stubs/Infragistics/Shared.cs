@@ -44,25 +44,22 @@ namespace Infragistics.Shared
     }
 
     /// <summary>
-    /// Grants a licence only for a key saved in the licence context (the licences compiled into
-    /// the application). No such key exists here, so it refuses: Validate throws a LicenseException.
+    /// Grants a licence only at run time, for a key saved in the licence context (the licences
+    /// compiled into the application). The program ships none, so Validate throws a LicenseException.
     /// </summary>
     public class UltraLicenseProvider : LicenseProvider
     {
         public override License GetLicense(LicenseContext context, Type type, object instance, bool allowExceptions)
         {
-            string key = context == null ? null : context.GetSavedLicenseKey(type, null);
-            if (!string.IsNullOrEmpty(key) && IsKeyValid(key, type))
+            // Run time only, and only for a key that the licence context holds as saved for the type
+            // (a program's compiled licences); a design-time request is refused, as nothing here
+            // licenses the components.
+            string key = context == null || context.UsageMode != LicenseUsageMode.Runtime ? null : context.GetSavedLicenseKey(type, null);
+            if (!string.IsNullOrEmpty(key))
                 return new UltraLicense(key);
             if (allowExceptions)
                 throw new LicenseException(type, instance, "No valid licence for " + type.FullName + ".");
             return null;
-        }
-
-        protected virtual bool IsKeyValid(string key, Type type)
-        {
-            // No key scheme is known to this stand-in, so no key is accepted.
-            return false;
         }
     }
 

@@ -68,14 +68,6 @@ Public Class MainWindowTests
         End Using
     End Sub
 
-    ' Screens of the main menu that can't open here, with the reason.
-    Private Shared ReadOnly CantOpen As New Dictionary(Of String, String) From {
-        {"BarAnaforaListAstheneisRandevou", "the Infragistics editor stand-in refuses its licence"},
-        {"BarAnaforaListAstheneisRandevouGroup", "the Infragistics editor stand-in refuses its licence"},
-        {"BarAnaforaOdontiatrikesErgasiesSynola", "the Infragistics editor stand-in refuses its licence"},
-        {"BarStatistika_Randevou_Asthenwn", "the Infragistics chart stand-in refuses its licence"},
-        {"BarStatistika_Logariasmwn_Asthenwn", "the Infragistics editor stand-in refuses its licence"}}
-
     ' Each top-level screen of the main menu opens from its menu item without an error, and every
     ' control of it that a user can see has a size.
     <Theory>
@@ -120,13 +112,12 @@ Public Class MainWindowTests
                 Dim strErrors As String = String.Join(" | ", s.Errors.Skip(intErrors))
                 output.WriteLine("{0}: {1}; unsized: {2}; messages: {3}; {4}", strItem, If(frmNew.Length = 0, "not opened", String.Join(", ", frmNew.Select(Function(f) f.Name))),
                                  String.Join(", ", strUnsized), String.Join(" | ", s.Messages.Skip(intMessages)),
-                                 If(CantOpen.ContainsKey(strItem), "can't open: " & CantOpen(strItem), strErrors))
+                                 strErrors)
                 ' The new windows are closed, a dialog before the screen that opened it.
                 For Each frm As Form In frmNew.Reverse()
                     If Not s.CloseWindow(frm) Then strFaults.Add(strItem & ": " & frm.Name & " did not close")
                 Next
                 s.OnUI(Sub() Application.DoEvents())
-                If CantOpen.ContainsKey(strItem) Then Continue For
                 If frmNew.Length = 0 OrElse strErrors <> "" Then strFaults.Add(strItem & " did not open cleanly: " & strErrors)
                 If strUnsized.Length > 0 Then strFaults.Add(strItem & " unsized: " & String.Join(", ", strUnsized))
             Next

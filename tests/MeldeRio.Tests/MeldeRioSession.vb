@@ -26,6 +26,17 @@ Public Class MeldeRioSession
     Private exStart As Exception
     Private objUICulture, objCulture As Globalization.CultureInfo
     Private blnEndLoop As Boolean
+    Private strLicenseFile As String
+    Private ReadOnly objPreviousLicenseContext As System.ComponentModel.LicenseContext
+
+    ' The session's licence context: the key that a program's compiled licences would hold for the
+    ' licensed components (the chart of 020, the editors of 021), a test value of this session's.
+    Private Class SessionLicenseContext
+        Inherits System.ComponentModel.LicenseContext
+        Public Overrides Function GetSavedLicenseKey(ByVal type As Type, ByVal resourceAssembly As Assembly) As String
+            Return "MeldeRio test session"
+        End Function
+    End Class
 
     ' objSettings changes the loaded settings (in memory) before the program reads them.
     Public Sub New(ByVal db As MainWrkDatabase, Optional ByVal objSettings As Action = Nothing)
@@ -33,12 +44,14 @@ Public Class MeldeRioSession
         strConfigFile = Path.Combine(Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "AppConfig.nini.xml")
         bytConfig = File.ReadAllBytes(strConfigFile)
         EnsureEntryAssembly()
+        objPreviousLicenseContext = System.ComponentModel.LicenseManager.CurrentContext
+        System.ComponentModel.LicenseManager.CurrentContext = New SessionLicenseContext
         objThread = New Thread(Sub() Run(db, objSettings)) With {.IsBackground = True, .Name = "UI Thread"}
         objThread.SetApartmentState(ApartmentState.STA)
         objThread.Start()
         If Not evReady.Wait(TimeSpan.FromSeconds(60)) OrElse exStart IsNot Nothing Then
             blnEndLoop = True
-            File.WriteAllBytes(strConfigFile, bytConfig)
+            EndSession()
             Throw New InvalidOperationException("The main window did not open: " & String.Join(" | ", Errors), exStart)
         End If
     End Sub
@@ -189,8 +202,16 @@ Public Class MeldeRioSession
                 CallProgram("modMain", strStep)
             Next
 
-            ' ProgressA is not run: its licence object stays unopened (no licence file, nothing registered).
-            PubLicense = New GenLib.cProgman With {.Owner = "", .ProductID = "", .PCID = ""}
+            ' ProgressA is not run; the program holds the licence object it would have opened, here from
+            ' an empty licence file of the test's own (nothing registered, nothing locked).
+            strLicenseFile = Path.Combine(Path.GetTempPath(), "melderio-progman-" & Guid.NewGuid().ToString("N") & ".pak")
+            File.WriteAllText(strLicenseFile, "<root />")
+            PubLicense = New GenLib.cProgman
+            PubLicense.OpenProgmanPak(strLicenseFile)
+            ' What LoadProgmanData reads from a file without dates (it stops at the missing end date).
+            PubLicense.PCID = PubLicense.getPCID()
+            PubLicense.Owner = PubLicense.getOwner()
+            PubLicense.ProductID = PubLicense.getProductID()
 
             ' Main after ProgressA.
             CallProgram("modMain", "CreatePubCollectionOfAsthenisObject")
@@ -291,7 +312,14 @@ Public Class MeldeRioSession
                 Throw New TimeoutException("Closing the main window did not end the program; open: " & strOpen & "; errors: " & String.Join(" | ", Errors))
             End If
         Finally
-            File.WriteAllBytes(strConfigFile, bytConfig)
+            EndSession()
         End Try
+    End Sub
+
+    ' Puts back the settings file and the licence context, and removes the session's licence file.
+    Private Sub EndSession()
+        File.WriteAllBytes(strConfigFile, bytConfig)
+        System.ComponentModel.LicenseManager.CurrentContext = objPreviousLicenseContext
+        If strLicenseFile IsNot Nothing Then File.Delete(strLicenseFile)
     End Sub
 End Class
