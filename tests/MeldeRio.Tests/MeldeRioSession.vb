@@ -27,6 +27,9 @@ Public Class MeldeRioSession
     Private objUICulture, objCulture As Globalization.CultureInfo
     Private blnEndLoop As Boolean
     Private strLicenseFile As String
+    ' Where the UI thread is, and when the watchdog last ran, for the message of a session that does not end.
+    Private strPhase As String = "starting"
+    Private dtLastTick As Date
     Private ReadOnly objPreviousLicenseContext As System.ComponentModel.LicenseContext
 
     ' The session's licence context: the key that a program's compiled licences would hold for the
@@ -226,9 +229,12 @@ Public Class MeldeRioSession
             objUICulture = Thread.CurrentThread.CurrentUICulture
             objCulture = Thread.CurrentThread.CurrentCulture
             PubFrmMain.BeginInvoke(New Action(AddressOf evReady.Set))
+            strPhase = "message loop"
             Application.Run()
+            strPhase = "cleanup"
             Cleanup()
             Application.Exit()
+            strPhase = "ended"
         Catch ex As Exception
             exStart = If(TypeOf ex Is TargetInvocationException, ex.InnerException, ex)
             Cleanup()
@@ -241,6 +247,7 @@ Public Class MeldeRioSession
     ' Reads and closes the program's error boxes and message boxes, so that a test goes on (and
     ' fails with their text) instead of waiting for a click.
     Private Sub CloseErrorBoxes(ByVal sender As Object, ByVal e As EventArgs)
+        dtLastTick = Now
         If blnEndLoop Then Application.ExitThread()
         For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If frm.Modal Then objDialogs.Add(frm)
@@ -304,7 +311,8 @@ Public Class MeldeRioSession
                 Post(Sub() PubFrmMain.Close())
             End If
             If Not objThread.Join(TimeSpan.FromSeconds(20)) Then
-                Dim strOpen As String = String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.Name))
+                Dim strOpen As String = String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.Name)) &
+                    "; UI thread in " & strPhase & ", watchdog last ran " & CInt((Now - dtLastTick).TotalSeconds) & " s ago"
                 ' The loop is ended all the same (by the watchdog), so that the next session starts as a
                 ' fresh process would.
                 blnEndLoop = True
