@@ -1,0 +1,122 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports FirebirdSql.Data.FirebirdClient
+Imports MeldeRio
+
+' The patient card's own jobs: a charge and a discount from its account tab, a recall made and
+' edited from it, and a patient's details edited from the list and read back.
+<Collection("MeldeRio main window")>
+Public Class PatientCardJobsTests
+    Implements IClassFixture(Of MainWrkDatabase)
+
+    Private ReadOnly db As MainWrkDatabase
+
+    Public Sub New(ByVal fixture As MainWrkDatabase)
+        db = fixture
+    End Sub
+
+    Private Shared Sub NoStartupScreens()
+        PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False)
+        PubObjNINI.Configs("Settings").Set("LoadAppointmentsOnStartup", False)
+        PubObjNINI.Configs("Settings").Set("RecallsCheckAtStartup", False)
+    End Sub
+
+    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
+        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
+    End Function
+
+    Private Shared Function RowOf(ByVal objParent As Control, ByVal strText As String) As DataGridViewRow
+        If objParent Is Nothing Then Return Nothing
+        Return MeldeRioSession.AllControls(objParent).OfType(Of DataGridView)().SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)()).
+            FirstOrDefault(Function(r) r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) TypeOf c.Value Is String AndAlso CStr(c.Value).Contains(strText)))
+    End Function
+
+    Private Function Scalar(ByVal strSQL As String, ByVal ParamArray objValues As Object()) As Object
+        Using objCommand As New FbCommand(strSQL, CType(db.objDB.Connection, FbConnection))
+            For i As Integer = 0 To objValues.Length - 1
+                objCommand.Parameters.AddWithValue("@p" & i, objValues(i))
+            Next
+            Return objCommand.ExecuteScalar()
+        End Using
+    End Function
+
+    ' The dialog of type T that a click opened, once it shows.
+    Private Shared Function Dialog(Of T As Form)(ByVal s As MeldeRioSession) As T
+        Dim frm As T = Nothing
+        Assert.True(s.WaitFor(Function()
+                                  frm = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                  Return frm IsNot Nothing
+                              End Function), String.Join(" | ", s.Errors))
+        Return frm
+    End Function
+
+    ' The user picks the patient's row in the list and presses Show.
+    Private Shared Function ShowPatient(ByVal s As MeldeRioSession, ByVal strEponimo As String) As frmAsthenis
+        If s.OnUI(Function() PubFrmLstAstheneis Is Nothing) Then s.Click("BarPatients")
+        Assert.True(s.WaitFor(Function() RowOf(PubFrmLstAstheneis, strEponimo) IsNot Nothing), String.Join(" | ", s.Errors))
+        s.Post(Sub()
+                   Dim objRow As DataGridViewRow = RowOf(PubFrmLstAstheneis, strEponimo)
+                   objRow.DataGridView.CurrentCell = objRow.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+                   Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
+               End Sub)
+        Dim frm As frmAsthenis = Nothing
+        Assert.True(s.WaitFor(Function()
+                                  frm = PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault(Function(f) Not f.IsDisposed)
+                                  Return frm IsNot Nothing AndAlso frm.Visible
+                              End Function), String.Join(" | ", s.Errors))
+        Return frm
+    End Function
+
+    Private Shared Sub SelectTab(ByVal s As MeldeRioSession, ByVal frm As frmAsthenis, ByVal strTab As String)
+        s.OnUI(Sub() Named(Of TabControl)(frm, "TabControl1").SelectedTab = Named(Of TabPage)(frm, strTab))
+    End Sub
+
+    ' The list refuses to close while it reloads; the user closes the program once it has.
+    Private Shared Sub ListReady(ByVal s As MeldeRioSession)
+        Assert.True(s.WaitFor(Function() Named(Of ctlListAstheneis)(PubFrmLstAstheneis, "CtlListAstheneis1").CtlReady))
+    End Sub
+
+    <Fact>
+    Public Sub AChargeAndADiscountFromTheAccountTabAreStoredListedAndChangeTheBalance()
+        Dim strID As String = db.NewPatient("Χρεώσεων").ID
+        Using s As New MeldeRioSession(db, AddressOf NoStartupScreens)
+            Dim frm As frmAsthenis = ShowPatient(s, "Χρεώσεων")
+            SelectTab(s, frm, "TabPage4")
+            Dim txtBalance As TextBox = s.OnUI(Function() Named(Of TextBox)(frm, "txtChargesPaymentsSum"))
+            Assert.Equal(s.OnUI(Function() Format(0.0, "C")), s.OnUI(Function() txtBalance.Text))
+
+            ' A charge of 50: the user types the value and the notes and presses Save.
+            s.Post(Sub() Named(Of Button)(frm, "btnNewCharge").PerformClick())
+            Dim frmNew As frmCharge = Dialog(Of frmCharge)(s)
+            s.OnUI(Sub()
+                       Named(Of Control)(frmNew, "txtValue").Text = "50"
+                       Named(Of TextBox)(frmNew, "txtNotes").Text = "Σφράγισμα"
+                       Named(Of Button)(frmNew, "btnSave").PerformClick()
+                   End Sub)
+            Assert.True(s.WaitFor(Function() Not frmNew.Visible), String.Join(" | ", s.Errors))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM CHARGES WHERE HOSTID = @p0 AND THEVALUE = 50 AND NOTES = @p1", CInt(strID), "Σφράγισμα")))
+            Assert.True(s.WaitFor(Function() RowOf(Named(Of Control)(frm, "GridCharges"), "Σφράγισμα") IsNot Nothing), "the card does not list the charge")
+            Assert.Equal(s.OnUI(Function() Format(50.0, "C")), s.OnUI(Function() txtBalance.Text))
+
+            ' A discount: the dialog names it in the notes and the user types the amount with its
+            ' minus sign (the sign that the dialog sends with SendKeys reaches no window under Mono on
+            ' an X server without a window manager, whose active window it targets).
+            s.Post(Sub() Named(Of Button)(frm, "btnDiscount").PerformClick())
+            Dim frmDiscount As frmCharge = Dialog(Of frmCharge)(s)
+            Dim strNotes As String = s.OnUI(Function() Named(Of TextBox)(frmDiscount, "txtNotes").Text)
+            Assert.Equal(s.OnUI(Function() rm.GetString("DISCOUNT_WITH_STARS")), strNotes)
+            s.OnUI(Sub()
+                       Named(Of Control)(frmDiscount, "txtValue").Text = "-10"
+                       Named(Of Button)(frmDiscount, "btnSave").PerformClick()
+                   End Sub)
+            Assert.True(s.WaitFor(Function() Not frmDiscount.Visible), String.Join(" | ", s.Errors))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM CHARGES WHERE HOSTID = @p0 AND THEVALUE = -10 AND NOTES = @p1", CInt(strID), strNotes)))
+            Assert.True(s.WaitFor(Function() RowOf(Named(Of Control)(frm, "GridCharges"), strNotes) IsNot Nothing), "the card does not list the discount")
+            Assert.Equal(s.OnUI(Function() Format(40.0, "C")), s.OnUI(Function() txtBalance.Text))
+
+            s.CloseWindow(frm)
+            ListReady(s)
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+End Class
