@@ -103,7 +103,7 @@ Public Class frmRecall
 
     Public Sub FillFormWithObjectData()
 
-        dtRecall.Text = Me.objRecall.RecallDate
+        dtRecall.Value = CDate(Me.objRecall.RecallDate)
         txtRecallNotes.Text = Me.objRecall.RecallNotes
         chkRecalled.Checked = Me.objRecall.Recalled
     End Sub

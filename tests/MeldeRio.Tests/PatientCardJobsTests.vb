@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports FirebirdSql.Data.FirebirdClient
@@ -116,6 +117,55 @@ Public Class PatientCardJobsTests
 
             s.CloseWindow(frm)
             ListReady(s)
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+    <Fact>
+    Public Sub ARecallMadeAndEditedFromTheCardIsStoredListedAndTheDueOneShowsInTheRecallWorklist()
+        Dim strID As String = db.NewPatient("Ανακλήσεων").ID
+        Using s As New MeldeRioSession(db, AddressOf NoStartupScreens)
+            Dim frm As frmAsthenis = ShowPatient(s, "Ανακλήσεων")
+            SelectTab(s, frm, "TabPage2")
+
+            ' A new recall, due yesterday.
+            s.Post(Sub() Named(Of Button)(frm, "btnNewRecall").PerformClick())
+            Dim frmNew As frmRecall = Dialog(Of frmRecall)(s)
+            s.OnUI(Sub()
+                       Named(Of DateTimePicker)(frmNew, "dtRecall").Value = Today.AddDays(-1).AddHours(10)
+                       Named(Of TextBox)(frmNew, "txtRecallNotes").Text = "Καθαρισμός"
+                       Named(Of Button)(frmNew, "btnSave").PerformClick()
+                   End Sub)
+            Assert.True(s.WaitFor(Function() Not frmNew.Visible), String.Join(" | ", s.Errors))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM RECALLS WHERE HOSTID = @p0 AND RECALLNOTES = @p1 AND RECALLED = 0 AND CAST(RECALLDATE AS DATE) = @p2",
+                                        CInt(strID), "Καθαρισμός", Today.AddDays(-1))))
+            Dim objGrid As Control = s.OnUI(Function() Named(Of Control)(frm, "GridRecallsV2"))
+            Assert.True(s.WaitFor(Function() RowOf(objGrid, "Καθαρισμός") IsNot Nothing), "the card does not list the recall")
+
+            ' The user double-clicks the recall's row and changes its notes.
+            s.Post(Sub()
+                       Dim objRow As DataGridViewRow = RowOf(objGrid, "Καθαρισμός")
+                       Dim objCell As DataGridViewCell = objRow.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+                       objRow.DataGridView.CurrentCell = objCell
+                       Dim rctCell As Rectangle = objRow.DataGridView.GetCellDisplayRectangle(objCell.ColumnIndex, objRow.Index, False)
+                       Cursor.Position = objRow.DataGridView.PointToScreen(New Point(rctCell.X + rctCell.Width \ 2, rctCell.Y + rctCell.Height \ 2))
+                       GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(objRow.DataGridView, {EventArgs.Empty})
+                   End Sub)
+            Dim frmEdit As frmRecall = Dialog(Of frmRecall)(s)
+            Assert.Equal("Καθαρισμός", s.OnUI(Function() Named(Of TextBox)(frmEdit, "txtRecallNotes").Text))
+            s.OnUI(Sub()
+                       Named(Of TextBox)(frmEdit, "txtRecallNotes").Text = "Λεύκανση"
+                       Named(Of Button)(frmEdit, "btnSave").PerformClick()
+                   End Sub)
+            Assert.True(s.WaitFor(Function() Not frmEdit.Visible), String.Join(" | ", s.Errors))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM RECALLS WHERE HOSTID = @p0", CInt(strID))))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM RECALLS WHERE HOSTID = @p0 AND RECALLNOTES = @p1 AND CAST(RECALLDATE AS DATE) = @p2", CInt(strID), "Λεύκανση", Today.AddDays(-1))))
+            Assert.True(s.WaitFor(Function() RowOf(objGrid, "Λεύκανση") IsNot Nothing), "the card does not list the edited recall")
+
+            ' The recall is due, so the recall worklist lists it.
+            s.Click("BarRecalls")
+            Assert.True(s.WaitFor(Function() RowOf(PubFrmRecalls, "Λεύκανση") IsNot Nothing), "the worklist does not list the recall " & String.Join(" | ", s.Errors))
+
+            s.CloseWindow(frm)
             Assert.Empty(s.Errors)
         End Using
     End Sub
