@@ -169,4 +169,78 @@ Public Class PatientCardJobsTests
             Assert.Empty(s.Errors)
         End Using
     End Sub
+    <Fact>
+    Public Sub APatientEditedFromTheListKeepsFundDoctorPhoneAndPhotoAndTheCardRefusesAPatientWithoutAName()
+        Dim strID As String = db.NewPatient("Επεξεργασίας").ID
+        Dim strFundID As String = db.objDB.GetNewID()
+        Scalar("INSERT INTO ASFALISTIKATAMEIA (ID, DESCRIPTION, SXOLIA) VALUES (@p0, @p1, '')", CInt(strFundID), "Ταμείο Υγείας")
+        Dim strDoctorID As String = db.objDB.GetNewID()
+        Scalar("INSERT INTO PROVIDERS (ID, PROVIDERTYPE, NAME, ABBREVIATION, CHMONDAY, CHTUESDAY, CHWEDNESDAY, CHTHURSDAY, CHFRIDAY, CHSATURDAY, CHSUNDAY, NOTES, APPOINTMENTCOLOR, " &
+               "CHDEFAULT, CHHIDE, LISTPOSITION, NOT_IN_APPOINTMENT, LAST_NAME, MOBILE_PHONE, LANDLINE_PHONE, ROLE, STATUS) VALUES (@p0, 0, @p1, 'ΝΙΚ', 1, 1, 1, 1, 1, 0, 0, '', -1, 0, 0, 3, 0, @p2, '', '', 2, 1)",
+               CInt(strDoctorID), "Νίκος", "Παπαδόπουλος")
+        Dim strPhoto As String = Path.Combine(Path.GetTempPath(), "melderio-photo-" & Guid.NewGuid().ToString("N") & ".png")
+        Using bmp As New Bitmap(40, 30)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.Red)
+            End Using
+            bmp.Save(strPhoto, Imaging.ImageFormat.Png)
+        End Using
+        Using s As New MeldeRioSession(db, AddressOf NoStartupScreens)
+            Dim frm As frmAsthenis = ShowPatient(s, "Επεξεργασίας")
+            s.OnUI(Sub()
+                       Dim cboFund As ComboBox = Named(Of ComboBox)(frm, "cboAsfalistikoTameio")
+                       cboFund.SelectedItem = cboFund.Items.Cast(Of Object)().First(Function(i) i.ToString() = "Ταμείο Υγείας")
+                       Dim cboDoctor As DevExpress.XtraEditors.ComboBoxEdit = Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cboTheraponIatros")
+                       cboDoctor.SelectedItem = cboDoctor.Properties.Items.Cast(Of Object)().First(Function(i) i.ToString().Contains("Παπαδόπουλος"))
+                       Named(Of TextBox)(frm, "txtTil3").Text = "6944000111"
+                   End Sub)
+            ' The phone's caption: the user clicks it, picks "other" from its menu and types one.
+            Dim ctlPhone As TelephonesCtl.TelephonesCtl = s.OnUI(Function() Named(Of TelephonesCtl.TelephonesCtl)(frm, "lblPerTil3"))
+            s.Post(Sub()
+                       Dim lblCaption As Control = ctlPhone.Controls(0)
+                       GetType(Control).GetMethod("OnMouseUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(lblCaption, {New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)})
+                       CType(ctlPhone.GetType().GetProperty("mnuAllo", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(ctlPhone), ToolStripItem).PerformClick()
+                   End Sub)
+            Dim frmOther As TelephonesCtl.frmAllo = Dialog(Of TelephonesCtl.frmAllo)(s)
+            s.OnUI(Sub()
+                       Named(Of TextBox)(frmOther, "txtPerigrafi").Text = "Εξοχικό"
+                       Named(Of Button)(frmOther, "btnKataxwrisi").PerformClick()
+                   End Sub)
+            Assert.True(s.WaitFor(Function() Not frmOther.Visible))
+            ' The photo: the file the user picks in the control's open dialog.
+            s.OnUI(Sub() Named(Of ctlPicEdit)(frm, "CtlPicPatient").InsertFilesFromStringArray({strPhoto}))
+            s.OnUI(Sub() Named(Of Button)(frm, "btnSave").PerformClick())
+            Assert.Empty(s.Errors)
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM ASTHENEIS WHERE ID = @p0 AND ASFALISTIKOTAMEIOID = @p1 AND PROVIDERID = @p2 AND TIL3 = @p3 AND PERTIL3 = @p4 AND PHOTO IS NOT NULL",
+                                        CInt(strID), CInt(strFundID), CInt(strDoctorID), "6944000111", "Εξοχικό")))
+
+            ' Opened again from the list, the card shows what was saved.
+            s.CloseWindow(frm)
+            Assert.True(s.WaitFor(Function() frm.IsDisposed))
+            frm = ShowPatient(s, "Επεξεργασίας")
+            Assert.True(s.OnUI(Function() Named(Of ComboBox)(frm, "cboAsfalistikoTameio").Text = "Ταμείο Υγείας"))
+            Assert.Contains("Παπαδόπουλος", s.OnUI(Function() Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cboTheraponIatros").Text))
+            Assert.Equal("6944000111", s.OnUI(Function() Named(Of TextBox)(frm, "txtTil3").Text))
+            Assert.Equal("Εξοχικό", s.OnUI(Function() Named(Of TelephonesCtl.TelephonesCtl)(frm, "lblPerTil3").Text))
+            Assert.True(s.OnUI(Function() Named(Of DevExpress.XtraEditors.PictureEdit)(Named(Of ctlPicEdit)(frm, "CtlPicPatient"), "picDocument").Image IsNot Nothing))
+
+            ' Without a name the card shows its message and saves nothing.
+            s.OnUI(Sub()
+                       Named(Of Control)(frm, "LookUpEponimo").Text = ""
+                       Named(Of Control)(frm, "LookUpOnoma").Text = ""
+                   End Sub)
+            s.Post(Sub() Named(Of Button)(frm, "btnSave").PerformClick())
+            Dim strMessage As String = s.OnUI(Function() rm.GetString("PLS_ENTER_PAT_NAME"))
+            Assert.True(s.WaitFor(Function() s.Messages.Contains(strMessage)), String.Join(" | ", s.Messages))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM ASTHENEIS WHERE ID = @p0 AND EPONIMO = @p1", CInt(strID), "Επεξεργασίας")))
+
+            ' The user closes the card without saving.
+            s.AnswerYes = True
+            s.Post(Sub() frm.Close())
+            Assert.True(s.WaitFor(Function() frm.IsDisposed), String.Join(" | ", s.Messages))
+            ListReady(s)
+            Assert.Empty(s.Errors)
+        End Using
+        File.Delete(strPhoto)
+    End Sub
 End Class
