@@ -120,6 +120,7 @@ Public Class PatientCardJobsTests
             Assert.Empty(s.Errors)
         End Using
     End Sub
+
     <Fact>
     Public Sub ARecallMadeAndEditedFromTheCardIsStoredListedAndTheDueOneShowsInTheRecallWorklist()
         Dim strID As String = db.NewPatient("Ανακλήσεων").ID
@@ -169,6 +170,7 @@ Public Class PatientCardJobsTests
             Assert.Empty(s.Errors)
         End Using
     End Sub
+
     <Fact>
     Public Sub APatientEditedFromTheListKeepsFundDoctorPhoneAndPhotoAndTheCardRefusesAPatientWithoutAName()
         Dim strID As String = db.NewPatient("Επεξεργασίας").ID
