@@ -88,6 +88,9 @@ Public Class ctlListAstheneis
 
                 AsyncDataReciever.objDB = PubObjDB
                 AsyncDataReciever.Ctl = Me
+                ' The result is handed back through this control's window, which a picker that is loaded
+                ' before its ShowDialog does not have yet.
+                If Not Me.IsHandleCreated Then Me.CreateHandle()
                 Dim oDataset As New BaseListAstheneis
                 AsyncDataReciever.GetDatasetInNewThread(sSQL, oDataset, oDataset.ASTHENEIS_LIST.TableName, True, 0, False)
             End If
