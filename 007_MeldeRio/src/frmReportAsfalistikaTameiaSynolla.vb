@@ -165,8 +165,8 @@ Public Class frmReportAsfalistikaTameiaSynolla
 
         VisibleControls()
 
-        My.Settings.frmReportListAsthenwnRandevouGroupXPliri = optPliri.Checked
-        My.Settings.frmReportListAsthenwnRandevouGroupXPeriod = optPeriod.Checked
+        My.Settings.frmReportListAsthenwnLogariasmoiXPliri = optPliri.Checked
+        My.Settings.frmReportListAsthenwnLogariasmoiXPeriod = optPeriod.Checked
 
         PubObjFrm.SaveSettings()
 
