@@ -322,11 +322,12 @@
         End Try
 
     End Function
-    Public Function GetNewID() As String
+    Public Function GetNewID(Optional ByVal transaction As IDbTransaction = Nothing) As String
         Dim strSQL As String = "UPDATE IDGenerator SET ID = ID + 1 RETURNING ID"
         Try
             Using DBcommand As IDbCommand = Me.Conn.CreateCommand
                 DBcommand.CommandText = strSQL
+                DBcommand.Transaction = transaction
                 Dim P As IDbDataParameter = DBcommand.CreateParameter
                 P.Direction = ParameterDirection.Output
                 P.ParameterName = "ID"

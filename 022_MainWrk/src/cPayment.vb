@@ -124,7 +124,7 @@ Public Class cPayment
         Dim strSQL As String = "INSERT INTO Payments (ID,TransactionDate,TheValue,Notes," & invoice.objDB.DBFace.UseReservedKeywordForSQL("HOST") & _
             ",HostID,RELATED_INVOICE_ID) VALUES (@ID,@TRANSACTION_DATE,@THE_VALUE,@NOTES,@HOST,@HOST_ID,@INVOICE_ID)"
         Using cmd As IDbCommand = transaction.Connection.CreateCommand
-            invoice.objDB.DBFace.AddParameter(cmd, "@ID", Long.Parse(invoice.objDB.GetNewID()))
+            invoice.objDB.DBFace.AddParameter(cmd, "@ID", Long.Parse(invoice.objDB.GetNewID(transaction)))
             invoice.objDB.DBFace.AddParameter(cmd, "@TRANSACTION_DATE", invoice.UpdatedAt)
             invoice.objDB.DBFace.AddParameter(cmd, "@THE_VALUE", invoice.NetSummary)
             invoice.objDB.DBFace.AddParameter(cmd, "@NOTES", invoice.SeriesName & " - " & invoice.SeriesAbbreviation & " " & invoice.SerialNumber.ToString)

@@ -238,7 +238,7 @@ Public Class cCharge
     Public Shared Sub InsertChargeForRelatedInvoice(invoice As cInvoice, ByRef transaction As IDbTransaction)
         With invoice
             Dim caption As String = "INSERT INTO Charges (ID, TransactionDate,TheValue,Notes," & invoice.objDB.DBFace.UseReservedKeywordForSQL("HOST") & ",HostID) VALUES (@ID, @TRANSACTION_DATE, @THE_VALUE, @NOTES, @HOST, @HOST_ID)"
-            Dim id As String = invoice.objDB.GetNewID()
+            Dim id As String = invoice.objDB.GetNewID(transaction)
             Using cmd As IDbCommand = transaction.Connection.CreateCommand
                 invoice.objDB.DBFace.AddParameter(cmd, "@ID", id)
                 invoice.objDB.DBFace.AddParameter(cmd, "@TRANSACTION_DATE", invoice.UpdatedAt)
