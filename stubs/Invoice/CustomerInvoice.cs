@@ -65,8 +65,8 @@ namespace Invoice
         public DateTime IssueDate { get; set; }
         public PaymentMethodsEnum PaymentMethod { get; set; }
         public string PaymentMethodName { get; set; }
-        public string AADE_MARK { get; set; }
-        public string AADE_CANCELETION_MARK { get; set; }
+        public long? AADE_MARK { get; set; }
+        public long? AADE_CANCELETION_MARK { get; set; }
         public string AADE_UID { get; set; }
         public Bitmap AADE_QRURL_BITMAP { get; set; }
         public bool Voided { get; set; }

@@ -1,4 +1,5 @@
-// Stand-in for the e-invoicing library "Invoice": the invoice's printout, drawn as plain text lines into a print preview.
+// Stand-in for the e-invoicing library "Invoice": the invoice's printout, drawn as plain text lines into a print preview
+// that draws its page itself (no printer is needed).
 using System;
 using System.Collections.Generic;
 using System.Drawing;
@@ -11,10 +12,6 @@ namespace Invoice
     public class InvoiceReport
     {
         private CustomerInvoice invoice;
-        public PrintDocument Document { get; } = new PrintDocument();
-
-        public InvoiceReport() { Document.PrintPage += PrintPage; }
-
         public void SetCustomerInvoice(CustomerInvoice customerInvoice) { invoice = customerInvoice; }
 
         /// <summary>The printout's lines: issuer, document, customer, one line per item, totals and notes.</summary>
@@ -37,9 +34,22 @@ namespace Invoice
             l.Add(invoice.PaymentMethodName);
             if (!string.IsNullOrEmpty(invoice.VatExcemptionReason)) l.Add(invoice.VatExcemptionReason);
             if (!string.IsNullOrEmpty(invoice.ReportNotes)) l.Add(invoice.ReportNotes);
-            if (!string.IsNullOrEmpty(invoice.AADE_MARK)) l.Add("MARK " + invoice.AADE_MARK + "  UID " + invoice.AADE_UID);
+            if (invoice.AADE_MARK.HasValue) l.Add("MARK " + invoice.AADE_MARK + "  UID " + invoice.AADE_UID);
             l.Add(invoice.ReportFooterLeftMessage + "    " + invoice.ReportFooterCenterMessage);
             return l;
+        }
+
+        /// <summary>The page as the printer would get it, drawn at 100 pixels per inch (US Letter, one-inch margins).</summary>
+        internal Bitmap RenderPage()
+        {
+            var page = new Bitmap(850, 1100);
+            page.SetResolution(100, 100);
+            using (Graphics g = Graphics.FromImage(page))
+            {
+                g.Clear(Color.White);
+                PrintPage(this, new PrintPageEventArgs(g, new Rectangle(100, 100, 650, 900), new Rectangle(0, 0, 850, 1100), null));
+            }
+            return page;
         }
 
         private void PrintPage(object sender, PrintPageEventArgs e)
@@ -54,13 +64,17 @@ namespace Invoice
 
     public class frmReportContainer : Form
     {
-        private readonly PrintPreviewControl preview = new PrintPreviewControl { Dock = DockStyle.Fill };
+        private readonly PictureBox preview = new PictureBox { SizeMode = PictureBoxSizeMode.AutoSize, Name = "Page" };
         private InvoiceReport report;
 
-        public frmReportContainer() { Width = 800; Height = 900; Controls.Add(preview); }
+        public frmReportContainer()
+        {
+            Width = 800; Height = 900; AutoScroll = true; BackColor = Color.DimGray;
+            Controls.Add(preview);
+        }
 
         public void SetReport(InvoiceReport invoiceReport) { report = invoiceReport; }
 
-        public void CreateReport() { if (report != null) preview.Document = report.Document; }
+        public void CreateReport() { if (report != null) preview.Image = report.RenderPage(); }
     }
 }
