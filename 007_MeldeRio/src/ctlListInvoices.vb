@@ -28,7 +28,7 @@ Public Class ctlListInvoices
         PanelButtons.Dock = DockStyle.Bottom
         PanelButtons.Height = 36
         btnNewInvoice.Text = rm.GetString("NEW_INVOICE")
-        btnShow.Text = "..."
+        btnShow.Text = rm.GetString("SHOW")
         btnVoid.Text = rm.GetString("VOIDED")
         btnRefresh.Text = "↻"
         Dim x As Integer = 6
