@@ -1,0 +1,276 @@
+Imports System.Windows.Forms
+Imports FirebirdSql.Data.FirebirdClient
+Imports MeldeRio
+
+' Invoices behind the licence check: a new invoice from the invoice list and from the patient
+' card, voiding one, its print preview, and the e-invoice connection check of the options.
+<Collection("MeldeRio main window")>
+Public Class InvoiceTests
+    Implements IClassFixture(Of MainWrkDatabase)
+
+    Private ReadOnly db As MainWrkDatabase
+
+    Public Sub New(ByVal fixture As MainWrkDatabase)
+        db = fixture
+    End Sub
+
+    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
+        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
+    End Function
+
+    ' A control that a window of the program holds without a name (its Friend field or WithEvents property).
+    Private Shared Function Part(Of T)(ByVal objOwner As Object, ByVal strName As String) As T
+        Const ANY As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+        Dim objProperty As Reflection.PropertyInfo = objOwner.GetType().GetProperty(strName, ANY)
+        Return CType(If(objProperty IsNot Nothing, objProperty.GetValue(objOwner), objOwner.GetType().GetField(strName, ANY).GetValue(objOwner)), T)
+    End Function
+
+    ' Waits until the window that getForm finds is visible, and returns it.
+    Private Shared Function Shown(Of T As Form)(ByVal s As MeldeRioSession, ByVal getForm As Func(Of T)) As T
+        Dim frm As T = Nothing
+        Assert.True(s.WaitFor(Function()
+                                  frm = getForm()
+                                  Return frm IsNot Nothing AndAlso frm.Visible
+                              End Function), GetType(T).Name & " did not show: " & String.Join(" | ", s.Errors))
+        Return frm
+    End Function
+
+    Private Function Scalar(ByVal strSQL As String, ByVal ParamArray objValues As Object()) As Object
+        Using objCommand As New FbCommand(strSQL, CType(db.objDB.Connection, FbConnection))
+            For i As Integer = 0 To objValues.Length - 1
+                objCommand.Parameters.AddWithValue("@p" & i, objValues(i))
+            Next
+            Return objCommand.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Function NoList() As Action
+        Return Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False)
+    End Function
+
+    ' What the practice's database holds for invoicing: a receipt series, a payment method, and
+    ' the treatment work that a line names. Returns the treatment work's ID.
+    Private Function InvoicingData(ByVal strSeries As String, ByVal strWork As String) As Integer
+        Scalar("INSERT INTO SERIES (NAME, ABBREVIATION, SERIAL_NUMBER, SERIES_TYPE, E_INVOICE_TYPE, ""DEFAULT"") VALUES (@p0, @p1, 0, 1, 2, 0)", "Απόδειξη " & strSeries, strSeries)
+        If CInt(Scalar("SELECT COUNT(*) FROM PAYMENT_METHODS")) = 0 Then Scalar("INSERT INTO PAYMENT_METHODS (NAME, LISTPOSITION, E_INVOICE_TYPE) VALUES (@p0, 1, 3)", "Μετρητά")
+        Dim objWork As New MainWrk.cTreatmentWork(db.objDB) With {.Description = strWork, .DesignStyle = "0", .Price = "45", .XrwmaYparxousa = "0", .XrwmaPlano = "0", .XrwmaAllou = "0",
+            .TransparentGemismatos = "0", .TransparentPerigrammatos = "0", .SxedioBrushDashColor = "0", .YparxousaBrushDashColor = "0", .AllouBrushDashColor = "0",
+            .SxedioPerigrammaColor = "0", .YparxousaPerigrammaColor = "0", .AllouPerigrammaColor = "0", .BrushDashColorTrancparency = "0"}
+        objWork.Prosthiki()
+        Return CInt(objWork.ID)
+    End Function
+
+    Private Shared Function RowOf(ByVal objParent As Control, ByVal strText As String) As DataGridViewRow
+        If objParent Is Nothing Then Return Nothing
+        Return MeldeRioSession.AllControls(objParent).OfType(Of DataGridView)().SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)()).
+            FirstOrDefault(Function(r) r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) strText.Equals(Convert.ToString(c.Value))))
+    End Function
+
+    Private Shared Function Texts(ByVal objRow As DataGridViewRow) As String()
+        Return objRow.Cells.Cast(Of DataGridViewCell)().Select(Function(c) Convert.ToString(c.FormattedValue)).ToArray()
+    End Function
+
+    ' The user opens the patient's card from the patient list (the card makes the patient the selected one).
+    Private Shared Function ShowPatient(ByVal s As MeldeRioSession, ByVal strEponimo As String) As frmAsthenis
+        s.Click("BarPatients")
+        Assert.True(s.WaitFor(Function() RowOf(PubFrmLstAstheneis, strEponimo) IsNot Nothing), String.Join(" | ", s.Errors))
+        s.Post(Sub()
+                   Dim objRow As DataGridViewRow = RowOf(PubFrmLstAstheneis, strEponimo)
+                   objRow.DataGridView.CurrentCell = objRow.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+                   Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
+               End Sub)
+        Return Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault())
+    End Function
+
+    ' The invoice list from the main menu, with its rows loaded.
+    Private Shared Function ShowList(ByVal s As MeldeRioSession, ByVal strRowText As String) As ctlListInvoices
+        s.Click("BarInvoices")
+        Dim ctl As ctlListInvoices = Named(Of ctlListInvoices)(Shown(s, Function() PubFrmListInvoices), "CtlListInvoices")
+        Assert.True(s.WaitFor(Function() strRowText Is Nothing OrElse RowOf(ctl, strRowText) IsNot Nothing), String.Join(" | ", s.Errors))
+        Return ctl
+    End Function
+
+    ' The user picks the series, the treatment and its quantity, adds the line and issues the invoice;
+    ' the window shows the number and the total, and closes.
+    Private Shared Sub IssueOneLine(ByVal s As MeldeRioSession, ByVal frm As frmInvoice, ByVal strSeries As String, ByVal intWork As Integer)
+        Dim ctl As ctlInvoice = s.OnUI(Function() Named(Of ctlInvoice)(frm, "CtlInvoice"))
+        s.OnUI(Sub()
+                   Dim cboSeries = Part(Of DevExpress.XtraEditors.LookUpEdit)(ctl, "cboSeries")
+                   cboSeries.EditValue = CInt(CType(cboSeries.Properties.DataSource, DataTable).Select("ABBREVIATION = '" & strSeries & "'")(0)("ID"))
+                   Part(Of DevExpress.XtraEditors.LookUpEdit)(ctl, "cboTreatment").EditValue = intWork
+                   Part(Of DevExpress.XtraEditors.SpinEdit)(ctl, "spinQuantity").Value = 2
+                   Part(Of Button)(ctl, "btnAddLine").PerformClick()
+               End Sub)
+        Assert.Equal("Μετρητά", s.OnUI(Function() Part(Of Control)(ctl, "cboPaymentMethod").Text))
+        s.Post(Sub() Part(Of Button)(ctl, "btnIssue").PerformClick())
+        Assert.True(s.WaitFor(Function() Part(Of Control)(ctl, "lblStatus").Text.EndsWith(" " & strSeries & " 1")), String.Join(" | ", s.Errors))
+        Assert.Equal(rm.GetString("TOTAL") & ": " & Format(90D, "C"), s.OnUI(Function() Part(Of Control)(ctl, "lblTotal").Text))
+        s.Post(Sub() Part(Of Button)(ctl, "btnClose").PerformClick())
+        Assert.True(s.WaitFor(Function()
+                                  PubFrmMain.Invalidate()
+                                  Return Not frm.Modal
+                              End Function), String.Join(" | ", s.Errors))
+    End Sub
+
+    ' An invoice issued earlier (through MainWrk, as the invoice window issues one), with the
+    ' e-invoice fields that a transmitted one holds when strQrUrl is given.
+    Private Function IssuedInvoice(ByVal objAsthenis As MainWrk.cAsthenis, ByVal strSeries As String, ByVal intWork As Integer, Optional ByVal strQrUrl As String = Nothing) As Integer
+        Dim objInvoice As New MainWrk.cInvoice With {.objDB = db.objDB, .PatientID = CInt(objAsthenis.ID), .PatientFullName = objAsthenis.Eponimo & " " & objAsthenis.Onoma,
+            .SeriesID = CInt(Scalar("SELECT ID FROM SERIES WHERE ABBREVIATION = @p0", strSeries)), .SeriesName = "Απόδειξη " & strSeries, .SeriesAbbreviation = strSeries,
+            .EInvoiceInvoiceType = Invoice.InvoiceTypeEnum.Receipt, .PaymentMethodID = CInt(Scalar("SELECT MIN(ID) FROM PAYMENT_METHODS")), .PaymentMethodName = "Μετρητά",
+            .EInvoicePaymentMethodType = Invoice.PaymentMethodsEnum.Cash, .IssueDate = Now, .EInvoiceQrUrl = strQrUrl}
+        If strQrUrl IsNot Nothing Then
+            objInvoice.EInvoiceMARK = 400000000000001L
+            objInvoice.EInvoiceUID = "A1B2C3"
+        End If
+        objInvoice.InvoiceLines.Add(New Invoice.InvoiceLine With {.TreatmentID = intWork, .ItemDescription = "Εργασία " & strSeries, .Quantity = 1, .ItemNetPrice = 60, .NetTotal = 60})
+        objInvoice.IssueNewInvoice(True)
+        Return objInvoice.ID
+    End Function
+
+    <Fact>
+    Public Sub ANewInvoiceFromTheInvoiceListIsIssuedWithItsNumberLinesAndTotalSavedAndListed()
+        Dim intWork As Integer = InvoicingData("ΛΙΣ", "Έμφραξη Λίστας")
+        Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Λίστας")
+        Using s As New MeldeRioSession(db, NoList())
+            ' The start (with its subscription alert, which reads the licence state) shows no error box.
+            Assert.Empty(s.Errors)
+            ShowPatient(s, "Λίστας")
+            Dim ctl As ctlListInvoices = ShowList(s, Nothing)
+            ' The list's buttons: new, show, void, refresh.
+            Assert.Equal({rm.GetString("NEW_INVOICE"), rm.GetString("SHOW"), rm.GetString("VOIDED")},
+                         s.OnUI(Function() {"btnNewInvoice", "btnShow", "btnVoid"}.Select(Function(n) Part(Of Control)(ctl, n).Text).ToArray()))
+            s.Post(Sub() Part(Of Button)(ctl, "btnNewInvoice").PerformClick())
+            IssueOneLine(s, Shown(s, Function() Application.OpenForms.OfType(Of frmInvoice)().FirstOrDefault()), "ΛΙΣ", intWork)
+            Dim intID As Integer = CInt(Scalar("SELECT ID FROM INVOICES WHERE SERIES_ABBREVIATION = @p0 AND SERIAL_NUMBER = 1 AND PATIENT_ID = @p1 AND PAYMENT_METHOD_NAME = @p2 AND STATUS = 1",
+                                               "ΛΙΣ", CInt(objAsthenis.ID), "Μετρητά"))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM INVOICE_LINES WHERE INVOICE_ID = @p0 AND TREATMENT_ID = @p1 AND QUANTITY = 2 AND NET_ITEM_PRICE = 45 AND NET_TOTAL = 90", intID, intWork)))
+            ' The list shows the new invoice with its number, patient and total.
+            Assert.True(s.WaitFor(Function() RowOf(ctl, "ΛΙΣ") IsNot Nothing), String.Join(" | ", s.Errors))
+            Dim strRow As String() = s.OnUI(Function() Texts(RowOf(ctl, "ΛΙΣ")))
+            Assert.Contains("1", strRow)
+            Assert.Contains("Λίστας Ελένη", strRow)
+            Assert.Contains(rm.GetString("ISSUED"), strRow)
+            Assert.Contains(strRow, Function(t) t.StartsWith("90"))
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ANewInvoiceFromThePatientCardIsIssuedForThatPatient()
+        Dim intWork As Integer = InvoicingData("ΚΑΡ", "Έμφραξη Καρτέλας")
+        Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Καρτέλας Παραστατικού")
+        Using s As New MeldeRioSession(db, NoList())
+            Dim frmCard As frmAsthenis = ShowPatient(s, "Καρτέλας Παραστατικού")
+            ' The user goes to the card's tab with the payments and presses New invoice.
+            s.Post(Sub()
+                       Dim btnNew As Button = Named(Of Button)(frmCard, "btnNewInvoice")
+                       Dim objTab As Control = btnNew.Parent
+                       While Not TypeOf objTab Is TabPage
+                           objTab = objTab.Parent
+                       End While
+                       CType(objTab.Parent, TabControl).SelectedTab = CType(objTab, TabPage)
+                       btnNew.PerformClick()
+                   End Sub)
+            Dim frm As frmInvoice = Shown(s, Function() Application.OpenForms.OfType(Of frmInvoice)().FirstOrDefault())
+            Assert.Equal("Καρτέλας Παραστατικού Ελένη", s.OnUI(Function() Part(Of Control)(Named(Of ctlInvoice)(frm, "CtlInvoice"), "txtPatient").Text))
+            IssueOneLine(s, frm, "ΚΑΡ", intWork)
+            Dim intID As Integer = CInt(Scalar("SELECT ID FROM INVOICES WHERE SERIES_ABBREVIATION = @p0 AND SERIAL_NUMBER = 1 AND PATIENT_ID = @p1 AND STATUS = 1", "ΚΑΡ", CInt(objAsthenis.ID)))
+            Assert.Equal(90, CInt(Scalar("SELECT SUM(NET_TOTAL) FROM INVOICE_LINES WHERE INVOICE_ID = @p0", intID)))
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnIssuedInvoiceVoidedFromTheListIsStoredAndListedAsVoided()
+        Dim intWork As Integer = InvoicingData("ΑΚΥ", "Έμφραξη Ακύρωσης")
+        Dim intID As Integer = IssuedInvoice(db.NewPatient("Ακύρωσης"), "ΑΚΥ", intWork)
+        Using s As New MeldeRioSession(db, NoList())
+            Dim ctl As ctlListInvoices = ShowList(s, "ΑΚΥ")
+            ' The user picks the invoice's row, presses Void and answers Yes.
+            s.OnUI(Sub()
+                       Dim objRow As DataGridViewRow = RowOf(ctl, "ΑΚΥ")
+                       objRow.DataGridView.CurrentCell = objRow.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+                   End Sub)
+            s.AnswerYes = True
+            s.Post(Sub() Part(Of Button)(ctl, "btnVoid").PerformClick())
+            Assert.True(s.WaitFor(Function() Texts(RowOf(ctl, "ΑΚΥ")).Contains(rm.GetString("VOIDED"))), String.Join(" | ", s.Errors))
+            Assert.Equal(CInt(MainWrk.modEnums.InvoiceStatus.Voided), CInt(Scalar("SELECT STATUS FROM INVOICES WHERE ID = @p0", intID)))
+            Assert.Equal(0, CInt(Scalar("SELECT SUM(THEVALUE) FROM PAYMENTS WHERE RELATED_INVOICE_ID = @p0", intID)))
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnInvoiceShownFromTheListPrintsIntoAPreviewWithItsQrCode()
+        Dim intWork As Integer = InvoicingData("ΕΚΤ", "Έμφραξη Εκτύπωσης")
+        IssuedInvoice(db.NewPatient("Εκτύπωσης"), "ΕΚΤ", intWork, "https://example.invalid/invoice?mark=400000000000001")
+        Using s As New MeldeRioSession(db, NoList())
+            Dim ctl As ctlListInvoices = ShowList(s, "ΕΚΤ")
+            s.Post(Sub()
+                       Dim objRow As DataGridViewRow = RowOf(ctl, "ΕΚΤ")
+                       objRow.DataGridView.CurrentCell = objRow.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+                       Part(Of Button)(ctl, "btnShow").PerformClick()
+                   End Sub)
+            Dim frm As frmInvoice = Shown(s, Function() Application.OpenForms.OfType(Of frmInvoice)().FirstOrDefault())
+            s.Post(Sub() Part(Of Button)(Named(Of ctlInvoice)(frm, "CtlInvoice"), "btnPrint").PerformClick())
+            Dim frmPreview As Invoice.frmReportContainer = Shown(s, Function() Application.OpenForms.OfType(Of Invoice.frmReportContainer)().FirstOrDefault())
+            ' The page as the preview shows it: its lowest drawing at the right is the QR code, a square.
+            Dim objPage As New Drawing.Bitmap(s.OnUI(Function() MeldeRioSession.AllControls(frmPreview).OfType(Of PictureBox)().Single().Image))
+            Dim rctLowest As Drawing.Rectangle = LowestDrawingAtTheRight(objPage)
+            Assert.True(rctLowest.Width >= 40 AndAlso Math.Abs(rctLowest.Width - rctLowest.Height) <= 2, "lowest drawing at the right: " & rctLowest.ToString())
+            Assert.True(s.CloseWindow(frmPreview))
+            s.Post(Sub() Part(Of Button)(Named(Of ctlInvoice)(frm, "CtlInvoice"), "btnClose").PerformClick())
+            Assert.True(s.WaitFor(Function()
+                                      PubFrmMain.Invalidate()
+                                      Return Not frm.Modal
+                                  End Function), String.Join(" | ", s.Errors))
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+
+    ' The bounds of the dark drawing that ends lowest in the right half of the page: from its
+    ' last dark row up to a gap of more than 8 light rows (a QR code's light rows are single modules).
+    Private Shared Function LowestDrawingAtTheRight(ByVal objPage As Drawing.Bitmap) As Drawing.Rectangle
+        Dim intXs As Integer()() = Enumerable.Range(0, objPage.Height).Select(Function(y) Enumerable.Range(objPage.Width \ 2, objPage.Width - objPage.Width \ 2).
+            Where(Function(x) objPage.GetPixel(x, y).GetBrightness() < 0.5).ToArray()).ToArray()
+        Dim intBottom As Integer = Array.FindLastIndex(intXs, Function(r) r.Length > 0)
+        Dim intTop As Integer = intBottom
+        While intTop > 8 AndAlso Enumerable.Range(intTop - 9, 9).Any(Function(y) intXs(y).Length > 0)
+            intTop -= 1
+        End While
+        Dim intRows = intXs.Skip(intTop).Take(intBottom - intTop + 1).Where(Function(r) r.Length > 0)
+        Return Drawing.Rectangle.FromLTRB(intRows.Min(Function(r) r.First()), intTop, intRows.Max(Function(r) r.Last()) + 1, intBottom + 1)
+    End Function
+
+    <Fact>
+    Public Sub TheEInvoiceConnectionCheckOfTheOptionsSucceedsWithCredentialsAndIsRefusedWithout()
+        Using s As New MeldeRioSession(db, NoList())
+            s.Click("BarEpiloges")
+            Dim frm As Form = Shown(s, Function() PubFrmEpiloges)
+            Dim ctl As ctlInvoiceSettings = s.OnUI(Function()
+                                                       Named(Of TabControl)(frm, "XtraTabControl1").SelectedTab = Named(Of TabPage)(frm, "TabInvoices")
+                                                       Dim c As ctlInvoiceSettings = Named(Of ctlInvoiceSettings)(frm, "CtlInvoiceSettings1")
+                                                       Part(Of TabControl)(c, "XtraTabControlContainer").SelectedTab = Part(Of TabPage)(c, "TabIssue")
+                                                       Return c
+                                                   End Function)
+            For Each strUser As String In {"melderio-test", ""}
+                Dim intMessages As Integer = s.Messages.Count
+                s.OnUI(Sub()
+                           Part(Of Control)(ctl, "TextEditEInvoiceUserName").Text = strUser
+                           Part(Of Control)(ctl, "TextEditEInvoiceApiToken").Text = If(strUser = "", "", "0123456789abcdef")
+                           Part(Of DevExpress.XtraEditors.CheckEdit)(ctl, "CheckEditEInvoiceSandbox").Checked = True
+                       End Sub)
+                s.Post(Sub() Part(Of Button)(ctl, "SimpleButtonCheckMyDataConnection").PerformClick())
+                Assert.True(s.WaitFor(Function() s.Messages.Count > intMessages), String.Join(" | ", s.Errors))
+                If strUser = "" Then
+                    Assert.StartsWith(rm.GetString("EINVOICE_PROBLEM_COMMUNICATING"), s.Messages(intMessages))
+                    Assert.Contains("401", s.Messages(intMessages))
+                Else
+                    Assert.Equal(rm.GetString("COMMUNICATION_SUCCESS"), s.Messages(intMessages))
+                End If
+            Next
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+End Class
