@@ -1,0 +1,152 @@
+Imports System.Windows.Forms
+Imports MeldeRio
+Imports Xunit.Abstractions
+
+' The screens behind the component licences (the chart of 020, the editors of 021): the two
+' statistics screens and the appointment and treatment reports, opened from the main window
+' behind the check; and the check itself, which refuses these controls without the session.
+<Collection("MeldeRio main window")>
+Public Class StatisticsTests
+    Implements IClassFixture(Of MainWrkDatabase)
+
+    Private ReadOnly db As MainWrkDatabase
+    Private ReadOnly output As ITestOutputHelper
+
+    Public Sub New(ByVal fixture As MainWrkDatabase, ByVal output As ITestOutputHelper)
+        db = fixture
+        Me.output = output
+    End Sub
+
+    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
+        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
+    End Function
+
+    Private Shared Sub NoStartupScreens()
+        PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False)
+        PubObjNINI.Configs("Settings").Set("LoadAppointmentsOnStartup", False)
+        PubObjNINI.Configs("Settings").Set("RecallsCheckAtStartup", False)
+    End Sub
+
+    Private Sub NewAppointment(ByVal objAsthenis As MainWrk.cAsthenis, ByVal dtStart As Date, ByVal intKatastasi As Integer)
+        Dim objRandevou As New MainWrk.cAstheniRandevou With {.oObjDB = db.objDB, .IDAstheni = objAsthenis.ID, .Simioseis = "",
+            .Enarksi = dtStart.ToString("yyyy-MM-dd HH:mm:ss"), .Liksi = dtStart.AddMinutes(30).ToString("yyyy-MM-dd HH:mm:ss"),
+            .KatastasiRandevou = CType(intKatastasi, MainWrk.modEnums.KatastasiRandevou)}
+        objRandevou.Insert()
+    End Sub
+
+    ' What the chart shows where the user points at it (its tooltips): each series value that is
+    ' drawn (not zero), by its row (month) and column (series).
+    Private Shared Function ChartValues(ByVal objChart As Infragistics.Win.UltraWinChart.UltraChart) As SortedSet(Of String)
+        objChart.Refresh()
+        Dim objComponent As Infragistics.UltraChart.Resources.IChartComponent = objChart
+        Dim strValues As New SortedSet(Of String)
+        For x As Integer = 0 To objChart.Width Step 2
+            For y As Integer = 0 To objChart.Height Step 2
+                Dim e = objComponent.GetChartInfoFromPoint(New Drawing.Point(x, y))
+                If e IsNot Nothing AndAlso e.DataValue <> 0 Then strValues.Add(Key(CStr(e.RowLabel), CStr(e.ColumnLabel), e.DataValue))
+            Next
+        Next
+        Return strValues
+    End Function
+
+    Private Shared Sub Pick(ByVal objCombo As Infragistics.Win.UltraWinEditors.UltraComboEditor, ByVal objValue As Object)
+        objCombo.SelectedItem = objCombo.Items.Cast(Of Infragistics.Win.ValueListItem)().First(Function(i) CStr(i.DataValue) = CStr(objValue))
+    End Sub
+
+    ' The two labels of a drawn value, month and series, in one order (a line chart swaps them).
+    Private Shared Function Key(ByVal strMonth As String, ByVal strSeries As String, ByVal dblValue As Double) As String
+        Return String.Join("/", {strMonth, strSeries}.OrderBy(Function(t) t, StringComparer.Ordinal)) & "=" & dblValue
+    End Function
+
+    Private Sub NewCharge(ByVal objAsthenis As MainWrk.cAsthenis, ByVal dtDate As Date, ByVal strValue As String)
+        Dim objCharge As New MainWrk.cCharge(db.objDB) With {.Host = MainWrk.modEnums.Hosts.Patient, .HostID = objAsthenis.ID,
+            .TransactionDate = dtDate, .Value = strValue, .Notes = "", .RelatedTreatmentID = ""}
+        objCharge.Insert()
+    End Sub
+
+    Private Sub NewPayment(ByVal objAsthenis As MainWrk.cAsthenis, ByVal dtDate As Date, ByVal strValue As String)
+        Dim objPayment As New MainWrk.cPayment(db.objDB) With {.Host = MainWrk.modEnums.Hosts.Patient, .HostID = objAsthenis.ID,
+            .TransactionDate = dtDate, .Value = strValue, .ArithmosApodiksis = ""}
+        objPayment.Insert()
+    End Sub
+
+    ' The statistics screen charts the seeded appointments (counts per month and status) or
+    ' charges and payments (sums per month and the balance) of the year picked, in each chart
+    ' type, and prints the chart to the print preview.
+    <Theory>
+    <InlineData("BarStatistika_Randevou_Asthenwn", "frmStatistikaRandevou")>
+    <InlineData("BarStatistika_Logariasmwn_Asthenwn", "frmStatistikaLogariasmwn")>
+    Public Sub AStatisticsScreenChartsTheSeededValuesOfTheYearPickedInEachChartTypeAndPrintsTheChart(ByVal strItem As String, ByVal strForm As String)
+        Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Στατιστικής")
+        Dim strSeries As String()
+        Dim obj2021 As Object(,), obj2022 As Object(,)
+        If strForm = "frmStatistikaRandevou" Then
+            For Each intDay As Integer In {5, 6}
+                NewAppointment(objAsthenis, New Date(2021, 3, intDay, 10, 0, 0), 1)
+            Next
+            NewAppointment(objAsthenis, New Date(2021, 3, 7, 10, 0, 0), 0)
+            NewAppointment(objAsthenis, New Date(2021, 7, 7, 10, 0, 0), 2)
+            NewAppointment(objAsthenis, New Date(2021, 7, 8, 10, 0, 0), 2)
+            NewAppointment(objAsthenis, New Date(2021, 7, 9, 10, 0, 0), 0)
+            NewAppointment(objAsthenis, New Date(2022, 5, 5, 10, 0, 0), 1)
+            ' Completed, pending, no-show, overall.
+            strSeries = {"RPT_COMPLETED", "RPT_PENDING", "RPT_NO_ARRIVE", "OVERALL"}
+            obj2021 = {{3, 2, 1, 0, 3}, {7, 0, 1, 2, 3}}
+            obj2022 = {{5, 1, 0, 0, 1}}
+        Else
+            NewCharge(objAsthenis, New Date(2021, 3, 5, 10, 0, 0), "40")
+            NewCharge(objAsthenis, New Date(2021, 3, 6, 10, 0, 0), "60")
+            NewPayment(objAsthenis, New Date(2021, 3, 6, 11, 0, 0), "30")
+            NewCharge(objAsthenis, New Date(2021, 7, 7, 10, 0, 0), "50")
+            NewPayment(objAsthenis, New Date(2021, 7, 7, 11, 0, 0), "20")
+            NewCharge(objAsthenis, New Date(2022, 5, 5, 10, 0, 0), "25")
+            ' Charges, payments, balance.
+            strSeries = {"CHARGES", "PAYMENTS", "BALANCE"}
+            obj2021 = {{3, 100, 30, 70}, {7, 50, 20, 30}}
+            obj2022 = {{5, 25, 0, 25}}
+        End If
+
+        Using s As New MeldeRioSession(db, AddressOf NoStartupScreens)
+            ' The months as the chart names them (the first letters of the culture's month names).
+            Dim strMonths As String() = s.OnUI(Function() Globalization.CultureInfo.CurrentCulture.DateTimeFormat.MonthNames.Take(12).
+                                                   Select(Function(m, i) m.Substring(0, If(i = 5 OrElse i = 6, 4, 3))).ToArray())
+            Dim Expected = Function(objValues As Object(,)) As SortedSet(Of String)
+                               Dim strKeys As New SortedSet(Of String)
+                               For r As Integer = 0 To objValues.GetLength(0) - 1
+                                   For c As Integer = 0 To strSeries.Length - 1
+                                       If CDbl(objValues(r, c + 1)) <> 0 Then strKeys.Add(Key(strMonths(CInt(objValues(r, 0)) - 1), rm.GetString(strSeries(c)), CDbl(objValues(r, c + 1))))
+                                   Next
+                               Next
+                               Return strKeys
+                           End Function
+            s.Click(strItem)
+            Dim frm As Form = Nothing
+            Assert.True(s.WaitFor(Function()
+                                      frm = PubFrmMain.MdiChildren.FirstOrDefault(Function(f) f.Name = strForm)
+                                      Return frm IsNot Nothing AndAlso frm.Visible
+                                  End Function), String.Join(" | ", s.Errors))
+            Dim objChart = s.OnUI(Function() Named(Of Infragistics.Win.UltraWinChart.UltraChart)(frm, "UltraChart1"))
+            ' The yearly statistics of 2022, then of 2021 in each chart type.
+            s.OnUI(Sub()
+                       Pick(Named(Of Infragistics.Win.UltraWinEditors.UltraComboEditor)(frm, "cboPeriodos"), "Etisia")
+                       Pick(Named(Of Infragistics.Win.UltraWinEditors.UltraComboEditor)(frm, "cboEtos"), "2022")
+                   End Sub)
+            Assert.Equal(Expected(obj2022), s.OnUI(Function() ChartValues(objChart)))
+            s.OnUI(Sub() Pick(Named(Of Infragistics.Win.UltraWinEditors.UltraComboEditor)(frm, "cboEtos"), "2021"))
+            For Each strType As String In {"Column", "Bar", "Line"}
+                s.OnUI(Sub() Pick(Named(Of Infragistics.Win.UltraWinEditors.UltraComboEditor)(frm, "cboGrafima"), strType))
+                Assert.Equal(Expected(obj2021), s.OnUI(Function() ChartValues(objChart)))
+            Next
+
+            ' Print: the chart's page opens in the print preview.
+            s.Post(Sub() Named(Of Button)(frm, "Button1").PerformClick())
+            Dim frmPreview As PrintPreviewDialog = Nothing
+            Assert.True(s.WaitFor(Function()
+                                      frmPreview = Application.OpenForms.OfType(Of PrintPreviewDialog)().FirstOrDefault()
+                                      Return frmPreview IsNot Nothing AndAlso frmPreview.Visible AndAlso frmPreview.Document IsNot Nothing
+                                  End Function), String.Join(" | ", s.Errors))
+            Assert.True(s.CloseWindow(frmPreview))
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+End Class
