@@ -1,6 +1,5 @@
 Imports System.Windows.Forms
 Imports MeldeRio
-Imports Xunit.Abstractions
 
 ' The screens behind the component licences (the chart of 020, the editors of 021): the two
 ' statistics screens and the appointment and treatment reports, opened from the main window
@@ -10,11 +9,9 @@ Public Class StatisticsTests
     Implements IClassFixture(Of MainWrkDatabase)
 
     Private ReadOnly db As MainWrkDatabase
-    Private ReadOnly output As ITestOutputHelper
 
-    Public Sub New(ByVal fixture As MainWrkDatabase, ByVal output As ITestOutputHelper)
+    Public Sub New(ByVal fixture As MainWrkDatabase)
         db = fixture
-        Me.output = output
     End Sub
 
     Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
@@ -148,5 +145,109 @@ Public Class StatisticsTests
             Assert.True(s.CloseWindow(frmPreview))
             Assert.Empty(s.Errors)
         End Using
+    End Sub
+
+    Private Shared Function RowOf(ByVal objGrid As DataGridView, ByVal strText As String) As DataGridViewRow
+        Return objGrid.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) strText.Equals(c.Value)))
+    End Function
+
+    ' The texts of the report pages that the report form's preview shows.
+    Private Shared Function PreviewTexts(ByVal frm As Form) As String()
+        Return MeldeRioSession.AllControls(frm).OfType(Of DevExpress.XtraPrinting.Control.PrintControl)().
+            SelectMany(Function(p) p.PrintingSystem.Pages).SelectMany(Function(p) p.Items).Select(Function(i) i.Text).Where(Function(t) t <> "").ToArray()
+    End Function
+
+    ' Each report opens (from its menu item, or the patient card's appointment print) with the
+    ' seeded rows in its preview: a patient's appointments with their notes, or the seeded
+    ' treatments counted and summed under their work.
+    <Theory>
+    <InlineData("btnPrintRandevou", "frmReportListAstheniRandevouX")>
+    <InlineData("BarAnaforaListAstheneisRandevou", "frmReportListAsthenwnRandevouX")>
+    <InlineData("BarAnaforaListAstheneisRandevouGroup", "frmReportListAsthenwnRandevouGroupX")>
+    <InlineData("BarAnaforaOdontiatrikesErgasiesSynola", "frmReportOdontiatrikesErgasiesSynola")>
+    Public Sub AReportShowsTheSeededRowsInItsPreview(ByVal strOpen As String, ByVal strForm As String)
+        Dim strEponimo As String = "Αναφοράς" & strForm.Length & strOpen.Length
+        Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient(strEponimo)
+        Dim strExpected As String()
+        If strForm = "frmReportOdontiatrikesErgasiesSynola" Then
+            Dim objWork As New MainWrk.cTreatmentWork(db.objDB) With {.Description = "Όψη " & strEponimo, .DesignStyle = "0", .Price = "10", .XrwmaYparxousa = "0", .XrwmaPlano = "0", .XrwmaAllou = "0",
+                .TransparentGemismatos = "0", .TransparentPerigrammatos = "0", .SxedioBrushDashColor = "0", .YparxousaBrushDashColor = "0", .AllouBrushDashColor = "0",
+                .SxedioPerigrammaColor = "0", .YparxousaPerigrammaColor = "0", .AllouPerigrammaColor = "0", .BrushDashColorTrancparency = "0"}
+            objWork.Prosthiki()
+            For Each strPrice As String In {"40", "60"}
+                Dim objTreatment As New MainWrk.cPatientTreatment With {.oDB = db.objDB, .PatientID = objAsthenis.ID, .ToothNumber = "11", .TreatmentWork = objWork.ID,
+                    .Price = strPrice, .DateAdded = New Date(2024, 4, 2), .Notes = "", .Xrwma = "", .GefyraApo = "-1", .GefyraEws = "-1", .z_order = "1"}
+                objTreatment.Insert()
+            Next
+            strExpected = {objWork.Description}
+        Else
+            ' Two missed appointments (the status the patient's list starts with).
+            For Each intDay As Integer In {2, 3}
+                Dim objRandevou As New MainWrk.cAstheniRandevou With {.oObjDB = db.objDB, .IDAstheni = objAsthenis.ID, .Simioseis = "Σημείωση " & intDay & " " & strEponimo,
+                    .Enarksi = New Date(2024, 4, intDay, 10, 0, 0).ToString("yyyy-MM-dd HH:mm:ss"), .Liksi = New Date(2024, 4, intDay, 10, 30, 0).ToString("yyyy-MM-dd HH:mm:ss"),
+                    .KatastasiRandevou = MainWrk.modEnums.KatastasiRandevou.DenHlthe}
+                objRandevou.Insert()
+            Next
+            strExpected = {"Σημείωση 2 " & strEponimo, "Σημείωση 3 " & strEponimo}
+        End If
+
+        Using s As New MeldeRioSession(db, AddressOf NoStartupScreens)
+            If strOpen.StartsWith("Bar") Then
+                s.Click(strOpen)
+            Else
+                ' The patient's card, from the patient list; its appointments' print button.
+                s.Click("BarPatients")
+                Dim objGrid As DataGridView = Nothing
+                Assert.True(s.WaitFor(Function()
+                                          objGrid = If(PubFrmLstAstheneis Is Nothing, Nothing, MeldeRioSession.AllControls(PubFrmLstAstheneis).OfType(Of DataGridView)().FirstOrDefault())
+                                          Return objGrid IsNot Nothing AndAlso RowOf(objGrid, strEponimo) IsNot Nothing
+                                      End Function), String.Join(" | ", s.Errors))
+                s.Post(Sub()
+                           objGrid.CurrentCell = RowOf(objGrid, strEponimo).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+                           Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
+                       End Sub)
+                Dim frmCard As frmAsthenis = Nothing
+                Assert.True(s.WaitFor(Function()
+                                          frmCard = PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault()
+                                          Return frmCard IsNot Nothing AndAlso frmCard.Visible
+                                      End Function), String.Join(" | ", s.Errors))
+                ' Its appointments tab (which loads them and enables the print), then the print.
+                Dim btnPrint As Button = s.OnUI(Function() Named(Of Button)(frmCard, strOpen))
+                s.OnUI(Sub()
+                           Dim objPage As Control = btnPrint
+                           While Not TypeOf objPage Is TabPage
+                               objPage = objPage.Parent
+                           End While
+                           CType(objPage.Parent, TabControl).SelectedTab = CType(objPage, TabPage)
+                       End Sub)
+                Assert.True(s.WaitFor(Function() btnPrint.Enabled), String.Join(" | ", s.Errors))
+                s.Post(Sub() btnPrint.PerformClick())
+            End If
+            Dim frm As Form = Nothing
+            ' The report is built as its form opens (Init lets the pending window messages run first, and
+            ' a call of the test's queued there reads the date filters before they show a date); the
+            ' test reads it once that is over.
+            Threading.Thread.Sleep(2000)
+            Assert.True(s.WaitFor(Function()
+                                      frm = PubFrmMain.MdiChildren.FirstOrDefault(Function(f) f.Name = strForm)
+                                      Return frm IsNot Nothing AndAlso frm.Visible AndAlso strExpected.All(Function(t) PreviewTexts(frm).Contains(t))
+                                  End Function), String.Join(" | ", s.Errors) & " / " & If(frm Is Nothing, "not opened", String.Join(" ~ ", s.OnUI(Function() PreviewTexts(frm)))))
+            Dim strTexts As String() = s.OnUI(Function() PreviewTexts(frm))
+            If strForm = "frmReportOdontiatrikesErgasiesSynola" Then
+                ' The work's row: two treatments, both with a price, 100 in all.
+                Assert.Contains(s.OnUI(Function() (100D).ToString("C")), strTexts)
+            Else
+                Assert.Contains(strTexts, Function(t) t.Contains(strEponimo) AndAlso t.Contains("Ελένη"))
+            End If
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+
+    ' Without the session's licence context (as the program runs for a user, with no compiled
+    ' licences) the licensed controls are refused: the chart of 020 and an editor of 021.
+    <Fact>
+    Public Sub WithoutTheSessionsLicenceContextTheChartAndTheEditorsAreRefused()
+        Assert.Throws(Of System.ComponentModel.LicenseException)(Function() New Infragistics.Win.UltraWinChart.UltraChart())
+        Assert.Throws(Of System.ComponentModel.LicenseException)(Function() New Infragistics.Win.UltraWinEditors.UltraComboEditor())
     End Sub
 End Class

@@ -212,10 +212,12 @@ namespace DevExpress.XtraGrid.Views.Base
             {
                 if (!pendingRefresh) { pendingRefresh = true; c.BeginInvoke(new Action(EnsureFresh)); }
             }
+            else if (updateLock > 0) pendingRefresh = true;
             else RefreshData();
         }
         bool pendingRefresh;
-        protected void EnsureFresh() { if (pendingRefresh) RefreshData(); }
+        // Rows read between BeginUpdate and EndUpdate are those of the list as it is then.
+        protected void EnsureFresh() { if (pendingRefresh) { int l = updateLock; updateLock = 0; RefreshData(); updateLock = l; } }
         public void PopulateColumns()
         {
             if (props == null) return;

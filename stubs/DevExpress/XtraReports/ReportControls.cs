@@ -275,8 +275,18 @@ namespace DevExpress.XtraReports.UI
     {
         double weight = 1;
         public double Weight { get => weight; set => weight = value <= 0 ? 1 : value; }
-        /// <summary>Setting a width makes it the cell's share of its row.</summary>
-        public override int Width { get => base.Width; set { base.Width = value; Weight = value; } }
+        /// <summary>Setting a width gives the cell that much of its table's width; the other cells of the row share the rest by their weights.</summary>
+        public override int Width
+        {
+            get => base.Width;
+            set
+            {
+                base.Width = value;
+                var others = Row?.Cells.Where(c => c != this && c.Visible).Sum(c => c.Weight) ?? 0;
+                var table = Row?.Table?.Width ?? 0;
+                Weight = others > 0 && table > value ? value * others / (table - value) : value;
+            }
+        }
         public override Size Size { get => base.Size; set { base.Size = value; if (value.Width > 0) weight = value.Width; } }
         public XRTableRow Row => Parent as XRTableRow;
     }
