@@ -192,8 +192,11 @@ Public Class StatisticsTests
         End If
 
         Using s As New MeldeRioSession(db, AddressOf NoStartupScreens)
+            ' The click that opens the report is waited for: the form builds the report as it opens and
+            ' first lets the pending window messages run, and a call of the test's run there leaves its
+            ' date filters without a date.
             If strOpen.StartsWith("Bar") Then
-                s.Click(strOpen)
+                s.OnUI(Sub() MeldeRioSession.FindBarStripItem(PubFrmMain, strOpen).PerformClick())
             Else
                 ' The patient's card, from the patient list; its appointments' print button.
                 s.Click("BarPatients")
@@ -221,13 +224,9 @@ Public Class StatisticsTests
                            CType(objPage.Parent, TabControl).SelectedTab = CType(objPage, TabPage)
                        End Sub)
                 Assert.True(s.WaitFor(Function() btnPrint.Enabled), String.Join(" | ", s.Errors))
-                s.Post(Sub() btnPrint.PerformClick())
+                s.OnUI(Sub() btnPrint.PerformClick())
             End If
             Dim frm As Form = Nothing
-            ' The report is built as its form opens (Init lets the pending window messages run first, and
-            ' a call of the test's queued there reads the date filters before they show a date); the
-            ' test reads it once that is over.
-            Threading.Thread.Sleep(2000)
             Assert.True(s.WaitFor(Function()
                                       frm = PubFrmMain.MdiChildren.FirstOrDefault(Function(f) f.Name = strForm)
                                       Return frm IsNot Nothing AndAlso frm.Visible AndAlso strExpected.All(Function(t) PreviewTexts(frm).Contains(t))
