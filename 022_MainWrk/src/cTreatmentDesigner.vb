@@ -227,7 +227,7 @@ Public Class cTreatmentDesigner
 #Region " Drawing "
     ''' <summary>
     ''' Loads the patient's hidden and primary-tooth marks and the treatments of the selected
-    ''' category, and draws the chart with them into ImageWithWorks.
+    ''' category, and draws the chart with them into ImageWithWorks, which the canvas then shows.
     ''' </summary>
     Public Sub DrawPatientTreatment()
         Try
@@ -246,6 +246,7 @@ Public Class cTreatmentDesigner
                 mobjTreatments.LoadPatientTreatmentsInCollectionDraw(Asthenis.ID, SelectedTreatmentCategory)
             End If
             RedrawWorks()
+            DrawActiveImage()
         Catch ex As Exception
             Throw ex
         End Try

@@ -313,9 +313,10 @@ Public Module modEnums
         Picture = 6
     End Enum
 
+    ' The chart's setting ScrollbarsPlanoy: 0 fits it to its panel, 1 keeps its size with scrollbars.
     Public Enum TreatmentPlanContainerStyle
-        Normal = 0
-        Resize = 1
+        Resize = 0
+        Normal = 1
         ToCallerSize = 2
         AllTeeth = 3
         Diplaywise = 4

@@ -212,6 +212,7 @@ namespace DevExpress.XtraGrid.Views.Base
             {
                 if (!pendingRefresh) { pendingRefresh = true; c.BeginInvoke(new Action(EnsureFresh)); }
             }
+            else if (updateLock > 0) pendingRefresh = true;
             else RefreshData();
         }
         bool pendingRefresh;
@@ -233,7 +234,8 @@ namespace DevExpress.XtraGrid.Views.Base
         /// <summary>Builds the shown rows: find filter, then sort (group columns first), then group rows.</summary>
         public override void RefreshData()
         {
-            if (updateLock > 0) return;
+            // within Begin/EndUpdate the rows follow a changed list when read, and are shown at EndUpdate
+            if (updateLock > 0 && !pendingRefresh) return;
             pendingRefresh = false;
             int prevFocus = FocusedRowHandle;
             object prevItem = GetRow(prevFocus);
@@ -283,6 +285,7 @@ namespace DevExpress.XtraGrid.Views.Base
                     dataRows.Add(i);
                 }
             }
+            if (updateLock > 0) return;
             OnRowsRebuilt(prevItem, prevFocus);
             if (prevCount != entries.Count) RowCountChanged?.Invoke(this, EventArgs.Empty);
         }
