@@ -1,0 +1,142 @@
+Imports System.Windows.Forms
+Imports FirebirdSql.Data.FirebirdClient
+Imports MeldeRio
+
+' The dialogs that hold the licensed editors of 021, run behind the component licence check (the
+' session's licence context): a payment and a treatment from the patient card, an appointment
+' made from the card, the treatment catalogue, and the lab and supplier dialogs.
+<Collection("MeldeRio main window")>
+Public Class LicensedDialogsTests
+    Implements IClassFixture(Of MainWrkDatabase)
+
+    Private ReadOnly db As MainWrkDatabase
+
+    Public Sub New(ByVal fixture As MainWrkDatabase)
+        db = fixture
+    End Sub
+
+    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
+        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
+    End Function
+
+    Private Shared Function Shows(ByVal objParent As Control, ByVal strText As String) As Boolean
+        Return MeldeRioSession.AllControls(objParent).OfType(Of DataGridView)().SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)()).
+            SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)()).Any(Function(c) strText.Equals(c.Value))
+    End Function
+
+    ' Waits until the window that getForm finds is visible, and returns it.
+    Private Shared Function Shown(Of T As Form)(ByVal s As MeldeRioSession, ByVal getForm As Func(Of T)) As T
+        Dim frm As T = Nothing
+        Assert.True(s.WaitFor(Function()
+                                  frm = getForm()
+                                  Return frm IsNot Nothing AndAlso frm.Visible
+                              End Function), GetType(T).Name & " did not show: " & String.Join(" | ", s.Errors))
+        Return frm
+    End Function
+
+    Private Function Scalar(ByVal strSQL As String, ByVal ParamArray objValues As Object()) As Object
+        Using objCommand As New FbCommand(strSQL, CType(db.objDB.Connection, FbConnection))
+            For i As Integer = 0 To objValues.Length - 1
+                objCommand.Parameters.AddWithValue("@p" & i, objValues(i))
+            Next
+            Return objCommand.ExecuteScalar()
+        End Using
+    End Function
+
+    ' Text typed into an editor of 021, through the text box it hosts.
+    Private Shared Sub Typed(ByVal objEditor As Control, ByVal strText As String)
+        Dim txt As TextBox = MeldeRioSession.AllControls(objEditor).OfType(Of TextBox)().First()
+        txt.Focus()
+        txt.Text = strText
+    End Sub
+
+    ' Opens the patient's card from the patient list, as the user does, on the tab strTab.
+    Private Shared Function OpenCard(ByVal s As MeldeRioSession, ByVal strEponimo As String, ByVal strTab As String) As frmAsthenis
+        s.Click("BarPatients")
+        Assert.True(s.WaitFor(Function() PubFrmLstAstheneis IsNot Nothing AndAlso Shows(PubFrmLstAstheneis, strEponimo)), String.Join(" | ", s.Errors))
+        s.Post(Sub()
+                   Dim objList As DataGridView = MeldeRioSession.AllControls(PubFrmLstAstheneis).OfType(Of DataGridView)().First()
+                   objList.CurrentCell = objList.Rows.Cast(Of DataGridViewRow)().SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)()).First(Function(c) c.Visible AndAlso strEponimo.Equals(c.Value))
+                   Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
+               End Sub)
+        Dim frm As frmAsthenis = Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault())
+        s.OnUI(Sub() Named(Of TabControl)(frm, "TabControl1").SelectedTab = Named(Of TabPage)(frm, strTab))
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub APaymentFromThePatientCardIsStoredAndChangesTheBalance()
+        Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Πληρωμής")
+        Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
+            Dim frm As frmAsthenis = OpenCard(s, "Πληρωμής", "TabPage4")
+            Dim strBalance As String = s.OnUI(Function() Named(Of Control)(frm, "txtChargesPaymentsSum").Text)
+            s.Post(Sub() Named(Of Button)(frm, "btnNewPayment").PerformClick())
+            Dim frmPay As frmPayment = Shown(s, Function() Application.OpenForms.OfType(Of frmPayment)().FirstOrDefault())
+            s.OnUI(Sub()
+                       Typed(Named(Of Control)(frmPay, "txtValue"), "25")
+                       Named(Of TextBox)(frmPay, "txtNotes").Text = "Προκαταβολή"
+                   End Sub)
+            s.Post(Sub() Named(Of Button)(frmPay, "btnSave").PerformClick())
+            Assert.True(s.WaitFor(Function()
+                                      PubFrmMain.Invalidate()
+                                      Return Not frmPay.Modal
+                                  End Function), String.Join(" | ", s.Errors.Concat(s.Messages)))
+            Assert.Equal(25D, Convert.ToDecimal(Scalar("SELECT SUM(THEVALUE) FROM PAYMENTS WHERE HOSTID = @p0 AND NOTES = @p1", objAsthenis.ID, "Προκαταβολή")))
+            Assert.NotEqual(strBalance, s.OnUI(Function() Named(Of Control)(frm, "txtChargesPaymentsSum").Text))
+            Assert.Contains("25", s.OnUI(Function() Named(Of Control)(frm, "txtChargesPaymentsSum").Text))
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+
+    ' A click of the user's at a point of the control (its handlers, as the window's mouse messages raise them).
+    Private Shared Sub ClickAt(ByVal ctl As Control, ByVal x As Integer, ByVal y As Integer)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
+        For Each strMethod As String In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(Control).GetMethod(strMethod, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(ctl, {e})
+        Next
+    End Sub
+
+    Private Shared Sub Pick(ByVal cbo As DevExpress.XtraEditors.ComboBoxEdit, ByVal strItem As String)
+        cbo.SelectedItem = cbo.Properties.Items.Cast(Of Object)().First(Function(o) o.ToString() = strItem)
+    End Sub
+
+    <Fact>
+    Public Sub ARealizedTreatmentClickedOnTheOdontogramIsStoredWithItsCharge()
+        Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Οδοντογράμματος")
+        Dim objWork As New MainWrk.cTreatmentWork(db.objDB) With {.Description = "Έμφραξη Δοκιμής", .WorkCategory = 1, .DesignStyle = "0", .Price = "40", .AutoXrewsiAstheni = True,
+            .XrwmaYparxousa = "0", .XrwmaPlano = "0", .XrwmaAllou = "0", .TransparentGemismatos = "0", .TransparentPerigrammatos = "0", .SxedioBrushDashColor = "0",
+            .YparxousaBrushDashColor = "0", .AllouBrushDashColor = "0", .SxedioPerigrammaColor = "0", .YparxousaPerigrammaColor = "0", .AllouPerigrammaColor = "0", .BrushDashColorTrancparency = "0"}
+        objWork.Prosthiki()
+        Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
+            Dim frm As frmAsthenis = OpenCard(s, "Οδοντογράμματος", "TabPage6")
+            Dim ctl As ctlPatientTreatment = s.OnUI(Function() Named(Of ctlPatientTreatment)(frm, "CtlPatientTreatment1"))
+            Assert.True(s.WaitFor(Function() ctl.CtlReady AndAlso Not ctl.LoadingData), String.Join(" | ", s.Errors))
+            ' The user picks the work's category and the work, and the group of existing (realized) treatments.
+            s.OnUI(Sub()
+                       Pick(Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cboTreatmentCategory"), "Εμφράξεις")
+                       Pick(Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cboTreatmentWork"), "Έμφραξη Δοκιμής")
+                       Dim objGrid As DataGridView = MeldeRioSession.AllControls(Named(Of Control)(frm, "GridCtlTreat")).OfType(Of DataGridView)().First()
+                       Assert.Equal("Υπάρχουσα θεραπεία", objGrid.Rows(0).Cells(0).Value)
+                       GetType(DataGridView).GetMethod("OnCellMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+                           Invoke(objGrid, {New DataGridViewCellMouseEventArgs(0, 0, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
+                   End Sub)
+            ' Then clicks tooth 11 on the chart, whose crown sits at (375, 120) of the drawing, shown fitted to the canvas.
+            s.Post(Sub()
+                       Dim pic As PictureBox = Named(Of PictureBox)(frm, "PicCanvas")
+                       Dim dblScale As Double = Math.Min(pic.ClientSize.Width / pic.Image.Width, pic.ClientSize.Height / pic.Image.Height)
+                       ClickAt(pic, CInt((pic.ClientSize.Width - pic.Image.Width * dblScale) / 2 + 375 * dblScale), CInt((pic.ClientSize.Height - pic.Image.Height * dblScale) / 2 + 120 * dblScale))
+                   End Sub)
+            Dim frmTreatment As frmPatientTreatment2 = Shown(s, Function() Application.OpenForms.OfType(Of frmPatientTreatment2)().FirstOrDefault())
+            s.Post(Sub() Named(Of Button)(frmTreatment, "btnSave").PerformClick())
+            Assert.True(s.WaitFor(Function()
+                                      PubFrmMain.Invalidate()
+                                      Return Not frmTreatment.Modal
+                                  End Function), String.Join(" | ", s.Errors.Concat(s.Messages)))
+            Dim intTreatment As Integer = Convert.ToInt32(Scalar("SELECT ID FROM PATIENTTREATMENT WHERE PATIENTID = @p0 AND TOOTHNUMBER = 11 AND TREATMENTWORK = @p1 AND TREATMENTCATEGORY = 0", objAsthenis.ID, objWork.ID))
+            Assert.Equal(40D, Convert.ToDecimal(Scalar("SELECT THEVALUE FROM CHARGES WHERE HOSTID = @p0 AND RELATEDTREATMENTID = @p1", objAsthenis.ID, intTreatment)))
+            ' The treatment is listed in the card, and the chart shows it.
+            Assert.True(s.WaitFor(Function() Not ctl.LoadingData AndAlso Shows(ctl, "Έμφραξη Δοκιμής")), String.Join(" | ", s.Errors))
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+End Class
