@@ -139,4 +139,24 @@ Public Class LicensedDialogsTests
             Assert.Empty(s.Errors)
         End Using
     End Sub
+    <Fact>
+    Public Sub AnAppointmentMadeFromThePatientCardIsStoredForThePatient()
+        Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Ραντεβού")
+        Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
+            Dim frm As frmAsthenis = OpenCard(s, "Ραντεβού", "TabPage2")
+            ' The card's New appointment opens the appointment book for the patient; the book's New appointment, then OK in its edit form.
+            s.Post(Sub() Named(Of Button)(frm, "btnNewRandevou").PerformClick())
+            Assert.True(s.WaitFor(Function() PubFrmAsthenisRandevou IsNot Nothing AndAlso PubFrmAsthenisRandevou.Visible), String.Join(" | ", s.Errors))
+            s.Post(Sub() MeldeRioSession.AllControls(PubFrmAsthenisRandevou).OfType(Of ToolStrip)().SelectMany(Function(t) t.Items.Cast(Of ToolStripItem)()).
+                       First(Function(t) t.Text = rm.GetString("NEW_APT")).PerformClick())
+            Dim frmEdit As Form = Shown(s, Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "PlainAppointmentForm"))
+            s.OnUI(Sub()
+                       MeldeRioSession.AllControls(frmEdit).OfType(Of TextBox)().First(Function(t) t.Multiline).Text = "Από την καρτέλα"
+                       MeldeRioSession.AllControls(frmEdit).OfType(Of Button)().First(Function(b) b.DialogResult = DialogResult.OK).PerformClick()
+                   End Sub)
+            Assert.True(s.WaitFor(Function() Not frmEdit.Visible))
+            Assert.Equal(1, Convert.ToInt32(Scalar("SELECT COUNT(*) FROM ASTHENWNRANDEVOU WHERE IDASTHENI = @p0 AND CAST(SIMIOSEIS AS VARCHAR(100)) = @p1", objAsthenis.ID, "Από την καρτέλα")))
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
 End Class
