@@ -373,7 +373,7 @@ Public Class cTreatmentDesigner
 
     ''' <summary>
     ''' A preview of the selected work on one tooth, in the selected category's colour, drawn
-    ''' alone and enlarged into the PictureBox (the treatment work screen's three previews).
+    ''' alone and enlarged to fit the PictureBox (the treatment work screen's three previews).
     ''' </summary>
     Public Sub DrawWhole(ByVal ToothID As String, ByVal blnActive As Boolean)
         If SelectedWork Is Nothing OrElse mobjPictureBox Is Nothing Then Exit Sub
@@ -381,10 +381,11 @@ Public Class cTreatmentDesigner
                                                          .KentroA = True, .AltTreatDescription = SelectedAltTreatDescription}
         Dim rct As Rectangle = ToothRectangle(ToothID)
         If rct.IsEmpty Then Exit Sub
-        Dim objImage As New Bitmap(rct.Width * 2 + 20, rct.Height * 2 + 20)
+        Dim sngScale As Single = Math.Min(mobjPictureBox.Width / CSng(rct.Width + 10), mobjPictureBox.Height / CSng(rct.Height + 10))
+        Dim objImage As New Bitmap(CInt((rct.Width + 10) * sngScale), CInt((rct.Height + 10) * sngScale))
         Using g As Graphics = Graphics.FromImage(objImage)
             g.Clear(Color.White)
-            g.ScaleTransform(2, 2)
+            g.ScaleTransform(sngScale, sngScale)
             g.TranslateTransform(-rct.X + 5, -rct.Y + 5)
             Using objPath As GraphicsPath = ToothOutline(ToothID, rct)
                 g.FillPath(Brushes.Ivory, objPath)

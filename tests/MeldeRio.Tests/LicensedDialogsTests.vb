@@ -159,4 +159,36 @@ Public Class LicensedDialogsTests
             Assert.Empty(s.Errors)
         End Using
     End Sub
+    <Fact>
+    Public Sub ATreatmentAddedToTheCatalogueIsStoredListedAndEdited()
+        Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
+            s.Click("BarOdontiatrikesErgasies")
+            Dim frmList As frmListTreatmentWorks = Shown(s, Function() PubFrmLstTreatmentWorks)
+            s.Post(Sub() Named(Of Button)(frmList, "btnAdd").PerformClick())
+            Dim frm As frmTreatmentWork = Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmTreatmentWork)().FirstOrDefault())
+            s.OnUI(Sub()
+                       Named(Of TextBox)(frm, "txtDescription").Text = "Λεύκανση Δοκιμής"
+                       Pick(Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cboCategory"), "Γενικές εργασίες")
+                       Typed(Named(Of Control)(frm, "txtPrice"), "70")
+                   End Sub)
+            s.Post(Sub() Named(Of Button)(frm, "btnSave").PerformClick())
+            Assert.True(s.WaitFor(Function() Convert.ToInt32(Scalar("SELECT COUNT(*) FROM TREATMENTWORKS WHERE DESCRIPTION = @p0 AND PRICE = 70 AND WORKCATEGORY = 10", "Λεύκανση Δοκιμής")) = 1),
+                        String.Join(" | ", s.Errors.Concat(s.Messages)))
+            Assert.True(s.WaitFor(Function() Shows(frmList, "Λεύκανση Δοκιμής")), String.Join(" | ", s.Errors))
+            ' Closed, then opened again from its row in the list (Show), its price changed and saved.
+            Assert.True(s.CloseWindow(frm))
+            s.Post(Sub()
+                       Dim objList = Named(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frmList, "DGListTreatmentWorks")
+                       objList.ActiveRow = objList.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().First(Function(r) r.Cells("Description").Text = "Λεύκανση Δοκιμής")
+                       Named(Of Button)(frmList, "btnShow").PerformClick()
+                   End Sub)
+            frm = Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmTreatmentWork)().FirstOrDefault())
+            Assert.Equal("Λεύκανση Δοκιμής", s.OnUI(Function() Named(Of TextBox)(frm, "txtDescription").Text))
+            s.OnUI(Sub() Typed(Named(Of Control)(frm, "txtPrice"), "85"))
+            s.Post(Sub() Named(Of Button)(frm, "btnSave").PerformClick())
+            Assert.True(s.WaitFor(Function() Convert.ToInt32(Scalar("SELECT COUNT(*) FROM TREATMENTWORKS WHERE DESCRIPTION = @p0 AND PRICE = 85", "Λεύκανση Δοκιμής")) = 1),
+                        String.Join(" | ", s.Errors.Concat(s.Messages)))
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
 End Class
