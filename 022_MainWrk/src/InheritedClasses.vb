@@ -5,7 +5,7 @@ Imports DataWrk
 ''' <summary>
 ''' Base of a supplier's or a lab's material or work (PromitheftiYlika, OdontotexnitiErgasies):
 ''' the row's ID, the supplier it belongs to, its description and price. Values are kept as the
-''' text the SQL is built from.
+''' text the SQL is built from. A list of them (the order dialog's combo) shows the description.
 ''' </summary>
 Public Class InheritedYliko
     Public Property objDB() As cData
@@ -13,18 +13,23 @@ Public Class InheritedYliko
     Public Property IDPromithefti() As String
     Public Property Description() As String
     Public Property Price() As String
+
+    Public Overrides Function ToString() As String
+        Return Description
+    End Function
 End Class
 
 ''' <summary>
 ''' Base of an order and its receipt from a supplier or a lab: the dates ordered and received,
-''' the material, quantity, price, total and whether it has been received.
+''' the material, quantity, price, total and whether it has been received. A date not set is
+''' empty (stored as Null): a new order has no date of receipt, a receipt entered alone no date of order.
 ''' </summary>
 Public Class InheritedParageliaParalavi
     Public Property objDB() As cData
     Public Property ID() As String
     Public Property IDPromithefti() As String
-    Public Property ImerominiaParagelias() As String
-    Public Property ImerominiaParalavis() As String
+    Public Property ImerominiaParagelias() As String = ""
+    Public Property ImerominiaParalavis() As String = ""
     Public Property IDYlikou() As String
     Public Property Posotita() As String
     Public Property Price() As String
