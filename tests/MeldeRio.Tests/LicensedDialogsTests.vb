@@ -19,9 +19,9 @@ Public Class LicensedDialogsTests
         Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
     End Function
 
-    Private Shared Function Shows(ByVal objParent As Control, ByVal strText As String) As Boolean
+    Private Shared Function Shows(ByVal objParent As Control, ByVal objValue As Object) As Boolean
         Return MeldeRioSession.AllControls(objParent).OfType(Of DataGridView)().SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)()).
-            SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)()).Any(Function(c) strText.Equals(c.Value))
+            SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)()).Any(Function(c) objValue.Equals(c.Value))
     End Function
 
     ' Waits until the window that getForm finds is visible, and returns it.
@@ -188,6 +188,78 @@ Public Class LicensedDialogsTests
             s.Post(Sub() Named(Of Button)(frm, "btnSave").PerformClick())
             Assert.True(s.WaitFor(Function() Convert.ToInt32(Scalar("SELECT COUNT(*) FROM TREATMENTWORKS WHERE DESCRIPTION = @p0 AND PRICE = 85", "Λεύκανση Δοκιμής")) = 1),
                         String.Join(" | ", s.Errors.Concat(s.Messages)))
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+    ' Opens the dialog that the button strButton of frm opens (a dialog named strDialog).
+    Private Shared Function OpenDialog(ByVal s As MeldeRioSession, ByVal frm As Form, ByVal strButton As String, ByVal strDialog As String) As Form
+        s.Post(Sub() Named(Of Button)(frm, strButton).PerformClick())
+        Return Shown(s, Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Name = strDialog))
+    End Function
+
+    ' Presses the dialog's Save and waits until it has closed.
+    Private Shared Sub Save(ByVal s As MeldeRioSession, ByVal frm As Form)
+        s.Post(Sub() Named(Of Button)(frm, "btnSave").PerformClick())
+        Assert.True(s.WaitFor(Function()
+                                  PubFrmMain.Invalidate()
+                                  Return Not frm.Modal
+                              End Function), frm.Name & " stayed open: " & String.Join(" | ", s.Errors.Concat(s.Messages)))
+    End Sub
+
+    ' A lab (or supplier), added from its list, gets a work (a material), an order of two of it and a
+    ' payment, each through its dialog; each is stored and listed, the order's total and the balance shown.
+    <Theory>
+    <InlineData("Odontotexnitis")>
+    <InlineData("Promitheftis")>
+    Public Sub ALabsOrSuppliersWorkOrderAndPaymentAreStoredAndListedWithItsBalance(ByVal strKind As String)
+        Dim blnLab As Boolean = strKind = "Odontotexnitis"
+        Dim strName As String = If(blnLab, "Εργαστήριο Γάμμα", "Προμηθευτής Δέλτα")
+        Dim strWork As String = If(blnLab, "Στεφάνη πορσελάνης", "Γάντια νιτριλίου")
+        Dim strTables As String = If(blnLab, "ODONTOTEXNITI", "PROMITHEFTI")
+        Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
+            s.Click(If(blnLab, "BarOdontotexnites", "BarPromitheftes"))
+            Dim frmList As Form = Shown(s, Function() If(blnLab, CType(PubFrmLstOdontotexnites, Form), PubFrmLstPromitheftes))
+            s.Post(Sub() Named(Of Button)(frmList, "btnAdd").PerformClick())
+            Dim frm As Form = Shown(s, Function() PubFrmMain.MdiChildren.FirstOrDefault(Function(f) TypeOf f Is frmOdontotexitis OrElse TypeOf f Is frmPromitheftis))
+            s.OnUI(Sub()
+                       Named(Of TextBox)(frm, "txt" & strKind).Text = strName
+                       Named(Of Button)(frm, "btnSave").PerformClick()
+                   End Sub)
+            Dim strID As String = Convert.ToString(Scalar("SELECT ID FROM " & If(blnLab, "ODONTOTEXNITES WHERE ODONTOTEXNITIS", "PROMITHEFTES WHERE PROMITHEFTIS") & " = @p0", strName))
+            Assert.NotEmpty(strID)
+            Dim objTabs As TabControl = s.OnUI(Function() Named(Of TabControl)(frm, "TabControl1"))
+
+            ' The work (material) at 120.
+            s.OnUI(Sub() objTabs.SelectedTab = Named(Of TabPage)(frm, "TabPage5"))
+            Dim frmDialog As Form = OpenDialog(s, frm, If(blnLab, "btnNeaErgasia", "btnNeoYliko"), If(blnLab, "frmOdontotexnitisErgasia", "frmPromitheftisYliko"))
+            s.OnUI(Sub()
+                       Named(Of TextBox)(frmDialog, "txtDescription").Text = strWork
+                       Typed(Named(Of Control)(frmDialog, "txtPrice"), "120")
+                   End Sub)
+            Save(s, frmDialog)
+            Assert.Equal(120D, Convert.ToDecimal(Scalar("SELECT PRICE FROM " & strTables & If(blnLab, "ERGASIES", "YLIKA") & " WHERE IDPROMITHEFTI = @p0 AND DESCRIPTION = @p1", strID, strWork)))
+            Assert.True(s.WaitFor(Function() Shows(Named(Of Control)(frm, If(blnLab, "DGErgasies", "DGYlika")), strWork)), String.Join(" | ", s.Errors))
+
+            ' An order of two of it.
+            s.OnUI(Sub() objTabs.SelectedTab = Named(Of TabPage)(frm, "TabPage2"))
+            frmDialog = OpenDialog(s, frm, "btnParageliesAdd", If(blnLab, "frmOdontotexnitisParagelia", "frmPromitheftisParagelia"))
+            s.OnUI(Sub()
+                       Named(Of ComboBox)(frmDialog, "cboYliko").SelectedIndex = 0
+                       Typed(Named(Of Control)(frmDialog, "txtPosotita"), "2")
+                   End Sub)
+            Save(s, frmDialog)
+            Assert.Equal(240D, Convert.ToDecimal(Scalar("SELECT SYNOLO FROM " & strTables & If(blnLab, "PARAGELIESPARALAVE", "PARAGELIESPARALAVES") & " WHERE IDPROMITHEFTI = @p0 AND POSOTITA = 2", strID)))
+            Assert.True(s.WaitFor(Function() Shows(Named(Of Control)(frm, "DGParagelies"), 240.0)), String.Join(" | ", s.Errors))
+            Assert.Contains("240", s.OnUI(Function() Named(Of Control)(frm, "txtParageliesTotal").Text))
+
+            ' A payment of 50: the balance owed to it goes down by 50.
+            s.OnUI(Sub() objTabs.SelectedTab = Named(Of TabPage)(frm, "TabPage4"))
+            frmDialog = OpenDialog(s, frm, "btnNewPayment", If(blnLab, "frmOdontotexnitiPlirwmi", "frmPromitheftiPlirwmi"))
+            s.OnUI(Sub() Typed(Named(Of Control)(frmDialog, "txtValue"), "50"))
+            Save(s, frmDialog)
+            Assert.Equal(50D, Convert.ToDecimal(Scalar("SELECT POSO FROM " & strTables & "PLIRWMES WHERE HOSTID = @p0", strID)))
+            Assert.True(s.WaitFor(Function() Shows(Named(Of Control)(frm, "DGPayments"), 50.0)), String.Join(" | ", s.Errors))
+            Assert.Contains("50", s.OnUI(Function() Named(Of Control)(frm, "txtChargesPaymentsSum").Text))
             Assert.Empty(s.Errors)
         End Using
     End Sub
