@@ -2,9 +2,11 @@ Imports System.Windows.Forms
 Imports FirebirdSql.Data.FirebirdClient
 Imports MeldeRio
 
-' The dialogs that hold the licensed editors of 021, run behind the component licence check (the
-' session's licence context): a payment and a treatment from the patient card, an appointment
-' made from the card, the treatment catalogue, and the lab and supplier dialogs.
+' The jobs of the screens that hold the licensed editors of 021, run behind the component licence
+' check (the session's licence context): a payment from the patient card, the treatment catalogue,
+' and the lab and supplier dialogs; with them a treatment on the card's odontogram and an
+' appointment made from the card, whose program paths open frmPatientTreatment2 and the
+' appointment book (nothing opens frmPatientTreatment or frmAstheniRandevouDialog).
 <Collection("MeldeRio main window")>
 Public Class LicensedDialogsTests
     Implements IClassFixture(Of MainWrkDatabase)
