@@ -235,7 +235,8 @@ namespace DevExpress.XtraGrid.Views.Base
         /// <summary>Builds the shown rows: find filter, then sort (group columns first), then group rows.</summary>
         public override void RefreshData()
         {
-            if (updateLock > 0) return;
+            // within Begin/EndUpdate the rows follow a changed list when read, and are shown at EndUpdate
+            if (updateLock > 0 && !pendingRefresh) return;
             pendingRefresh = false;
             int prevFocus = FocusedRowHandle;
             object prevItem = GetRow(prevFocus);
@@ -285,6 +286,7 @@ namespace DevExpress.XtraGrid.Views.Base
                     dataRows.Add(i);
                 }
             }
+            if (updateLock > 0) return;
             OnRowsRebuilt(prevItem, prevFocus);
             if (prevCount != entries.Count) RowCountChanged?.Invoke(this, EventArgs.Empty);
         }
