@@ -142,6 +142,21 @@ Public Class StatisticsTests
                                       frmPreview = Application.OpenForms.OfType(Of PrintPreviewDialog)().FirstOrDefault()
                                       Return frmPreview IsNot Nothing AndAlso frmPreview.Visible AndAlso frmPreview.Document IsNot Nothing
                                   End Function), String.Join(" | ", s.Errors))
+            ' The page holds the chart (the preview needs a printer queue: CUPS with cups-pdf).
+            Dim intInk As Integer = s.OnUI(Function()
+                                               Dim objController As New Drawing.Printing.PreviewPrintController
+                                               frmPreview.Document.PrintController = objController
+                                               frmPreview.Document.Print()
+                                               Dim bmp As New Drawing.Bitmap(objController.GetPreviewPageInfo()(0).Image)
+                                               Dim intCount As Integer
+                                               For x As Integer = 0 To bmp.Width - 1 Step 4
+                                                   For y As Integer = 0 To bmp.Height - 1 Step 4
+                                                       If bmp.GetPixel(x, y).GetBrightness() < 0.9 Then intCount += 1
+                                                   Next
+                                               Next
+                                               Return intCount
+                                           End Function)
+            Assert.True(intInk > 100, "the chart's page is blank: " & intInk)
             Assert.True(s.CloseWindow(frmPreview))
             Assert.Empty(s.Errors)
         End Using
