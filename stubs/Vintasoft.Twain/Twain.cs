@@ -1,6 +1,6 @@
 // Stand-in for Vintasoft.Twain (TWAIN scanner access): the members Bridges.cTwain calls. It sees
 // no scanner, as on a machine with none attached: the device list is empty and source
-// selection returns false.
+// selection says so and returns false.
 using System;
 using System.Collections.Generic;
 using System.Drawing;
@@ -42,10 +42,10 @@ namespace Vintasoft.Twain
         public int CurrentIndex { get; set; } = -1;
         public Device Current => CurrentIndex >= 0 && CurrentIndex < devices.Count ? devices[CurrentIndex] : null;
 
-        /// <summary>Source selection: with no device there is nothing to choose, so it reports a cancel.</summary>
+        /// <summary>Source selection: with no device the user is told so, and it reports a cancel.</summary>
         public bool Select()
         {
-            if (devices.Count == 0) return false;
+            if (devices.Count == 0) { MessageBox.Show("No TWAIN scanner is found.", "Select Source"); return false; }
             if (CurrentIndex < 0) CurrentIndex = 0;
             return true;
         }

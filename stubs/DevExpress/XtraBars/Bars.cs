@@ -136,6 +136,7 @@ namespace DevExpress.XtraBars
         {
             if (!enabled) return;
             var a = new ItemClickEventArgs(this, link);
+            if (Manager != null) Manager.PressedLink = link;
             OnClick(a);
             var p = ItemPress; if (p != null) p(Manager ?? (object)this, a);
             var h = ItemClick; if (h != null) h(Manager ?? (object)this, a);

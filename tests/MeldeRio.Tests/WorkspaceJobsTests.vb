@@ -1,0 +1,225 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports FirebirdSql.Data.FirebirdClient
+Imports MeldeRio
+
+' The workspace of the main window: a patient's images and documents, the session's selected
+' patient with the bridge buttons that read it, and the Window menu.
+<Collection("MeldeRio main window")>
+Public Class WorkspaceJobsTests
+    Implements IClassFixture(Of MainWrkDatabase)
+
+    Private ReadOnly db As MainWrkDatabase
+
+    Public Sub New(ByVal fixture As MainWrkDatabase)
+        db = fixture
+    End Sub
+
+    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
+        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
+    End Function
+
+    ' Waits until the window that getForm finds is visible, and returns it.
+    Private Shared Function Shown(Of T As Form)(ByVal s As MeldeRioSession, ByVal getForm As Func(Of T)) As T
+        Dim frm As T = Nothing
+        Assert.True(s.WaitFor(Function()
+                                  frm = getForm()
+                                  Return frm IsNot Nothing AndAlso frm.Visible
+                              End Function), GetType(T).Name & " did not show: " & String.Join(" | ", s.Errors))
+        Return frm
+    End Function
+
+    ' Waits until a dialog that closed itself has left its modal loop (see MeldeRioSession.CloseWindow).
+    Private Shared Sub Gone(ByVal s As MeldeRioSession, ByVal frm As Form)
+        Assert.True(s.WaitFor(Function()
+                                  PubFrmMain.Invalidate()
+                                  Return Not frm.Visible AndAlso Not frm.Modal
+                              End Function), frm.Name & " did not close: " & String.Join(" | ", s.Errors))
+    End Sub
+
+    ' A button of the images window's own bar, by its caption (its items have no names).
+    Private Shared Function BarButton(ByVal ctl As Control, ByVal strCaption As String) As ToolStripItem
+        Return MeldeRioSession.AllControls(ctl).OfType(Of ToolStrip)().SelectMany(Function(t) t.Items.Cast(Of ToolStripItem)()).First(Function(t) t.Text = strCaption)
+    End Function
+
+    Private Shared Function Items(ByVal ctl As Control) As ListView.ListViewItemCollection
+        Return MeldeRioSession.AllControls(ctl).OfType(Of ListView)().First().Items
+    End Function
+
+    ' The images window's progress bar shows while its list loads or files are added.
+    Private Shared Function Busy(ByVal ctl As Control) As Boolean
+        Return MeldeRioSession.AllControls(ctl).OfType(Of ProgressBar)().First().Visible
+    End Function
+
+    Private Shared Function RowOf(ByVal frm As Form, ByVal strText As String) As DataGridViewRow
+        If frm Is Nothing Then Return Nothing
+        Return MeldeRioSession.AllControls(frm).OfType(Of DataGridView)().SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)()).
+            FirstOrDefault(Function(r) r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) strText.Equals(c.Value)))
+    End Function
+
+    Private Function Count(ByVal strSQL As String, ByVal objValue As Object) As Integer
+        Using objCommand As New FbCommand(strSQL, CType(db.objDB.Connection, FbConnection))
+            objCommand.Parameters.AddWithValue("@p", objValue)
+            Return Convert.ToInt32(objCommand.ExecuteScalar())
+        End Using
+    End Function
+
+    ' Mono hands a BackgroundWorker's progress and end to the UI thread through one control of the
+    ' process (WindowsFormsSynchronizationContext's invoke_control), made by the first thread that
+    ' used WinForms. The test host runs several UI threads one after the other, so that control's
+    ' window is handed to the session's, as MeldeRioSession hands over the quit window.
+    Private Shared Sub TakeOverInvokeControl()
+        Const ANY As BindingFlags = BindingFlags.Static Or BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+        Dim objControl = TryCast(GetType(WindowsFormsSynchronizationContext).GetField("invoke_control", ANY)?.GetValue(Nothing), Control)
+        Dim objX11 As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")
+        If objControl Is Nothing OrElse objX11 Is Nothing Then Return
+        Dim objHwnd As Type = objX11.Assembly.GetType("System.Windows.Forms.Hwnd")
+        Dim objWindow As Object = objHwnd.GetMethod("ObjectFromHandle", ANY).Invoke(Nothing, {objControl.Handle})
+        Dim objDriver As Object = objX11.GetMethod("GetInstance", ANY).Invoke(Nothing, Nothing)
+        objHwnd.GetProperty("Queue", ANY).SetValue(objWindow, objX11.GetMethod("ThreadQueue", ANY).Invoke(objDriver, {Threading.Thread.CurrentThread}))
+    End Sub
+
+    ' Opens the images window and picks the patient through its patient button, as the user does.
+    Private Shared Function OpenImagesOf(ByVal s As MeldeRioSession, ByVal strEponimo As String) As ctlImageScanAndBrowse
+        s.OnUI(AddressOf TakeOverInvokeControl)
+        s.Click("BarImagesAndScan")
+        Dim ctl As ctlImageScanAndBrowse = Named(Of ctlImageScanAndBrowse)(Shown(s, Function() PubFrmImgAndScan), "CtlImageScanAndBrowse1")
+        s.Post(Sub() BarButton(ctl, rm.GetString("PATIENTS")).PerformClick())
+        Dim frmPick As frmListAstheneisEpilogi = Shown(s, Function() Application.OpenForms.OfType(Of frmListAstheneisEpilogi)().FirstOrDefault())
+        s.OnUI(Sub() MeldeRioSession.AllControls(frmPick).OfType(Of DevExpress.XtraEditors.TextEdit)().First().Text = strEponimo)
+        s.Post(Sub() MeldeRioSession.AllControls(frmPick).OfType(Of DevExpress.XtraEditors.SimpleButton)().First(Function(b) b.Text = "OK").PerformClick())
+        Gone(s, frmPick)
+        Assert.True(s.WaitFor(Function() ctl.EpilegmenosAsthenis(0) IsNot Nothing AndAlso Not Busy(ctl)), String.Join(" | ", s.Errors))
+        Return ctl
+    End Function
+
+    ' The item of the list that shows strTitle, opened in its document window.
+    Private Shared Function OpenItem(ByVal s As MeldeRioSession, ByVal ctl As ctlImageScanAndBrowse, ByVal strTitle As String) As frmDocument
+        s.Post(Sub()
+                   Items(ctl).Cast(Of ListViewItem)().First(Function(i) i.Text.EndsWith(strTitle)).Selected = True
+                   BarButton(ctl, "...").PerformClick()
+               End Sub)
+        Return Shown(s, Function() Application.OpenForms.OfType(Of frmDocument)().FirstOrDefault())
+    End Function
+
+    <Fact>
+    Public Sub APictureAndADocumentAddedForAPatientAreStoredListedAndShownAndOneDeletedIsGone()
+        Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Ακτινογραφίας")
+        Dim strDir As String = Path.Combine(Path.GetTempPath(), "melderio-docs-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(strDir)
+        Using bmp As New Drawing.Bitmap(40, 30)
+            Using g As Drawing.Graphics = Drawing.Graphics.FromImage(bmp)
+                g.Clear(Drawing.Color.Red)
+            End Using
+            bmp.Save(Path.Combine(strDir, "Πανοραμική.png"), Drawing.Imaging.ImageFormat.Png)
+        End Using
+        File.WriteAllText(Path.Combine(strDir, "Παραπεμπτικό.txt"), "Παραπομπή")
+        Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
+            Dim ctl As ctlImageScanAndBrowse = OpenImagesOf(s, "Ακτινογραφίας")
+            ' The user chooses both files in the file dialog and presses Open.
+            s.Post(Sub() BarButton(ctl, rm.GetString("SELECT_IMAGE")).PerformClick())
+            Dim frmOpen As Form = Shown(s, Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm"))
+            s.Post(Sub()
+                       MeldeRioSession.AllControls(frmOpen).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = """" & Path.Combine(strDir, "Πανοραμική.png") & """ """ & Path.Combine(strDir, "Παραπεμπτικό.txt") & """"
+                       MeldeRioSession.AllControls(frmOpen).OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                   End Sub)
+            Gone(s, frmOpen)
+            Assert.True(s.WaitFor(Function() Items(ctl).Count = 2 AndAlso Not Busy(ctl)), String.Join(" | ", s.Errors))
+            Assert.Equal(2, Count("SELECT COUNT(*) FROM DOCUMENTS WHERE PATIENTID = @p", objAsthenis.ID))
+            ' The picture's thumbnail is the picture; its document window shows it whole.
+            Dim objThumb As Drawing.Bitmap = s.OnUI(Function() CType(Items(ctl).Cast(Of ListViewItem)().First(Function(i) i.Text.EndsWith("Πανοραμική")).ImageList.Images(Items(ctl).Cast(Of ListViewItem)().First(Function(i) i.Text.EndsWith("Πανοραμική")).ImageIndex), Drawing.Bitmap))
+            Assert.Equal(Drawing.Color.Red.ToArgb(), objThumb.GetPixel(48, 48).ToArgb())
+            Dim frmPicture As frmDocument = OpenItem(s, ctl, "Πανοραμική")
+            Assert.Equal(New Drawing.Size(40, 30), s.OnUI(Function() Named(Of DevExpress.XtraEditors.PictureEdit)(frmPicture, "picDocument").Image.Size))
+            Assert.Equal("Ελένη Ακτινογραφίας", s.OnUI(Function() Named(Of Control)(frmPicture, "txtOnomateponimo").Text))
+            s.CloseWindow(frmPicture)
+            ' The document is opened and deleted, the question answered Yes.
+            Dim frmText As frmDocument = OpenItem(s, ctl, "Παραπεμπτικό")
+            Assert.Equal(".txt", s.OnUI(Function() Named(Of Control)(frmText, "txtFileExtension").Text))
+            s.AnswerYes = True
+            s.Post(Sub() Named(Of Button)(frmText, "btnDelete").PerformClick())
+            Gone(s, frmText)
+            Assert.Equal(0, Count("SELECT COUNT(*) FROM DOCUMENTS WHERE PATIENTID = @p AND FILEEXTENSION = '.txt'", objAsthenis.ID))
+            Assert.Equal({"Πανοραμική"}, s.OnUI(Function() Items(ctl).Cast(Of ListViewItem)().Select(Function(i) i.Text.Split(CChar(vbLf)).Last()).ToArray()))
+            Assert.True(s.CloseWindow(PubFrmImgAndScan))
+            Assert.Empty(s.Errors)
+        End Using
+        Directory.Delete(strDir, True)
+    End Sub
+
+    <Fact>
+    Public Sub ScanningADocumentReportsThatThereIsNoScanner()
+        Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Σάρωσης")
+        Dim objDoc As New MainWrk.cDocument With {.objDB = db.objDB, .DocumentBLOB = Text.Encoding.UTF8.GetBytes("Σημείωμα"), .FileExtension = ".txt",
+                                                  .FileNameWithoutExtension = "Σημείωμα", .DocumentType = MainWrk.modEnums.Document.OTHER_DOCUMENT, .DateAdded = Now}
+        objDoc.FileSize = objDoc.DocumentBLOB.Length
+        objDoc.RelatedPatient = objAsthenis
+        objDoc.Insert()
+        Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
+            Dim ctl As ctlImageScanAndBrowse = OpenImagesOf(s, "Σάρωσης")
+            Dim frm As frmDocument = OpenItem(s, ctl, "Σημείωμα")
+            ' The user opens the picture's menu and chooses Scan.
+            s.Post(Sub()
+                       Dim objPicture As Control = Named(Of Control)(frm, "picDocument")
+                       Dim objMenu As ContextMenuStrip = objPicture.ContextMenuStrip
+                       objMenu.Show(objPicture, New Drawing.Point(5, 5))
+                       Dim objScan As ToolStripItem = objMenu.Items.Cast(Of ToolStripItem)().First(Function(t) CType(t.Tag, DevExpress.XtraBars.BarItem).Name = "BarScan")
+                       objMenu.Close()
+                       objScan.PerformClick()
+                   End Sub)
+            Assert.True(s.WaitFor(Function() s.Messages.Count > 0), String.Join(" | ", s.Errors))
+            Assert.Contains("scanner", s.Messages.Single(), StringComparison.OrdinalIgnoreCase)
+            Assert.True(s.CloseWindow(frm))
+            Assert.True(s.CloseWindow(PubFrmImgAndScan))
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ABridgeButtonStartsItsProgramWithTheSelectedPatientOrWithoutOne()
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return ' the bridge program here is a shell script
+        Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Γεφυρίδη")
+        Dim strDir As String = Path.Combine(Path.GetTempPath(), "melderio-bridge-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(strDir)
+        Dim strCalls As String = Path.Combine(strDir, "calls.txt")
+        Dim strScript As String = Path.Combine(strDir, "viewer.sh")
+        File.WriteAllText(strScript, "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & strCalls & "'" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x """ & strScript & """").WaitForExit()
+        Using objCommand As New FbCommand("INSERT INTO BRIDGES (ID, BUTTONTITLE, BRIDGEAPPLICATION, BRIDGEPARAMETERS, BRIDGEHIDE, PROCESSNAME, TIMEOUT) " &
+                                          "VALUES (@p0, @p1, @p2, @p3, 0, '', 0)", CType(db.objDB.Connection, FbConnection))
+            objCommand.Parameters.AddWithValue("@p0", 2101)
+            objCommand.Parameters.AddWithValue("@p1", "Ακτινογράφος")
+            objCommand.Parameters.AddWithValue("@p2", strScript)
+            objCommand.Parameters.AddWithValue("@p3", "/P:[.ID.];[.LastName.];[.FirstName.]")
+            objCommand.ExecuteNonQuery()
+        End Using
+        Try
+            Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
+                ' The button sits on the bridges bar; no patient is selected yet, as in a fresh start.
+                Assert.True(s.OnUI(Function() MeldeRioSession.FindBarStripItem(PubFrmMain, "Bridge").Text = "Ακτινογράφος" AndAlso MeldeRioSession.FindBarStripItem(PubFrmMain, "Bridge").Owner.Visible))
+                s.OnUI(Sub() PubEpilegmenosAsthenis = Nothing)
+                s.Click("Bridge")
+                Assert.True(s.WaitFor(Function() File.Exists(strCalls) AndAlso File.ReadAllLines(strCalls).Length = 1), String.Join(" | ", s.Errors))
+                Assert.Equal("/P:[.ID.];[.LastName.];[.FirstName.]", File.ReadAllLines(strCalls)(0))
+                ' The user opens the patient from the list: the patient becomes the selected one.
+                s.Click("BarPatients")
+                Assert.True(s.WaitFor(Function() RowOf(PubFrmLstAstheneis, "Γεφυρίδη") IsNot Nothing), String.Join(" | ", s.Errors))
+                s.Post(Sub()
+                           Dim objRow As DataGridViewRow = RowOf(PubFrmLstAstheneis, "Γεφυρίδη")
+                           objRow.DataGridView.CurrentCell = objRow.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+                           Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
+                       End Sub)
+                Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault())
+                Assert.Equal(objAsthenis.ID, s.OnUI(Function() PubEpilegmenosAsthenis?.ID))
+                s.Click("Bridge")
+                Assert.True(s.WaitFor(Function() File.ReadAllLines(strCalls).Length = 2), String.Join(" | ", s.Errors))
+                Assert.Equal("/P:" & objAsthenis.ID & ";Γεφυρίδη;Ελένη", File.ReadAllLines(strCalls)(1))
+                Assert.True(s.WaitFor(Function() Named(Of ctlListAstheneis)(PubFrmLstAstheneis, "CtlListAstheneis1").CtlReady))
+                Assert.Empty(s.Errors)
+            End Using
+        Finally
+            Count("DELETE FROM BRIDGES WHERE ID = @p", 2101)
+            Directory.Delete(strDir, True)
+        End Try
+    End Sub
+End Class
