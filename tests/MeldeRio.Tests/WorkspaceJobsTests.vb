@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports FirebirdSql.Data.FirebirdClient
@@ -84,6 +85,9 @@ Public Class WorkspaceJobsTests
         s.OnUI(AddressOf TakeOverInvokeControl)
         s.Click("BarImagesAndScan")
         Dim ctl As ctlImageScanAndBrowse = Named(Of ctlImageScanAndBrowse)(Shown(s, Function() PubFrmImgAndScan), "CtlImageScanAndBrowse1")
+        ' The menu's handler lets the window draw (running pending calls, the test's too) before it
+        ' loads the list; the user goes on once the click is handled and the list has loaded.
+        Assert.True(s.WaitFor(Function() Not New Diagnostics.StackTrace().ToString().Contains("menuClick") AndAlso Not Busy(ctl)), String.Join(" | ", s.Errors))
         s.Post(Sub() BarButton(ctl, rm.GetString("PATIENTS")).PerformClick())
         Dim frmPick As frmListAstheneisEpilogi = Shown(s, Function() Application.OpenForms.OfType(Of frmListAstheneisEpilogi)().FirstOrDefault())
         s.OnUI(Sub() MeldeRioSession.AllControls(frmPick).OfType(Of DevExpress.XtraEditors.TextEdit)().First().Text = strEponimo)
@@ -127,12 +131,15 @@ Public Class WorkspaceJobsTests
             Assert.True(s.WaitFor(Function() Items(ctl).Count = 2 AndAlso Not Busy(ctl)), String.Join(" | ", s.Errors))
             Assert.Equal(2, Count("SELECT COUNT(*) FROM DOCUMENTS WHERE PATIENTID = @p", objAsthenis.ID))
             ' The picture's thumbnail is the picture; its document window shows it whole.
-            Dim objThumb As Drawing.Bitmap = s.OnUI(Function() CType(Items(ctl).Cast(Of ListViewItem)().First(Function(i) i.Text.EndsWith("Πανοραμική")).ImageList.Images(Items(ctl).Cast(Of ListViewItem)().First(Function(i) i.Text.EndsWith("Πανοραμική")).ImageIndex), Drawing.Bitmap))
-            Assert.Equal(Drawing.Color.Red.ToArgb(), objThumb.GetPixel(48, 48).ToArgb())
+            Dim objThumb As Bitmap = s.OnUI(Function()
+                                                Dim objItem As ListViewItem = Items(ctl).Cast(Of ListViewItem)().First(Function(i) i.Text.EndsWith("Πανοραμική"))
+                                                Return CType(objItem.ImageList.Images(objItem.ImageIndex), Bitmap)
+                                            End Function)
+            Assert.Equal(Color.Red.ToArgb(), objThumb.GetPixel(48, 48).ToArgb())
             Dim frmPicture As frmDocument = OpenItem(s, ctl, "Πανοραμική")
             Assert.Equal(New Drawing.Size(40, 30), s.OnUI(Function() Named(Of DevExpress.XtraEditors.PictureEdit)(frmPicture, "picDocument").Image.Size))
             Assert.Equal("Ελένη Ακτινογραφίας", s.OnUI(Function() Named(Of Control)(frmPicture, "txtOnomateponimo").Text))
-            s.CloseWindow(frmPicture)
+            Assert.True(s.CloseWindow(frmPicture))
             ' The document is opened and deleted, the question answered Yes.
             Dim frmText As frmDocument = OpenItem(s, ctl, "Παραπεμπτικό")
             Assert.Equal(".txt", s.OnUI(Function() Named(Of Control)(frmText, "txtFileExtension").Text))
@@ -150,7 +157,7 @@ Public Class WorkspaceJobsTests
     <Fact>
     Public Sub ScanningADocumentReportsThatThereIsNoScanner()
         Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Σάρωσης")
-        Dim objDoc As New MainWrk.cDocument With {.objDB = db.objDB, .DocumentBLOB = Text.Encoding.UTF8.GetBytes("Σημείωμα"), .FileExtension = ".txt",
+        Dim objDoc As New MainWrk.cDocument With {.objDB = db.objDB, .DocumentBLOB = System.Text.Encoding.UTF8.GetBytes("Σημείωμα"), .FileExtension = ".txt",
                                                   .FileNameWithoutExtension = "Σημείωμα", .DocumentType = MainWrk.modEnums.Document.OTHER_DOCUMENT, .DateAdded = Now}
         objDoc.FileSize = objDoc.DocumentBLOB.Length
         objDoc.RelatedPatient = objAsthenis
@@ -221,5 +228,39 @@ Public Class WorkspaceJobsTests
             Count("DELETE FROM BRIDGES WHERE ID = @p", 2101)
             Directory.Delete(strDir, True)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheWindowMenuTilesCascadesMinimizesRestoresAndClosesTheOpenWindows()
+        ' Separate windows (UIStyle 1), where the Window menu's arranging items show.
+        Using s As New MeldeRioSession(db, Sub()
+                                               PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False)
+                                               PubObjNINI.Configs("Settings").Set("UIStyle", 1)
+                                           End Sub)
+            s.Click("BarContacts")
+            s.Click("BarAppointmentLabels")
+            Assert.True(s.WaitFor(Function() PubFrmMain.MdiChildren.Count(Function(f) f.Visible) = 3), String.Join(" | ", s.Errors))
+            Dim frms As Form() = s.OnUI(Function() PubFrmMain.MdiChildren)
+            Dim getBounds As Func(Of Rectangle()) = Function() s.OnUI(Function() frms.Select(Function(f) f.Bounds).OrderBy(Function(r) r.Top).ThenBy(Function(r) r.Left).ToArray())
+            Dim objArea As Drawing.Size = s.OnUI(Function() MeldeRioSession.AllControls(PubFrmMain).OfType(Of MdiClient)().First().ClientSize)
+            ' Tiled one above the other, each as wide as the area; then side by side, each as high.
+            s.Click("BarOrizontiaParathesi")
+            Assert.True(s.WaitFor(Function() getBounds().All(Function(r) r.Width = objArea.Width) AndAlso getBounds().Select(Function(r) r.Top).Distinct().Count() = 3), String.Join(" / ", getBounds()))
+            s.Click("BarKatakorifiParathesi")
+            Assert.True(s.WaitFor(Function() getBounds().All(Function(r) r.Height = objArea.Height) AndAlso getBounds().Select(Function(r) r.Left).Distinct().Count() = 3), String.Join(" / ", getBounds()))
+            ' Cascaded: each window a step below and to the right of the one before.
+            s.Click("BarEpikalipsi")
+            Assert.True(s.WaitFor(Function()
+                                      Dim r As Rectangle() = getBounds()
+                                      Return r(1).Top > r(0).Top AndAlso r(1).Left > r(0).Left AndAlso r(2).Top > r(1).Top AndAlso r(2).Left > r(1).Left
+                                  End Function), String.Join(" / ", getBounds()))
+            s.Click("BarMinimizeAll")
+            Assert.True(s.WaitFor(Function() frms.All(Function(f) f.WindowState = FormWindowState.Minimized)), String.Join(" | ", s.Errors))
+            s.Click("BarNormalAll")
+            Assert.True(s.WaitFor(Function() frms.All(Function(f) f.WindowState = FormWindowState.Normal)), String.Join(" | ", s.Errors))
+            s.Click("BarCloseAll")
+            Assert.True(s.WaitFor(Function() PubFrmMain.MdiChildren.Length = 0 AndAlso frms.All(Function(f) f.IsDisposed)), String.Join(" | ", s.Errors))
+            Assert.Empty(s.Errors)
+        End Using
     End Sub
 End Class
