@@ -225,7 +225,10 @@ Public Class WorkspaceJobsTests
                 Assert.Empty(s.Errors)
             End Using
         Finally
-            Count("DELETE FROM BRIDGES WHERE ID = @p", 2101)
+            ' The other tests of the class start without the button.
+            Using objCommand As New FbCommand("DELETE FROM BRIDGES WHERE ID = 2101", CType(db.objDB.Connection, FbConnection))
+                objCommand.ExecuteNonQuery()
+            End Using
             Directory.Delete(strDir, True)
         End Try
     End Sub
