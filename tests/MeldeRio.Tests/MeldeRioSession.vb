@@ -16,8 +16,6 @@ Public Class MeldeRioSession
     Public ReadOnly Messages As New List(Of String)
     ' Set by a test so that the watchdog answers the next question box Yes, as the user does.
     Public AnswerYes As Boolean
-    ' The dialogs seen by the watchdog (UI thread only).
-    Private ReadOnly objDialogs As New HashSet(Of Form)
     Private ReadOnly objThread As Thread
     Private ReadOnly evReady As New ManualResetEventSlim
     Private ReadOnly strConfigFile As String
@@ -155,6 +153,17 @@ Public Class MeldeRioSession
         objHwnd.GetProperty("Queue", ANY).SetValue(objWindow, objX11.GetMethod("ThreadQueue", ANY).Invoke(objDriver, {Thread.CurrentThread}))
     End Sub
 
+    ' Whether the UI thread runs a dialog's modal loop (a dialog closed by the program keeps it until
+    ' the next window message, see CloseWindow): Mono gives that loop a context whose main form is
+    ' the dialog, where the program's own loop has none. Called on the UI thread.
+    Private Shared Function InModalLoop() As Boolean
+        Const ANY As BindingFlags = BindingFlags.Static Or BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+        Dim objMWFThread As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.Application+MWFThread")
+        If objMWFThread Is Nothing Then Return False
+        Dim objContext = CType(objMWFThread.GetProperty("Context", ANY).GetValue(objMWFThread.GetProperty("Current", ANY).GetValue(Nothing)), ApplicationContext)
+        Return objContext IsNot Nothing AndAlso objContext.MainForm IsNot Nothing
+    End Function
+
     Private Shared Function CallProgram(ByVal strModule As String, ByVal strMethod As String) As Object
         Dim objModule As Type = GetType(frmMain).Assembly.GetType("MeldeRio." & strModule, True)
         Return objModule.GetMethod(strMethod, BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(Nothing, Nothing)
@@ -251,7 +260,6 @@ Public Class MeldeRioSession
         dtLastTick = Now
         If blnEndLoop Then Application.ExitThread()
         For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If frm.Modal Then objDialogs.Add(frm)
             If TypeOf frm Is GenLib.frmError Then
                 AddError(String.Join(" / ", AllControls(frm).Select(Function(c) c.Text).Where(Function(s) s <> "")))
                 frm.Close()
@@ -307,27 +315,18 @@ Public Class MeldeRioSession
                 ' A dialog that was just closed keeps its modal loop until the next window message (see CloseWindow).
                 WaitFor(Function()
                             PubFrmMain.Invalidate()
-                            Return Not objDialogs.Any(Function(f) f.Modal)
+                            Return Not InModalLoop()
                         End Function, 10)
                 Post(Sub() PubFrmMain.Close())
             End If
             If Not objThread.Join(TimeSpan.FromSeconds(20)) Then
-                Dim strPhaseThen As String = strPhase
-                Dim blnClosed As Boolean = PubFrmMain Is Nothing OrElse PubFrmMain.IsDisposed
                 Dim strOpen As String = String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.GetType().Name & " " & f.Name)) &
-                    "; UI thread in " & strPhaseThen & ", watchdog last ran " & CInt((Now - dtLastTick).TotalSeconds) & " s ago"
+                    "; UI thread in " & strPhase & ", watchdog last ran " & CInt((Now - dtLastTick).TotalSeconds) & " s ago"
                 ' The loop is ended all the same (by the watchdog), so that the next session starts as a
                 ' fresh process would.
                 blnEndLoop = True
-                Dim blnEnded As Boolean = objThread.Join(TimeSpan.FromSeconds(10))
-                ' Mono may lose the quit that the closed main window sent to a loop still turning (the
-                ' watchdog ran): the window closed, and the quit sent again ended the loop. That the
-                ' program ends by itself is the closing test's own check.
-                If blnEnded AndAlso blnClosed AndAlso strPhaseThen = "message loop" Then
-                    Console.WriteLine("MeldeRioSession: the quit of the closed main window was sent again; " & strOpen)
-                Else
-                    Throw New TimeoutException("Closing the main window did not end the program; open: " & strOpen & "; errors: " & String.Join(" | ", Errors))
-                End If
+                objThread.Join(TimeSpan.FromSeconds(10))
+                Throw New TimeoutException("Closing the main window did not end the program; open: " & strOpen & "; errors: " & String.Join(" | ", Errors))
             End If
         Finally
             EndSession()
