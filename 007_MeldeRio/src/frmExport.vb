@@ -163,6 +163,8 @@ Public Class frmExport
                 m_AppointmentSynchronization.LoadAppointmentInStorage(Aptheon)
                 ' X. Synchronize with outlook
                 m_AppointmentSynchronization.SynchronizeWithOutlook()
+                ' The worker's own connection is closed when the sync is done.
+                ObjData.Connection.Close()
 
         End Select
     End Sub

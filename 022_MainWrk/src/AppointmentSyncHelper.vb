@@ -136,11 +136,17 @@ Public Class AppointmentSyncHelper
     ''' </summary>
     Public Shared ReadOnly Property CurrentUserID() As String
         Get
-            Dim domainsid As String = ""
+            Dim domainsid As String = "", usersid As String = ""
             ' A failure here is swallowed and leaves the third part empty, giving e.g.
-            ' "DOMAIN\name@S-1-5-21-1-2-3@".
+            ' "DOMAIN\name@S-1-5-21-1-2-3@"; the second part falls back the same way where there
+            ' are no SIDs (Mono), giving "name@@".
             Try
                 domainsid = WindowsIdentity.GetCurrent().Owner.AccountDomainSid.Value.ToString()
+            Catch ex As Exception
+
+            End Try
+            Try
+                usersid = WindowsIdentity.GetCurrent().User.AccountDomainSid.Value.ToString()
             Catch ex As Exception
 
             End Try
@@ -148,7 +154,7 @@ Public Class AppointmentSyncHelper
             ' Only the first value is kept; later calls return it even if the owner lookup would
             ' now give something else.
             If String.IsNullOrEmpty(sUserID) Then
-                sUserID = WindowsIdentity.GetCurrent().Name & "@" & WindowsIdentity.GetCurrent().User.AccountDomainSid.Value.ToString & "@" & domainsid
+                sUserID = WindowsIdentity.GetCurrent().Name & "@" & usersid & "@" & domainsid
             End If
             Return sUserID
         End Get

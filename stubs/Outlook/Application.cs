@@ -62,6 +62,16 @@ namespace Outlook
             get { return Path.GetFileNameWithoutExtension(file); }
         }
 
+        /// <summary>The calendar is "\\Personal Folders\Calendar", a subfolder that path, a backslash and its name.</summary>
+        public string FolderPath
+        {
+            get
+            {
+                string dir = Path.GetDirectoryName(file);
+                return Path.GetFileName(dir) == "Outlook" ? @"\\Personal Folders\" + Name : new MAPIFolder(dir + ".ics").FolderPath + @"\" + Name;
+            }
+        }
+
         public Items Items
         {
             get { return new Items(this, ICalendarFile.Read(this)); }
@@ -82,6 +92,13 @@ namespace Outlook
             var items = ICalendarFile.Read(this);
             items.RemoveAll(i => i.Uid == item.Uid);
             items.Add(item);
+            ICalendarFile.Write(file, items);
+        }
+
+        internal void Delete(AppointmentItem item)
+        {
+            var items = ICalendarFile.Read(this);
+            items.RemoveAll(i => i.Uid == item.Uid);
             ICalendarFile.Write(file, items);
         }
 
@@ -138,6 +155,10 @@ namespace Outlook
         }
 
         internal string Uid { get; set; }
+        public string EntryID { get { return Uid; } }
+        public DateTime LastModificationTime { get; internal set; }
+        public bool IsRecurring { get { return Recurrence != null; } }
+        public string Location { get; set; }
         public DateTime Start { get; set; }
         public DateTime End { get; set; }
         public bool AllDayEvent { get; set; }
@@ -155,7 +176,13 @@ namespace Outlook
 
         public void Save()
         {
+            LastModificationTime = DateTime.Now;
             folder.Save(this);
+        }
+
+        public void Delete()
+        {
+            folder.Delete(this);
         }
     }
 

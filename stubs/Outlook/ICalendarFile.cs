@@ -35,6 +35,8 @@ namespace Outlook
                     case "DTEND": item.End = ParseTime(value); break;
                     case "SUMMARY": item.Subject = Unescape(value); break;
                     case "DESCRIPTION": item.Body = Unescape(value); break;
+                    case "LOCATION": item.Location = Unescape(value); break;
+                    case "LAST-MODIFIED": item.LastModificationTime = ParseTime(value); break;
                     case "X-MILEAGE": item.Mileage = Unescape(value); break;
                     case "X-BUSYSTATUS": item.BusyStatus = int.Parse(value); break;
                     case "RRULE": item.GetRecurrencePattern().RecurrenceType = Math.Max(0, Array.IndexOf(Frequencies, value.Replace("FREQ=", "").Split(';')[0])); break;
@@ -57,6 +59,8 @@ namespace Outlook
                 sb.Append("DTEND").Append(value).Append(':').Append(item.End.ToString(format, CultureInfo.InvariantCulture)).Append("\r\n");
                 sb.Append("SUMMARY:").Append(Escape(item.Subject)).Append("\r\n");
                 sb.Append("DESCRIPTION:").Append(Escape(item.Body)).Append("\r\n");
+                sb.Append("LOCATION:").Append(Escape(item.Location)).Append("\r\n");
+                sb.Append("LAST-MODIFIED:").Append(item.LastModificationTime.ToUniversalTime().ToString(TimeFormat, CultureInfo.InvariantCulture)).Append("Z\r\n");
                 sb.Append("TRANSP:").Append(item.BusyStatus == 0 ? "TRANSPARENT" : "OPAQUE").Append("\r\n");
                 sb.Append("X-BUSYSTATUS:").Append(item.BusyStatus).Append("\r\n");
                 sb.Append("X-MILEAGE:").Append(Escape(item.Mileage)).Append("\r\n");

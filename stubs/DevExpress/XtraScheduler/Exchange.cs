@@ -1,13 +1,10 @@
-// Stand-in for DevExpress XtraScheduler exchange with Outlook. Outlook itself is not here: its calendar is a
-// plain local store (an XML file per user under the application-data folder) that receives what the program
-// exports and hands back what it holds, through the same synchronizer events the program handles.
+// Stand-in for DevExpress XtraScheduler exchange with Outlook: Outlook's calendar is reached late bound through
+// its automation server ("Outlook.Application"; here the Outlook stand-in beside the program), which receives
+// what the program exports and hands back what it holds, through the same synchronizer events the program handles.
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
-using System.Globalization;
-using System.IO;
 using System.Linq;
-using System.Xml.Linq;
 using DevExpress.XtraScheduler.Outlook.Interop;
 
 namespace DevExpress.XtraScheduler.Exchange
@@ -90,68 +87,60 @@ namespace DevExpress.XtraScheduler.Outlook
 
     public static class OutlookExchangeHelper
     {
-        public static string[] GetOutlookCalendarPaths() => OutlookCalendarStore.FolderNames();
+        public static string[] GetOutlookCalendarPaths() => OutlookCalendarStore.Folders().Select(f => (string)f.FolderPath).ToArray();
     }
 
-    /// <summary>The local calendar that stands in for Outlook's.</summary>
-    public static class OutlookCalendarStore
+    /// <summary>Outlook's calendar, reached late bound through its automation server ("Outlook.Application"), as the real library reaches it.</summary>
+    internal static class OutlookCalendarStore
     {
-        public const string DefaultFolder = @"\\Personal Folders\Calendar";
-        static string FilePath => Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "OutlookCalendarStandIn", "calendar.xml");
-
-        public static string[] FolderNames()
+        /// <summary>The default calendar folder and its subfolders, depth first.</summary>
+        internal static List<dynamic> Folders()
         {
-            var names = Load().Select(i => i.Folder).Distinct().ToList();
-            if (!names.Contains(DefaultFolder)) names.Insert(0, DefaultFolder);
-            return names.ToArray();
+            dynamic app = Microsoft.VisualBasic.Interaction.CreateObject("Outlook.Application", "");
+            var folders = new List<dynamic>();
+            AddWithSubfolders(folders, app.GetNamespace("MAPI").GetDefaultFolder(9));
+            return folders;
         }
 
-        internal static List<OutlookAppointmentItem> Load()
+        static void AddWithSubfolders(List<dynamic> folders, dynamic folder)
         {
-            if (!File.Exists(FilePath)) return new List<OutlookAppointmentItem>();
-            return XElement.Load(FilePath).Elements("Item").Select(OutlookAppointmentItem.FromXml).ToList();
+            folders.Add(folder);
+            for (int i = 1; i <= (int)folder.Folders.Count; i++) AddWithSubfolders(folders, folder.Folders[i]);
         }
 
-        internal static void Save(List<OutlookAppointmentItem> items)
+        /// <summary>The folder of that path; an empty name is the default calendar.</summary>
+        internal static dynamic Folder(string name)
         {
-            Directory.CreateDirectory(Path.GetDirectoryName(FilePath));
-            new XElement("Calendar", items.Where(i => !i.Deleted).Select(i => i.ToXml())).Save(FilePath);
+            var folders = Folders();
+            return string.IsNullOrEmpty(name) ? folders[0] : folders.First(f => (string)f.FolderPath == name);
         }
 
-        internal static string Folder(string name) => string.IsNullOrEmpty(name) ? DefaultFolder : name;
+        internal static List<OutlookAppointmentItem> Items(dynamic folder)
+        {
+            var items = new List<OutlookAppointmentItem>();
+            dynamic all = folder.Items;
+            for (int i = 1; i <= (int)all.Count; i++) items.Add(new OutlookAppointmentItem(all[i]));
+            return items;
+        }
     }
 
+    /// <summary>One of Outlook's appointment items.</summary>
     public class OutlookAppointmentItem : _AppointmentItem
     {
-        internal string Folder = OutlookCalendarStore.DefaultFolder;
-        internal bool Deleted, Saved;
-        public string EntryID { get; internal set; } = "";
-        public DateTime Start { get; set; }
-        public DateTime End { get; set; }
-        public string Subject { get; set; } = "";
-        public string Body { get; set; } = "";
-        public string Location { get; set; } = "";
-        public bool AllDayEvent { get; set; }
-        public bool IsRecurring { get; set; }
-        public OlBusyStatus BusyStatus { get; set; } = OlBusyStatus.olBusy;
-        public DateTime LastModificationTime { get; internal set; } = DateTime.Now;
-        public void Save() { Saved = true; LastModificationTime = DateTime.Now; if (EntryID == "") EntryID = Guid.NewGuid().ToString("N").ToUpperInvariant(); }
-        public void Delete() { Deleted = true; }
-
-        internal XElement ToXml() => new XElement("Item",
-            new XAttribute("Folder", Folder), new XAttribute("EntryID", EntryID), new XAttribute("Start", Start.ToString("o")), new XAttribute("End", End.ToString("o")),
-            new XAttribute("AllDay", AllDayEvent), new XAttribute("Busy", (int)BusyStatus), new XAttribute("Modified", LastModificationTime.ToString("o")),
-            new XElement("Subject", Subject), new XElement("Body", Body), new XElement("Location", Location));
-
-        internal static OutlookAppointmentItem FromXml(XElement e) => new OutlookAppointmentItem
-        {
-            Folder = (string)e.Attribute("Folder"), EntryID = (string)e.Attribute("EntryID"),
-            Start = DateTime.Parse((string)e.Attribute("Start"), CultureInfo.InvariantCulture, DateTimeStyles.RoundtripKind),
-            End = DateTime.Parse((string)e.Attribute("End"), CultureInfo.InvariantCulture, DateTimeStyles.RoundtripKind),
-            AllDayEvent = (bool)e.Attribute("AllDay"), BusyStatus = (OlBusyStatus)(int)e.Attribute("Busy"),
-            LastModificationTime = DateTime.Parse((string)e.Attribute("Modified"), CultureInfo.InvariantCulture, DateTimeStyles.RoundtripKind),
-            Subject = (string)e.Element("Subject") ?? "", Body = (string)e.Element("Body") ?? "", Location = (string)e.Element("Location") ?? ""
-        };
+        readonly dynamic item;
+        internal OutlookAppointmentItem(dynamic item) { this.item = item; }
+        public string EntryID => item.EntryID;
+        public DateTime Start { get => item.Start; set => item.Start = value; }
+        public DateTime End { get => item.End; set => item.End = value; }
+        public string Subject { get => item.Subject ?? ""; set => item.Subject = value; }
+        public string Body { get => item.Body ?? ""; set => item.Body = value; }
+        public string Location { get => item.Location ?? ""; set => item.Location = value; }
+        public bool AllDayEvent { get => item.AllDayEvent; set => item.AllDayEvent = value; }
+        public bool IsRecurring => item.IsRecurring;
+        public OlBusyStatus BusyStatus { get => (OlBusyStatus)(int)item.BusyStatus; set => item.BusyStatus = (int)value; }
+        public DateTime LastModificationTime => item.LastModificationTime;
+        public void Save() => item.Save();
+        public void Delete() => item.Delete();
     }
 
     /// <summary>Export synchronization: new appointments are created in the calendar, linked ones replaced, calendar items without a match offered for deletion.</summary>
@@ -162,9 +151,8 @@ namespace DevExpress.XtraScheduler.Outlook
 
         public override void Synchronize()
         {
-            var all = OutlookCalendarStore.Load();
-            var folder = OutlookCalendarStore.Folder(CalendarFolderName);
-            var items = all.Where(i => i.Folder == folder).ToList();
+            dynamic folder = OutlookCalendarStore.Folder(CalendarFolderName);
+            List<OutlookAppointmentItem> items = OutlookCalendarStore.Items(folder);
             var matched = new HashSet<OutlookAppointmentItem>();
             foreach (var apt in Storage.Appointments.Items.ToList())
             {
@@ -178,12 +166,11 @@ namespace DevExpress.XtraScheduler.Outlook
                 }
                 else
                 {
-                    var created = new OutlookAppointmentItem { Folder = folder };
+                    var created = new OutlookAppointmentItem(folder.Items.Add());
                     CopyTo(apt, created);
                     var e = new OutlookAppointmentSynchronizingEventArgs(apt, created, SynchronizeOperation.Create);
                     if (!RaiseSynchronizing(e)) continue;
                     created.Save();
-                    all.Add(created);
                     SetForeignId(apt, created.EntryID);
                     RaiseSynchronized(apt);
                 }
@@ -193,7 +180,6 @@ namespace DevExpress.XtraScheduler.Outlook
                 var e = new OutlookAppointmentSynchronizingEventArgs(null, item, SynchronizeOperation.Delete);
                 if (RaiseSynchronizing(e)) item.Delete();
             }
-            OutlookCalendarStore.Save(all);
         }
 
         static void CopyTo(Appointment a, OutlookAppointmentItem i)
@@ -207,10 +193,10 @@ namespace DevExpress.XtraScheduler.Outlook
     {
         public OutlookImporter(SchedulerStorage storage) : base(storage) { }
         public string CalendarFolderName { get; set; } = "";
-        public override long SourceObjectCount => OutlookCalendarStore.Load().Count(i => i.Folder == OutlookCalendarStore.Folder(CalendarFolderName));
+        public override long SourceObjectCount => (int)OutlookCalendarStore.Folder(CalendarFolderName).Items.Count;
         public override void Import()
         {
-            foreach (var item in OutlookCalendarStore.Load().Where(i => i.Folder == OutlookCalendarStore.Folder(CalendarFolderName)))
+            foreach (OutlookAppointmentItem item in OutlookCalendarStore.Items(OutlookCalendarStore.Folder(CalendarFolderName)))
             {
                 var a = new Appointment();
                 a.Start = item.Start; a.End = item.End; a.Subject = item.Subject; a.Description = item.Body; a.Location = item.Location; a.AllDay = item.AllDayEvent;
