@@ -95,4 +95,36 @@ Public Class SyncAndUpdateTests
             File.Delete(strFile)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub TheAutomaticBackupWritesItsBackupBesideTheDatabaseOnceItsInitialDelayHasPassed()
+        Dim dtStart As Date = Now.AddSeconds(-1)
+        Dim objBackups As New List(Of FileInfo)
+        ' The server's own user writes the backup: the folder is made for it as melderio.sh makes it.
+        Dim strFolder As String = Path.Combine(Path.GetDirectoryName(db.objDB.Connection.Database), "Backup")
+        Process.Start("install", "-d -g firebird -m 775 " & strFolder).WaitForExit()
+        Try
+            Using s As New MeldeRioSession(db, Sub()
+                                                   NoStartupScreens()
+                                                   PubObjNINI.Configs("Database").Set("AutomaticBackup", True)
+                                               End Sub)
+                Dim objWorker = s.OnUI(Function() AsyncServiceProvider.Workers.OfType(Of Elvovex.Async.FirebirdBackupWorker)().Single())
+                ' The Backup folder beside the database.
+                Assert.Equal(strFolder, objWorker.BackupFolder.FullName.TrimEnd("/"c))
+                Dim NewBackups = Function() objWorker.BackupFolder.GetFiles(objWorker.ApplicationName & ".Database.*.bak").Where(Function(f) f.Name.EndsWith(".bak") AndAlso f.CreationTime >= dtStart).ToList()
+                ' Nothing within the first four minutes of the worker's first run...
+                Threading.Thread.Sleep(1000)
+                Assert.NotNull(objWorker.FirstCallTime)
+                Assert.Empty(NewBackups())
+                ' ...and a backup once they have passed.
+                objWorker.FirstCallTime = objWorker.FirstCallTime.Value.AddMinutes(-4)
+                Assert.True(s.WaitFor(Function() NewBackups().Count = 1 OrElse s.Errors.Any(), 60), String.Join(" | ", s.Errors))
+                objBackups = NewBackups()
+                Assert.True(objBackups(0).Length > 0)
+                Assert.Empty(s.Errors)
+            End Using
+        Finally
+            objBackups.ForEach(Sub(f) f.Delete())
+        End Try
+    End Sub
 End Class
