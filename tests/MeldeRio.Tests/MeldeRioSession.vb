@@ -27,13 +27,14 @@ Public Class MeldeRioSession
     Private objUICulture, objCulture As Globalization.CultureInfo
     Private blnEndLoop As Boolean
 
-    ' objSettings changes the loaded settings (in memory) before the program reads them.
-    Public Sub New(ByVal db As MainWrkDatabase, Optional ByVal objSettings As Action = Nothing)
+    ' objSettings changes the loaded settings (in memory) before the program reads them; strArgs is
+    ' the program's command line; blnCheckUpdate runs CheckUpdate in Main's order.
+    Public Sub New(ByVal db As MainWrkDatabase, Optional ByVal objSettings As Action = Nothing, Optional ByVal strArgs As String() = Nothing, Optional ByVal blnCheckUpdate As Boolean = False)
         ' The session may write the settings file beside the exe; it is put back when the session ends.
         strConfigFile = Path.Combine(Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "AppConfig.nini.xml")
         bytConfig = File.ReadAllBytes(strConfigFile)
         EnsureEntryAssembly()
-        objThread = New Thread(Sub() Run(db, objSettings)) With {.IsBackground = True, .Name = "UI Thread"}
+        objThread = New Thread(Sub() Run(db, objSettings, strArgs, blnCheckUpdate)) With {.IsBackground = True, .Name = "UI Thread"}
         objThread.SetApartmentState(ApartmentState.STA)
         objThread.Start()
         If Not evReady.Wait(TimeSpan.FromSeconds(60)) OrElse exStart IsNot Nothing Then
@@ -144,7 +145,7 @@ Public Class MeldeRioSession
         Return objModule.GetMethod(strMethod, BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(Nothing, Nothing)
     End Function
 
-    Private Sub Run(ByVal db As MainWrkDatabase, ByVal objSettings As Action)
+    Private Sub Run(ByVal db As MainWrkDatabase, ByVal objSettings As Action, ByVal strArgs As String(), ByVal blnCheckUpdate As Boolean)
         Try
             Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
             TakeOverQuitWindow()
@@ -160,13 +161,17 @@ Public Class MeldeRioSession
             PubRestoringDatabase = False
             PubBackingupDatabase = False
 
-            ' Main before ProgressA (CheckPrevInstance and CheckUpdate set nothing and are left out).
+            ' Main before ProgressA (CheckPrevInstance sets nothing and is left out; CheckUpdate runs when asked).
             rm = Localization.Language.GetResources()
             PubAppName = "MeldeRio"
             PubCompanyName = "Example Software House"
+            If strArgs IsNot Nothing Then
+                Dim objApp As Object = GetType(frmMain).Assembly.GetType("MeldeRio.My.MyProject").GetProperty("Application", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+                GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(objApp, Array.AsReadOnly(strArgs))
+            End If
             For Each strStep As String In {"GetApplicationPath", "SetRelativePaths", "CreateObjErr", "CreatePublicObjXML_ObjFrm",
-                                           "AcceptCommandLineParams", "SetUILanguage", "ShowSplashForm"}
-                CallProgram("modMain", strStep)
+                                           "AcceptCommandLineParams", "SetUILanguage", "CheckUpdate", "ShowSplashForm"}
+                If strStep <> "CheckUpdate" OrElse blnCheckUpdate Then CallProgram("modMain", strStep)
             Next
             If objSettings IsNot Nothing Then objSettings()
             DevExpress.UserSkins.OfficeSkins.Register()

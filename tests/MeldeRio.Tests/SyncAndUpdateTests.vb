@@ -1,4 +1,5 @@
 Imports System.Windows.Forms
+Imports System.Xml.Linq
 Imports FirebirdSql.Data.FirebirdClient
 Imports MeldeRio
 
@@ -39,6 +40,13 @@ Public Class SyncAndUpdateTests
             Return Convert.ToInt32(objCommand.ExecuteScalar())
         End Using
     End Function
+
+    Private Sub Execute(ByVal strSQL As String, ByVal objValue As Object)
+        Using objCommand As New FbCommand(strSQL, CType(db.objDB.Connection, FbConnection))
+            objCommand.Parameters.AddWithValue("@p", objValue)
+            objCommand.ExecuteNonQuery()
+        End Using
+    End Sub
 
     Private Function NewAppointment(ByVal strEponimo As String, ByVal dtStart As Date) As MainWrk.cAstheniRandevou
         Dim objRandevou As New MainWrk.cAstheniRandevou With {.oObjDB = db.objDB, .IDAstheni = db.NewPatient(strEponimo).ID, .Simioseis = "",
@@ -126,5 +134,66 @@ Public Class SyncAndUpdateTests
         Finally
             objBackups.ForEach(Sub(f) f.Delete())
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub AStartWithANewVersionFlaggedAppliesItsUpdateScriptToTheDatabaseAndClearsTheFlag()
+        ' The install root (the folder above the program's) holds Start.xms and the new version's
+        ' folder, with its database and its UpdateSQLScript.sql.
+        Dim strRoot As String = Path.GetDirectoryName(Path.GetDirectoryName(GetType(frmMain).Assembly.Location))
+        Dim strStart As String = Path.Combine(strRoot, "Start.xms")
+        Dim strNew As String = "MeldeRio-" & Guid.NewGuid().ToString("N")
+        Dim strDatabase As String = Path.Combine(strRoot, strNew, "Data", "Database.fdb")
+        Dim strLocal As String = "User=SYSDBA;Database=" & strDatabase & ";ServerType=1;ClientLibrary=libfbclient.so.2;Charset=UTF8;Dialect=3;Pooling=false"
+        Dim bytStart As Byte() = If(File.Exists(strStart), File.ReadAllBytes(strStart), Nothing)
+        Directory.CreateDirectory(Path.GetDirectoryName(strDatabase))
+        ' Made as melderio.sh makes it: by SYSDBA, with the program's login in the RDB$ADMIN role.
+        FbConnection.CreateDatabase(strLocal, 16384, True, True)
+        Using objConnection As New FbConnection(strLocal)
+            objConnection.Open()
+            Call New FbCommand("GRANT RDB$ADMIN TO USER MELDERIO", objConnection).ExecuteNonQuery()
+        End Using
+        File.WriteAllText(Path.Combine(strRoot, strNew, "UpdateSQLScript.sql"), "CREATE TABLE UPDATE_CHECK (ID INTEGER);" & vbLf & "INSERT INTO UPDATE_CHECK (ID) VALUES (7);" & vbLf)
+        File.WriteAllText(strStart, "<root><Run><Directory EXEPath=""net48"" EXEFilename=""MeldeRio.exe""/></Run>" &
+                          "<Update><NewVersion Flag=""True"" EXEPath=""" & strNew & """ EXEFilename=""MeldeRio.exe""/></Update></root>")
+        Try
+            Using s As New MeldeRioSession(db, AddressOf NoStartupScreens, blnCheckUpdate:=True)
+                Assert.Contains(rm.GetString("UPDATE_SUCCESSFUL"), s.Messages)
+                Assert.Empty(s.Errors)
+            End Using
+            Using objConnection As New FbConnection(strLocal)
+                objConnection.Open()
+                Assert.Equal(7, CInt(New FbCommand("SELECT ID FROM UPDATE_CHECK", objConnection).ExecuteScalar()))
+            End Using
+            ' The flag is cleared and the new version is the one that runs.
+            Dim objStart = XDocument.Load(strStart).Root
+            Assert.Equal("False", objStart.Element("Update").Element("NewVersion").Attribute("Flag").Value)
+            Assert.Equal(strNew, objStart.Element("Run").Element("Directory").Attribute("EXEPath").Value)
+            Assert.Equal("net48", objStart.Element("Update").Element("PreviousVersionPath").Attribute("EXEPath").Value)
+        Finally
+            If bytStart Is Nothing Then File.Delete(strStart) Else File.WriteAllBytes(strStart, bytStart)
+            FbConnection.ClearAllPools()
+            Directory.Delete(Path.Combine(strRoot, strNew), True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheUpdateDataParameterRewritesTheCatalogueDataInEnglish()
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM TREATMENT_CATEGORIES WHERE DESCRIPTION = @p", "Fillings"))
+        ' The sample patients 100 and 101 that the data names, as a shipped database holds them.
+        For Each intID As Integer In {100, 101}
+            Execute("UPDATE ASTHENEIS SET ID = " & intID & " WHERE ID = @p", CInt(db.NewPatient("Δείγματος").ID))
+        Next
+        Using s As New MeldeRioSession(db, AddressOf NoStartupScreens, {"-updatedata", "en"})
+            Assert.Empty(s.Errors)
+        End Using
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM TREATMENT_CATEGORIES WHERE ID = 1 AND DESCRIPTION = @p", "Fillings"))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM APPOINTMENT_LABELS WHERE NAME = @p", "URGENT"))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM PROVIDERS WHERE ID = 200 AND NAME = @p", "Secretariat"))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM ASTHENEIS WHERE ID = 101 AND ONOMA = @p", "Patient B"))
+        ' The insurance carriers are replaced by the two of the English data.
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM ASFALISTIKATAMEIA WHERE DESCRIPTION = @p", "Private"))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM ASFALISTIKATAMEIA WHERE DESCRIPTION = @p", "Insurance"))
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM ASFALISTIKATAMEIA WHERE DESCRIPTION = @p", "Ιδιώτης"))
     End Sub
 End Class
