@@ -196,4 +196,40 @@ Public Class SyncAndUpdateTests
         Assert.Equal(1, Count("SELECT COUNT(*) FROM ASFALISTIKATAMEIA WHERE DESCRIPTION = @p", "Insurance"))
         Assert.Equal(0, Count("SELECT COUNT(*) FROM ASFALISTIKATAMEIA WHERE DESCRIPTION = @p", "Ιδιώτης"))
     End Sub
+
+    ' The calendar sync that the practice settings turn on (the refresh token of the sign-in and the
+    ' calendar chosen saved with them). The worker gets the sync details of the calendar service
+    ' from the subscription service, a licensing server that refuses here, so the sync ends there.
+    <Fact>
+    Public Sub TheGoogleCalendarSyncRunsFromTheStartWhenTheSettingsTurnItOnAndNotOtherwise()
+        Dim objPractice As New MainWrk.cPracticeInfo(db.objDB)
+        ' The book's sync button (a field of the book's control).
+        Dim SyncButton = Function() CType(GetType(ctlAppointments).GetProperty("BarButtonCalendarSync", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+                             GetValue(MeldeRioSession.AllControls(PubFrmAsthenisRandevou).OfType(Of ctlAppointments)().First()), DevExpress.XtraBars.BarItem)
+        For Each blnOn As Boolean In {True, False}
+            objPractice.LoadPracticeInfoData()
+            objPractice.GoogleCalendarSyncFlag = blnOn
+            objPractice.GooglePassword = "refresh-token-of-the-sign-in"
+            objPractice.GoogleCalendarGUID = "primary"
+            objPractice.ApothikefsiStoixeiwn()
+            Using s As New MeldeRioSession(db, Sub()
+                                                   PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False)
+                                                   PubObjNINI.Configs("Settings").Set("RecallsCheckAtStartup", False)
+                                               End Sub)
+                Dim objWorker = s.OnUI(Function() AsyncServiceProvider.GetFirstWorker(Of GoogleCalendarSyncWorker)())
+                If blnOn Then
+                    ' The appointment book, open from the start, shows the sync button with the outcome of the worker's first run.
+                    Assert.True(s.WaitFor(Function() PubFrmAsthenisRandevou IsNot Nothing AndAlso SyncButton().Visibility = DevExpress.XtraBars.BarItemVisibility.Always AndAlso
+                                              SyncButton().Caption.StartsWith(rm.GetString("ERROR_GOOGLE_CALENDAR_SYNC"))), String.Join(" | ", s.Errors))
+                    Assert.Contains("Connection refused", s.OnUI(Function() SyncButton().Hint))
+                    Assert.False(objWorker.Disabled)
+                Else
+                    Threading.Thread.Sleep(1000)
+                    Assert.True(objWorker.Disabled)
+                    Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Never, s.OnUI(Function() SyncButton().Visibility))
+                End If
+                Assert.Empty(s.Errors)
+            End Using
+        Next
+    End Sub
 End Class
