@@ -165,6 +165,8 @@ Public Class MeldeRioSession
             rm = Localization.Language.GetResources()
             PubAppName = "MeldeRio"
             PubCompanyName = "Example Software House"
+            ' A fresh process starts without the data language of an earlier -updatedata.
+            GetType(frmMain).Assembly.GetType("MeldeRio.modMain").GetField("argInsertData", BindingFlags.Static Or BindingFlags.NonPublic).SetValue(Nothing, "")
             If strArgs IsNot Nothing Then
                 Dim objApp As Object = GetType(frmMain).Assembly.GetType("MeldeRio.My.MyProject").GetProperty("Application", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
                 GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(objApp, Array.AsReadOnly(strArgs))

@@ -81,7 +81,7 @@ Public Class SyncAndUpdateTests
                        End Sub)
                 Dim Export = Sub(intRun As Integer)
                                  s.Post(Sub() Named(Of DevExpress.XtraEditors.SimpleButton)(frm, "btnSynchronize").PerformClick())
-                                 Assert.True(s.WaitFor(Function() s.Messages.Where(Function(m) m = rm.GetString("PROCESS_COMPLETED")).Count() = intRun OrElse s.Errors.Any(), 60), String.Join(" | ", s.Errors))
+                                 Assert.True(s.WaitFor(Function() s.Messages.Where(Function(m) m = rm.GetString("PROCESS_COMPLETED")).Count() = intRun OrElse s.Errors.Any(), 60), "Export " & intRun & ": " & String.Join(" | ", s.Messages))
                                  Assert.Empty(s.Errors)
                              End Sub
                 Export(1)
