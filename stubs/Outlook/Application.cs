@@ -1,7 +1,7 @@
-// Stand-in for Outlook's automation server ("Outlook.Application", which GenLib.cOutlook creates late
-// bound through CreateObject; Mono's CreateObject finds this class by its ProgId): the calendar is an
-// iCalendar file under the user's application data (Outlook/Calendar.ics, its subfolders in
-// Outlook/Calendar/*.ics) that any calendar program opens.
+// Stand-in for Outlook's automation server ("Outlook.Application", which GenLib.cOutlook and the scheduler's
+// Outlook exchange create late bound through CreateObject; Mono's CreateObject finds this class by its
+// ProgId): the calendar is an iCalendar file under the user's application data (Outlook/Calendar.ics,
+// its subfolders in Outlook/Calendar/*.ics) that any calendar program opens.
 using System;
 using System.Collections.Generic;
 using System.IO;
