@@ -69,8 +69,8 @@ Public Class SyncAndUpdateTests
         Dim strFile As String = Path.Combine(strAppData, "Outlook", "Calendar", strName & ".ics")
         Directory.CreateDirectory(Path.GetDirectoryName(strFile))
         File.WriteAllText(strFile, "BEGIN:VCALENDAR" & vbCrLf & "VERSION:2.0" & vbCrLf & "END:VCALENDAR" & vbCrLf)
-        Dim objFirst = NewAppointment("Εξαγωγής", Today.AddDays(1).AddHours(9))
-        Dim objSecond = NewAppointment("Διαγραφής", Today.AddDays(1).AddHours(11))
+        Dim objFirst = NewAppointment("Εξαγωγής", Today.AddHours(9))
+        Dim objSecond = NewAppointment("Διαγραφής", Today.AddHours(11))
         Try
             Using s As New MeldeRioSession(db, AddressOf NoStartupScreens)
                 s.Click("BarExportData")
@@ -93,7 +93,20 @@ Public Class SyncAndUpdateTests
                 Assert.Equal(1, IcsEvents(strFile, "Εξαγωγής Ελένη"))
                 Assert.Equal(1, IcsEvents(strFile, "Διαγραφής Ελένη"))
                 ' An appointment deleted in the program goes from Outlook, with its sync record.
-                objSecond.Delete(objSecond.ID)
+                s.Click("BarAppointments")
+                Dim objScheduler As DevExpress.XtraScheduler.SchedulerControl = Nothing
+                Dim objApt As DevExpress.XtraScheduler.Appointment = Nothing
+                Assert.True(s.WaitFor(Function()
+                                          objScheduler = If(PubFrmAsthenisRandevou Is Nothing, Nothing, MeldeRioSession.AllControls(PubFrmAsthenisRandevou).OfType(Of DevExpress.XtraScheduler.SchedulerControl)().FirstOrDefault())
+                                          objApt = If(objScheduler Is Nothing, Nothing, objScheduler.Storage.Appointments.Items.FirstOrDefault(Function(a) a.Subject = "Διαγραφής Ελένη"))
+                                          Return objApt IsNot Nothing
+                                      End Function), String.Join(" | ", s.Errors))
+                ' The user picks it in the book and presses Delete.
+                s.OnUI(Sub()
+                           objScheduler.SelectedAppointments.Add(objApt)
+                           GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(objScheduler, {New KeyEventArgs(Keys.Delete)})
+                       End Sub)
+                Assert.Equal(0, Count("SELECT COUNT(*) FROM ASTHENWNRANDEVOU WHERE ID = @p", CInt(objSecond.ID)))
                 Export(3)
                 Assert.Equal(1, IcsEvents(strFile, "Εξαγωγής Ελένη"))
                 Assert.Equal(0, IcsEvents(strFile, "Διαγραφής Ελένη"))
