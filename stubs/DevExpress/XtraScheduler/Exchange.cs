@@ -87,60 +87,78 @@ namespace DevExpress.XtraScheduler.Outlook
 
     public static class OutlookExchangeHelper
     {
-        public static string[] GetOutlookCalendarPaths() => OutlookCalendarStore.Folders().Select(f => (string)f.FolderPath).ToArray();
+        public static string[] GetOutlookCalendarPaths() => OutlookCalendarStore.Folders().Select(f => (string)Late.Get(f, "FolderPath")).ToArray();
+    }
+
+    /// <summary>Late-bound calls on Outlook's objects, through reflection.</summary>
+    internal static class Late
+    {
+        internal static object Get(object o, string name, params object[] index) => o.GetType().GetProperty(name).GetValue(o, index.Length == 0 ? null : index);
+        internal static void Set(object o, string name, object value) => o.GetType().GetProperty(name).SetValue(o, value);
+        internal static object Call(object o, string name, params object[] args) => o.GetType().GetMethod(name).Invoke(o, args);
     }
 
     /// <summary>Outlook's calendar, reached late bound through its automation server ("Outlook.Application"), as the real library reaches it.</summary>
     internal static class OutlookCalendarStore
     {
-        /// <summary>The default calendar folder and its subfolders, depth first.</summary>
-        internal static List<dynamic> Folders()
+        static readonly object sync = new object();
+        static object app;
+
+        /// <summary>One Outlook for the process, created on first use, as Outlook runs once per user.</summary>
+        static object App()
         {
-            dynamic app = Microsoft.VisualBasic.Interaction.CreateObject("Outlook.Application", "");
-            var folders = new List<dynamic>();
-            AddWithSubfolders(folders, app.GetNamespace("MAPI").GetDefaultFolder(9));
+            lock (sync)
+                return app ?? (app = Microsoft.VisualBasic.Interaction.CreateObject("Outlook.Application", ""));
+        }
+
+        /// <summary>The default calendar folder and its subfolders, depth first.</summary>
+        internal static List<object> Folders()
+        {
+            var folders = new List<object>();
+            AddWithSubfolders(folders, Late.Call(Late.Call(App(), "GetNamespace", "MAPI"), "GetDefaultFolder", 9));
             return folders;
         }
 
-        static void AddWithSubfolders(List<dynamic> folders, dynamic folder)
+        static void AddWithSubfolders(List<object> folders, object folder)
         {
             folders.Add(folder);
-            for (int i = 1; i <= (int)folder.Folders.Count; i++) AddWithSubfolders(folders, folder.Folders[i]);
+            var subfolders = Late.Get(folder, "Folders");
+            for (int i = 1; i <= (int)Late.Get(subfolders, "Count"); i++) AddWithSubfolders(folders, Late.Get(subfolders, "Item", i));
         }
 
         /// <summary>The folder of that path; an empty name is the default calendar.</summary>
-        internal static dynamic Folder(string name)
+        internal static object Folder(string name)
         {
             var folders = Folders();
-            return string.IsNullOrEmpty(name) ? folders[0] : folders.First(f => (string)f.FolderPath == name);
+            return string.IsNullOrEmpty(name) ? folders[0] : folders.First(f => (string)Late.Get(f, "FolderPath") == name);
         }
 
-        internal static List<OutlookAppointmentItem> Items(dynamic folder)
+        internal static List<OutlookAppointmentItem> Items(object folder)
         {
-            var items = new List<OutlookAppointmentItem>();
-            dynamic all = folder.Items;
-            for (int i = 1; i <= (int)all.Count; i++) items.Add(new OutlookAppointmentItem(all[i]));
-            return items;
+            var all = Late.Get(folder, "Items");
+            return Enumerable.Range(1, (int)Late.Get(all, "Count")).Select(i => new OutlookAppointmentItem(Late.Get(all, "Item", i))).ToList();
         }
+
+        internal static OutlookAppointmentItem Add(object folder) => new OutlookAppointmentItem(Late.Call(Late.Get(folder, "Items"), "Add"));
     }
 
     /// <summary>One of Outlook's appointment items.</summary>
     public class OutlookAppointmentItem : _AppointmentItem
     {
-        readonly dynamic item;
-        internal OutlookAppointmentItem(dynamic item) { this.item = item; }
-        public string EntryID => item.EntryID;
-        public DateTime Start { get => item.Start; set => item.Start = value; }
-        public DateTime End { get => item.End; set => item.End = value; }
-        public string Subject { get => item.Subject ?? ""; set => item.Subject = value; }
-        public string Body { get => item.Body ?? ""; set => item.Body = value; }
-        public string Location { get => item.Location ?? ""; set => item.Location = value; }
-        public bool AllDayEvent { get => item.AllDayEvent; set => item.AllDayEvent = value; }
-        public bool IsRecurring => item.IsRecurring;
-        public OlBusyStatus BusyStatus { get => (OlBusyStatus)(int)item.BusyStatus; set => item.BusyStatus = (int)value; }
-        public DateTime LastModificationTime => item.LastModificationTime;
-        public void Save() => item.Save();
-        public void Delete() => item.Delete();
+        readonly object item;
+        internal OutlookAppointmentItem(object item) { this.item = item; }
+        public string EntryID => (string)Late.Get(item, "EntryID");
+        public DateTime Start { get => (DateTime)Late.Get(item, "Start"); set => Late.Set(item, "Start", value); }
+        public DateTime End { get => (DateTime)Late.Get(item, "End"); set => Late.Set(item, "End", value); }
+        public string Subject { get => (string)Late.Get(item, "Subject") ?? ""; set => Late.Set(item, "Subject", value); }
+        public string Body { get => (string)Late.Get(item, "Body") ?? ""; set => Late.Set(item, "Body", value); }
+        public string Location { get => (string)Late.Get(item, "Location") ?? ""; set => Late.Set(item, "Location", value); }
+        public bool AllDayEvent { get => (bool)Late.Get(item, "AllDayEvent"); set => Late.Set(item, "AllDayEvent", value); }
+        public bool IsRecurring => (bool)Late.Get(item, "IsRecurring");
+        public OlBusyStatus BusyStatus { get => (OlBusyStatus)(int)Late.Get(item, "BusyStatus"); set => Late.Set(item, "BusyStatus", (int)value); }
+        public DateTime LastModificationTime => (DateTime)Late.Get(item, "LastModificationTime");
+        public void Save() => Late.Call(item, "Save");
+        public void Delete() => Late.Call(item, "Delete");
     }
 
     /// <summary>Export synchronization: new appointments are created in the calendar, linked ones replaced, calendar items without a match offered for deletion.</summary>
@@ -151,7 +169,7 @@ namespace DevExpress.XtraScheduler.Outlook
 
         public override void Synchronize()
         {
-            dynamic folder = OutlookCalendarStore.Folder(CalendarFolderName);
+            var folder = OutlookCalendarStore.Folder(CalendarFolderName);
             List<OutlookAppointmentItem> items = OutlookCalendarStore.Items(folder);
             var matched = new HashSet<OutlookAppointmentItem>();
             foreach (var apt in Storage.Appointments.Items.ToList())
@@ -166,7 +184,7 @@ namespace DevExpress.XtraScheduler.Outlook
                 }
                 else
                 {
-                    var created = new OutlookAppointmentItem(folder.Items.Add());
+                    var created = OutlookCalendarStore.Add(folder);
                     CopyTo(apt, created);
                     var e = new OutlookAppointmentSynchronizingEventArgs(apt, created, SynchronizeOperation.Create);
                     if (!RaiseSynchronizing(e)) continue;
@@ -193,7 +211,7 @@ namespace DevExpress.XtraScheduler.Outlook
     {
         public OutlookImporter(SchedulerStorage storage) : base(storage) { }
         public string CalendarFolderName { get; set; } = "";
-        public override long SourceObjectCount => (int)OutlookCalendarStore.Folder(CalendarFolderName).Items.Count;
+        public override long SourceObjectCount => OutlookCalendarStore.Items(OutlookCalendarStore.Folder(CalendarFolderName)).Count;
         public override void Import()
         {
             foreach (OutlookAppointmentItem item in OutlookCalendarStore.Items(OutlookCalendarStore.Folder(CalendarFolderName)))
