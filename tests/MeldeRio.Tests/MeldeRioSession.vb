@@ -140,6 +140,18 @@ Public Class MeldeRioSession
         objHwnd.GetProperty("Queue", ANY).SetValue(objWindow, objX11.GetMethod("ThreadQueue", ANY).Invoke(objDriver, {Thread.CurrentThread}))
     End Sub
 
+    ' Mono's WindowsFormsSynchronizationContext posts through one control, made by the first thread
+    ' that used WinForms; like the quit window it is handed to this thread, or a BackgroundWorker's
+    ' progress and completion would go to a thread that has ended.
+    Private Shared Sub TakeOverSynchronizationControl()
+        Dim objField As FieldInfo = GetType(WindowsFormsSynchronizationContext).GetField("invoke_control", BindingFlags.Static Or BindingFlags.NonPublic)
+        If objField Is Nothing Then Return
+        objField.GetValue(Nothing)
+        Dim ctl As New Control
+        ctl.CreateControl()
+        objField.SetValue(Nothing, ctl)
+    End Sub
+
     Private Shared Function CallProgram(ByVal strModule As String, ByVal strMethod As String) As Object
         Dim objModule As Type = GetType(frmMain).Assembly.GetType("MeldeRio." & strModule, True)
         Return objModule.GetMethod(strMethod, BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(Nothing, Nothing)
@@ -149,6 +161,7 @@ Public Class MeldeRioSession
         Try
             Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
             TakeOverQuitWindow()
+            TakeOverSynchronizationControl()
             AddHandler Application.ThreadException, Sub(s, e) AddError(e.Exception.ToString())
             objWatchdog = New System.Windows.Forms.Timer With {.Interval = 200}
             AddHandler objWatchdog.Tick, AddressOf CloseErrorBoxes
