@@ -39,15 +39,16 @@ Public Class MeldeRioSession
         End Function
     End Class
 
-    ' objSettings changes the loaded settings (in memory) before the program reads them.
-    Public Sub New(ByVal db As MainWrkDatabase, Optional ByVal objSettings As Action = Nothing)
+    ' objSettings changes the loaded settings (in memory) before the program reads them; strArgs is
+    ' the program's command line; blnCheckUpdate runs CheckUpdate in Main's order.
+    Public Sub New(ByVal db As MainWrkDatabase, Optional ByVal objSettings As Action = Nothing, Optional ByVal strArgs As String() = Nothing, Optional ByVal blnCheckUpdate As Boolean = False)
         ' The session may write the settings file beside the exe; it is put back when the session ends.
         strConfigFile = Path.Combine(Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "AppConfig.nini.xml")
         bytConfig = File.ReadAllBytes(strConfigFile)
         EnsureEntryAssembly()
         objPreviousLicenseContext = System.ComponentModel.LicenseManager.CurrentContext
         System.ComponentModel.LicenseManager.CurrentContext = New SessionLicenseContext
-        objThread = New Thread(Sub() Run(db, objSettings)) With {.IsBackground = True, .Name = "UI Thread"}
+        objThread = New Thread(Sub() Run(db, objSettings, strArgs, blnCheckUpdate)) With {.IsBackground = True, .Name = "UI Thread"}
         objThread.SetApartmentState(ApartmentState.STA)
         objThread.Start()
         If Not evReady.Wait(TimeSpan.FromSeconds(60)) OrElse exStart IsNot Nothing Then
@@ -164,15 +165,28 @@ Public Class MeldeRioSession
         Return objContext IsNot Nothing AndAlso objContext.MainForm IsNot Nothing
     End Function
 
+    ' Mono's WindowsFormsSynchronizationContext posts through one control, made by the first thread
+    ' that used WinForms; like the quit window it is handed to this thread, or a BackgroundWorker's
+    ' progress and completion would go to a thread that has ended.
+    Private Shared Sub TakeOverSynchronizationControl()
+        Dim objField As FieldInfo = GetType(WindowsFormsSynchronizationContext).GetField("invoke_control", BindingFlags.Static Or BindingFlags.NonPublic)
+        If objField Is Nothing Then Return
+        objField.GetValue(Nothing)
+        Dim ctl As New Control
+        ctl.CreateControl()
+        objField.SetValue(Nothing, ctl)
+    End Sub
+
     Private Shared Function CallProgram(ByVal strModule As String, ByVal strMethod As String) As Object
         Dim objModule As Type = GetType(frmMain).Assembly.GetType("MeldeRio." & strModule, True)
         Return objModule.GetMethod(strMethod, BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(Nothing, Nothing)
     End Function
 
-    Private Sub Run(ByVal db As MainWrkDatabase, ByVal objSettings As Action)
+    Private Sub Run(ByVal db As MainWrkDatabase, ByVal objSettings As Action, ByVal strArgs As String(), ByVal blnCheckUpdate As Boolean)
         Try
             Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
             TakeOverQuitWindow()
+            TakeOverSynchronizationControl()
             AddHandler Application.ThreadException, Sub(s, e) AddError(e.Exception.ToString())
             objWatchdog = New System.Windows.Forms.Timer With {.Interval = 200}
             AddHandler objWatchdog.Tick, AddressOf CloseErrorBoxes
@@ -184,14 +198,21 @@ Public Class MeldeRioSession
             Next
             PubRestoringDatabase = False
             PubBackingupDatabase = False
+            PubEpilegmenosAsthenis = Nothing
 
-            ' Main before ProgressA (CheckPrevInstance and CheckUpdate set nothing and are left out).
+            ' Main before ProgressA (CheckPrevInstance sets nothing and is left out; CheckUpdate runs when asked).
             rm = Localization.Language.GetResources()
             PubAppName = "MeldeRio"
             PubCompanyName = "Example Software House"
+            ' A fresh process starts without the data language of an earlier -updatedata.
+            GetType(frmMain).Assembly.GetType("MeldeRio.modMain").GetField("argInsertData", BindingFlags.Static Or BindingFlags.NonPublic).SetValue(Nothing, "")
+            If strArgs IsNot Nothing Then
+                Dim objApp As Object = GetType(frmMain).Assembly.GetType("MeldeRio.My.MyProject").GetProperty("Application", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+                GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(objApp, Array.AsReadOnly(strArgs))
+            End If
             For Each strStep As String In {"GetApplicationPath", "SetRelativePaths", "CreateObjErr", "CreatePublicObjXML_ObjFrm",
-                                           "AcceptCommandLineParams", "SetUILanguage", "ShowSplashForm"}
-                CallProgram("modMain", strStep)
+                                           "AcceptCommandLineParams", "SetUILanguage", "CheckUpdate", "ShowSplashForm"}
+                If strStep <> "CheckUpdate" OrElse blnCheckUpdate Then CallProgram("modMain", strStep)
             Next
             If objSettings IsNot Nothing Then objSettings()
             DevExpress.UserSkins.OfficeSkins.Register()

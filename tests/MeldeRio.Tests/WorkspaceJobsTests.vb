@@ -65,24 +65,8 @@ Public Class WorkspaceJobsTests
         End Using
     End Function
 
-    ' Mono hands a BackgroundWorker's progress and end to the UI thread through one control of the
-    ' process (WindowsFormsSynchronizationContext's invoke_control), made by the first thread that
-    ' used WinForms. The test host runs several UI threads one after the other, so that control's
-    ' window is handed to the session's, as MeldeRioSession hands over the quit window.
-    Private Shared Sub TakeOverInvokeControl()
-        Const ANY As BindingFlags = BindingFlags.Static Or BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
-        Dim objControl = TryCast(GetType(WindowsFormsSynchronizationContext).GetField("invoke_control", ANY)?.GetValue(Nothing), Control)
-        Dim objX11 As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")
-        If objControl Is Nothing OrElse objX11 Is Nothing Then Return
-        Dim objHwnd As Type = objX11.Assembly.GetType("System.Windows.Forms.Hwnd")
-        Dim objWindow As Object = objHwnd.GetMethod("ObjectFromHandle", ANY).Invoke(Nothing, {objControl.Handle})
-        Dim objDriver As Object = objX11.GetMethod("GetInstance", ANY).Invoke(Nothing, Nothing)
-        objHwnd.GetProperty("Queue", ANY).SetValue(objWindow, objX11.GetMethod("ThreadQueue", ANY).Invoke(objDriver, {Threading.Thread.CurrentThread}))
-    End Sub
-
     ' Opens the images window and picks the patient through its patient button, as the user does.
     Private Shared Function OpenImagesOf(ByVal s As MeldeRioSession, ByVal strEponimo As String) As ctlImageScanAndBrowse
-        s.OnUI(AddressOf TakeOverInvokeControl)
         s.Click("BarImagesAndScan")
         Dim ctl As ctlImageScanAndBrowse = Named(Of ctlImageScanAndBrowse)(Shown(s, Function() PubFrmImgAndScan), "CtlImageScanAndBrowse1")
         ' The menu's handler lets the window draw (running pending calls, the test's too) before it
@@ -204,7 +188,6 @@ Public Class WorkspaceJobsTests
             Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
                 ' The button sits on the bridges bar; no patient is selected yet, as in a fresh start.
                 Assert.True(s.OnUI(Function() MeldeRioSession.FindBarStripItem(PubFrmMain, "Bridge").Text = "Ακτινογράφος" AndAlso MeldeRioSession.FindBarStripItem(PubFrmMain, "Bridge").Owner.Visible))
-                s.OnUI(Sub() PubEpilegmenosAsthenis = Nothing)
                 s.Click("Bridge")
                 Assert.True(s.WaitFor(Function() File.Exists(strCalls) AndAlso File.ReadAllLines(strCalls).Length = 1), String.Join(" | ", s.Errors))
                 Assert.Equal("/P:[.ID.];[.LastName.];[.FirstName.]", File.ReadAllLines(strCalls)(0))

@@ -1,13 +1,10 @@
-// Stand-in for DevExpress XtraScheduler exchange with Outlook. Outlook itself is not here: its calendar is a
-// plain local store (an XML file per user under the application-data folder) that receives what the program
-// exports and hands back what it holds, through the same synchronizer events the program handles.
+// Stand-in for DevExpress XtraScheduler exchange with Outlook: Outlook's calendar is reached late bound through
+// its automation server ("Outlook.Application"; here the Outlook stand-in beside the program), which receives
+// what the program exports and hands back what it holds, through the same synchronizer events the program handles.
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
-using System.Globalization;
-using System.IO;
 using System.Linq;
-using System.Xml.Linq;
 using DevExpress.XtraScheduler.Outlook.Interop;
 
 namespace DevExpress.XtraScheduler.Exchange
@@ -90,68 +87,78 @@ namespace DevExpress.XtraScheduler.Outlook
 
     public static class OutlookExchangeHelper
     {
-        public static string[] GetOutlookCalendarPaths() => OutlookCalendarStore.FolderNames();
+        public static string[] GetOutlookCalendarPaths() => OutlookCalendarStore.Folders().Select(f => (string)Late.Get(f, "FolderPath")).ToArray();
     }
 
-    /// <summary>The local calendar that stands in for Outlook's.</summary>
-    public static class OutlookCalendarStore
+    /// <summary>Late-bound calls on Outlook's objects, through reflection.</summary>
+    internal static class Late
     {
-        public const string DefaultFolder = @"\\Personal Folders\Calendar";
-        static string FilePath => Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "OutlookCalendarStandIn", "calendar.xml");
-
-        public static string[] FolderNames()
-        {
-            var names = Load().Select(i => i.Folder).Distinct().ToList();
-            if (!names.Contains(DefaultFolder)) names.Insert(0, DefaultFolder);
-            return names.ToArray();
-        }
-
-        internal static List<OutlookAppointmentItem> Load()
-        {
-            if (!File.Exists(FilePath)) return new List<OutlookAppointmentItem>();
-            return XElement.Load(FilePath).Elements("Item").Select(OutlookAppointmentItem.FromXml).ToList();
-        }
-
-        internal static void Save(List<OutlookAppointmentItem> items)
-        {
-            Directory.CreateDirectory(Path.GetDirectoryName(FilePath));
-            new XElement("Calendar", items.Where(i => !i.Deleted).Select(i => i.ToXml())).Save(FilePath);
-        }
-
-        internal static string Folder(string name) => string.IsNullOrEmpty(name) ? DefaultFolder : name;
+        internal static object Get(object o, string name, params object[] index) => o.GetType().GetProperty(name).GetValue(o, index.Length == 0 ? null : index);
+        internal static void Set(object o, string name, object value) => o.GetType().GetProperty(name).SetValue(o, value);
+        internal static object Call(object o, string name, params object[] args) => o.GetType().GetMethod(name).Invoke(o, args);
     }
 
+    /// <summary>Outlook's calendar, reached late bound through its automation server ("Outlook.Application"), as the real library reaches it.</summary>
+    internal static class OutlookCalendarStore
+    {
+        static readonly object sync = new object();
+        static object app;
+
+        /// <summary>One Outlook for the process, created on first use, as Outlook runs once per user.</summary>
+        static object App()
+        {
+            lock (sync)
+                return app ?? (app = Microsoft.VisualBasic.Interaction.CreateObject("Outlook.Application", ""));
+        }
+
+        /// <summary>The default calendar folder and its subfolders, depth first.</summary>
+        internal static List<object> Folders()
+        {
+            var folders = new List<object>();
+            AddWithSubfolders(folders, Late.Call(Late.Call(App(), "GetNamespace", "MAPI"), "GetDefaultFolder", 9));
+            return folders;
+        }
+
+        static void AddWithSubfolders(List<object> folders, object folder)
+        {
+            folders.Add(folder);
+            var subfolders = Late.Get(folder, "Folders");
+            for (int i = 1; i <= (int)Late.Get(subfolders, "Count"); i++) AddWithSubfolders(folders, Late.Get(subfolders, "Item", i));
+        }
+
+        /// <summary>The folder of that path; an empty name is the default calendar.</summary>
+        internal static object Folder(string name)
+        {
+            var folders = Folders();
+            return string.IsNullOrEmpty(name) ? folders[0] : folders.First(f => (string)Late.Get(f, "FolderPath") == name);
+        }
+
+        internal static List<OutlookAppointmentItem> Items(object folder)
+        {
+            var all = Late.Get(folder, "Items");
+            return Enumerable.Range(1, (int)Late.Get(all, "Count")).Select(i => new OutlookAppointmentItem(Late.Get(all, "Item", i))).ToList();
+        }
+
+        internal static OutlookAppointmentItem Add(object folder) => new OutlookAppointmentItem(Late.Call(Late.Get(folder, "Items"), "Add"));
+    }
+
+    /// <summary>One of Outlook's appointment items.</summary>
     public class OutlookAppointmentItem : _AppointmentItem
     {
-        internal string Folder = OutlookCalendarStore.DefaultFolder;
-        internal bool Deleted, Saved;
-        public string EntryID { get; internal set; } = "";
-        public DateTime Start { get; set; }
-        public DateTime End { get; set; }
-        public string Subject { get; set; } = "";
-        public string Body { get; set; } = "";
-        public string Location { get; set; } = "";
-        public bool AllDayEvent { get; set; }
-        public bool IsRecurring { get; set; }
-        public OlBusyStatus BusyStatus { get; set; } = OlBusyStatus.olBusy;
-        public DateTime LastModificationTime { get; internal set; } = DateTime.Now;
-        public void Save() { Saved = true; LastModificationTime = DateTime.Now; if (EntryID == "") EntryID = Guid.NewGuid().ToString("N").ToUpperInvariant(); }
-        public void Delete() { Deleted = true; }
-
-        internal XElement ToXml() => new XElement("Item",
-            new XAttribute("Folder", Folder), new XAttribute("EntryID", EntryID), new XAttribute("Start", Start.ToString("o")), new XAttribute("End", End.ToString("o")),
-            new XAttribute("AllDay", AllDayEvent), new XAttribute("Busy", (int)BusyStatus), new XAttribute("Modified", LastModificationTime.ToString("o")),
-            new XElement("Subject", Subject), new XElement("Body", Body), new XElement("Location", Location));
-
-        internal static OutlookAppointmentItem FromXml(XElement e) => new OutlookAppointmentItem
-        {
-            Folder = (string)e.Attribute("Folder"), EntryID = (string)e.Attribute("EntryID"),
-            Start = DateTime.Parse((string)e.Attribute("Start"), CultureInfo.InvariantCulture, DateTimeStyles.RoundtripKind),
-            End = DateTime.Parse((string)e.Attribute("End"), CultureInfo.InvariantCulture, DateTimeStyles.RoundtripKind),
-            AllDayEvent = (bool)e.Attribute("AllDay"), BusyStatus = (OlBusyStatus)(int)e.Attribute("Busy"),
-            LastModificationTime = DateTime.Parse((string)e.Attribute("Modified"), CultureInfo.InvariantCulture, DateTimeStyles.RoundtripKind),
-            Subject = (string)e.Element("Subject") ?? "", Body = (string)e.Element("Body") ?? "", Location = (string)e.Element("Location") ?? ""
-        };
+        readonly object item;
+        internal OutlookAppointmentItem(object item) { this.item = item; }
+        public string EntryID => (string)Late.Get(item, "EntryID");
+        public DateTime Start { get => (DateTime)Late.Get(item, "Start"); set => Late.Set(item, "Start", value); }
+        public DateTime End { get => (DateTime)Late.Get(item, "End"); set => Late.Set(item, "End", value); }
+        public string Subject { get => (string)Late.Get(item, "Subject") ?? ""; set => Late.Set(item, "Subject", value); }
+        public string Body { get => (string)Late.Get(item, "Body") ?? ""; set => Late.Set(item, "Body", value); }
+        public string Location { get => (string)Late.Get(item, "Location") ?? ""; set => Late.Set(item, "Location", value); }
+        public bool AllDayEvent { get => (bool)Late.Get(item, "AllDayEvent"); set => Late.Set(item, "AllDayEvent", value); }
+        public bool IsRecurring => (bool)Late.Get(item, "IsRecurring");
+        public OlBusyStatus BusyStatus { get => (OlBusyStatus)(int)Late.Get(item, "BusyStatus"); set => Late.Set(item, "BusyStatus", (int)value); }
+        public DateTime LastModificationTime => (DateTime)Late.Get(item, "LastModificationTime");
+        public void Save() => Late.Call(item, "Save");
+        public void Delete() => Late.Call(item, "Delete");
     }
 
     /// <summary>Export synchronization: new appointments are created in the calendar, linked ones replaced, calendar items without a match offered for deletion.</summary>
@@ -162,9 +169,8 @@ namespace DevExpress.XtraScheduler.Outlook
 
         public override void Synchronize()
         {
-            var all = OutlookCalendarStore.Load();
             var folder = OutlookCalendarStore.Folder(CalendarFolderName);
-            var items = all.Where(i => i.Folder == folder).ToList();
+            List<OutlookAppointmentItem> items = OutlookCalendarStore.Items(folder);
             var matched = new HashSet<OutlookAppointmentItem>();
             foreach (var apt in Storage.Appointments.Items.ToList())
             {
@@ -178,12 +184,11 @@ namespace DevExpress.XtraScheduler.Outlook
                 }
                 else
                 {
-                    var created = new OutlookAppointmentItem { Folder = folder };
+                    var created = OutlookCalendarStore.Add(folder);
                     CopyTo(apt, created);
                     var e = new OutlookAppointmentSynchronizingEventArgs(apt, created, SynchronizeOperation.Create);
                     if (!RaiseSynchronizing(e)) continue;
                     created.Save();
-                    all.Add(created);
                     SetForeignId(apt, created.EntryID);
                     RaiseSynchronized(apt);
                 }
@@ -193,7 +198,6 @@ namespace DevExpress.XtraScheduler.Outlook
                 var e = new OutlookAppointmentSynchronizingEventArgs(null, item, SynchronizeOperation.Delete);
                 if (RaiseSynchronizing(e)) item.Delete();
             }
-            OutlookCalendarStore.Save(all);
         }
 
         static void CopyTo(Appointment a, OutlookAppointmentItem i)
@@ -207,10 +211,10 @@ namespace DevExpress.XtraScheduler.Outlook
     {
         public OutlookImporter(SchedulerStorage storage) : base(storage) { }
         public string CalendarFolderName { get; set; } = "";
-        public override long SourceObjectCount => OutlookCalendarStore.Load().Count(i => i.Folder == OutlookCalendarStore.Folder(CalendarFolderName));
+        public override long SourceObjectCount => OutlookCalendarStore.Items(OutlookCalendarStore.Folder(CalendarFolderName)).Count;
         public override void Import()
         {
-            foreach (var item in OutlookCalendarStore.Load().Where(i => i.Folder == OutlookCalendarStore.Folder(CalendarFolderName)))
+            foreach (OutlookAppointmentItem item in OutlookCalendarStore.Items(OutlookCalendarStore.Folder(CalendarFolderName)))
             {
                 var a = new Appointment();
                 a.Start = item.Start; a.End = item.End; a.Subject = item.Subject; a.Description = item.Body; a.Location = item.Location; a.AllDay = item.AllDayEvent;

@@ -1,0 +1,248 @@
+Imports System.Windows.Forms
+Imports System.Xml.Linq
+Imports FirebirdSql.Data.FirebirdClient
+Imports MeldeRio
+
+' The calendar exchanges and the services the program starts on its own: the Outlook export of
+' Tools, the Google Calendar sync worker, the automatic backup worker, and the update at start.
+<Collection("MeldeRio main window")>
+Public Class SyncAndUpdateTests
+    Implements IClassFixture(Of MainWrkDatabase)
+
+    Private ReadOnly db As MainWrkDatabase
+
+    Public Sub New(ByVal fixture As MainWrkDatabase)
+        db = fixture
+    End Sub
+
+    Private Shared Sub NoStartupScreens()
+        PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False)
+        PubObjNINI.Configs("Settings").Set("LoadAppointmentsOnStartup", False)
+        PubObjNINI.Configs("Settings").Set("RecallsCheckAtStartup", False)
+    End Sub
+
+    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
+        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
+    End Function
+
+    Private Shared Function Shown(Of T As Form)(ByVal s As MeldeRioSession, ByVal getForm As Func(Of T)) As T
+        Dim frm As T = Nothing
+        Assert.True(s.WaitFor(Function()
+                                  frm = getForm()
+                                  Return frm IsNot Nothing AndAlso frm.Visible
+                              End Function), GetType(T).Name & " did not show: " & String.Join(" | ", s.Errors))
+        Return frm
+    End Function
+
+    Private Function Count(ByVal strSQL As String, ByVal objValue As Object) As Integer
+        Using objCommand As New FbCommand(strSQL, CType(db.objDB.Connection, FbConnection))
+            objCommand.Parameters.AddWithValue("@p", objValue)
+            Return Convert.ToInt32(objCommand.ExecuteScalar())
+        End Using
+    End Function
+
+    Private Sub Execute(ByVal strSQL As String, ByVal objValue As Object)
+        Using objCommand As New FbCommand(strSQL, CType(db.objDB.Connection, FbConnection))
+            objCommand.Parameters.AddWithValue("@p", objValue)
+            objCommand.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Function NewAppointment(ByVal strEponimo As String, ByVal dtStart As Date) As MainWrk.cAstheniRandevou
+        Dim objRandevou As New MainWrk.cAstheniRandevou With {.oObjDB = db.objDB, .IDAstheni = db.NewPatient(strEponimo).ID, .Simioseis = "",
+            .Enarksi = dtStart.ToString("yyyy-MM-dd HH:mm:ss"), .Liksi = dtStart.AddMinutes(30).ToString("yyyy-MM-dd HH:mm:ss")}
+        objRandevou.Insert()
+        Return objRandevou
+    End Function
+
+    Private Shared ReadOnly strAppData As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
+
+    ' The events of an iCalendar file whose summary is strSubject.
+    Private Shared Function IcsEvents(ByVal strFile As String, ByVal strSubject As String) As Integer
+        Return File.ReadAllLines(strFile).Count(Function(l) l = "SUMMARY:" & strSubject)
+    End Function
+
+    <Fact>
+    Public Sub TheOutlookExportPutsBookedAppointmentsIntoOutlookOnceAndRemovesOneDeletedInTheProgram()
+        ' A calendar of the user's own in Outlook (a subfolder of the calendar), so that nothing else on this machine is touched.
+        Dim strName As String = "MeldeRio-" & Guid.NewGuid().ToString("N")
+        Dim strFile As String = Path.Combine(strAppData, "Outlook", "Calendar", strName & ".ics")
+        Directory.CreateDirectory(Path.GetDirectoryName(strFile))
+        File.WriteAllText(strFile, "BEGIN:VCALENDAR" & vbCrLf & "VERSION:2.0" & vbCrLf & "END:VCALENDAR" & vbCrLf)
+        Dim objFirst = NewAppointment("Εξαγωγής", Today.AddHours(9))
+        Dim objSecond = NewAppointment("Διαγραφής", Today.AddHours(11))
+        Try
+            Using s As New MeldeRioSession(db, AddressOf NoStartupScreens)
+                s.Click("BarExportData")
+                Dim frm As frmExport = Shown(s, Function() PubFrmExport)
+                s.OnUI(Sub()
+                           Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cbCalendarFolderPaths").SelectedItem = "\\Personal Folders\Calendar\" & strName
+                           Named(Of DevExpress.XtraEditors.CheckEdit)(frm, "chBackupBeforeSync").Checked = False
+                       End Sub)
+                Dim Export = Sub(intRun As Integer)
+                                 s.Post(Sub() Named(Of DevExpress.XtraEditors.SimpleButton)(frm, "btnSynchronize").PerformClick())
+                                 Assert.True(s.WaitFor(Function() s.Messages.Where(Function(m) m = rm.GetString("PROCESS_COMPLETED")).Count() = intRun OrElse s.Errors.Any(), 60), "Export " & intRun & ": " & String.Join(" | ", s.Messages))
+                                 Assert.Empty(s.Errors)
+                             End Sub
+                Export(1)
+                Assert.Equal(1, IcsEvents(strFile, "Εξαγωγής Ελένη"))
+                Assert.Equal(1, IcsEvents(strFile, "Διαγραφής Ελένη"))
+                Assert.Equal(1, Count("SELECT COUNT(*) FROM APPOINTMENTSYNCHELPER WHERE APPOINTMENTID = @p", CInt(objSecond.ID)))
+                ' Again: nothing is added twice.
+                Export(2)
+                Assert.Equal(1, IcsEvents(strFile, "Εξαγωγής Ελένη"))
+                Assert.Equal(1, IcsEvents(strFile, "Διαγραφής Ελένη"))
+                ' An appointment deleted in the program goes from Outlook, with its sync record.
+                s.Click("BarAppointments")
+                Dim objScheduler As DevExpress.XtraScheduler.SchedulerControl = Nothing
+                Dim objApt As DevExpress.XtraScheduler.Appointment = Nothing
+                Assert.True(s.WaitFor(Function()
+                                          objScheduler = If(PubFrmAsthenisRandevou Is Nothing, Nothing, MeldeRioSession.AllControls(PubFrmAsthenisRandevou).OfType(Of DevExpress.XtraScheduler.SchedulerControl)().FirstOrDefault())
+                                          objApt = If(objScheduler Is Nothing, Nothing, objScheduler.Storage.Appointments.Items.FirstOrDefault(Function(a) a.Subject = "Διαγραφής Ελένη"))
+                                          Return objApt IsNot Nothing
+                                      End Function), String.Join(" | ", s.Errors))
+                ' The user picks it in the book and presses Delete.
+                s.OnUI(Sub()
+                           objScheduler.SelectedAppointments.Add(objApt)
+                           GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(objScheduler, {New KeyEventArgs(Keys.Delete)})
+                       End Sub)
+                Assert.Equal(0, Count("SELECT COUNT(*) FROM ASTHENWNRANDEVOU WHERE ID = @p", CInt(objSecond.ID)))
+                Export(3)
+                Assert.Equal(1, IcsEvents(strFile, "Εξαγωγής Ελένη"))
+                Assert.Equal(0, IcsEvents(strFile, "Διαγραφής Ελένη"))
+                Assert.Equal(0, Count("SELECT COUNT(*) FROM APPOINTMENTSYNCHELPER WHERE APPOINTMENTID = @p", CInt(objSecond.ID)))
+            End Using
+        Finally
+            File.Delete(strFile)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheAutomaticBackupWritesItsBackupBesideTheDatabaseOnceItsInitialDelayHasPassed()
+        Dim dtStart As Date = Now.AddSeconds(-1)
+        Dim objBackups As New List(Of FileInfo)
+        ' The server's own user writes the backup: the folder is made for it as melderio.sh makes it.
+        Dim strFolder As String = Path.Combine(Path.GetDirectoryName(db.objDB.Connection.Database), "Backup")
+        Process.Start("install", "-d -g firebird -m 775 " & strFolder).WaitForExit()
+        Try
+            Using s As New MeldeRioSession(db, Sub()
+                                                   NoStartupScreens()
+                                                   PubObjNINI.Configs("Database").Set("AutomaticBackup", True)
+                                               End Sub)
+                Dim objWorker = s.OnUI(Function() AsyncServiceProvider.Workers.OfType(Of Elvovex.Async.FirebirdBackupWorker)().Single())
+                ' The Backup folder beside the database.
+                Assert.Equal(strFolder, objWorker.BackupFolder.FullName.TrimEnd("/"c))
+                Dim NewBackups = Function() objWorker.BackupFolder.GetFiles(objWorker.ApplicationName & ".Database.*.bak").Where(Function(f) f.Name.EndsWith(".bak") AndAlso f.CreationTime >= dtStart).ToList()
+                ' Nothing within the first four minutes of the worker's first run...
+                Threading.Thread.Sleep(1000)
+                Assert.NotNull(objWorker.FirstCallTime)
+                Assert.Empty(NewBackups())
+                ' ...and a backup once they have passed.
+                objWorker.FirstCallTime = objWorker.FirstCallTime.Value.AddMinutes(-4)
+                Assert.True(s.WaitFor(Function() NewBackups().Count = 1 OrElse s.Errors.Any(), 60), String.Join(" | ", s.Errors))
+                objBackups = NewBackups()
+                Assert.True(objBackups(0).Length > 0)
+                Assert.Empty(s.Errors)
+            End Using
+        Finally
+            objBackups.ForEach(Sub(f) f.Delete())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AStartWithANewVersionFlaggedAppliesItsUpdateScriptToTheDatabaseAndClearsTheFlag()
+        ' The install root (the folder above the program's) holds Start.xms and the new version's
+        ' folder, with its database and its UpdateSQLScript.sql.
+        Dim strRoot As String = Path.GetDirectoryName(Path.GetDirectoryName(GetType(frmMain).Assembly.Location))
+        Dim strStart As String = Path.Combine(strRoot, "Start.xms")
+        Dim strNew As String = "MeldeRio-" & Guid.NewGuid().ToString("N")
+        Dim strDatabase As String = Path.Combine(strRoot, strNew, "Data", "Database.fdb")
+        Dim strLocal As String = "User=SYSDBA;Database=" & strDatabase & ";ServerType=1;ClientLibrary=libfbclient.so.2;Charset=UTF8;Dialect=3;Pooling=false"
+        Dim bytStart As Byte() = If(File.Exists(strStart), File.ReadAllBytes(strStart), Nothing)
+        Directory.CreateDirectory(Path.GetDirectoryName(strDatabase))
+        ' Made as melderio.sh makes it: by SYSDBA, with the program's login in the RDB$ADMIN role.
+        FbConnection.CreateDatabase(strLocal, 16384, True, True)
+        Using objConnection As New FbConnection(strLocal)
+            objConnection.Open()
+            Call New FbCommand("GRANT RDB$ADMIN TO USER MELDERIO", objConnection).ExecuteNonQuery()
+        End Using
+        File.WriteAllText(Path.Combine(strRoot, strNew, "UpdateSQLScript.sql"), "CREATE TABLE UPDATE_CHECK (ID INTEGER);" & vbLf & "INSERT INTO UPDATE_CHECK (ID) VALUES (7);" & vbLf)
+        File.WriteAllText(strStart, "<root><Run><Directory EXEPath=""net48"" EXEFilename=""MeldeRio.exe""/></Run>" &
+                          "<Update><NewVersion Flag=""True"" EXEPath=""" & strNew & """ EXEFilename=""MeldeRio.exe""/></Update></root>")
+        Try
+            Using s As New MeldeRioSession(db, AddressOf NoStartupScreens, blnCheckUpdate:=True)
+                Assert.Contains(rm.GetString("UPDATE_SUCCESSFUL"), s.Messages)
+                Assert.Empty(s.Errors)
+            End Using
+            Using objConnection As New FbConnection(strLocal)
+                objConnection.Open()
+                Assert.Equal(7, CInt(New FbCommand("SELECT ID FROM UPDATE_CHECK", objConnection).ExecuteScalar()))
+            End Using
+            ' The flag is cleared and the new version is the one that runs.
+            Dim objStart = XDocument.Load(strStart).Root
+            Assert.Equal("False", objStart.Element("Update").Element("NewVersion").Attribute("Flag").Value)
+            Assert.Equal(strNew, objStart.Element("Run").Element("Directory").Attribute("EXEPath").Value)
+            Assert.Equal("net48", objStart.Element("Update").Element("PreviousVersionPath").Attribute("EXEPath").Value)
+        Finally
+            If bytStart Is Nothing Then File.Delete(strStart) Else File.WriteAllBytes(strStart, bytStart)
+            FbConnection.ClearAllPools()
+            Directory.Delete(Path.Combine(strRoot, strNew), True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheUpdateDataParameterRewritesTheCatalogueDataInEnglish()
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM TREATMENT_CATEGORIES WHERE DESCRIPTION = @p", "Fillings"))
+        ' The sample patients 100 and 101 that the data names, as a shipped database holds them.
+        For Each intID As Integer In {100, 101}
+            Execute("UPDATE ASTHENEIS SET ID = " & intID & " WHERE ID = @p", CInt(db.NewPatient("Δείγματος").ID))
+        Next
+        Using s As New MeldeRioSession(db, AddressOf NoStartupScreens, {"-updatedata", "en"})
+            Assert.Empty(s.Errors)
+        End Using
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM TREATMENT_CATEGORIES WHERE ID = 1 AND DESCRIPTION = @p", "Fillings"))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM APPOINTMENT_LABELS WHERE NAME = @p", "URGENT"))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM PROVIDERS WHERE ID = 200 AND NAME = @p", "Secretariat"))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM ASTHENEIS WHERE ID = 101 AND ONOMA = @p", "Patient B"))
+        ' The insurance carriers are replaced by the two of the English data.
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM ASFALISTIKATAMEIA WHERE DESCRIPTION = @p", "Private"))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM ASFALISTIKATAMEIA WHERE DESCRIPTION = @p", "Insurance"))
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM ASFALISTIKATAMEIA WHERE DESCRIPTION = @p", "Ιδιώτης"))
+    End Sub
+
+    ' The calendar sync that the practice settings turn on (the refresh token of the sign-in and the
+    ' calendar chosen saved with them). The worker gets the sync details of the calendar service
+    ' from the subscription service, a licensing server that refuses here, so the sync ends there.
+    <Fact>
+    Public Sub TheGoogleCalendarSyncRunsFromTheStartWhenTheSettingsTurnItOnAndNotOtherwise()
+        Dim objPractice As New MainWrk.cPracticeInfo(db.objDB)
+        ' The book's sync button (a field of the book's control).
+        Dim SyncButton = Function() CType(GetType(ctlAppointments).GetProperty("BarButtonCalendarSync", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+                             GetValue(MeldeRioSession.AllControls(PubFrmAsthenisRandevou).OfType(Of ctlAppointments)().First()), DevExpress.XtraBars.BarItem)
+        For Each blnOn As Boolean In {True, False}
+            objPractice.LoadPracticeInfoData()
+            objPractice.GoogleCalendarSyncFlag = blnOn
+            objPractice.GooglePassword = "refresh-token-of-the-sign-in"
+            objPractice.GoogleCalendarGUID = "primary"
+            objPractice.ApothikefsiStoixeiwn()
+            Using s As New MeldeRioSession(db, Sub()
+                                                   PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False)
+                                                   PubObjNINI.Configs("Settings").Set("RecallsCheckAtStartup", False)
+                                               End Sub)
+                Dim objWorker = s.OnUI(Function() AsyncServiceProvider.GetFirstWorker(Of GoogleCalendarSyncWorker)())
+                If blnOn Then
+                    ' The appointment book, open from the start, shows the sync button with the outcome of the worker's first run.
+                    Assert.True(s.WaitFor(Function() PubFrmAsthenisRandevou IsNot Nothing AndAlso SyncButton().Visibility = DevExpress.XtraBars.BarItemVisibility.Always AndAlso
+                                              SyncButton().Caption.StartsWith(rm.GetString("ERROR_GOOGLE_CALENDAR_SYNC"))), String.Join(" | ", s.Errors))
+                    Assert.Contains("Connection refused", s.OnUI(Function() SyncButton().Hint))
+                    Assert.False(objWorker.Disabled)
+                Else
+                    Threading.Thread.Sleep(1000)
+                    Assert.True(objWorker.Disabled)
+                    Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Never, s.OnUI(Function() SyncButton().Visibility))
+                End If
+                Assert.Empty(s.Errors)
+            End Using
+        Next
+    End Sub
+End Class
