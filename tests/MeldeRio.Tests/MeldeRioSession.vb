@@ -54,7 +54,7 @@ Public Class MeldeRioSession
         If Not evReady.Wait(TimeSpan.FromSeconds(60)) OrElse exStart IsNot Nothing Then
             blnEndLoop = True
             EndSession()
-            Throw New InvalidOperationException("The main window did not open: " & String.Join(" | ", Errors), exStart)
+            Throw New InvalidOperationException("The main window did not open (UI thread in " & strPhase & "): " & String.Join(" | ", Errors), exStart)
         End If
     End Sub
 
@@ -177,7 +177,8 @@ Public Class MeldeRioSession
         objField.SetValue(Nothing, ctl)
     End Sub
 
-    Private Shared Function CallProgram(ByVal strModule As String, ByVal strMethod As String) As Object
+    Private Function CallProgram(ByVal strModule As String, ByVal strMethod As String) As Object
+        strPhase = strMethod
         Dim objModule As Type = GetType(frmMain).Assembly.GetType("MeldeRio." & strModule, True)
         Return objModule.GetMethod(strMethod, BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(Nothing, Nothing)
     End Function
