@@ -14,24 +14,10 @@ Public Class AppointmentJobsTests
         db = fixture
     End Sub
 
-    ' No screen opens at startup; each test opens its own from the menu.
-    Private Shared Sub NoStartupScreens()
-        PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False)
-        PubObjNINI.Configs("Settings").Set("LoadAppointmentsOnStartup", False)
-        PubObjNINI.Configs("Settings").Set("RecallsCheckAtStartup", False)
-    End Sub
-
     Private Shared Function GridRowWith(ByVal frm As Form, ByVal strText As String) As DataGridViewRow
         If frm Is Nothing Then Return Nothing
         Return MeldeRioSession.AllControls(frm).OfType(Of DataGridView)().SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)()).FirstOrDefault(
             Function(r) r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) TypeOf c.Value Is String AndAlso CStr(c.Value).Contains(strText)))
-    End Function
-
-    Private Function Scalar(ByVal strSQL As String, ByVal objValue As Object) As Object
-        Using cmd As New FbCommand(strSQL, CType(db.objDB.Connection, FbConnection))
-            cmd.Parameters.AddWithValue("@V", objValue)
-            Return cmd.ExecuteScalar()
-        End Using
     End Function
 
     <Fact>
@@ -43,7 +29,7 @@ Public Class AppointmentJobsTests
             cmd.Parameters.AddWithValue("@ID", CInt(objRandevou.ID))
             cmd.ExecuteNonQuery()
         End Using
-        Using s As New MeldeRioSession(db, AddressOf NoStartupScreens)
+        Using s As New MeldeRioSession(db, AddressOf MeldeRioSession.NoStartupScreens)
             s.Click("BarAppointments")
             Dim objScheduler As SchedulerControl = Nothing
             Assert.True(s.WaitFor(Function()
@@ -70,7 +56,7 @@ Public Class AppointmentJobsTests
                        MeldeRioSession.AllControls(frmEdit).OfType(Of Button)().First(Function(b) b.DialogResult = DialogResult.OK).PerformClick()
                    End Sub)
             Assert.True(s.WaitFor(Function() Not frmEdit.Visible))
-            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM ASTHENWNRANDEVOU WHERE CAST(SIMIOSEIS AS VARCHAR(100)) = @V", "Έλεγχος εμφυτεύματος")))
+            Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM ASTHENWNRANDEVOU WHERE CAST(SIMIOSEIS AS VARCHAR(100)) = @p0", "Έλεγχος εμφυτεύματος")))
             Assert.Empty(s.Errors)
         End Using
     End Sub
@@ -86,7 +72,7 @@ Public Class AppointmentJobsTests
             .Enarksi = dtStart.ToString("yyyy-MM-dd HH:mm:ss"), .Liksi = dtStart.AddMinutes(30).ToString("yyyy-MM-dd HH:mm:ss"),
             .KatastasiRandevou = MainWrk.modEnums.KatastasiRandevou.Pragmatopoiithike}
         objRandevou.Insert()
-        Using s As New MeldeRioSession(db, AddressOf NoStartupScreens)
+        Using s As New MeldeRioSession(db, AddressOf MeldeRioSession.NoStartupScreens)
             s.Click("BarRecalls")
             Assert.True(s.WaitFor(Function() GridRowWith(PubFrmRecalls, "Ανάκλησης") IsNot Nothing), String.Join(" | ", s.Errors))
             Assert.Empty(s.Errors)

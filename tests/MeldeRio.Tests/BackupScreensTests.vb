@@ -15,14 +15,6 @@ Public Class BackupScreensTests
         db = fixture
     End Sub
 
-    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
-        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
-    End Function
-
-    Private Shared Function NoList() As Action
-        Return Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False)
-    End Function
-
     Private Shared Function Shown(ByVal s As MeldeRioSession, ByVal strMessage As String) As Boolean
         Return s.WaitFor(Function() s.Messages.Contains(strMessage))
     End Function
@@ -62,14 +54,14 @@ Public Class BackupScreensTests
             Try
                 ' Nor does the appointment book open at the start: the restore wants all other windows closed.
                 Using s As New MeldeRioSession(dbRestore, Sub()
-                                                              NoList()()
+                                                              MeldeRioSession.NoList()()
                                                               PubObjNINI.Configs("Settings").Set("LoadAppointmentsOnStartup", False)
                                                           End Sub)
                     LetTheServerWriteTheDataFolder()
                     ChooseFolder(s, strFolder)
                     s.Click("BarBackup")
                     Assert.True(s.WaitFor(Function() PubFrmBackup IsNot Nothing AndAlso PubFrmBackup.Visible), Said(s))
-                    s.Post(Sub() Named(Of Button)(PubFrmBackup, "cmdCreateBackup").PerformClick())
+                    s.Post(Sub() MeldeRioSession.Named(Of Button)(PubFrmBackup, "cmdCreateBackup").PerformClick())
                     Assert.True(Shown(s, rm.GetString("BACKUP_SUCCESS")), Said(s))
                     Using objZip As New ZipArchive(File.OpenRead(Path.Combine(strFolder, "DBackup.zip")))
                         Assert.Equal({"DataVersion.txt", "Database.fbk", "Eortologio.el.xml", "Eortologio.en.xml", "Settings.xml"},
@@ -81,18 +73,18 @@ Public Class BackupScreensTests
                     s.Click("BarRestore")
                     Assert.True(s.WaitFor(Function() PubFrmRestore IsNot Nothing AndAlso PubFrmRestore.Visible), Said(s))
                     Dim strBackupTitle As String = s.OnUI(Function() PubFrmBackup.Text)
-                    s.Post(Sub() Named(Of Button)(PubFrmRestore, "btnRestore").PerformClick())
+                    s.Post(Sub() MeldeRioSession.Named(Of Button)(PubFrmRestore, "btnRestore").PerformClick())
                     Assert.True(s.WaitFor(Function() s.Messages.Any(Function(m) m.StartsWith(rm.GetString("PLEASE_CLOSE_ALL_WINDOWS")) AndAlso m.Contains(strBackupTitle))), Said(s))
                     s.OnUI(Sub() PubFrmBackup.Close())
 
                     ' The test's own connection is a second user of the database.
                     s.AnswerYes = True
-                    s.Post(Sub() Named(Of Button)(PubFrmRestore, "btnRestore").PerformClick())
+                    s.Post(Sub() MeldeRioSession.Named(Of Button)(PubFrmRestore, "btnRestore").PerformClick())
                     Assert.True(Shown(s, String.Format(rm.GetString("RESTORE_NOT_POSSIBLE_USERS_CONNECTED"), 2, PubAppName)), Said(s))
 
                     dbRestore.objDB.CloseConnection()
                     s.AnswerYes = True
-                    s.Post(Sub() Named(Of Button)(PubFrmRestore, "btnRestore").PerformClick())
+                    s.Post(Sub() MeldeRioSession.Named(Of Button)(PubFrmRestore, "btnRestore").PerformClick())
                     Assert.True(Shown(s, rm.GetString("RESTORE_SUCCESSFUL")), Said(s))
                     Assert.True(s.WaitFor(Function() PubObjDB.Connection.State = ConnectionState.Open AndAlso New MainWrk.cAsthenis(PubObjDB).LipsiStixeiwn(objAsthenis.ID)))
                     Assert.Empty(s.Errors)
@@ -108,11 +100,11 @@ Public Class BackupScreensTests
     <Fact>
     Public Sub CompactRunsToItsEndMessage()
         db.NewPatient("Συμπίεσης")
-        Using s As New MeldeRioSession(db, NoList())
+        Using s As New MeldeRioSession(db, MeldeRioSession.NoList())
             Assert.Equal(0.0, IndexStatistics("PK_ASTHENEIS"))
             s.Click("BarCompact")
             Assert.True(s.WaitFor(Function() PubFrmCompactDB IsNot Nothing AndAlso PubFrmCompactDB.Visible), Said(s))
-            s.Post(Sub() Named(Of Button)(PubFrmCompactDB, "cmdBeginSympiknwsi").PerformClick())
+            s.Post(Sub() MeldeRioSession.Named(Of Button)(PubFrmCompactDB, "cmdBeginSympiknwsi").PerformClick())
             Assert.True(Shown(s, rm.GetString("COMPACT_SUCCESSFUL")), Said(s))
             Assert.Equal(1.0, IndexStatistics("PK_ASTHENEIS"))
             Assert.Empty(s.Errors)

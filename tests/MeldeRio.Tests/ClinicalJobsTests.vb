@@ -14,43 +14,12 @@ Public Class ClinicalJobsTests
         db = fixture
     End Sub
 
-    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
-        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
-    End Function
-
-    ' A button by its caption, for the windows that name none of theirs.
-    Private Shared Function Button(ByVal objParent As Control, ByVal strText As String) As DevExpress.XtraEditors.SimpleButton
-        Return MeldeRioSession.AllControls(objParent).OfType(Of DevExpress.XtraEditors.SimpleButton)().First(Function(b) b.Text = strText)
-    End Function
-
-    Private Shared Function Shows(ByVal objParent As Control, ByVal strText As String) As Boolean
-        Return MeldeRioSession.AllControls(objParent).OfType(Of DataGridView)().SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)()).
-            SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)()).Any(Function(c) strText.Equals(c.Value))
-    End Function
-
-    ' Waits until the window that getForm finds is visible, and returns it.
-    Private Shared Function Shown(Of T As Form)(ByVal s As MeldeRioSession, ByVal getForm As Func(Of T)) As T
-        Dim frm As T = Nothing
-        Assert.True(s.WaitFor(Function()
-                                  frm = getForm()
-                                  Return frm IsNot Nothing AndAlso frm.Visible
-                              End Function), GetType(T).Name & " did not show: " & String.Join(" | ", s.Errors))
-        Return frm
-    End Function
-
     ' Opens the list window of a menu item, then the dialog its button strButton opens.
     Private Shared Function OpenDialog(Of T As Form)(ByVal s As MeldeRioSession, ByVal strItem As String, ByVal getList As Func(Of Form), ByVal strButton As String) As T
         s.Click(strItem)
-        Shown(s, getList)
-        s.Post(Sub() Named(Of Button)(getList(), strButton).PerformClick())
-        Return Shown(s, Function() Application.OpenForms.OfType(Of T)().FirstOrDefault())
-    End Function
-
-    Private Function Count(ByVal strSQL As String, ByVal objValue As Object) As Integer
-        Using objCommand As New FbCommand(strSQL, CType(db.objDB.Connection, FbConnection))
-            objCommand.Parameters.AddWithValue("@p", objValue)
-            Return Convert.ToInt32(objCommand.ExecuteScalar())
-        End Using
+        MeldeRioSession.Shown(s, getList)
+        s.Post(Sub() MeldeRioSession.Named(Of Button)(getList(), strButton).PerformClick())
+        Return MeldeRioSession.Shown(s, Function() Application.OpenForms.OfType(Of T)().FirstOrDefault())
     End Function
 
     <Fact>
@@ -59,33 +28,33 @@ Public Class ClinicalJobsTests
         Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
             ' The user picks the patient in the patient list, presses Show and goes to the card's perio tab.
             s.Click("BarPatients")
-            Assert.True(s.WaitFor(Function() PubFrmLstAstheneis IsNot Nothing AndAlso Shows(PubFrmLstAstheneis, "Περιοδοντικού")), String.Join(" | ", s.Errors))
+            Assert.True(s.WaitFor(Function() PubFrmLstAstheneis IsNot Nothing AndAlso MeldeRioSession.Shows(PubFrmLstAstheneis, "Περιοδοντικού")), String.Join(" | ", s.Errors))
             s.Post(Sub()
                        Dim objList As DataGridView = MeldeRioSession.AllControls(PubFrmLstAstheneis).OfType(Of DataGridView)().First()
                        objList.CurrentCell = objList.Rows.Cast(Of DataGridViewRow)().SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)()).First(Function(c) c.Visible AndAlso "Περιοδοντικού".Equals(c.Value))
-                       Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
+                       MeldeRioSession.Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
                    End Sub)
-            Dim frm As frmAsthenis = Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault())
-            s.OnUI(Sub() Named(Of TabControl)(frm, "TabControl1").SelectedTab = Named(Of TabPage)(frm, "TabPagePerio"))
-            Dim ctl As ctlPerio = s.OnUI(Function() Named(Of ctlPerio)(frm, "CtlPerio1"))
+            Dim frm As frmAsthenis = MeldeRioSession.Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault())
+            s.OnUI(Sub() MeldeRioSession.Named(Of TabControl)(frm, "TabControl1").SelectedTab = MeldeRioSession.Named(Of TabPage)(frm, "TabPagePerio"))
+            Dim ctl As ctlPerio = s.OnUI(Function() MeldeRioSession.Named(Of ctlPerio)(frm, "CtlPerio1"))
             ' A new exam (the + of the exam list), saved with its dialog's OK.
-            s.Post(Sub() Button(ctl, "+").PerformClick())
-            Dim frmExam As frmPerioExam = Shown(s, Function() Application.OpenForms.OfType(Of frmPerioExam)().FirstOrDefault())
-            s.Post(Sub() Button(frmExam, "OK").PerformClick())
+            s.Post(Sub() MeldeRioSession.Button(ctl, "+").PerformClick())
+            Dim frmExam As frmPerioExam = MeldeRioSession.Shown(s, Function() Application.OpenForms.OfType(Of frmPerioExam)().FirstOrDefault())
+            s.Post(Sub() MeldeRioSession.Button(frmExam, "OK").PerformClick())
             Assert.True(s.WaitFor(Function()
                                       PubFrmMain.Invalidate()
                                       Return Not frmExam.Modal
                                   End Function), String.Join(" | ", s.Errors))
-            Assert.Equal(1, Count("SELECT COUNT(*) FROM PERIOEXAMS WHERE ASTHENIID = @p", objAsthenis.ID))
+            Assert.Equal(1, db.Count("SELECT COUNT(*) FROM PERIOEXAMS WHERE ASTHENIID = @p0", objAsthenis.ID))
             ' The user picks the first site of an upper tooth's pocket depth and presses the key 3.
             s.OnUI(Sub()
-                       Dim objGrid = Named(Of DevExpress.XtraVerticalGrid.VGridControl)(ctl, "VPerioGrid")
+                       Dim objGrid = MeldeRioSession.Named(Of DevExpress.XtraVerticalGrid.VGridControl)(ctl, "VPerioGrid")
                        objGrid.FocusedRow = objGrid.Rows("PD_ANW_PAR")
                        objGrid.FocusedRecord = 2
                        objGrid.FocusedRecordCellIndex = 0
-                       Button(ctl, "3").PerformClick()
+                       MeldeRioSession.Button(ctl, "3").PerformClick()
                    End Sub)
-            Assert.Equal(1, Count("SELECT COUNT(*) FROM PERIOMEASURES m JOIN PERIOEXAMS e ON e.ID = m.PERIOEXAMID WHERE e.ASTHENIID = @p AND m.METRISIVALUE = 3", objAsthenis.ID))
+            Assert.Equal(1, db.Count("SELECT COUNT(*) FROM PERIOMEASURES m JOIN PERIOEXAMS e ON e.ID = m.PERIOEXAMID WHERE e.ASTHENIID = @p0 AND m.METRISIVALUE = 3", objAsthenis.ID))
             Assert.Empty(s.Errors)
         End Using
     End Sub
@@ -95,24 +64,24 @@ Public Class ClinicalJobsTests
         Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
             Dim frm = OpenDialog(Of frmFarmako)(s, "BarFarmaka", Function() PubFrmLstFarmaka, "btnAdd")
             s.OnUI(Sub()
-                       Named(Of TextBox)(frm, "txtDescription").Text = "Αμοξικιλλίνη"
-                       Named(Of TextBox)(frm, "txtDosologia").Text = "1x3"
+                       MeldeRioSession.Named(Of TextBox)(frm, "txtDescription").Text = "Αμοξικιλλίνη"
+                       MeldeRioSession.Named(Of TextBox)(frm, "txtDosologia").Text = "1x3"
                    End Sub)
-            s.Post(Sub() Named(Of Button)(frm, "btnSave").PerformClick())
-            Assert.True(s.WaitFor(Function() Not frm.Visible AndAlso Shows(PubFrmLstFarmaka, "Αμοξικιλλίνη")), String.Join(" | ", s.Errors))
+            s.Post(Sub() MeldeRioSession.Named(Of Button)(frm, "btnSave").PerformClick())
+            Assert.True(s.WaitFor(Function() Not frm.Visible AndAlso MeldeRioSession.Shows(PubFrmLstFarmaka, "Αμοξικιλλίνη")), String.Join(" | ", s.Errors))
             ' The user ticks the drug: the grid stand-in reports no check glyph under the pointer, so
             ' the tick is put in the drug's cell and the button enabled, as the list's Click does.
             s.OnUI(Sub()
-                       Dim objList = Named(Of Infragistics.Win.UltraWinGrid.UltraGrid)(PubFrmLstFarmaka, "DGListFarmaka")
+                       Dim objList = MeldeRioSession.Named(Of Infragistics.Win.UltraWinGrid.UltraGrid)(PubFrmLstFarmaka, "DGListFarmaka")
                        objList.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().First(Function(r) r.Cells("Description").Text = "Αμοξικιλλίνη").Cells("UBColumnCheck").Value = True
-                       Named(Of Button)(PubFrmLstFarmaka, "btnSyntagi").Enabled = True
-                       Named(Of Button)(PubFrmLstFarmaka, "btnSyntagi").PerformClick()
+                       MeldeRioSession.Named(Of Button)(PubFrmLstFarmaka, "btnSyntagi").Enabled = True
+                       MeldeRioSession.Named(Of Button)(PubFrmLstFarmaka, "btnSyntagi").PerformClick()
                    End Sub)
             Dim frmSyntagi As frmSyntagi = s.OnUI(Function() PubFrmMain.MdiChildren.OfType(Of frmSyntagi)().First())
-            Assert.Equal("1. Αμοξικιλλίνη" & vbCrLf & "    1x3", s.OnUI(Function() Named(Of Control)(frmSyntagi, "txtSyntagi").Text))
+            Assert.Equal("1. Αμοξικιλλίνη" & vbCrLf & "    1x3", s.OnUI(Function() MeldeRioSession.Named(Of Control)(frmSyntagi, "txtSyntagi").Text))
             ' The A4 preview opens. The report stand-in prints no detail band for a report without a
             ' data source, where the prescription text sits, so the preview's text is not read.
-            s.OnUI(Sub() Named(Of Button)(frmSyntagi, "btnPrintPreview").PerformClick())
+            s.OnUI(Sub() MeldeRioSession.Named(Of Button)(frmSyntagi, "btnPrintPreview").PerformClick())
             Assert.True(s.OnUI(Function() PubFrmMain.MdiChildren.OfType(Of DevExpress.XtraPrinting.Preview.PrintPreviewFormEx)().Any(Function(f) f.Visible)))
             Assert.Empty(s.Errors)
         End Using
@@ -124,8 +93,8 @@ Public Class ClinicalJobsTests
             Dim frm = OpenDialog(Of frmAsfalistikoTameio)(s, "BarAsfalistikoiForeis", Function() PubFrmLstAsfalistikaTameia, "btnAdd")
             ' The description is the dialog's first text box.
             s.OnUI(Sub() MeldeRioSession.AllControls(frm).OfType(Of DevExpress.XtraEditors.TextEdit)().First().Text = "Ταμείο Δοκιμής")
-            s.Post(Sub() Button(frm, "OK").PerformClick())
-            Assert.True(s.WaitFor(Function() Not frm.Visible AndAlso Shows(PubFrmLstAsfalistikaTameia, "Ταμείο Δοκιμής")), String.Join(" | ", s.Errors))
+            s.Post(Sub() MeldeRioSession.Button(frm, "OK").PerformClick())
+            Assert.True(s.WaitFor(Function() Not frm.Visible AndAlso MeldeRioSession.Shows(PubFrmLstAsfalistikaTameia, "Ταμείο Δοκιμής")), String.Join(" | ", s.Errors))
             Assert.Empty(s.Errors)
         End Using
     End Sub
@@ -136,18 +105,18 @@ Public Class ClinicalJobsTests
             s.Click("BarTreatmentCategories")
             Dim ctl As ctlTreatmentCategories = Nothing
             Assert.True(s.WaitFor(Function()
-                                      ctl = If(PubFrmLstTreatmentCategories Is Nothing, Nothing, Named(Of ctlTreatmentCategories)(PubFrmLstTreatmentCategories, "CtlTreatmentCategories1"))
+                                      ctl = If(PubFrmLstTreatmentCategories Is Nothing, Nothing, MeldeRioSession.Named(Of ctlTreatmentCategories)(PubFrmLstTreatmentCategories, "CtlTreatmentCategories1"))
                                       Return ctl IsNot Nothing AndAlso ctl.CtlReady AndAlso Not ctl.LoadingData
                                   End Function), String.Join(" | ", s.Errors))
             ' The user starts a new row of the grid, types the description and presses Enter.
             s.OnUI(Sub()
-                       Dim objView = CType(Named(Of DevExpress.XtraGrid.GridControl)(ctl, "GridCtlTreatCat").MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+                       Dim objView = CType(MeldeRioSession.Named(Of DevExpress.XtraGrid.GridControl)(ctl, "GridCtlTreatCat").MainView, DevExpress.XtraGrid.Views.Grid.GridView)
                        objView.AddNewRow()
                        objView.SetFocusedRowCellValue("DESCRIPTION", "Ορθοδοντική Δοκιμής")
                        objView.UpdateCurrentRow()
                    End Sub)
-            Assert.Equal(1, Count("SELECT COUNT(*) FROM TREATMENT_CATEGORIES WHERE DESCRIPTION = @p", "Ορθοδοντική Δοκιμής"))
-            Assert.True(s.WaitFor(Function() Shows(ctl, "Ορθοδοντική Δοκιμής")), String.Join(" | ", s.Errors))
+            Assert.Equal(1, db.Count("SELECT COUNT(*) FROM TREATMENT_CATEGORIES WHERE DESCRIPTION = @p0", "Ορθοδοντική Δοκιμής"))
+            Assert.True(s.WaitFor(Function() MeldeRioSession.Shows(ctl, "Ορθοδοντική Δοκιμής")), String.Join(" | ", s.Errors))
             Assert.Empty(s.Errors)
         End Using
     End Sub

@@ -14,10 +14,6 @@ Public Class InvoiceTests
         db = fixture
     End Sub
 
-    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
-        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
-    End Function
-
     ' A control that a window of the program holds without a name (its Friend field or WithEvents property).
     Private Shared Function Part(Of T)(ByVal objOwner As Object, ByVal strName As String) As T
         Const ANY As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
@@ -25,34 +21,11 @@ Public Class InvoiceTests
         Return CType(If(objProperty IsNot Nothing, objProperty.GetValue(objOwner), objOwner.GetType().GetField(strName, ANY).GetValue(objOwner)), T)
     End Function
 
-    ' Waits until the window that getForm finds is visible, and returns it.
-    Private Shared Function Shown(Of T As Form)(ByVal s As MeldeRioSession, ByVal getForm As Func(Of T)) As T
-        Dim frm As T = Nothing
-        Assert.True(s.WaitFor(Function()
-                                  frm = getForm()
-                                  Return frm IsNot Nothing AndAlso frm.Visible
-                              End Function), GetType(T).Name & " did not show: " & String.Join(" | ", s.Errors))
-        Return frm
-    End Function
-
-    Private Function Scalar(ByVal strSQL As String, ByVal ParamArray objValues As Object()) As Object
-        Using objCommand As New FbCommand(strSQL, CType(db.objDB.Connection, FbConnection))
-            For i As Integer = 0 To objValues.Length - 1
-                objCommand.Parameters.AddWithValue("@p" & i, objValues(i))
-            Next
-            Return objCommand.ExecuteScalar()
-        End Using
-    End Function
-
-    Private Shared Function NoList() As Action
-        Return Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False)
-    End Function
-
     ' What the practice's database holds for invoicing: a receipt series, a payment method, and
     ' the treatment work that a line names. Returns the treatment work's ID.
     Private Function InvoicingData(ByVal strSeries As String, ByVal strWork As String) As Integer
-        Scalar("INSERT INTO SERIES (NAME, ABBREVIATION, SERIAL_NUMBER, SERIES_TYPE, E_INVOICE_TYPE, ""DEFAULT"") VALUES (@p0, @p1, 0, 1, 2, 0)", "Απόδειξη " & strSeries, strSeries)
-        If CInt(Scalar("SELECT COUNT(*) FROM PAYMENT_METHODS")) = 0 Then Scalar("INSERT INTO PAYMENT_METHODS (NAME, LISTPOSITION, E_INVOICE_TYPE) VALUES (@p0, 1, 3)", "Μετρητά")
+        db.Scalar("INSERT INTO SERIES (NAME, ABBREVIATION, SERIAL_NUMBER, SERIES_TYPE, E_INVOICE_TYPE, ""DEFAULT"") VALUES (@p0, @p1, 0, 1, 2, 0)", "Απόδειξη " & strSeries, strSeries)
+        If CInt(db.Scalar("SELECT COUNT(*) FROM PAYMENT_METHODS")) = 0 Then db.Scalar("INSERT INTO PAYMENT_METHODS (NAME, LISTPOSITION, E_INVOICE_TYPE) VALUES (@p0, 1, 3)", "Μετρητά")
         Dim objWork As New MainWrk.cTreatmentWork(db.objDB) With {.Description = strWork, .DesignStyle = "0", .Price = "45", .XrwmaYparxousa = "0", .XrwmaPlano = "0", .XrwmaAllou = "0",
             .TransparentGemismatos = "0", .TransparentPerigrammatos = "0", .SxedioBrushDashColor = "0", .YparxousaBrushDashColor = "0", .AllouBrushDashColor = "0",
             .SxedioPerigrammaColor = "0", .YparxousaPerigrammaColor = "0", .AllouPerigrammaColor = "0", .BrushDashColorTrancparency = "0"}
@@ -77,15 +50,15 @@ Public Class InvoiceTests
         s.Post(Sub()
                    Dim objRow As DataGridViewRow = RowOf(PubFrmLstAstheneis, strEponimo)
                    objRow.DataGridView.CurrentCell = objRow.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-                   Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
+                   MeldeRioSession.Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
                End Sub)
-        Return Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault())
+        Return MeldeRioSession.Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault())
     End Function
 
     ' The invoice list from the main menu, with its rows loaded.
     Private Shared Function ShowList(ByVal s As MeldeRioSession, ByVal strRowText As String) As ctlListInvoices
         s.Click("BarInvoices")
-        Dim ctl As ctlListInvoices = Named(Of ctlListInvoices)(Shown(s, Function() PubFrmListInvoices), "CtlListInvoices")
+        Dim ctl As ctlListInvoices = MeldeRioSession.Named(Of ctlListInvoices)(MeldeRioSession.Shown(s, Function() PubFrmListInvoices), "CtlListInvoices")
         Assert.True(s.WaitFor(Function() strRowText Is Nothing OrElse RowOf(ctl, strRowText) IsNot Nothing), String.Join(" | ", s.Errors))
         Return ctl
     End Function
@@ -93,7 +66,7 @@ Public Class InvoiceTests
     ' The user picks the series, the treatment and its quantity, adds the line and issues the invoice;
     ' the window shows the number and the total, and closes.
     Private Shared Sub IssueOneLine(ByVal s As MeldeRioSession, ByVal frm As frmInvoice, ByVal strSeries As String, ByVal intWork As Integer)
-        Dim ctl As ctlInvoice = s.OnUI(Function() Named(Of ctlInvoice)(frm, "CtlInvoice"))
+        Dim ctl As ctlInvoice = s.OnUI(Function() MeldeRioSession.Named(Of ctlInvoice)(frm, "CtlInvoice"))
         s.OnUI(Sub()
                    Dim cboSeries = Part(Of DevExpress.XtraEditors.LookUpEdit)(ctl, "cboSeries")
                    cboSeries.EditValue = CInt(CType(cboSeries.Properties.DataSource, DataTable).Select("ABBREVIATION = '" & strSeries & "'")(0)("ID"))
@@ -116,8 +89,8 @@ Public Class InvoiceTests
     ' e-invoice fields that a transmitted one holds when strQrUrl is given.
     Private Function IssuedInvoice(ByVal objAsthenis As MainWrk.cAsthenis, ByVal strSeries As String, ByVal intWork As Integer, Optional ByVal strQrUrl As String = Nothing) As Integer
         Dim objInvoice As New MainWrk.cInvoice With {.objDB = db.objDB, .PatientID = CInt(objAsthenis.ID), .PatientFullName = objAsthenis.Eponimo & " " & objAsthenis.Onoma,
-            .SeriesID = CInt(Scalar("SELECT ID FROM SERIES WHERE ABBREVIATION = @p0", strSeries)), .SeriesName = "Απόδειξη " & strSeries, .SeriesAbbreviation = strSeries,
-            .EInvoiceInvoiceType = Invoice.InvoiceTypeEnum.Receipt, .PaymentMethodID = CInt(Scalar("SELECT MIN(ID) FROM PAYMENT_METHODS")), .PaymentMethodName = "Μετρητά",
+            .SeriesID = CInt(db.Scalar("SELECT ID FROM SERIES WHERE ABBREVIATION = @p0", strSeries)), .SeriesName = "Απόδειξη " & strSeries, .SeriesAbbreviation = strSeries,
+            .EInvoiceInvoiceType = Invoice.InvoiceTypeEnum.Receipt, .PaymentMethodID = CInt(db.Scalar("SELECT MIN(ID) FROM PAYMENT_METHODS")), .PaymentMethodName = "Μετρητά",
             .EInvoicePaymentMethodType = Invoice.PaymentMethodsEnum.Cash, .IssueDate = Now, .EInvoiceQrUrl = strQrUrl}
         If strQrUrl IsNot Nothing Then
             objInvoice.EInvoiceMARK = 400000000000001L
@@ -132,7 +105,7 @@ Public Class InvoiceTests
     Public Sub ANewInvoiceFromTheInvoiceListIsIssuedWithItsNumberLinesAndTotalSavedAndListed()
         Dim intWork As Integer = InvoicingData("ΛΙΣ", "Έμφραξη Λίστας")
         Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Λίστας")
-        Using s As New MeldeRioSession(db, NoList())
+        Using s As New MeldeRioSession(db, MeldeRioSession.NoList())
             ' The start (with its subscription alert, which reads the licence state) shows no error box.
             Assert.Empty(s.Errors)
             ShowPatient(s, "Λίστας")
@@ -141,10 +114,10 @@ Public Class InvoiceTests
             Assert.Equal({rm.GetString("NEW_INVOICE"), rm.GetString("SHOW"), rm.GetString("VOIDED")},
                          s.OnUI(Function() {"btnNewInvoice", "btnShow", "btnVoid"}.Select(Function(n) Part(Of Control)(ctl, n).Text).ToArray()))
             s.Post(Sub() Part(Of Button)(ctl, "btnNewInvoice").PerformClick())
-            IssueOneLine(s, Shown(s, Function() Application.OpenForms.OfType(Of frmInvoice)().FirstOrDefault()), "ΛΙΣ", intWork)
-            Dim intID As Integer = CInt(Scalar("SELECT ID FROM INVOICES WHERE SERIES_ABBREVIATION = @p0 AND SERIAL_NUMBER = 1 AND PATIENT_ID = @p1 AND PAYMENT_METHOD_NAME = @p2 AND STATUS = 1",
+            IssueOneLine(s, MeldeRioSession.Shown(s, Function() Application.OpenForms.OfType(Of frmInvoice)().FirstOrDefault()), "ΛΙΣ", intWork)
+            Dim intID As Integer = CInt(db.Scalar("SELECT ID FROM INVOICES WHERE SERIES_ABBREVIATION = @p0 AND SERIAL_NUMBER = 1 AND PATIENT_ID = @p1 AND PAYMENT_METHOD_NAME = @p2 AND STATUS = 1",
                                                "ΛΙΣ", CInt(objAsthenis.ID), "Μετρητά"))
-            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM INVOICE_LINES WHERE INVOICE_ID = @p0 AND TREATMENT_ID = @p1 AND QUANTITY = 2 AND NET_ITEM_PRICE = 45 AND NET_TOTAL = 90", intID, intWork)))
+            Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM INVOICE_LINES WHERE INVOICE_ID = @p0 AND TREATMENT_ID = @p1 AND QUANTITY = 2 AND NET_ITEM_PRICE = 45 AND NET_TOTAL = 90", intID, intWork)))
             ' The list shows the new invoice with its number, patient and total.
             Assert.True(s.WaitFor(Function() RowOf(ctl, "ΛΙΣ") IsNot Nothing), String.Join(" | ", s.Errors))
             Dim strRow As String() = s.OnUI(Function() Texts(RowOf(ctl, "ΛΙΣ")))
@@ -160,11 +133,11 @@ Public Class InvoiceTests
     Public Sub ANewInvoiceFromThePatientCardIsIssuedForThatPatient()
         Dim intWork As Integer = InvoicingData("ΚΑΡ", "Έμφραξη Καρτέλας")
         Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Καρτέλας Παραστατικού")
-        Using s As New MeldeRioSession(db, NoList())
+        Using s As New MeldeRioSession(db, MeldeRioSession.NoList())
             Dim frmCard As frmAsthenis = ShowPatient(s, "Καρτέλας Παραστατικού")
             ' The user goes to the card's tab with the payments and presses New invoice.
             s.Post(Sub()
-                       Dim btnNew As Button = Named(Of Button)(frmCard, "btnNewInvoice")
+                       Dim btnNew As Button = MeldeRioSession.Named(Of Button)(frmCard, "btnNewInvoice")
                        Dim objTab As Control = btnNew.Parent
                        While Not TypeOf objTab Is TabPage
                            objTab = objTab.Parent
@@ -172,11 +145,11 @@ Public Class InvoiceTests
                        CType(objTab.Parent, TabControl).SelectedTab = CType(objTab, TabPage)
                        btnNew.PerformClick()
                    End Sub)
-            Dim frm As frmInvoice = Shown(s, Function() Application.OpenForms.OfType(Of frmInvoice)().FirstOrDefault())
-            Assert.Equal("Καρτέλας Παραστατικού Ελένη", s.OnUI(Function() Part(Of Control)(Named(Of ctlInvoice)(frm, "CtlInvoice"), "txtPatient").Text))
+            Dim frm As frmInvoice = MeldeRioSession.Shown(s, Function() Application.OpenForms.OfType(Of frmInvoice)().FirstOrDefault())
+            Assert.Equal("Καρτέλας Παραστατικού Ελένη", s.OnUI(Function() Part(Of Control)(MeldeRioSession.Named(Of ctlInvoice)(frm, "CtlInvoice"), "txtPatient").Text))
             IssueOneLine(s, frm, "ΚΑΡ", intWork)
-            Dim intID As Integer = CInt(Scalar("SELECT ID FROM INVOICES WHERE SERIES_ABBREVIATION = @p0 AND SERIAL_NUMBER = 1 AND PATIENT_ID = @p1 AND STATUS = 1", "ΚΑΡ", CInt(objAsthenis.ID)))
-            Assert.Equal(90, CInt(Scalar("SELECT SUM(NET_TOTAL) FROM INVOICE_LINES WHERE INVOICE_ID = @p0", intID)))
+            Dim intID As Integer = CInt(db.Scalar("SELECT ID FROM INVOICES WHERE SERIES_ABBREVIATION = @p0 AND SERIAL_NUMBER = 1 AND PATIENT_ID = @p1 AND STATUS = 1", "ΚΑΡ", CInt(objAsthenis.ID)))
+            Assert.Equal(90, CInt(db.Scalar("SELECT SUM(NET_TOTAL) FROM INVOICE_LINES WHERE INVOICE_ID = @p0", intID)))
             Assert.Empty(s.Errors)
         End Using
     End Sub
@@ -185,7 +158,7 @@ Public Class InvoiceTests
     Public Sub AnIssuedInvoiceVoidedFromTheListIsStoredAndListedAsVoided()
         Dim intWork As Integer = InvoicingData("ΑΚΥ", "Έμφραξη Ακύρωσης")
         Dim intID As Integer = IssuedInvoice(db.NewPatient("Ακύρωσης"), "ΑΚΥ", intWork)
-        Using s As New MeldeRioSession(db, NoList())
+        Using s As New MeldeRioSession(db, MeldeRioSession.NoList())
             Dim ctl As ctlListInvoices = ShowList(s, "ΑΚΥ")
             ' The user picks the invoice's row, presses Void and answers Yes.
             s.OnUI(Sub()
@@ -195,8 +168,8 @@ Public Class InvoiceTests
             s.AnswerYes = True
             s.Post(Sub() Part(Of Button)(ctl, "btnVoid").PerformClick())
             Assert.True(s.WaitFor(Function() Texts(RowOf(ctl, "ΑΚΥ")).Contains(rm.GetString("VOIDED"))), String.Join(" | ", s.Errors))
-            Assert.Equal(CInt(MainWrk.modEnums.InvoiceStatus.Voided), CInt(Scalar("SELECT STATUS FROM INVOICES WHERE ID = @p0", intID)))
-            Assert.Equal(0, CInt(Scalar("SELECT SUM(THEVALUE) FROM PAYMENTS WHERE RELATED_INVOICE_ID = @p0", intID)))
+            Assert.Equal(CInt(MainWrk.modEnums.InvoiceStatus.Voided), CInt(db.Scalar("SELECT STATUS FROM INVOICES WHERE ID = @p0", intID)))
+            Assert.Equal(0, CInt(db.Scalar("SELECT SUM(THEVALUE) FROM PAYMENTS WHERE RELATED_INVOICE_ID = @p0", intID)))
             Assert.Empty(s.Errors)
         End Using
     End Sub
@@ -205,22 +178,22 @@ Public Class InvoiceTests
     Public Sub AnInvoiceShownFromTheListPrintsIntoAPreviewWithItsQrCode()
         Dim intWork As Integer = InvoicingData("ΕΚΤ", "Έμφραξη Εκτύπωσης")
         IssuedInvoice(db.NewPatient("Εκτύπωσης"), "ΕΚΤ", intWork, "https://example.invalid/invoice?mark=400000000000001")
-        Using s As New MeldeRioSession(db, NoList())
+        Using s As New MeldeRioSession(db, MeldeRioSession.NoList())
             Dim ctl As ctlListInvoices = ShowList(s, "ΕΚΤ")
             s.Post(Sub()
                        Dim objRow As DataGridViewRow = RowOf(ctl, "ΕΚΤ")
                        objRow.DataGridView.CurrentCell = objRow.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
                        Part(Of Button)(ctl, "btnShow").PerformClick()
                    End Sub)
-            Dim frm As frmInvoice = Shown(s, Function() Application.OpenForms.OfType(Of frmInvoice)().FirstOrDefault())
-            s.Post(Sub() Part(Of Button)(Named(Of ctlInvoice)(frm, "CtlInvoice"), "btnPrint").PerformClick())
-            Dim frmPreview As Invoice.frmReportContainer = Shown(s, Function() Application.OpenForms.OfType(Of Invoice.frmReportContainer)().FirstOrDefault())
+            Dim frm As frmInvoice = MeldeRioSession.Shown(s, Function() Application.OpenForms.OfType(Of frmInvoice)().FirstOrDefault())
+            s.Post(Sub() Part(Of Button)(MeldeRioSession.Named(Of ctlInvoice)(frm, "CtlInvoice"), "btnPrint").PerformClick())
+            Dim frmPreview As Invoice.frmReportContainer = MeldeRioSession.Shown(s, Function() Application.OpenForms.OfType(Of Invoice.frmReportContainer)().FirstOrDefault())
             ' The page as the preview shows it: its lowest drawing at the right is the QR code, a square.
             Dim objPage As New Drawing.Bitmap(s.OnUI(Function() MeldeRioSession.AllControls(frmPreview).OfType(Of PictureBox)().Single().Image))
             Dim rctLowest As Drawing.Rectangle = LowestDrawingAtTheRight(objPage)
             Assert.True(rctLowest.Width >= 40 AndAlso Math.Abs(rctLowest.Width - rctLowest.Height) <= 2, "lowest drawing at the right: " & rctLowest.ToString())
             Assert.True(s.CloseWindow(frmPreview))
-            s.Post(Sub() Part(Of Button)(Named(Of ctlInvoice)(frm, "CtlInvoice"), "btnClose").PerformClick())
+            s.Post(Sub() Part(Of Button)(MeldeRioSession.Named(Of ctlInvoice)(frm, "CtlInvoice"), "btnClose").PerformClick())
             Assert.True(s.WaitFor(Function()
                                       PubFrmMain.Invalidate()
                                       Return Not frm.Modal
@@ -245,12 +218,12 @@ Public Class InvoiceTests
 
     <Fact>
     Public Sub TheEInvoiceConnectionCheckOfTheOptionsSucceedsWithCredentialsAndIsRefusedWithout()
-        Using s As New MeldeRioSession(db, NoList())
+        Using s As New MeldeRioSession(db, MeldeRioSession.NoList())
             s.Click("BarEpiloges")
-            Dim frm As Form = Shown(s, Function() PubFrmEpiloges)
+            Dim frm As Form = MeldeRioSession.Shown(s, Function() PubFrmEpiloges)
             Dim ctl As ctlInvoiceSettings = s.OnUI(Function()
-                                                       Named(Of TabControl)(frm, "XtraTabControl1").SelectedTab = Named(Of TabPage)(frm, "TabInvoices")
-                                                       Dim c As ctlInvoiceSettings = Named(Of ctlInvoiceSettings)(frm, "CtlInvoiceSettings1")
+                                                       MeldeRioSession.Named(Of TabControl)(frm, "XtraTabControl1").SelectedTab = MeldeRioSession.Named(Of TabPage)(frm, "TabInvoices")
+                                                       Dim c As ctlInvoiceSettings = MeldeRioSession.Named(Of ctlInvoiceSettings)(frm, "CtlInvoiceSettings1")
                                                        Part(Of TabControl)(c, "XtraTabControlContainer").SelectedTab = Part(Of TabPage)(c, "TabIssue")
                                                        Return c
                                                    End Function)

@@ -15,41 +15,23 @@ Public Class LabJobsTests
         db = fixture
     End Sub
 
-    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
-        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
-    End Function
-
-    Private Shared Function Shows(ByVal objParent As Control, ByVal strText As String) As Boolean
-        Return MeldeRioSession.AllControls(objParent).OfType(Of DataGridView)().SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)()).
-            SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)()).Any(Function(c) strText.Equals(c.Value))
-    End Function
-
-    Private Function Scalar(ByVal strSQL As String, ByVal ParamArray objValues As Object()) As Integer
-        Using objCommand As New FbCommand(strSQL, CType(db.objDB.Connection, FbConnection))
-            For i As Integer = 0 To objValues.Length - 1
-                objCommand.Parameters.AddWithValue("@p" & i, objValues(i))
-            Next
-            Return Convert.ToInt32(objCommand.ExecuteScalar())
-        End Using
-    End Function
-
     ' Opens the list of strItem, presses its Add button, types strName into the new entry's name
     ' box and presses Save; the entry is then listed.
     Private Sub AddThroughList(Of T As Form)(ByVal strItem As String, ByVal getList As Func(Of Form), ByVal strNameBox As String, ByVal strList As String, ByVal strName As String)
         Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
             s.Click(strItem)
             Assert.True(s.WaitFor(Function() getList() IsNot Nothing AndAlso getList().Visible), String.Join(" | ", s.Errors))
-            s.Post(Sub() Named(Of Button)(getList(), "btnAdd").PerformClick())
+            s.Post(Sub() MeldeRioSession.Named(Of Button)(getList(), "btnAdd").PerformClick())
             Dim frm As T = Nothing
             Assert.True(s.WaitFor(Function()
                                       frm = Application.OpenForms.OfType(Of T)().FirstOrDefault()
                                       Return frm IsNot Nothing AndAlso frm.Visible
                                   End Function), String.Join(" | ", s.Errors))
             s.OnUI(Sub()
-                       Named(Of TextBox)(frm, strNameBox).Text = strName
-                       Named(Of Button)(frm, "btnSave").PerformClick()
+                       MeldeRioSession.Named(Of TextBox)(frm, strNameBox).Text = strName
+                       MeldeRioSession.Named(Of Button)(frm, "btnSave").PerformClick()
                    End Sub)
-            Assert.True(s.WaitFor(Function() Shows(Named(Of Control)(getList(), strList), strName)), String.Join(" | ", s.Errors.Concat(s.Messages)))
+            Assert.True(s.WaitFor(Function() MeldeRioSession.Shows(MeldeRioSession.Named(Of Control)(getList(), strList), strName)), String.Join(" | ", s.Errors.Concat(s.Messages)))
             Assert.Empty(s.Errors)
         End Using
     End Sub
@@ -57,24 +39,24 @@ Public Class LabJobsTests
     <Fact>
     Public Sub ALabAddedFromTheLabListIsStoredAndListed()
         AddThroughList(Of frmOdontotexitis)("BarOdontotexnites", Function() PubFrmLstOdontotexnites, "txtOdontotexnitis", "DGListOdontotexnites", "Εργαστήριο Άλφα")
-        Assert.Equal(1, Scalar("SELECT COUNT(*) FROM ODONTOTEXNITES WHERE ODONTOTEXNITIS = @p0", "Εργαστήριο Άλφα"))
+        Assert.Equal(1, db.Count("SELECT COUNT(*) FROM ODONTOTEXNITES WHERE ODONTOTEXNITIS = @p0", "Εργαστήριο Άλφα"))
     End Sub
 
     <Fact>
     Public Sub ASupplierAddedFromTheSupplierListIsStoredAndListed()
         AddThroughList(Of frmPromitheftis)("BarPromitheftes", Function() PubFrmLstPromitheftes, "txtPromitheftis", "DGListPromitheftes", "Προμηθευτής Βήτα")
-        Assert.Equal(1, Scalar("SELECT COUNT(*) FROM PROMITHEFTES WHERE PROMITHEFTIS = @p0", "Προμηθευτής Βήτα"))
+        Assert.Equal(1, db.Count("SELECT COUNT(*) FROM PROMITHEFTES WHERE PROMITHEFTIS = @p0", "Προμηθευτής Βήτα"))
     End Sub
 
     <Fact>
     Public Sub ALabelTypedIntoTheLabelListsNewRowIsStoredWithItsColour()
-        Scalar("INSERT INTO APPOINTMENT_LABELS (ID, ""NAME"", COLOR) VALUES (NULL, @p0, -29556) RETURNING ID", "Υπάρχουσα")
+        db.Count("INSERT INTO APPOINTMENT_LABELS (ID, ""NAME"", COLOR) VALUES (NULL, @p0, -29556) RETURNING ID", "Υπάρχουσα")
         Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
             s.Click("BarAppointmentLabels")
-            Assert.True(s.WaitFor(Function() PubFrmLstAppointmentLabels IsNot Nothing AndAlso Shows(PubFrmLstAppointmentLabels, "Υπάρχουσα")), String.Join(" | ", s.Errors))
+            Assert.True(s.WaitFor(Function() PubFrmLstAppointmentLabels IsNot Nothing AndAlso MeldeRioSession.Shows(PubFrmLstAppointmentLabels, "Υπάρχουσα")), String.Join(" | ", s.Errors))
             ' The user types the name into the new row at the top, picks a colour there, and moves to another row.
             s.OnUI(Sub()
-                       Dim objView = CType(Named(Of DevExpress.XtraGrid.GridControl)(PubFrmLstAppointmentLabels, "GridCtlListAptLabels").MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+                       Dim objView = CType(MeldeRioSession.Named(Of DevExpress.XtraGrid.GridControl)(PubFrmLstAppointmentLabels, "GridCtlListAptLabels").MainView, DevExpress.XtraGrid.Views.Grid.GridView)
                        objView.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
                        objView.FocusedColumn = objView.Columns("NAME")
                        objView.ShowEditor()
@@ -88,7 +70,7 @@ Public Class LabJobsTests
                            SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)()).First(Function(c) "Υπάρχουσα".Equals(c.Value))
                        objOther.DataGridView.CurrentCell = objOther
                    End Sub)
-            Assert.True(s.WaitFor(Function() Scalar("SELECT COUNT(*) FROM APPOINTMENT_LABELS WHERE ""NAME"" = @p0 AND COLOR = @p1", "Εργαστηριακή", Color.Red.ToArgb()) = 1), String.Join(" | ", s.Errors))
+            Assert.True(s.WaitFor(Function() db.Count("SELECT COUNT(*) FROM APPOINTMENT_LABELS WHERE ""NAME"" = @p0 AND COLOR = @p1", "Εργαστηριακή", Color.Red.ToArgb()) = 1), String.Join(" | ", s.Errors))
             Assert.Empty(s.Errors)
         End Using
     End Sub

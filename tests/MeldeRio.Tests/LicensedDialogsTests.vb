@@ -17,34 +17,6 @@ Public Class LicensedDialogsTests
         db = fixture
     End Sub
 
-    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
-        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
-    End Function
-
-    Private Shared Function Shows(ByVal objParent As Control, ByVal objValue As Object) As Boolean
-        Return MeldeRioSession.AllControls(objParent).OfType(Of DataGridView)().SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)()).
-            SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)()).Any(Function(c) objValue.Equals(c.Value))
-    End Function
-
-    ' Waits until the window that getForm finds is visible, and returns it.
-    Private Shared Function Shown(Of T As Form)(ByVal s As MeldeRioSession, ByVal getForm As Func(Of T)) As T
-        Dim frm As T = Nothing
-        Assert.True(s.WaitFor(Function()
-                                  frm = getForm()
-                                  Return frm IsNot Nothing AndAlso frm.Visible
-                              End Function), GetType(T).Name & " did not show: " & String.Join(" | ", s.Errors))
-        Return frm
-    End Function
-
-    Private Function Scalar(ByVal strSQL As String, ByVal ParamArray objValues As Object()) As Object
-        Using objCommand As New FbCommand(strSQL, CType(db.objDB.Connection, FbConnection))
-            For i As Integer = 0 To objValues.Length - 1
-                objCommand.Parameters.AddWithValue("@p" & i, objValues(i))
-            Next
-            Return objCommand.ExecuteScalar()
-        End Using
-    End Function
-
     ' Text typed into an editor of 021, through the text box it hosts.
     Private Shared Sub Typed(ByVal objEditor As Control, ByVal strText As String)
         Dim txt As TextBox = MeldeRioSession.AllControls(objEditor).OfType(Of TextBox)().First()
@@ -55,14 +27,14 @@ Public Class LicensedDialogsTests
     ' Opens the patient's card from the patient list, as the user does, on the tab strTab.
     Private Shared Function OpenCard(ByVal s As MeldeRioSession, ByVal strEponimo As String, ByVal strTab As String) As frmAsthenis
         s.Click("BarPatients")
-        Assert.True(s.WaitFor(Function() PubFrmLstAstheneis IsNot Nothing AndAlso Shows(PubFrmLstAstheneis, strEponimo)), String.Join(" | ", s.Errors))
+        Assert.True(s.WaitFor(Function() PubFrmLstAstheneis IsNot Nothing AndAlso MeldeRioSession.Shows(PubFrmLstAstheneis, strEponimo)), String.Join(" | ", s.Errors))
         s.Post(Sub()
                    Dim objList As DataGridView = MeldeRioSession.AllControls(PubFrmLstAstheneis).OfType(Of DataGridView)().First()
                    objList.CurrentCell = objList.Rows.Cast(Of DataGridViewRow)().SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)()).First(Function(c) c.Visible AndAlso strEponimo.Equals(c.Value))
-                   Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
+                   MeldeRioSession.Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
                End Sub)
-        Dim frm As frmAsthenis = Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault())
-        s.OnUI(Sub() Named(Of TabControl)(frm, "TabControl1").SelectedTab = Named(Of TabPage)(frm, strTab))
+        Dim frm As frmAsthenis = MeldeRioSession.Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault())
+        s.OnUI(Sub() MeldeRioSession.Named(Of TabControl)(frm, "TabControl1").SelectedTab = MeldeRioSession.Named(Of TabPage)(frm, strTab))
         Return frm
     End Function
 
@@ -71,21 +43,21 @@ Public Class LicensedDialogsTests
         Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Πληρωμής")
         Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
             Dim frm As frmAsthenis = OpenCard(s, "Πληρωμής", "TabPage4")
-            Dim strBalance As String = s.OnUI(Function() Named(Of Control)(frm, "txtChargesPaymentsSum").Text)
-            s.Post(Sub() Named(Of Button)(frm, "btnNewPayment").PerformClick())
-            Dim frmPay As frmPayment = Shown(s, Function() Application.OpenForms.OfType(Of frmPayment)().FirstOrDefault())
+            Dim strBalance As String = s.OnUI(Function() MeldeRioSession.Named(Of Control)(frm, "txtChargesPaymentsSum").Text)
+            s.Post(Sub() MeldeRioSession.Named(Of Button)(frm, "btnNewPayment").PerformClick())
+            Dim frmPay As frmPayment = MeldeRioSession.Shown(s, Function() Application.OpenForms.OfType(Of frmPayment)().FirstOrDefault())
             s.OnUI(Sub()
-                       Typed(Named(Of Control)(frmPay, "txtValue"), "25")
-                       Named(Of TextBox)(frmPay, "txtNotes").Text = "Προκαταβολή"
+                       Typed(MeldeRioSession.Named(Of Control)(frmPay, "txtValue"), "25")
+                       MeldeRioSession.Named(Of TextBox)(frmPay, "txtNotes").Text = "Προκαταβολή"
                    End Sub)
-            s.Post(Sub() Named(Of Button)(frmPay, "btnSave").PerformClick())
+            s.Post(Sub() MeldeRioSession.Named(Of Button)(frmPay, "btnSave").PerformClick())
             Assert.True(s.WaitFor(Function()
                                       PubFrmMain.Invalidate()
                                       Return Not frmPay.Modal
                                   End Function), String.Join(" | ", s.Errors.Concat(s.Messages)))
-            Assert.Equal(25D, Convert.ToDecimal(Scalar("SELECT SUM(THEVALUE) FROM PAYMENTS WHERE HOSTID = @p0 AND NOTES = @p1", objAsthenis.ID, "Προκαταβολή")))
-            Assert.NotEqual(strBalance, s.OnUI(Function() Named(Of Control)(frm, "txtChargesPaymentsSum").Text))
-            Assert.Contains("25", s.OnUI(Function() Named(Of Control)(frm, "txtChargesPaymentsSum").Text))
+            Assert.Equal(25D, Convert.ToDecimal(db.Scalar("SELECT SUM(THEVALUE) FROM PAYMENTS WHERE HOSTID = @p0 AND NOTES = @p1", objAsthenis.ID, "Προκαταβολή")))
+            Assert.NotEqual(strBalance, s.OnUI(Function() MeldeRioSession.Named(Of Control)(frm, "txtChargesPaymentsSum").Text))
+            Assert.Contains("25", s.OnUI(Function() MeldeRioSession.Named(Of Control)(frm, "txtChargesPaymentsSum").Text))
             Assert.Empty(s.Errors)
         End Using
     End Sub
@@ -111,33 +83,33 @@ Public Class LicensedDialogsTests
         objWork.Prosthiki()
         Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
             Dim frm As frmAsthenis = OpenCard(s, "Οδοντογράμματος", "TabPage6")
-            Dim ctl As ctlPatientTreatment = s.OnUI(Function() Named(Of ctlPatientTreatment)(frm, "CtlPatientTreatment1"))
+            Dim ctl As ctlPatientTreatment = s.OnUI(Function() MeldeRioSession.Named(Of ctlPatientTreatment)(frm, "CtlPatientTreatment1"))
             Assert.True(s.WaitFor(Function() ctl.CtlReady AndAlso Not ctl.LoadingData), String.Join(" | ", s.Errors))
             ' The user picks the work's category and the work, and the group of existing (realized) treatments.
             s.OnUI(Sub()
-                       Pick(Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cboTreatmentCategory"), "Εμφράξεις")
-                       Pick(Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cboTreatmentWork"), "Έμφραξη Δοκιμής")
-                       Dim objGrid As DataGridView = MeldeRioSession.AllControls(Named(Of Control)(frm, "GridCtlTreat")).OfType(Of DataGridView)().First()
+                       Pick(MeldeRioSession.Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cboTreatmentCategory"), "Εμφράξεις")
+                       Pick(MeldeRioSession.Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cboTreatmentWork"), "Έμφραξη Δοκιμής")
+                       Dim objGrid As DataGridView = MeldeRioSession.AllControls(MeldeRioSession.Named(Of Control)(frm, "GridCtlTreat")).OfType(Of DataGridView)().First()
                        Assert.Equal("Υπάρχουσα θεραπεία", objGrid.Rows(0).Cells(0).Value)
                        GetType(DataGridView).GetMethod("OnCellMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
                            Invoke(objGrid, {New DataGridViewCellMouseEventArgs(0, 0, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
                    End Sub)
             ' Then clicks tooth 11 on the chart, whose crown sits at (375, 120) of the drawing, shown fitted to the canvas.
             s.Post(Sub()
-                       Dim pic As PictureBox = Named(Of PictureBox)(frm, "PicCanvas")
+                       Dim pic As PictureBox = MeldeRioSession.Named(Of PictureBox)(frm, "PicCanvas")
                        Dim dblScale As Double = Math.Min(pic.ClientSize.Width / pic.Image.Width, pic.ClientSize.Height / pic.Image.Height)
                        ClickAt(pic, CInt((pic.ClientSize.Width - pic.Image.Width * dblScale) / 2 + 375 * dblScale), CInt((pic.ClientSize.Height - pic.Image.Height * dblScale) / 2 + 120 * dblScale))
                    End Sub)
-            Dim frmTreatment As frmPatientTreatment2 = Shown(s, Function() Application.OpenForms.OfType(Of frmPatientTreatment2)().FirstOrDefault())
-            s.Post(Sub() Named(Of Button)(frmTreatment, "btnSave").PerformClick())
+            Dim frmTreatment As frmPatientTreatment2 = MeldeRioSession.Shown(s, Function() Application.OpenForms.OfType(Of frmPatientTreatment2)().FirstOrDefault())
+            s.Post(Sub() MeldeRioSession.Named(Of Button)(frmTreatment, "btnSave").PerformClick())
             Assert.True(s.WaitFor(Function()
                                       PubFrmMain.Invalidate()
                                       Return Not frmTreatment.Modal
                                   End Function), String.Join(" | ", s.Errors.Concat(s.Messages)))
-            Dim intTreatment As Integer = Convert.ToInt32(Scalar("SELECT ID FROM PATIENTTREATMENT WHERE PATIENTID = @p0 AND TOOTHNUMBER = 11 AND TREATMENTWORK = @p1 AND TREATMENTCATEGORY = 0", objAsthenis.ID, objWork.ID))
-            Assert.Equal(40D, Convert.ToDecimal(Scalar("SELECT THEVALUE FROM CHARGES WHERE HOSTID = @p0 AND RELATEDTREATMENTID = @p1", objAsthenis.ID, intTreatment)))
+            Dim intTreatment As Integer = Convert.ToInt32(db.Scalar("SELECT ID FROM PATIENTTREATMENT WHERE PATIENTID = @p0 AND TOOTHNUMBER = 11 AND TREATMENTWORK = @p1 AND TREATMENTCATEGORY = 0", objAsthenis.ID, objWork.ID))
+            Assert.Equal(40D, Convert.ToDecimal(db.Scalar("SELECT THEVALUE FROM CHARGES WHERE HOSTID = @p0 AND RELATEDTREATMENTID = @p1", objAsthenis.ID, intTreatment)))
             ' The treatment is listed in the card, and the chart shows it.
-            Assert.True(s.WaitFor(Function() Not ctl.LoadingData AndAlso Shows(ctl, "Έμφραξη Δοκιμής")), String.Join(" | ", s.Errors))
+            Assert.True(s.WaitFor(Function() Not ctl.LoadingData AndAlso MeldeRioSession.Shows(ctl, "Έμφραξη Δοκιμής")), String.Join(" | ", s.Errors))
             Assert.Empty(s.Errors)
         End Using
     End Sub
@@ -147,17 +119,17 @@ Public Class LicensedDialogsTests
         Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
             Dim frm As frmAsthenis = OpenCard(s, "Ραντεβού", "TabPage2")
             ' The card's New appointment opens the appointment book for the patient; the book's New appointment, then OK in its edit form.
-            s.Post(Sub() Named(Of Button)(frm, "btnNewRandevou").PerformClick())
+            s.Post(Sub() MeldeRioSession.Named(Of Button)(frm, "btnNewRandevou").PerformClick())
             Assert.True(s.WaitFor(Function() PubFrmAsthenisRandevou IsNot Nothing AndAlso PubFrmAsthenisRandevou.Visible), String.Join(" | ", s.Errors))
             s.Post(Sub() MeldeRioSession.AllControls(PubFrmAsthenisRandevou).OfType(Of ToolStrip)().SelectMany(Function(t) t.Items.Cast(Of ToolStripItem)()).
                        First(Function(t) t.Text = rm.GetString("NEW_APT")).PerformClick())
-            Dim frmEdit As Form = Shown(s, Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "PlainAppointmentForm"))
+            Dim frmEdit As Form = MeldeRioSession.Shown(s, Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "PlainAppointmentForm"))
             s.OnUI(Sub()
                        MeldeRioSession.AllControls(frmEdit).OfType(Of TextBox)().First(Function(t) t.Multiline).Text = "Από την καρτέλα"
                        MeldeRioSession.AllControls(frmEdit).OfType(Of Button)().First(Function(b) b.DialogResult = DialogResult.OK).PerformClick()
                    End Sub)
             Assert.True(s.WaitFor(Function() Not frmEdit.Visible))
-            Assert.Equal(1, Convert.ToInt32(Scalar("SELECT COUNT(*) FROM ASTHENWNRANDEVOU WHERE IDASTHENI = @p0 AND CAST(SIMIOSEIS AS VARCHAR(100)) = @p1", objAsthenis.ID, "Από την καρτέλα")))
+            Assert.Equal(1, Convert.ToInt32(db.Scalar("SELECT COUNT(*) FROM ASTHENWNRANDEVOU WHERE IDASTHENI = @p0 AND CAST(SIMIOSEIS AS VARCHAR(100)) = @p1", objAsthenis.ID, "Από την καρτέλα")))
             Assert.Empty(s.Errors)
         End Using
     End Sub
@@ -165,43 +137,43 @@ Public Class LicensedDialogsTests
     Public Sub ATreatmentAddedToTheCatalogueIsStoredListedAndEdited()
         Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
             s.Click("BarOdontiatrikesErgasies")
-            Dim frmList As frmListTreatmentWorks = Shown(s, Function() PubFrmLstTreatmentWorks)
-            s.Post(Sub() Named(Of Button)(frmList, "btnAdd").PerformClick())
-            Dim frm As frmTreatmentWork = Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmTreatmentWork)().FirstOrDefault())
+            Dim frmList As frmListTreatmentWorks = MeldeRioSession.Shown(s, Function() PubFrmLstTreatmentWorks)
+            s.Post(Sub() MeldeRioSession.Named(Of Button)(frmList, "btnAdd").PerformClick())
+            Dim frm As frmTreatmentWork = MeldeRioSession.Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmTreatmentWork)().FirstOrDefault())
             s.OnUI(Sub()
-                       Named(Of TextBox)(frm, "txtDescription").Text = "Λεύκανση Δοκιμής"
-                       Pick(Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cboCategory"), "Γενικές εργασίες")
-                       Typed(Named(Of Control)(frm, "txtPrice"), "70")
+                       MeldeRioSession.Named(Of TextBox)(frm, "txtDescription").Text = "Λεύκανση Δοκιμής"
+                       Pick(MeldeRioSession.Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cboCategory"), "Γενικές εργασίες")
+                       Typed(MeldeRioSession.Named(Of Control)(frm, "txtPrice"), "70")
                    End Sub)
-            s.Post(Sub() Named(Of Button)(frm, "btnSave").PerformClick())
-            Assert.True(s.WaitFor(Function() Convert.ToInt32(Scalar("SELECT COUNT(*) FROM TREATMENTWORKS WHERE DESCRIPTION = @p0 AND PRICE = 70 AND WORKCATEGORY = 10", "Λεύκανση Δοκιμής")) = 1),
+            s.Post(Sub() MeldeRioSession.Named(Of Button)(frm, "btnSave").PerformClick())
+            Assert.True(s.WaitFor(Function() Convert.ToInt32(db.Scalar("SELECT COUNT(*) FROM TREATMENTWORKS WHERE DESCRIPTION = @p0 AND PRICE = 70 AND WORKCATEGORY = 10", "Λεύκανση Δοκιμής")) = 1),
                         String.Join(" | ", s.Errors.Concat(s.Messages)))
-            Assert.True(s.WaitFor(Function() Shows(frmList, "Λεύκανση Δοκιμής")), String.Join(" | ", s.Errors))
+            Assert.True(s.WaitFor(Function() MeldeRioSession.Shows(frmList, "Λεύκανση Δοκιμής")), String.Join(" | ", s.Errors))
             ' Closed, then opened again from its row in the list (Show), its price changed and saved.
             Assert.True(s.CloseWindow(frm))
             s.Post(Sub()
-                       Dim objList = Named(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frmList, "DGListTreatmentWorks")
+                       Dim objList = MeldeRioSession.Named(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frmList, "DGListTreatmentWorks")
                        objList.ActiveRow = objList.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().First(Function(r) r.Cells("Description").Text = "Λεύκανση Δοκιμής")
-                       Named(Of Button)(frmList, "btnShow").PerformClick()
+                       MeldeRioSession.Named(Of Button)(frmList, "btnShow").PerformClick()
                    End Sub)
-            frm = Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmTreatmentWork)().FirstOrDefault())
-            Assert.Equal("Λεύκανση Δοκιμής", s.OnUI(Function() Named(Of TextBox)(frm, "txtDescription").Text))
-            s.OnUI(Sub() Typed(Named(Of Control)(frm, "txtPrice"), "85"))
-            s.Post(Sub() Named(Of Button)(frm, "btnSave").PerformClick())
-            Assert.True(s.WaitFor(Function() Convert.ToInt32(Scalar("SELECT COUNT(*) FROM TREATMENTWORKS WHERE DESCRIPTION = @p0 AND PRICE = 85", "Λεύκανση Δοκιμής")) = 1),
+            frm = MeldeRioSession.Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmTreatmentWork)().FirstOrDefault())
+            Assert.Equal("Λεύκανση Δοκιμής", s.OnUI(Function() MeldeRioSession.Named(Of TextBox)(frm, "txtDescription").Text))
+            s.OnUI(Sub() Typed(MeldeRioSession.Named(Of Control)(frm, "txtPrice"), "85"))
+            s.Post(Sub() MeldeRioSession.Named(Of Button)(frm, "btnSave").PerformClick())
+            Assert.True(s.WaitFor(Function() Convert.ToInt32(db.Scalar("SELECT COUNT(*) FROM TREATMENTWORKS WHERE DESCRIPTION = @p0 AND PRICE = 85", "Λεύκανση Δοκιμής")) = 1),
                         String.Join(" | ", s.Errors.Concat(s.Messages)))
             Assert.Empty(s.Errors)
         End Using
     End Sub
     ' Opens the dialog that the button strButton of frm opens (a dialog named strDialog).
     Private Shared Function OpenDialog(ByVal s As MeldeRioSession, ByVal frm As Form, ByVal strButton As String, ByVal strDialog As String) As Form
-        s.Post(Sub() Named(Of Button)(frm, strButton).PerformClick())
-        Return Shown(s, Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Name = strDialog))
+        s.Post(Sub() MeldeRioSession.Named(Of Button)(frm, strButton).PerformClick())
+        Return MeldeRioSession.Shown(s, Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Name = strDialog))
     End Function
 
     ' Presses the dialog's Save and waits until it has closed.
     Private Shared Sub Save(ByVal s As MeldeRioSession, ByVal frm As Form)
-        s.Post(Sub() Named(Of Button)(frm, "btnSave").PerformClick())
+        s.Post(Sub() MeldeRioSession.Named(Of Button)(frm, "btnSave").PerformClick())
         Assert.True(s.WaitFor(Function()
                                   PubFrmMain.Invalidate()
                                   Return Not frm.Modal
@@ -220,48 +192,48 @@ Public Class LicensedDialogsTests
         Dim strTables As String = If(blnLab, "ODONTOTEXNITI", "PROMITHEFTI")
         Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
             s.Click(If(blnLab, "BarOdontotexnites", "BarPromitheftes"))
-            Dim frmList As Form = Shown(s, Function() If(blnLab, CType(PubFrmLstOdontotexnites, Form), PubFrmLstPromitheftes))
-            s.Post(Sub() Named(Of Button)(frmList, "btnAdd").PerformClick())
-            Dim frm As Form = Shown(s, Function() PubFrmMain.MdiChildren.FirstOrDefault(Function(f) TypeOf f Is frmOdontotexitis OrElse TypeOf f Is frmPromitheftis))
+            Dim frmList As Form = MeldeRioSession.Shown(s, Function() If(blnLab, CType(PubFrmLstOdontotexnites, Form), PubFrmLstPromitheftes))
+            s.Post(Sub() MeldeRioSession.Named(Of Button)(frmList, "btnAdd").PerformClick())
+            Dim frm As Form = MeldeRioSession.Shown(s, Function() PubFrmMain.MdiChildren.FirstOrDefault(Function(f) TypeOf f Is frmOdontotexitis OrElse TypeOf f Is frmPromitheftis))
             s.OnUI(Sub()
-                       Named(Of TextBox)(frm, "txt" & strKind).Text = strName
-                       Named(Of Button)(frm, "btnSave").PerformClick()
+                       MeldeRioSession.Named(Of TextBox)(frm, "txt" & strKind).Text = strName
+                       MeldeRioSession.Named(Of Button)(frm, "btnSave").PerformClick()
                    End Sub)
-            Dim strID As String = Convert.ToString(Scalar("SELECT ID FROM " & If(blnLab, "ODONTOTEXNITES WHERE ODONTOTEXNITIS", "PROMITHEFTES WHERE PROMITHEFTIS") & " = @p0", strName))
+            Dim strID As String = Convert.ToString(db.Scalar("SELECT ID FROM " & If(blnLab, "ODONTOTEXNITES WHERE ODONTOTEXNITIS", "PROMITHEFTES WHERE PROMITHEFTIS") & " = @p0", strName))
             Assert.NotEmpty(strID)
-            Dim objTabs As TabControl = s.OnUI(Function() Named(Of TabControl)(frm, "TabControl1"))
+            Dim objTabs As TabControl = s.OnUI(Function() MeldeRioSession.Named(Of TabControl)(frm, "TabControl1"))
 
             ' The work (material) at 120.
-            s.OnUI(Sub() objTabs.SelectedTab = Named(Of TabPage)(frm, "TabPage5"))
+            s.OnUI(Sub() objTabs.SelectedTab = MeldeRioSession.Named(Of TabPage)(frm, "TabPage5"))
             Dim frmDialog As Form = OpenDialog(s, frm, If(blnLab, "btnNeaErgasia", "btnNeoYliko"), If(blnLab, "frmOdontotexnitisErgasia", "frmPromitheftisYliko"))
             s.OnUI(Sub()
-                       Named(Of TextBox)(frmDialog, "txtDescription").Text = strWork
-                       Typed(Named(Of Control)(frmDialog, "txtPrice"), "120")
+                       MeldeRioSession.Named(Of TextBox)(frmDialog, "txtDescription").Text = strWork
+                       Typed(MeldeRioSession.Named(Of Control)(frmDialog, "txtPrice"), "120")
                    End Sub)
             Save(s, frmDialog)
-            Assert.Equal(120D, Convert.ToDecimal(Scalar("SELECT PRICE FROM " & strTables & If(blnLab, "ERGASIES", "YLIKA") & " WHERE IDPROMITHEFTI = @p0 AND DESCRIPTION = @p1", strID, strWork)))
-            Assert.True(s.WaitFor(Function() Shows(Named(Of Control)(frm, If(blnLab, "DGErgasies", "DGYlika")), strWork)), String.Join(" | ", s.Errors))
+            Assert.Equal(120D, Convert.ToDecimal(db.Scalar("SELECT PRICE FROM " & strTables & If(blnLab, "ERGASIES", "YLIKA") & " WHERE IDPROMITHEFTI = @p0 AND DESCRIPTION = @p1", strID, strWork)))
+            Assert.True(s.WaitFor(Function() MeldeRioSession.Shows(MeldeRioSession.Named(Of Control)(frm, If(blnLab, "DGErgasies", "DGYlika")), strWork)), String.Join(" | ", s.Errors))
 
             ' An order of two of it.
-            s.OnUI(Sub() objTabs.SelectedTab = Named(Of TabPage)(frm, "TabPage2"))
+            s.OnUI(Sub() objTabs.SelectedTab = MeldeRioSession.Named(Of TabPage)(frm, "TabPage2"))
             frmDialog = OpenDialog(s, frm, "btnParageliesAdd", If(blnLab, "frmOdontotexnitisParagelia", "frmPromitheftisParagelia"))
             s.OnUI(Sub()
-                       Named(Of ComboBox)(frmDialog, "cboYliko").SelectedIndex = 0
-                       Typed(Named(Of Control)(frmDialog, "txtPosotita"), "2")
+                       MeldeRioSession.Named(Of ComboBox)(frmDialog, "cboYliko").SelectedIndex = 0
+                       Typed(MeldeRioSession.Named(Of Control)(frmDialog, "txtPosotita"), "2")
                    End Sub)
             Save(s, frmDialog)
-            Assert.Equal(240D, Convert.ToDecimal(Scalar("SELECT SYNOLO FROM " & strTables & If(blnLab, "PARAGELIESPARALAVE", "PARAGELIESPARALAVES") & " WHERE IDPROMITHEFTI = @p0 AND POSOTITA = 2", strID)))
-            Assert.True(s.WaitFor(Function() Shows(Named(Of Control)(frm, "DGParagelies"), 240.0)), String.Join(" | ", s.Errors))
-            Assert.Contains("240", s.OnUI(Function() Named(Of Control)(frm, "txtParageliesTotal").Text))
+            Assert.Equal(240D, Convert.ToDecimal(db.Scalar("SELECT SYNOLO FROM " & strTables & If(blnLab, "PARAGELIESPARALAVE", "PARAGELIESPARALAVES") & " WHERE IDPROMITHEFTI = @p0 AND POSOTITA = 2", strID)))
+            Assert.True(s.WaitFor(Function() MeldeRioSession.Shows(MeldeRioSession.Named(Of Control)(frm, "DGParagelies"), 240.0)), String.Join(" | ", s.Errors))
+            Assert.Contains("240", s.OnUI(Function() MeldeRioSession.Named(Of Control)(frm, "txtParageliesTotal").Text))
 
             ' A payment of 50: the balance owed to it goes down by 50.
-            s.OnUI(Sub() objTabs.SelectedTab = Named(Of TabPage)(frm, "TabPage4"))
+            s.OnUI(Sub() objTabs.SelectedTab = MeldeRioSession.Named(Of TabPage)(frm, "TabPage4"))
             frmDialog = OpenDialog(s, frm, "btnNewPayment", If(blnLab, "frmOdontotexnitiPlirwmi", "frmPromitheftiPlirwmi"))
-            s.OnUI(Sub() Typed(Named(Of Control)(frmDialog, "txtValue"), "50"))
+            s.OnUI(Sub() Typed(MeldeRioSession.Named(Of Control)(frmDialog, "txtValue"), "50"))
             Save(s, frmDialog)
-            Assert.Equal(50D, Convert.ToDecimal(Scalar("SELECT POSO FROM " & strTables & "PLIRWMES WHERE HOSTID = @p0", strID)))
-            Assert.True(s.WaitFor(Function() Shows(Named(Of Control)(frm, "DGPayments"), 50.0)), String.Join(" | ", s.Errors))
-            Assert.Contains("50", s.OnUI(Function() Named(Of Control)(frm, "txtChargesPaymentsSum").Text))
+            Assert.Equal(50D, Convert.ToDecimal(db.Scalar("SELECT POSO FROM " & strTables & "PLIRWMES WHERE HOSTID = @p0", strID)))
+            Assert.True(s.WaitFor(Function() MeldeRioSession.Shows(MeldeRioSession.Named(Of Control)(frm, "DGPayments"), 50.0)), String.Join(" | ", s.Errors))
+            Assert.Contains("50", s.OnUI(Function() MeldeRioSession.Named(Of Control)(frm, "txtChargesPaymentsSum").Text))
             Assert.Empty(s.Errors)
         End Using
     End Sub

@@ -68,6 +68,20 @@ Public Class MainWrkDatabase
         Return objAsthenis
     End Function
 
+    ' The first value of a query whose parameters @p0, @p1... take objValues.
+    Public Function Scalar(ByVal strSQL As String, ByVal ParamArray objValues As Object()) As Object
+        Using objCommand As New FbCommand(strSQL, CType(objDB.Connection, FbConnection))
+            For i As Integer = 0 To objValues.Length - 1
+                objCommand.Parameters.AddWithValue("@p" & i, objValues(i))
+            Next
+            Return objCommand.ExecuteScalar()
+        End Using
+    End Function
+
+    Public Function Count(ByVal strSQL As String, ByVal ParamArray objValues As Object()) As Integer
+        Return Convert.ToInt32(Scalar(strSQL, objValues))
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         objDB.Connection.Close()
         If strCreated IsNot Nothing Then

@@ -304,6 +304,44 @@ Public Class MeldeRioSession
         Return objParent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function
 
+    ' No screen opens at startup; each test opens its own from the menu.
+    Public Shared Sub NoStartupScreens()
+        PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False)
+        PubObjNINI.Configs("Settings").Set("LoadAppointmentsOnStartup", False)
+        PubObjNINI.Configs("Settings").Set("RecallsCheckAtStartup", False)
+    End Sub
+
+    ' A start that opens no patient list.
+    Public Shared Function NoList() As Action
+        Return Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False)
+    End Function
+
+    ' The control of that type and name under objParent.
+    Public Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
+        Return AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
+    End Function
+
+    ' The button with that caption under objParent.
+    Public Shared Function Button(ByVal objParent As Control, ByVal strText As String) As DevExpress.XtraEditors.SimpleButton
+        Return AllControls(objParent).OfType(Of DevExpress.XtraEditors.SimpleButton)().First(Function(b) b.Text = strText)
+    End Function
+
+    ' Whether a grid cell under objParent holds objValue.
+    Public Shared Function Shows(ByVal objParent As Control, ByVal objValue As Object) As Boolean
+        Return AllControls(objParent).OfType(Of DataGridView)().SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)()).
+            SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)()).Any(Function(c) objValue.Equals(c.Value))
+    End Function
+
+    ' Waits until the form getForm finds is visible, and returns it.
+    Public Shared Function Shown(Of T As Form)(ByVal s As MeldeRioSession, ByVal getForm As Func(Of T)) As T
+        Dim frm As T = Nothing
+        Assert.True(s.WaitFor(Function()
+                                  frm = getForm()
+                                  Return frm IsNot Nothing AndAlso frm.Visible
+                              End Function), GetType(T).Name & " did not show: " & String.Join(" | ", s.Errors))
+        Return frm
+    End Function
+
     ' The strip item that the bar stand-in made for a bar item, as the user reaches it: menus are
     ' opened (which fills them) on the way down and closed again.
     Public Shared Function FindBarStripItem(ByVal frm As Form, ByVal strItemName As String) As ToolStripItem

@@ -16,29 +16,10 @@ Public Class PatientCardJobsTests
         db = fixture
     End Sub
 
-    Private Shared Sub NoStartupScreens()
-        PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False)
-        PubObjNINI.Configs("Settings").Set("LoadAppointmentsOnStartup", False)
-        PubObjNINI.Configs("Settings").Set("RecallsCheckAtStartup", False)
-    End Sub
-
-    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
-        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
-    End Function
-
     Private Shared Function RowOf(ByVal objParent As Control, ByVal strText As String) As DataGridViewRow
         If objParent Is Nothing Then Return Nothing
         Return MeldeRioSession.AllControls(objParent).OfType(Of DataGridView)().SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)()).
             FirstOrDefault(Function(r) r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) TypeOf c.Value Is String AndAlso CStr(c.Value).Contains(strText)))
-    End Function
-
-    Private Function Scalar(ByVal strSQL As String, ByVal ParamArray objValues As Object()) As Object
-        Using objCommand As New FbCommand(strSQL, CType(db.objDB.Connection, FbConnection))
-            For i As Integer = 0 To objValues.Length - 1
-                objCommand.Parameters.AddWithValue("@p" & i, objValues(i))
-            Next
-            Return objCommand.ExecuteScalar()
-        End Using
     End Function
 
     ' The dialog of type T that a click opened, once it shows.
@@ -58,7 +39,7 @@ Public Class PatientCardJobsTests
         s.Post(Sub()
                    Dim objRow As DataGridViewRow = RowOf(PubFrmLstAstheneis, strEponimo)
                    objRow.DataGridView.CurrentCell = objRow.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-                   Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
+                   MeldeRioSession.Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
                End Sub)
         Dim frm As frmAsthenis = Nothing
         Assert.True(s.WaitFor(Function()
@@ -69,50 +50,50 @@ Public Class PatientCardJobsTests
     End Function
 
     Private Shared Sub SelectTab(ByVal s As MeldeRioSession, ByVal frm As frmAsthenis, ByVal strTab As String)
-        s.OnUI(Sub() Named(Of TabControl)(frm, "TabControl1").SelectedTab = Named(Of TabPage)(frm, strTab))
+        s.OnUI(Sub() MeldeRioSession.Named(Of TabControl)(frm, "TabControl1").SelectedTab = MeldeRioSession.Named(Of TabPage)(frm, strTab))
     End Sub
 
     ' The list refuses to close while it reloads; the user closes the program once it has.
     Private Shared Sub ListReady(ByVal s As MeldeRioSession)
-        Assert.True(s.WaitFor(Function() Named(Of ctlListAstheneis)(PubFrmLstAstheneis, "CtlListAstheneis1").CtlReady))
+        Assert.True(s.WaitFor(Function() MeldeRioSession.Named(Of ctlListAstheneis)(PubFrmLstAstheneis, "CtlListAstheneis1").CtlReady))
     End Sub
 
     <Fact>
     Public Sub AChargeAndADiscountFromTheAccountTabAreStoredListedAndChangeTheBalance()
         Dim strID As String = db.NewPatient("Χρεώσεων").ID
-        Using s As New MeldeRioSession(db, AddressOf NoStartupScreens)
+        Using s As New MeldeRioSession(db, AddressOf MeldeRioSession.NoStartupScreens)
             Dim frm As frmAsthenis = ShowPatient(s, "Χρεώσεων")
             SelectTab(s, frm, "TabPage4")
-            Dim txtBalance As TextBox = s.OnUI(Function() Named(Of TextBox)(frm, "txtChargesPaymentsSum"))
+            Dim txtBalance As TextBox = s.OnUI(Function() MeldeRioSession.Named(Of TextBox)(frm, "txtChargesPaymentsSum"))
             Assert.Equal(s.OnUI(Function() Format(0.0, "C")), s.OnUI(Function() txtBalance.Text))
 
             ' A charge of 50: the user types the value and the notes and presses Save.
-            s.Post(Sub() Named(Of Button)(frm, "btnNewCharge").PerformClick())
+            s.Post(Sub() MeldeRioSession.Named(Of Button)(frm, "btnNewCharge").PerformClick())
             Dim frmNew As frmCharge = Dialog(Of frmCharge)(s)
             s.OnUI(Sub()
-                       Named(Of Control)(frmNew, "txtValue").Text = "50"
-                       Named(Of TextBox)(frmNew, "txtNotes").Text = "Σφράγισμα"
-                       Named(Of Button)(frmNew, "btnSave").PerformClick()
+                       MeldeRioSession.Named(Of Control)(frmNew, "txtValue").Text = "50"
+                       MeldeRioSession.Named(Of TextBox)(frmNew, "txtNotes").Text = "Σφράγισμα"
+                       MeldeRioSession.Named(Of Button)(frmNew, "btnSave").PerformClick()
                    End Sub)
             Assert.True(s.WaitFor(Function() Not frmNew.Visible), String.Join(" | ", s.Errors))
-            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM CHARGES WHERE HOSTID = @p0 AND THEVALUE = 50 AND NOTES = @p1", CInt(strID), "Σφράγισμα")))
-            Assert.True(s.WaitFor(Function() RowOf(Named(Of Control)(frm, "GridCharges"), "Σφράγισμα") IsNot Nothing), "the card does not list the charge")
+            Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM CHARGES WHERE HOSTID = @p0 AND THEVALUE = 50 AND NOTES = @p1", CInt(strID), "Σφράγισμα")))
+            Assert.True(s.WaitFor(Function() RowOf(MeldeRioSession.Named(Of Control)(frm, "GridCharges"), "Σφράγισμα") IsNot Nothing), "the card does not list the charge")
             Assert.Equal(s.OnUI(Function() Format(50.0, "C")), s.OnUI(Function() txtBalance.Text))
 
             ' A discount: the dialog names it in the notes and the user types the amount with its
             ' minus sign (the sign that the dialog sends with SendKeys reaches no window under Mono on
             ' an X server without a window manager, whose active window it targets).
-            s.Post(Sub() Named(Of Button)(frm, "btnDiscount").PerformClick())
+            s.Post(Sub() MeldeRioSession.Named(Of Button)(frm, "btnDiscount").PerformClick())
             Dim frmDiscount As frmCharge = Dialog(Of frmCharge)(s)
-            Dim strNotes As String = s.OnUI(Function() Named(Of TextBox)(frmDiscount, "txtNotes").Text)
+            Dim strNotes As String = s.OnUI(Function() MeldeRioSession.Named(Of TextBox)(frmDiscount, "txtNotes").Text)
             Assert.Equal(s.OnUI(Function() rm.GetString("DISCOUNT_WITH_STARS")), strNotes)
             s.OnUI(Sub()
-                       Named(Of Control)(frmDiscount, "txtValue").Text = "-10"
-                       Named(Of Button)(frmDiscount, "btnSave").PerformClick()
+                       MeldeRioSession.Named(Of Control)(frmDiscount, "txtValue").Text = "-10"
+                       MeldeRioSession.Named(Of Button)(frmDiscount, "btnSave").PerformClick()
                    End Sub)
             Assert.True(s.WaitFor(Function() Not frmDiscount.Visible), String.Join(" | ", s.Errors))
-            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM CHARGES WHERE HOSTID = @p0 AND THEVALUE = -10 AND NOTES = @p1", CInt(strID), strNotes)))
-            Assert.True(s.WaitFor(Function() RowOf(Named(Of Control)(frm, "GridCharges"), strNotes) IsNot Nothing), "the card does not list the discount")
+            Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM CHARGES WHERE HOSTID = @p0 AND THEVALUE = -10 AND NOTES = @p1", CInt(strID), strNotes)))
+            Assert.True(s.WaitFor(Function() RowOf(MeldeRioSession.Named(Of Control)(frm, "GridCharges"), strNotes) IsNot Nothing), "the card does not list the discount")
             Assert.Equal(s.OnUI(Function() Format(40.0, "C")), s.OnUI(Function() txtBalance.Text))
 
             s.CloseWindow(frm)
@@ -124,22 +105,22 @@ Public Class PatientCardJobsTests
     <Fact>
     Public Sub ARecallMadeAndEditedFromTheCardIsStoredListedAndTheDueOneShowsInTheRecallWorklist()
         Dim strID As String = db.NewPatient("Ανακλήσεων").ID
-        Using s As New MeldeRioSession(db, AddressOf NoStartupScreens)
+        Using s As New MeldeRioSession(db, AddressOf MeldeRioSession.NoStartupScreens)
             Dim frm As frmAsthenis = ShowPatient(s, "Ανακλήσεων")
             SelectTab(s, frm, "TabPage2")
 
             ' A new recall, due yesterday.
-            s.Post(Sub() Named(Of Button)(frm, "btnNewRecall").PerformClick())
+            s.Post(Sub() MeldeRioSession.Named(Of Button)(frm, "btnNewRecall").PerformClick())
             Dim frmNew As frmRecall = Dialog(Of frmRecall)(s)
             s.OnUI(Sub()
-                       Named(Of DateTimePicker)(frmNew, "dtRecall").Value = Today.AddDays(-1).AddHours(10)
-                       Named(Of TextBox)(frmNew, "txtRecallNotes").Text = "Καθαρισμός"
-                       Named(Of Button)(frmNew, "btnSave").PerformClick()
+                       MeldeRioSession.Named(Of DateTimePicker)(frmNew, "dtRecall").Value = Today.AddDays(-1).AddHours(10)
+                       MeldeRioSession.Named(Of TextBox)(frmNew, "txtRecallNotes").Text = "Καθαρισμός"
+                       MeldeRioSession.Named(Of Button)(frmNew, "btnSave").PerformClick()
                    End Sub)
             Assert.True(s.WaitFor(Function() Not frmNew.Visible), String.Join(" | ", s.Errors))
-            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM RECALLS WHERE HOSTID = @p0 AND RECALLNOTES = @p1 AND RECALLED = 0 AND CAST(RECALLDATE AS DATE) = @p2",
+            Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM RECALLS WHERE HOSTID = @p0 AND RECALLNOTES = @p1 AND RECALLED = 0 AND CAST(RECALLDATE AS DATE) = @p2",
                                         CInt(strID), "Καθαρισμός", Today.AddDays(-1))))
-            Dim objGrid As Control = s.OnUI(Function() Named(Of Control)(frm, "GridRecallsV2"))
+            Dim objGrid As Control = s.OnUI(Function() MeldeRioSession.Named(Of Control)(frm, "GridRecallsV2"))
             Assert.True(s.WaitFor(Function() RowOf(objGrid, "Καθαρισμός") IsNot Nothing), "the card does not list the recall")
 
             ' The user double-clicks the recall's row and changes its notes.
@@ -152,14 +133,14 @@ Public Class PatientCardJobsTests
                        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(objRow.DataGridView, {EventArgs.Empty})
                    End Sub)
             Dim frmEdit As frmRecall = Dialog(Of frmRecall)(s)
-            Assert.Equal("Καθαρισμός", s.OnUI(Function() Named(Of TextBox)(frmEdit, "txtRecallNotes").Text))
+            Assert.Equal("Καθαρισμός", s.OnUI(Function() MeldeRioSession.Named(Of TextBox)(frmEdit, "txtRecallNotes").Text))
             s.OnUI(Sub()
-                       Named(Of TextBox)(frmEdit, "txtRecallNotes").Text = "Λεύκανση"
-                       Named(Of Button)(frmEdit, "btnSave").PerformClick()
+                       MeldeRioSession.Named(Of TextBox)(frmEdit, "txtRecallNotes").Text = "Λεύκανση"
+                       MeldeRioSession.Named(Of Button)(frmEdit, "btnSave").PerformClick()
                    End Sub)
             Assert.True(s.WaitFor(Function() Not frmEdit.Visible), String.Join(" | ", s.Errors))
-            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM RECALLS WHERE HOSTID = @p0", CInt(strID))))
-            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM RECALLS WHERE HOSTID = @p0 AND RECALLNOTES = @p1 AND CAST(RECALLDATE AS DATE) = @p2", CInt(strID), "Λεύκανση", Today.AddDays(-1))))
+            Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM RECALLS WHERE HOSTID = @p0", CInt(strID))))
+            Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM RECALLS WHERE HOSTID = @p0 AND RECALLNOTES = @p1 AND CAST(RECALLDATE AS DATE) = @p2", CInt(strID), "Λεύκανση", Today.AddDays(-1))))
             Assert.True(s.WaitFor(Function() RowOf(objGrid, "Λεύκανση") IsNot Nothing), "the card does not list the edited recall")
 
             ' The recall is due, so the recall worklist lists it.
@@ -175,9 +156,9 @@ Public Class PatientCardJobsTests
     Public Sub APatientEditedFromTheListKeepsFundDoctorPhoneAndPhotoAndTheCardRefusesAPatientWithoutAName()
         Dim strID As String = db.NewPatient("Επεξεργασίας").ID
         Dim strFundID As String = db.objDB.GetNewID()
-        Scalar("INSERT INTO ASFALISTIKATAMEIA (ID, DESCRIPTION, SXOLIA) VALUES (@p0, @p1, '')", CInt(strFundID), "Ταμείο Υγείας")
+        db.Scalar("INSERT INTO ASFALISTIKATAMEIA (ID, DESCRIPTION, SXOLIA) VALUES (@p0, @p1, '')", CInt(strFundID), "Ταμείο Υγείας")
         Dim strDoctorID As String = db.objDB.GetNewID()
-        Scalar("INSERT INTO PROVIDERS (ID, PROVIDERTYPE, NAME, ABBREVIATION, CHMONDAY, CHTUESDAY, CHWEDNESDAY, CHTHURSDAY, CHFRIDAY, CHSATURDAY, CHSUNDAY, NOTES, APPOINTMENTCOLOR, " &
+        db.Scalar("INSERT INTO PROVIDERS (ID, PROVIDERTYPE, NAME, ABBREVIATION, CHMONDAY, CHTUESDAY, CHWEDNESDAY, CHTHURSDAY, CHFRIDAY, CHSATURDAY, CHSUNDAY, NOTES, APPOINTMENTCOLOR, " &
                "CHDEFAULT, CHHIDE, LISTPOSITION, NOT_IN_APPOINTMENT, LAST_NAME, MOBILE_PHONE, LANDLINE_PHONE, ROLE, STATUS) VALUES (@p0, 0, @p1, 'ΝΙΚ', 1, 1, 1, 1, 1, 0, 0, '', -1, 0, 0, 3, 0, @p2, '', '', 2, 1)",
                CInt(strDoctorID), "Νίκος", "Παπαδόπουλος")
         Dim strPhoto As String = Path.Combine(Path.GetTempPath(), "melderio-photo-" & Guid.NewGuid().ToString("N") & ".png")
@@ -187,17 +168,17 @@ Public Class PatientCardJobsTests
             End Using
             bmp.Save(strPhoto, Imaging.ImageFormat.Png)
         End Using
-        Using s As New MeldeRioSession(db, AddressOf NoStartupScreens)
+        Using s As New MeldeRioSession(db, AddressOf MeldeRioSession.NoStartupScreens)
             Dim frm As frmAsthenis = ShowPatient(s, "Επεξεργασίας")
             s.OnUI(Sub()
-                       Dim cboFund As ComboBox = Named(Of ComboBox)(frm, "cboAsfalistikoTameio")
+                       Dim cboFund As ComboBox = MeldeRioSession.Named(Of ComboBox)(frm, "cboAsfalistikoTameio")
                        cboFund.SelectedItem = cboFund.Items.Cast(Of Object)().First(Function(i) i.ToString() = "Ταμείο Υγείας")
-                       Dim cboDoctor As DevExpress.XtraEditors.ComboBoxEdit = Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cboTheraponIatros")
+                       Dim cboDoctor As DevExpress.XtraEditors.ComboBoxEdit = MeldeRioSession.Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cboTheraponIatros")
                        cboDoctor.SelectedItem = cboDoctor.Properties.Items.Cast(Of Object)().First(Function(i) i.ToString().Contains("Παπαδόπουλος"))
-                       Named(Of TextBox)(frm, "txtTil3").Text = "6944000111"
+                       MeldeRioSession.Named(Of TextBox)(frm, "txtTil3").Text = "6944000111"
                    End Sub)
             ' The phone's caption: the user clicks it, picks "other" from its menu and types one.
-            Dim ctlPhone As TelephonesCtl.TelephonesCtl = s.OnUI(Function() Named(Of TelephonesCtl.TelephonesCtl)(frm, "lblPerTil3"))
+            Dim ctlPhone As TelephonesCtl.TelephonesCtl = s.OnUI(Function() MeldeRioSession.Named(Of TelephonesCtl.TelephonesCtl)(frm, "lblPerTil3"))
             s.Post(Sub()
                        Dim lblCaption As Control = ctlPhone.Controls(0)
                        GetType(Control).GetMethod("OnMouseUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(lblCaption, {New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)})
@@ -205,36 +186,36 @@ Public Class PatientCardJobsTests
                    End Sub)
             Dim frmOther As TelephonesCtl.frmAllo = Dialog(Of TelephonesCtl.frmAllo)(s)
             s.OnUI(Sub()
-                       Named(Of TextBox)(frmOther, "txtPerigrafi").Text = "Εξοχικό"
-                       Named(Of Button)(frmOther, "btnKataxwrisi").PerformClick()
+                       MeldeRioSession.Named(Of TextBox)(frmOther, "txtPerigrafi").Text = "Εξοχικό"
+                       MeldeRioSession.Named(Of Button)(frmOther, "btnKataxwrisi").PerformClick()
                    End Sub)
             Assert.True(s.WaitFor(Function() Not frmOther.Visible))
             ' The photo: the file the user picks in the control's open dialog.
-            s.OnUI(Sub() Named(Of ctlPicEdit)(frm, "CtlPicPatient").InsertFilesFromStringArray({strPhoto}))
-            s.OnUI(Sub() Named(Of Button)(frm, "btnSave").PerformClick())
+            s.OnUI(Sub() MeldeRioSession.Named(Of ctlPicEdit)(frm, "CtlPicPatient").InsertFilesFromStringArray({strPhoto}))
+            s.OnUI(Sub() MeldeRioSession.Named(Of Button)(frm, "btnSave").PerformClick())
             Assert.Empty(s.Errors)
-            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM ASTHENEIS WHERE ID = @p0 AND ASFALISTIKOTAMEIOID = @p1 AND PROVIDERID = @p2 AND TIL3 = @p3 AND PERTIL3 = @p4 AND PHOTO IS NOT NULL",
+            Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM ASTHENEIS WHERE ID = @p0 AND ASFALISTIKOTAMEIOID = @p1 AND PROVIDERID = @p2 AND TIL3 = @p3 AND PERTIL3 = @p4 AND PHOTO IS NOT NULL",
                                         CInt(strID), CInt(strFundID), CInt(strDoctorID), "6944000111", "Εξοχικό")))
 
             ' Opened again from the list, the card shows what was saved.
             s.CloseWindow(frm)
             Assert.True(s.WaitFor(Function() frm.IsDisposed))
             frm = ShowPatient(s, "Επεξεργασίας")
-            Assert.True(s.OnUI(Function() Named(Of ComboBox)(frm, "cboAsfalistikoTameio").Text = "Ταμείο Υγείας"))
-            Assert.Contains("Παπαδόπουλος", s.OnUI(Function() Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cboTheraponIatros").Text))
-            Assert.Equal("6944000111", s.OnUI(Function() Named(Of TextBox)(frm, "txtTil3").Text))
-            Assert.Equal("Εξοχικό", s.OnUI(Function() Named(Of TelephonesCtl.TelephonesCtl)(frm, "lblPerTil3").Text))
-            Assert.True(s.OnUI(Function() Named(Of DevExpress.XtraEditors.PictureEdit)(Named(Of ctlPicEdit)(frm, "CtlPicPatient"), "picDocument").Image IsNot Nothing))
+            Assert.True(s.OnUI(Function() MeldeRioSession.Named(Of ComboBox)(frm, "cboAsfalistikoTameio").Text = "Ταμείο Υγείας"))
+            Assert.Contains("Παπαδόπουλος", s.OnUI(Function() MeldeRioSession.Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cboTheraponIatros").Text))
+            Assert.Equal("6944000111", s.OnUI(Function() MeldeRioSession.Named(Of TextBox)(frm, "txtTil3").Text))
+            Assert.Equal("Εξοχικό", s.OnUI(Function() MeldeRioSession.Named(Of TelephonesCtl.TelephonesCtl)(frm, "lblPerTil3").Text))
+            Assert.True(s.OnUI(Function() MeldeRioSession.Named(Of DevExpress.XtraEditors.PictureEdit)(MeldeRioSession.Named(Of ctlPicEdit)(frm, "CtlPicPatient"), "picDocument").Image IsNot Nothing))
 
             ' Without a name the card shows its message and saves nothing.
             s.OnUI(Sub()
-                       Named(Of Control)(frm, "LookUpEponimo").Text = ""
-                       Named(Of Control)(frm, "LookUpOnoma").Text = ""
+                       MeldeRioSession.Named(Of Control)(frm, "LookUpEponimo").Text = ""
+                       MeldeRioSession.Named(Of Control)(frm, "LookUpOnoma").Text = ""
                    End Sub)
-            s.Post(Sub() Named(Of Button)(frm, "btnSave").PerformClick())
+            s.Post(Sub() MeldeRioSession.Named(Of Button)(frm, "btnSave").PerformClick())
             Dim strMessage As String = s.OnUI(Function() rm.GetString("PLS_ENTER_PAT_NAME"))
             Assert.True(s.WaitFor(Function() s.Messages.Contains(strMessage)), String.Join(" | ", s.Messages))
-            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM ASTHENEIS WHERE ID = @p0 AND EPONIMO = @p1", CInt(strID), "Επεξεργασίας")))
+            Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM ASTHENEIS WHERE ID = @p0 AND EPONIMO = @p1", CInt(strID), "Επεξεργασίας")))
 
             ' The user closes the card without saving.
             s.AnswerYes = True

@@ -12,10 +12,6 @@ Public Class PatientCardTests
         db = fixture
     End Sub
 
-    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
-        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
-    End Function
-
     Private Shared Function RowOf(ByVal objGrid As DataGridView, ByVal strText As String) As DataGridViewRow
         Return objGrid.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) strText.Equals(c.Value)))
     End Function
@@ -33,17 +29,17 @@ Public Class PatientCardTests
             ' The user picks the patient's row and presses Show.
             s.Post(Sub()
                        objGrid.CurrentCell = RowOf(objGrid, "Καρτέλας").Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-                       Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
+                       MeldeRioSession.Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
                    End Sub)
             Dim frm As frmAsthenis = Nothing
             Assert.True(s.WaitFor(Function()
                                       frm = PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault()
                                       Return frm IsNot Nothing AndAlso frm.Visible
                                   End Function), String.Join(" | ", s.Errors))
-            Assert.Equal("Καρτέλας", s.OnUI(Function() Named(Of Control)(frm, "LookUpEponimo").Text))
+            Assert.Equal("Καρτέλας", s.OnUI(Function() MeldeRioSession.Named(Of Control)(frm, "LookUpEponimo").Text))
 
             ' Each tab loads its part of the patient on its first visit.
-            Dim objTabs As TabControl = s.OnUI(Function() Named(Of TabControl)(frm, "TabControl1"))
+            Dim objTabs As TabControl = s.OnUI(Function() MeldeRioSession.Named(Of TabControl)(frm, "TabControl1"))
             For Each strTab As String In s.OnUI(Function() objTabs.TabPages.Cast(Of TabPage)().Select(Function(t) t.Name).ToArray())
                 s.OnUI(Sub() objTabs.SelectedTab = objTabs.TabPages(strTab))
                 Threading.Thread.Sleep(1000)
@@ -72,7 +68,7 @@ Public Class PatientCardTests
                                   End Function), String.Join(" | ", s.Errors))
             s.Post(Sub()
                        objGrid.CurrentCell = RowOf(objGrid, "Θεραπειών").Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-                       Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
+                       MeldeRioSession.Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
                    End Sub)
             Dim frm As frmAsthenis = Nothing
             Assert.True(s.WaitFor(Function()
@@ -80,8 +76,8 @@ Public Class PatientCardTests
                                       Return frm IsNot Nothing AndAlso frm.Visible
                                   End Function), String.Join(" | ", s.Errors))
             ' The treatments tab loads the patient's treatments into its grid, whose row shows the description.
-            Dim objTreatments As DataGridView = s.OnUI(Function() MeldeRioSession.AllControls(Named(Of Control)(frm, "GridCtlTreat")).OfType(Of DataGridView)().First())
-            s.OnUI(Sub() Named(Of TabControl)(frm, "TabControl1").SelectedTab = Named(Of TabPage)(frm, "TabPage6"))
+            Dim objTreatments As DataGridView = s.OnUI(Function() MeldeRioSession.AllControls(MeldeRioSession.Named(Of Control)(frm, "GridCtlTreat")).OfType(Of DataGridView)().First())
+            s.OnUI(Sub() MeldeRioSession.Named(Of TabControl)(frm, "TabControl1").SelectedTab = MeldeRioSession.Named(Of TabPage)(frm, "TabPage6"))
             Assert.True(s.WaitFor(Function() RowOf(objTreatments, "Απονεύρωση") IsNot Nothing), "no row shows the description " & String.Join(" | ", s.Errors))
             Assert.Empty(s.Errors)
         End Using

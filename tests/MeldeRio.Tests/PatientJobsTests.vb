@@ -13,23 +13,10 @@ Public Class PatientJobsTests
         db = fixture
     End Sub
 
-    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
-        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
-    End Function
-
     Private Shared Function RowOf(ByVal frm As Form, ByVal strText As String) As DataGridViewRow
         If frm Is Nothing Then Return Nothing
         Return MeldeRioSession.AllControls(frm).OfType(Of DataGridView)().SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)()).
             FirstOrDefault(Function(r) r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) strText.Equals(c.Value)))
-    End Function
-
-    Private Function Scalar(ByVal strSQL As String, ByVal ParamArray objValues As Object()) As Integer
-        Using objCommand As New FbCommand(strSQL, CType(db.objDB.Connection, FbConnection))
-            For i As Integer = 0 To objValues.Length - 1
-                objCommand.Parameters.AddWithValue("@p" & i, objValues(i))
-            Next
-            Return CInt(objCommand.ExecuteScalar())
-        End Using
     End Function
 
     Private Shared Function OpenCard(ByVal s As MeldeRioSession) As frmAsthenis
@@ -43,7 +30,7 @@ Public Class PatientJobsTests
 
     ' The list refuses to close while it reloads; the user closes the program once it has.
     Private Shared Sub ListReady(ByVal s As MeldeRioSession)
-        Assert.True(s.WaitFor(Function() Named(Of ctlListAstheneis)(PubFrmLstAstheneis, "CtlListAstheneis1").CtlReady))
+        Assert.True(s.WaitFor(Function() MeldeRioSession.Named(Of ctlListAstheneis)(PubFrmLstAstheneis, "CtlListAstheneis1").CtlReady))
     End Sub
 
     Private Shared Function ShowPatient(ByVal s As MeldeRioSession, ByVal strEponimo As String) As frmAsthenis
@@ -52,7 +39,7 @@ Public Class PatientJobsTests
         s.Post(Sub()
                    Dim objGrid As DataGridView = RowOf(PubFrmLstAstheneis, strEponimo).DataGridView
                    objGrid.CurrentCell = RowOf(PubFrmLstAstheneis, strEponimo).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-                   Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
+                   MeldeRioSession.Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
                End Sub)
         Return OpenCard(s)
     End Function
@@ -62,14 +49,14 @@ Public Class PatientJobsTests
         Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
             s.Click("BarPatients")
             Assert.True(s.WaitFor(Function() PubFrmLstAstheneis IsNot Nothing AndAlso PubFrmLstAstheneis.Visible))
-            s.Post(Sub() Named(Of Button)(PubFrmLstAstheneis, "btnAdd").PerformClick())
+            s.Post(Sub() MeldeRioSession.Named(Of Button)(PubFrmLstAstheneis, "btnAdd").PerformClick())
             Dim frm As frmAsthenis = OpenCard(s)
             s.OnUI(Sub()
-                       Named(Of Control)(frm, "LookUpEponimo").Text = "Νεοφερμένη"
-                       Named(Of Control)(frm, "LookUpOnoma").Text = "Άννα"
+                       MeldeRioSession.Named(Of Control)(frm, "LookUpEponimo").Text = "Νεοφερμένη"
+                       MeldeRioSession.Named(Of Control)(frm, "LookUpOnoma").Text = "Άννα"
                    End Sub)
-            s.OnUI(Sub() Named(Of Button)(frm, "btnSave").PerformClick())
-            Assert.Equal(1, Scalar("SELECT COUNT(*) FROM ASTHENEIS WHERE EPONIMO = @p0 AND ONOMA = @p1", "Νεοφερμένη", "Άννα"))
+            s.OnUI(Sub() MeldeRioSession.Named(Of Button)(frm, "btnSave").PerformClick())
+            Assert.Equal(1, db.Count("SELECT COUNT(*) FROM ASTHENEIS WHERE EPONIMO = @p0 AND ONOMA = @p1", "Νεοφερμένη", "Άννα"))
             Assert.True(s.WaitFor(Function() RowOf(PubFrmLstAstheneis, "Νεοφερμένη") IsNot Nothing), "the list does not show the new patient")
             Assert.Empty(s.Errors)
             ListReady(s)
@@ -84,7 +71,7 @@ Public Class PatientJobsTests
             ListReady(s)
             ' The user answers Yes to the confirmation box.
             s.AnswerYes = True
-            s.Post(Sub() Named(Of Button)(frm, "btnDelete").PerformClick())
+            s.Post(Sub() MeldeRioSession.Named(Of Button)(frm, "btnDelete").PerformClick())
             Assert.True(s.WaitFor(Function() frm.IsDisposed), String.Join(" | ", s.Messages))
             Assert.False(New MainWrk.cAsthenis(db.objDB).LipsiStixeiwn(objAsthenis.ID))
             Assert.Empty(s.Errors)
@@ -93,7 +80,7 @@ Public Class PatientJobsTests
 
     <Fact>
     Public Sub TheContactsListShowsAContactAndStoresOneTypedIntoItsNewRow()
-        Scalar("INSERT INTO CONTACTS (ID, LASTNAME, FIRSTNAME) VALUES (GEN_ID(CONTACTS_ID_GEN, 1), @p0, @p1) RETURNING ID", "Επαφής", "Μαρία")
+        db.Count("INSERT INTO CONTACTS (ID, LASTNAME, FIRSTNAME) VALUES (GEN_ID(CONTACTS_ID_GEN, 1), @p0, @p1) RETURNING ID", "Επαφής", "Μαρία")
         Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
             s.Click("BarContacts")
             Assert.True(s.WaitFor(Function() RowOf(PubfrmListContacts, "Επαφής") IsNot Nothing), String.Join(" | ", s.Errors))
@@ -104,7 +91,7 @@ Public Class PatientJobsTests
                        objGrid.Rows(0).Cells("colLASTNAME").Value = "Προμηθευτής"
                        objGrid.CurrentCell = RowOf(PubfrmListContacts, "Επαφής").Cells("colLASTNAME")
                    End Sub)
-            Assert.True(s.WaitFor(Function() Scalar("SELECT COUNT(*) FROM CONTACTS WHERE LASTNAME = @p0", "Προμηθευτής") = 1), String.Join(" | ", s.Errors))
+            Assert.True(s.WaitFor(Function() db.Count("SELECT COUNT(*) FROM CONTACTS WHERE LASTNAME = @p0", "Προμηθευτής") = 1), String.Join(" | ", s.Errors))
             Assert.Empty(s.Errors)
         End Using
     End Sub

@@ -14,14 +14,8 @@ Public Class ReportTests
 
     Public Sub New(ByVal fixture As MainWrkDatabase)
         db = fixture
-        If Count("SELECT COUNT(*) FROM ASTHENEIS WHERE EPONIMO = @p0", EPONIMO) = 0 Then Seed()
+        If db.Count("SELECT COUNT(*) FROM ASTHENEIS WHERE EPONIMO = @p0", EPONIMO) = 0 Then Seed()
     End Sub
-
-    Private Function Count(ByVal strSQL As String, ByVal ParamArray objValues As Object()) As Integer
-        Using objCommand As FbCommand = Command(strSQL, objValues)
-            Return Convert.ToInt32(objCommand.ExecuteScalar())
-        End Using
-    End Function
 
     Private Function Command(ByVal strSQL As String, ByVal ParamArray objValues As Object()) As FbCommand
         Dim objCommand As New FbCommand(strSQL, CType(db.objDB.Connection, FbConnection))
@@ -56,22 +50,8 @@ Public Class ReportTests
         Insert("INSERT INTO PAYMENTS (ID, TRANSACTIONDATE, THEVALUE, NOTES, HOST, HOSTID) VALUES (2406, CURRENT_TIMESTAMP, 30, '', 1, @p0)", CInt(objAsthenis.ID))
     End Sub
 
-    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
-        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
-    End Function
-
-    ' Waits until the window that getForm finds is visible, and returns it.
-    Private Shared Function Shown(Of T As Form)(ByVal s As MeldeRioSession, ByVal getForm As Func(Of T)) As T
-        Dim frm As T = Nothing
-        Assert.True(s.WaitFor(Function()
-                                  frm = getForm()
-                                  Return frm IsNot Nothing AndAlso frm.Visible
-                              End Function), GetType(T).Name & " did not show: " & String.Join(" | ", s.Errors))
-        Return frm
-    End Function
-
     Private Shared Function Opened(Of T As Form)(ByVal s As MeldeRioSession) As T
-        Return Shown(s, Function() Application.OpenForms.OfType(Of T)().FirstOrDefault())
+        Return MeldeRioSession.Shown(s, Function() Application.OpenForms.OfType(Of T)().FirstOrDefault())
     End Function
 
     ' The text of the report's rendered pages, as its preview shows them.
@@ -92,7 +72,7 @@ Public Class ReportTests
         End If
         s.Post(Sub()
                    objGrid.CurrentCell = RowOf(objGrid).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-                   Named(Of Button)(frm, strButton).PerformClick()
+                   MeldeRioSession.Named(Of Button)(frm, strButton).PerformClick()
                End Sub)
     End Sub
 
@@ -101,13 +81,13 @@ Public Class ReportTests
     End Function
 
     Private Shared Sub Press(ByVal s As MeldeRioSession, ByVal frm As Form, ByVal strButton As String)
-        s.Post(Sub() Named(Of Button)(frm, strButton).PerformClick())
+        s.Post(Sub() MeldeRioSession.Named(Of Button)(frm, strButton).PerformClick())
     End Sub
 
     Private Shared Sub Fill(ByVal s As MeldeRioSession, ByVal frm As Form, ByVal ParamArray strNameAndText As String())
         s.OnUI(Sub()
                    For i As Integer = 0 To strNameAndText.Length - 1 Step 2
-                       Named(Of Control)(frm, strNameAndText(i)).Text = strNameAndText(i + 1)
+                       MeldeRioSession.Named(Of Control)(frm, strNameAndText(i)).Text = strNameAndText(i + 1)
                    Next
                End Sub)
     End Sub
@@ -129,9 +109,9 @@ Public Class ReportTests
     ' Opens the patient's card from the patient list, as the user does.
     Private Shared Function OpenCard(ByVal s As MeldeRioSession) As frmAsthenis
         s.Click("BarPatients")
-        Dim frmList As frmListAstheneis = Shown(s, Function() PubFrmLstAstheneis)
+        Dim frmList As frmListAstheneis = MeldeRioSession.Shown(s, Function() PubFrmLstAstheneis)
         Pick(s, frmList, "btnShow")
-        Return Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault())
+        Return MeldeRioSession.Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault())
     End Function
 
     <Theory>
@@ -202,8 +182,8 @@ Public Class ReportTests
                     ' The card's treatments tab offers the plan's preview in the menu of a planned
                     ' treatment; the report is made for the card's patient at once.
                     Dim frmCard As frmAsthenis = OpenCard(s)
-                    s.OnUI(Sub() Named(Of TabControl)(frmCard, "TabControl1").SelectedTab = Named(Of TabPage)(frmCard, "TabPage6"))
-                    Dim ctl As ctlPatientTreatment = s.OnUI(Function() Named(Of ctlPatientTreatment)(frmCard, "CtlPatientTreatment1"))
+                    s.OnUI(Sub() MeldeRioSession.Named(Of TabControl)(frmCard, "TabControl1").SelectedTab = MeldeRioSession.Named(Of TabPage)(frmCard, "TabPage6"))
+                    Dim ctl As ctlPatientTreatment = s.OnUI(Function() MeldeRioSession.Named(Of ctlPatientTreatment)(frmCard, "CtlPatientTreatment1"))
                     Assert.True(s.WaitFor(Function() MeldeRioSession.AllControls(ctl).OfType(Of DataGridView)().Any(Function(g) g.Rows.Count > 0)), String.Join(" | ", s.Errors))
                     s.Post(Sub() CType(ctl.GetType().GetProperty("BarButtonItemProepiskopisiSxediouTherapeias", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(ctl), DevExpress.XtraBars.BarItem).PerformClick())
                     AssertShows(s, Opened(Of frmReportProteinomenoSxedioTherapeias)(s), EPONIMO, "Στεφάνη Αναφοράς", Money(s, 85D))
@@ -215,15 +195,15 @@ Public Class ReportTests
                     AssertShows(s, frm, "Ταμείο Αναφορών")
                     Dim objPage As Object = s.OnUI(Function() frm.PrintingSystem.Pages(0))
                     s.OnUI(Sub()
-                               Named(Of RadioButton)(frm, "optPeriod").Checked = True
-                               Named(Of DateTimePicker)(frm, "dateApo").Value = Today
-                               Named(Of DateTimePicker)(frm, "dateEws").Value = Today.AddDays(-1)
+                               MeldeRioSession.Named(Of RadioButton)(frm, "optPeriod").Checked = True
+                               MeldeRioSession.Named(Of DateTimePicker)(frm, "dateApo").Value = Today
+                               MeldeRioSession.Named(Of DateTimePicker)(frm, "dateEws").Value = Today.AddDays(-1)
                            End Sub)
                     Press(s, frm, "cmdReport")
                     Dim strMessage As String = s.OnUI(Function() rm.GetString("END_BIG_EQUAL_THAN_START_DATE"))
                     Assert.True(s.WaitFor(Function() s.Messages.Contains(strMessage)), String.Join(" | ", s.Messages))
                     Assert.Same(objPage, s.OnUI(Function() frm.PrintingSystem.Pages(0)))
-                    s.OnUI(Sub() Named(Of RadioButton)(frm, "optPliri").Checked = True)
+                    s.OnUI(Sub() MeldeRioSession.Named(Of RadioButton)(frm, "optPliri").Checked = True)
             End Select
             Assert.Empty(s.Errors)
         End Using

@@ -14,22 +14,14 @@ Public Class SettingsJobsTests
         db = fixture
     End Sub
 
-    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
-        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
-    End Function
-
-    Private Shared Function NoList() As Action
-        Return Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False)
-    End Function
-
     <Fact>
     Public Sub ThePracticeDetailsAreSavedToThePracticeRecord()
-        Using s As New MeldeRioSession(db, NoList())
+        Using s As New MeldeRioSession(db, MeldeRioSession.NoList())
             s.Click("BarPlirofories_Iatriou")
             Assert.True(s.WaitFor(Function() PubFrmPractice IsNot Nothing AndAlso PubFrmPractice.Visible), String.Join(" | ", s.Errors))
             s.OnUI(Sub()
-                       Named(Of TextBox)(PubFrmPractice, "txtEidikotita").Text = "Ενδοδοντολόγος"
-                       Named(Of Button)(PubFrmPractice, "btnSave").PerformClick()
+                       MeldeRioSession.Named(Of TextBox)(PubFrmPractice, "txtEidikotita").Text = "Ενδοδοντολόγος"
+                       MeldeRioSession.Named(Of Button)(PubFrmPractice, "btnSave").PerformClick()
                    End Sub)
             Dim objInfo As New MainWrk.cPracticeInfo(db.objDB)
             objInfo.LoadPracticeInfoData()
@@ -40,13 +32,13 @@ Public Class SettingsJobsTests
 
     <Fact>
     Public Sub AnOptionChangedInTheOptionsIsSavedToTheSettingsFile()
-        Using s As New MeldeRioSession(db, NoList())
+        Using s As New MeldeRioSession(db, MeldeRioSession.NoList())
             Dim blnBefore As Boolean = s.OnUI(Function() PubObjNINI.Configs("Settings").GetBoolean("PaymentsRecall", False))
             s.Click("BarEpiloges")
             Assert.True(s.WaitFor(Function() PubFrmEpiloges IsNot Nothing AndAlso PubFrmEpiloges.Visible), String.Join(" | ", s.Errors))
             s.OnUI(Sub()
-                       Named(Of CheckBox)(PubFrmEpiloges, "chPaymentRecall").Checked = Not blnBefore
-                       Named(Of Button)(PubFrmEpiloges, "btnSave").PerformClick()
+                       MeldeRioSession.Named(Of CheckBox)(PubFrmEpiloges, "chPaymentRecall").Checked = Not blnBefore
+                       MeldeRioSession.Named(Of Button)(PubFrmEpiloges, "btnSave").PerformClick()
                    End Sub)
             Dim objSaved As New Nini.Config.XmlConfigSource(Path.Combine(Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "AppConfig.nini.xml"))
             Assert.Equal(Not blnBefore, objSaved.Configs("Settings").GetBoolean("PaymentsRecall", blnBefore))
@@ -56,7 +48,7 @@ Public Class SettingsJobsTests
 
     <Fact>
     Public Sub ANewUserIsSavedToTheProvidersAndShownInTheUserList()
-        Using s As New MeldeRioSession(db, NoList())
+        Using s As New MeldeRioSession(db, MeldeRioSession.NoList())
             s.Click("BarUserPermissions")
             Assert.True(s.WaitFor(Function() PubFrmUserPermissions IsNot Nothing AndAlso PubFrmUserPermissions.Visible), String.Join(" | ", s.Errors))
             s.Post(Sub() MeldeRioSession.AllControls(PubFrmUserPermissions).OfType(Of Button)().First(Function(b) b.Text = rm.GetString("NEW_RECORD")).PerformClick())
@@ -100,7 +92,7 @@ Public Class SettingsJobsTests
                                           objPage = MeldeRioSession.AllControls(PubFrmMain).OfType(Of TabPage)().FirstOrDefault(Function(p) p.Text.StartsWith("#MeldeRio"))
                                           Return objPage IsNot Nothing AndAlso MeldeRioSession.AllControls(objPage).OfType(Of ListBox)().Single().Items.Cast(Of Object)().Any(Function(u) u.ToString().TrimStart("@"c) = strNick)
                                       End Function), String.Join(" | ", s.Errors))
-                Assert.Equal(rm.GetString("DISCONNECT"), s.OnUI(Function() Named(Of Button)(PubFrmMain, "btnStatusDisconnect").Text))
+                Assert.Equal(rm.GetString("DISCONNECT"), s.OnUI(Function() MeldeRioSession.Named(Of Button)(PubFrmMain, "btnStatusDisconnect").Text))
                 s.OnUI(Sub()
                            Dim txtMessage As TextBox = MeldeRioSession.AllControls(objPage).OfType(Of TextBox)().Single()
                            txtMessage.Text = "Kalimera"
@@ -112,7 +104,7 @@ Public Class SettingsJobsTests
                     strLine = objReader.ReadLine()
                 End While
                 s.Click("BarSyndesiSyzitiseis")
-                Assert.True(s.WaitFor(Function() Named(Of Button)(PubFrmMain, "btnStatusDisconnect").Text = rm.GetString("CONNECT")))
+                Assert.True(s.WaitFor(Function() MeldeRioSession.Named(Of Button)(PubFrmMain, "btnStatusDisconnect").Text = rm.GetString("CONNECT")))
                 Assert.Empty(s.Errors)
             End Using
         End Using

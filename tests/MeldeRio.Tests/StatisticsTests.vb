@@ -14,16 +14,6 @@ Public Class StatisticsTests
         db = fixture
     End Sub
 
-    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
-        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
-    End Function
-
-    Private Shared Sub NoStartupScreens()
-        PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False)
-        PubObjNINI.Configs("Settings").Set("LoadAppointmentsOnStartup", False)
-        PubObjNINI.Configs("Settings").Set("RecallsCheckAtStartup", False)
-    End Sub
-
     Private Sub NewAppointment(ByVal objAsthenis As MainWrk.cAsthenis, ByVal dtStart As Date, ByVal intKatastasi As Integer)
         Dim objRandevou As New MainWrk.cAstheniRandevou With {.oObjDB = db.objDB, .IDAstheni = objAsthenis.ID, .Simioseis = "",
             .Enarksi = dtStart.ToString("yyyy-MM-dd HH:mm:ss"), .Liksi = dtStart.AddMinutes(30).ToString("yyyy-MM-dd HH:mm:ss"),
@@ -103,7 +93,7 @@ Public Class StatisticsTests
             obj2022 = {{5, 25, 0, 25}}
         End If
 
-        Using s As New MeldeRioSession(db, AddressOf NoStartupScreens)
+        Using s As New MeldeRioSession(db, AddressOf MeldeRioSession.NoStartupScreens)
             ' The months as the chart names them (the first letters of the culture's month names).
             Dim strMonths As String() = s.OnUI(Function() Globalization.CultureInfo.CurrentCulture.DateTimeFormat.MonthNames.Take(12).
                                                    Select(Function(m, i) m.Substring(0, If(i = 5 OrElse i = 6, 4, 3))).ToArray())
@@ -122,21 +112,21 @@ Public Class StatisticsTests
                                       frm = PubFrmMain.MdiChildren.FirstOrDefault(Function(f) f.Name = strForm)
                                       Return frm IsNot Nothing AndAlso frm.Visible
                                   End Function), String.Join(" | ", s.Errors))
-            Dim objChart = s.OnUI(Function() Named(Of Infragistics.Win.UltraWinChart.UltraChart)(frm, "UltraChart1"))
+            Dim objChart = s.OnUI(Function() MeldeRioSession.Named(Of Infragistics.Win.UltraWinChart.UltraChart)(frm, "UltraChart1"))
             ' The yearly statistics of 2022, then of 2021 in each chart type.
             s.OnUI(Sub()
-                       Pick(Named(Of Infragistics.Win.UltraWinEditors.UltraComboEditor)(frm, "cboPeriodos"), "Etisia")
-                       Pick(Named(Of Infragistics.Win.UltraWinEditors.UltraComboEditor)(frm, "cboEtos"), "2022")
+                       Pick(MeldeRioSession.Named(Of Infragistics.Win.UltraWinEditors.UltraComboEditor)(frm, "cboPeriodos"), "Etisia")
+                       Pick(MeldeRioSession.Named(Of Infragistics.Win.UltraWinEditors.UltraComboEditor)(frm, "cboEtos"), "2022")
                    End Sub)
             Assert.Equal(Expected(obj2022), s.OnUI(Function() ChartValues(objChart)))
-            s.OnUI(Sub() Pick(Named(Of Infragistics.Win.UltraWinEditors.UltraComboEditor)(frm, "cboEtos"), "2021"))
+            s.OnUI(Sub() Pick(MeldeRioSession.Named(Of Infragistics.Win.UltraWinEditors.UltraComboEditor)(frm, "cboEtos"), "2021"))
             For Each strType As String In {"Column", "Bar", "Line"}
-                s.OnUI(Sub() Pick(Named(Of Infragistics.Win.UltraWinEditors.UltraComboEditor)(frm, "cboGrafima"), strType))
+                s.OnUI(Sub() Pick(MeldeRioSession.Named(Of Infragistics.Win.UltraWinEditors.UltraComboEditor)(frm, "cboGrafima"), strType))
                 Assert.Equal(Expected(obj2021), s.OnUI(Function() ChartValues(objChart)))
             Next
 
             ' Print: the chart's page opens in the print preview.
-            s.Post(Sub() Named(Of Button)(frm, "Button1").PerformClick())
+            s.Post(Sub() MeldeRioSession.Named(Of Button)(frm, "Button1").PerformClick())
             Dim frmPreview As PrintPreviewDialog = Nothing
             Assert.True(s.WaitFor(Function()
                                       frmPreview = Application.OpenForms.OfType(Of PrintPreviewDialog)().FirstOrDefault()
@@ -206,7 +196,7 @@ Public Class StatisticsTests
             strExpected = {"Σημείωση 2 " & strEponimo, "Σημείωση 3 " & strEponimo}
         End If
 
-        Using s As New MeldeRioSession(db, AddressOf NoStartupScreens)
+        Using s As New MeldeRioSession(db, AddressOf MeldeRioSession.NoStartupScreens)
             ' The click that opens the report is waited for: the form builds the report as it opens and
             ' first lets the pending window messages run, and a call of the test's run there leaves its
             ' date filters without a date.
@@ -222,7 +212,7 @@ Public Class StatisticsTests
                                       End Function), String.Join(" | ", s.Errors))
                 s.Post(Sub()
                            objGrid.CurrentCell = RowOf(objGrid, strEponimo).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-                           Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
+                           MeldeRioSession.Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
                        End Sub)
                 Dim frmCard As frmAsthenis = Nothing
                 Assert.True(s.WaitFor(Function()
@@ -230,7 +220,7 @@ Public Class StatisticsTests
                                           Return frmCard IsNot Nothing AndAlso frmCard.Visible
                                       End Function), String.Join(" | ", s.Errors))
                 ' Its appointments tab (which loads them and enables the print), then the print.
-                Dim btnPrint As Button = s.OnUI(Function() Named(Of Button)(frmCard, strOpen))
+                Dim btnPrint As Button = s.OnUI(Function() MeldeRioSession.Named(Of Button)(frmCard, strOpen))
                 s.OnUI(Sub()
                            Dim objPage As Control = btnPrint
                            While Not TypeOf objPage Is TabPage

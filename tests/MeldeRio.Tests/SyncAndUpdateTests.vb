@@ -15,32 +15,6 @@ Public Class SyncAndUpdateTests
         db = fixture
     End Sub
 
-    Private Shared Sub NoStartupScreens()
-        PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False)
-        PubObjNINI.Configs("Settings").Set("LoadAppointmentsOnStartup", False)
-        PubObjNINI.Configs("Settings").Set("RecallsCheckAtStartup", False)
-    End Sub
-
-    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
-        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
-    End Function
-
-    Private Shared Function Shown(Of T As Form)(ByVal s As MeldeRioSession, ByVal getForm As Func(Of T)) As T
-        Dim frm As T = Nothing
-        Assert.True(s.WaitFor(Function()
-                                  frm = getForm()
-                                  Return frm IsNot Nothing AndAlso frm.Visible
-                              End Function), GetType(T).Name & " did not show: " & String.Join(" | ", s.Errors))
-        Return frm
-    End Function
-
-    Private Function Count(ByVal strSQL As String, ByVal objValue As Object) As Integer
-        Using objCommand As New FbCommand(strSQL, CType(db.objDB.Connection, FbConnection))
-            objCommand.Parameters.AddWithValue("@p", objValue)
-            Return Convert.ToInt32(objCommand.ExecuteScalar())
-        End Using
-    End Function
-
     Private Sub Execute(ByVal strSQL As String, ByVal objValue As Object)
         Using objCommand As New FbCommand(strSQL, CType(db.objDB.Connection, FbConnection))
             objCommand.Parameters.AddWithValue("@p", objValue)
@@ -72,22 +46,22 @@ Public Class SyncAndUpdateTests
         Dim objFirst = NewAppointment("Εξαγωγής", Today.AddHours(9))
         Dim objSecond = NewAppointment("Διαγραφής", Today.AddHours(11))
         Try
-            Using s As New MeldeRioSession(db, AddressOf NoStartupScreens)
+            Using s As New MeldeRioSession(db, AddressOf MeldeRioSession.NoStartupScreens)
                 s.Click("BarExportData")
-                Dim frm As frmExport = Shown(s, Function() PubFrmExport)
+                Dim frm As frmExport = MeldeRioSession.Shown(s, Function() PubFrmExport)
                 s.OnUI(Sub()
-                           Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cbCalendarFolderPaths").SelectedItem = "\\Personal Folders\Calendar\" & strName
-                           Named(Of DevExpress.XtraEditors.CheckEdit)(frm, "chBackupBeforeSync").Checked = False
+                           MeldeRioSession.Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cbCalendarFolderPaths").SelectedItem = "\\Personal Folders\Calendar\" & strName
+                           MeldeRioSession.Named(Of DevExpress.XtraEditors.CheckEdit)(frm, "chBackupBeforeSync").Checked = False
                        End Sub)
                 Dim Export = Sub(intRun As Integer)
-                                 s.Post(Sub() Named(Of DevExpress.XtraEditors.SimpleButton)(frm, "btnSynchronize").PerformClick())
+                                 s.Post(Sub() MeldeRioSession.Named(Of DevExpress.XtraEditors.SimpleButton)(frm, "btnSynchronize").PerformClick())
                                  Assert.True(s.WaitFor(Function() s.Messages.Where(Function(m) m = rm.GetString("PROCESS_COMPLETED")).Count() = intRun OrElse s.Errors.Any(), 60), "Export " & intRun & ": " & String.Join(" | ", s.Messages))
                                  Assert.Empty(s.Errors)
                              End Sub
                 Export(1)
                 Assert.Equal(1, IcsEvents(strFile, "Εξαγωγής Ελένη"))
                 Assert.Equal(1, IcsEvents(strFile, "Διαγραφής Ελένη"))
-                Assert.Equal(1, Count("SELECT COUNT(*) FROM APPOINTMENTSYNCHELPER WHERE APPOINTMENTID = @p", CInt(objSecond.ID)))
+                Assert.Equal(1, db.Count("SELECT COUNT(*) FROM APPOINTMENTSYNCHELPER WHERE APPOINTMENTID = @p0", CInt(objSecond.ID)))
                 ' Again: nothing is added twice.
                 Export(2)
                 Assert.Equal(1, IcsEvents(strFile, "Εξαγωγής Ελένη"))
@@ -106,11 +80,11 @@ Public Class SyncAndUpdateTests
                            objScheduler.SelectedAppointments.Add(objApt)
                            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(objScheduler, {New KeyEventArgs(Keys.Delete)})
                        End Sub)
-                Assert.Equal(0, Count("SELECT COUNT(*) FROM ASTHENWNRANDEVOU WHERE ID = @p", CInt(objSecond.ID)))
+                Assert.Equal(0, db.Count("SELECT COUNT(*) FROM ASTHENWNRANDEVOU WHERE ID = @p0", CInt(objSecond.ID)))
                 Export(3)
                 Assert.Equal(1, IcsEvents(strFile, "Εξαγωγής Ελένη"))
                 Assert.Equal(0, IcsEvents(strFile, "Διαγραφής Ελένη"))
-                Assert.Equal(0, Count("SELECT COUNT(*) FROM APPOINTMENTSYNCHELPER WHERE APPOINTMENTID = @p", CInt(objSecond.ID)))
+                Assert.Equal(0, db.Count("SELECT COUNT(*) FROM APPOINTMENTSYNCHELPER WHERE APPOINTMENTID = @p0", CInt(objSecond.ID)))
             End Using
         Finally
             File.Delete(strFile)
@@ -126,7 +100,7 @@ Public Class SyncAndUpdateTests
         Process.Start("install", "-d -g firebird -m 775 " & strFolder).WaitForExit()
         Try
             Using s As New MeldeRioSession(db, Sub()
-                                                   NoStartupScreens()
+                                                   MeldeRioSession.NoStartupScreens()
                                                    PubObjNINI.Configs("Database").Set("AutomaticBackup", True)
                                                End Sub)
                 Dim objWorker = s.OnUI(Function() AsyncServiceProvider.Workers.OfType(Of Elvovex.Async.FirebirdBackupWorker)().Single())
@@ -170,7 +144,7 @@ Public Class SyncAndUpdateTests
         File.WriteAllText(strStart, "<root><Run><Directory EXEPath=""net48"" EXEFilename=""MeldeRio.exe""/></Run>" &
                           "<Update><NewVersion Flag=""True"" EXEPath=""" & strNew & """ EXEFilename=""MeldeRio.exe""/></Update></root>")
         Try
-            Using s As New MeldeRioSession(db, AddressOf NoStartupScreens, blnCheckUpdate:=True)
+            Using s As New MeldeRioSession(db, AddressOf MeldeRioSession.NoStartupScreens, blnCheckUpdate:=True)
                 Assert.Contains(rm.GetString("UPDATE_SUCCESSFUL"), s.Messages)
                 Assert.Empty(s.Errors)
             End Using
@@ -192,22 +166,22 @@ Public Class SyncAndUpdateTests
 
     <Fact>
     Public Sub TheUpdateDataParameterRewritesTheCatalogueDataInEnglish()
-        Assert.Equal(0, Count("SELECT COUNT(*) FROM TREATMENT_CATEGORIES WHERE DESCRIPTION = @p", "Fillings"))
+        Assert.Equal(0, db.Count("SELECT COUNT(*) FROM TREATMENT_CATEGORIES WHERE DESCRIPTION = @p0", "Fillings"))
         ' The sample patients 100 and 101 that the data names, as a shipped database holds them.
         For Each intID As Integer In {100, 101}
             Execute("UPDATE ASTHENEIS SET ID = " & intID & " WHERE ID = @p", CInt(db.NewPatient("Δείγματος").ID))
         Next
-        Using s As New MeldeRioSession(db, AddressOf NoStartupScreens, {"-updatedata", "en"})
+        Using s As New MeldeRioSession(db, AddressOf MeldeRioSession.NoStartupScreens, {"-updatedata", "en"})
             Assert.Empty(s.Errors)
         End Using
-        Assert.Equal(1, Count("SELECT COUNT(*) FROM TREATMENT_CATEGORIES WHERE ID = 1 AND DESCRIPTION = @p", "Fillings"))
-        Assert.Equal(1, Count("SELECT COUNT(*) FROM APPOINTMENT_LABELS WHERE NAME = @p", "URGENT"))
-        Assert.Equal(1, Count("SELECT COUNT(*) FROM PROVIDERS WHERE ID = 200 AND NAME = @p", "Secretariat"))
-        Assert.Equal(1, Count("SELECT COUNT(*) FROM ASTHENEIS WHERE ID = 101 AND ONOMA = @p", "Patient B"))
+        Assert.Equal(1, db.Count("SELECT COUNT(*) FROM TREATMENT_CATEGORIES WHERE ID = 1 AND DESCRIPTION = @p0", "Fillings"))
+        Assert.Equal(1, db.Count("SELECT COUNT(*) FROM APPOINTMENT_LABELS WHERE NAME = @p0", "URGENT"))
+        Assert.Equal(1, db.Count("SELECT COUNT(*) FROM PROVIDERS WHERE ID = 200 AND NAME = @p0", "Secretariat"))
+        Assert.Equal(1, db.Count("SELECT COUNT(*) FROM ASTHENEIS WHERE ID = 101 AND ONOMA = @p0", "Patient B"))
         ' The insurance carriers are replaced by the two of the English data.
-        Assert.Equal(1, Count("SELECT COUNT(*) FROM ASFALISTIKATAMEIA WHERE DESCRIPTION = @p", "Private"))
-        Assert.Equal(1, Count("SELECT COUNT(*) FROM ASFALISTIKATAMEIA WHERE DESCRIPTION = @p", "Insurance"))
-        Assert.Equal(0, Count("SELECT COUNT(*) FROM ASFALISTIKATAMEIA WHERE DESCRIPTION = @p", "Ιδιώτης"))
+        Assert.Equal(1, db.Count("SELECT COUNT(*) FROM ASFALISTIKATAMEIA WHERE DESCRIPTION = @p0", "Private"))
+        Assert.Equal(1, db.Count("SELECT COUNT(*) FROM ASFALISTIKATAMEIA WHERE DESCRIPTION = @p0", "Insurance"))
+        Assert.Equal(0, db.Count("SELECT COUNT(*) FROM ASFALISTIKATAMEIA WHERE DESCRIPTION = @p0", "Ιδιώτης"))
     End Sub
 
     ' The calendar sync that the practice settings turn on (the refresh token of the sign-in and the

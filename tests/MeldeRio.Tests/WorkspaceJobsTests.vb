@@ -16,20 +16,6 @@ Public Class WorkspaceJobsTests
         db = fixture
     End Sub
 
-    Private Shared Function Named(Of T As Control)(ByVal objParent As Control, ByVal strName As String) As T
-        Return MeldeRioSession.AllControls(objParent).OfType(Of T)().First(Function(c) c.Name = strName)
-    End Function
-
-    ' Waits until the window that getForm finds is visible, and returns it.
-    Private Shared Function Shown(Of T As Form)(ByVal s As MeldeRioSession, ByVal getForm As Func(Of T)) As T
-        Dim frm As T = Nothing
-        Assert.True(s.WaitFor(Function()
-                                  frm = getForm()
-                                  Return frm IsNot Nothing AndAlso frm.Visible
-                              End Function), GetType(T).Name & " did not show: " & String.Join(" | ", s.Errors))
-        Return frm
-    End Function
-
     ' Waits until a dialog that closed itself has left its modal loop (see MeldeRioSession.CloseWindow).
     Private Shared Sub Gone(ByVal s As MeldeRioSession, ByVal frm As Form)
         Assert.True(s.WaitFor(Function()
@@ -58,22 +44,15 @@ Public Class WorkspaceJobsTests
             FirstOrDefault(Function(r) r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) strText.Equals(c.Value)))
     End Function
 
-    Private Function Count(ByVal strSQL As String, ByVal objValue As Object) As Integer
-        Using objCommand As New FbCommand(strSQL, CType(db.objDB.Connection, FbConnection))
-            objCommand.Parameters.AddWithValue("@p", objValue)
-            Return Convert.ToInt32(objCommand.ExecuteScalar())
-        End Using
-    End Function
-
     ' Opens the images window and picks the patient through its patient button, as the user does.
     Private Shared Function OpenImagesOf(ByVal s As MeldeRioSession, ByVal strEponimo As String) As ctlImageScanAndBrowse
         s.Click("BarImagesAndScan")
-        Dim ctl As ctlImageScanAndBrowse = Named(Of ctlImageScanAndBrowse)(Shown(s, Function() PubFrmImgAndScan), "CtlImageScanAndBrowse1")
+        Dim ctl As ctlImageScanAndBrowse = MeldeRioSession.Named(Of ctlImageScanAndBrowse)(MeldeRioSession.Shown(s, Function() PubFrmImgAndScan), "CtlImageScanAndBrowse1")
         ' The menu's handler lets the window draw (running pending calls, the test's too) before it
         ' loads the list; the user goes on once the click is handled and the list has loaded.
         Assert.True(s.WaitFor(Function() Not New Diagnostics.StackTrace().ToString().Contains("menuClick") AndAlso Not Busy(ctl)), String.Join(" | ", s.Errors))
         s.Post(Sub() BarButton(ctl, rm.GetString("PATIENTS")).PerformClick())
-        Dim frmPick As frmListAstheneisEpilogi = Shown(s, Function() Application.OpenForms.OfType(Of frmListAstheneisEpilogi)().FirstOrDefault())
+        Dim frmPick As frmListAstheneisEpilogi = MeldeRioSession.Shown(s, Function() Application.OpenForms.OfType(Of frmListAstheneisEpilogi)().FirstOrDefault())
         s.OnUI(Sub() MeldeRioSession.AllControls(frmPick).OfType(Of DevExpress.XtraEditors.TextEdit)().First().Text = strEponimo)
         s.Post(Sub() MeldeRioSession.AllControls(frmPick).OfType(Of DevExpress.XtraEditors.SimpleButton)().First(Function(b) b.Text = "OK").PerformClick())
         Gone(s, frmPick)
@@ -87,7 +66,7 @@ Public Class WorkspaceJobsTests
                    Items(ctl).Cast(Of ListViewItem)().First(Function(i) i.Text.EndsWith(strTitle)).Selected = True
                    BarButton(ctl, "...").PerformClick()
                End Sub)
-        Return Shown(s, Function() Application.OpenForms.OfType(Of frmDocument)().FirstOrDefault())
+        Return MeldeRioSession.Shown(s, Function() Application.OpenForms.OfType(Of frmDocument)().FirstOrDefault())
     End Function
 
     <Fact>
@@ -106,14 +85,14 @@ Public Class WorkspaceJobsTests
             Dim ctl As ctlImageScanAndBrowse = OpenImagesOf(s, "Ακτινογραφίας")
             ' The user chooses both files in the file dialog and presses Open.
             s.Post(Sub() BarButton(ctl, rm.GetString("SELECT_IMAGE")).PerformClick())
-            Dim frmOpen As Form = Shown(s, Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm"))
+            Dim frmOpen As Form = MeldeRioSession.Shown(s, Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm"))
             s.Post(Sub()
                        MeldeRioSession.AllControls(frmOpen).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = """" & Path.Combine(strDir, "Πανοραμική.png") & """ """ & Path.Combine(strDir, "Παραπεμπτικό.txt") & """"
                        MeldeRioSession.AllControls(frmOpen).OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
                    End Sub)
             Gone(s, frmOpen)
             Assert.True(s.WaitFor(Function() Items(ctl).Count = 2 AndAlso Not Busy(ctl)), String.Join(" | ", s.Errors))
-            Assert.Equal(2, Count("SELECT COUNT(*) FROM DOCUMENTS WHERE PATIENTID = @p", objAsthenis.ID))
+            Assert.Equal(2, db.Count("SELECT COUNT(*) FROM DOCUMENTS WHERE PATIENTID = @p0", objAsthenis.ID))
             ' The picture's thumbnail is the picture; its document window shows it whole.
             Dim objThumb As Bitmap = s.OnUI(Function()
                                                 Dim objItem As ListViewItem = Items(ctl).Cast(Of ListViewItem)().First(Function(i) i.Text.EndsWith("Πανοραμική"))
@@ -121,16 +100,16 @@ Public Class WorkspaceJobsTests
                                             End Function)
             Assert.Equal(Color.Red.ToArgb(), objThumb.GetPixel(48, 48).ToArgb())
             Dim frmPicture As frmDocument = OpenItem(s, ctl, "Πανοραμική")
-            Assert.Equal(New Drawing.Size(40, 30), s.OnUI(Function() Named(Of DevExpress.XtraEditors.PictureEdit)(frmPicture, "picDocument").Image.Size))
-            Assert.Equal("Ελένη Ακτινογραφίας", s.OnUI(Function() Named(Of Control)(frmPicture, "txtOnomateponimo").Text))
+            Assert.Equal(New Drawing.Size(40, 30), s.OnUI(Function() MeldeRioSession.Named(Of DevExpress.XtraEditors.PictureEdit)(frmPicture, "picDocument").Image.Size))
+            Assert.Equal("Ελένη Ακτινογραφίας", s.OnUI(Function() MeldeRioSession.Named(Of Control)(frmPicture, "txtOnomateponimo").Text))
             Assert.True(s.CloseWindow(frmPicture))
             ' The document is opened and deleted, the question answered Yes.
             Dim frmText As frmDocument = OpenItem(s, ctl, "Παραπεμπτικό")
-            Assert.Equal(".txt", s.OnUI(Function() Named(Of Control)(frmText, "txtFileExtension").Text))
+            Assert.Equal(".txt", s.OnUI(Function() MeldeRioSession.Named(Of Control)(frmText, "txtFileExtension").Text))
             s.AnswerYes = True
-            s.Post(Sub() Named(Of Button)(frmText, "btnDelete").PerformClick())
+            s.Post(Sub() MeldeRioSession.Named(Of Button)(frmText, "btnDelete").PerformClick())
             Gone(s, frmText)
-            Assert.Equal(0, Count("SELECT COUNT(*) FROM DOCUMENTS WHERE PATIENTID = @p AND FILEEXTENSION = '.txt'", objAsthenis.ID))
+            Assert.Equal(0, db.Count("SELECT COUNT(*) FROM DOCUMENTS WHERE PATIENTID = @p0 AND FILEEXTENSION = '.txt'", objAsthenis.ID))
             Assert.Equal({"Πανοραμική"}, s.OnUI(Function() Items(ctl).Cast(Of ListViewItem)().Select(Function(i) i.Text.Split(CChar(vbLf)).Last()).ToArray()))
             Assert.True(s.CloseWindow(PubFrmImgAndScan))
             Assert.Empty(s.Errors)
@@ -151,7 +130,7 @@ Public Class WorkspaceJobsTests
             Dim frm As frmDocument = OpenItem(s, ctl, "Σημείωμα")
             ' The user opens the picture's menu and chooses Scan.
             s.Post(Sub()
-                       Dim objPicture As Control = Named(Of Control)(frm, "picDocument")
+                       Dim objPicture As Control = MeldeRioSession.Named(Of Control)(frm, "picDocument")
                        Dim objMenu As ContextMenuStrip = objPicture.ContextMenuStrip
                        objMenu.Show(objPicture, New Drawing.Point(5, 5))
                        Dim objScan As ToolStripItem = objMenu.Items.Cast(Of ToolStripItem)().First(Function(t) CType(t.Tag, DevExpress.XtraBars.BarItem).Name = "BarScan")
@@ -197,14 +176,14 @@ Public Class WorkspaceJobsTests
                 s.Post(Sub()
                            Dim objRow As DataGridViewRow = RowOf(PubFrmLstAstheneis, "Γεφυρίδη")
                            objRow.DataGridView.CurrentCell = objRow.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-                           Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
+                           MeldeRioSession.Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
                        End Sub)
-                Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault())
+                MeldeRioSession.Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault())
                 Assert.Equal(objAsthenis.ID, s.OnUI(Function() PubEpilegmenosAsthenis?.ID))
                 s.Click("Bridge")
                 Assert.True(s.WaitFor(Function() File.ReadAllLines(strCalls).Length = 2), String.Join(" | ", s.Errors))
                 Assert.Equal("/P:" & objAsthenis.ID & ";Γεφυρίδη;Ελένη", File.ReadAllLines(strCalls)(1))
-                Assert.True(s.WaitFor(Function() Named(Of ctlListAstheneis)(PubFrmLstAstheneis, "CtlListAstheneis1").CtlReady))
+                Assert.True(s.WaitFor(Function() MeldeRioSession.Named(Of ctlListAstheneis)(PubFrmLstAstheneis, "CtlListAstheneis1").CtlReady))
                 Assert.Empty(s.Errors)
             End Using
         Finally
