@@ -380,13 +380,13 @@ Public Class MeldeRioSession
                 Post(Sub() PubFrmMain.Close())
             End If
             If Not objThread.Join(TimeSpan.FromSeconds(20)) Then
-                Dim strOpen As String = String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.GetType().Name & " " & f.Name)) &
+                Dim strOpen As String = String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.GetType().Name & " " & f.Name & If(f.Visible, " visible", "") & If(f.Enabled, "", " disabled") & If(f.Modal, " modal", ""))) &
                     "; UI thread in " & strPhase & ", watchdog last ran " & CInt((Now - dtLastTick).TotalSeconds) & " s ago"
                 ' The loop is ended all the same (by the watchdog), so that the next session starts as a
                 ' fresh process would.
                 blnEndLoop = True
                 objThread.Join(TimeSpan.FromSeconds(10))
-                Throw New TimeoutException("Closing the main window did not end the program; open: " & strOpen & "; errors: " & String.Join(" | ", Errors))
+                Throw New TimeoutException("Closing the main window did not end the program; open: " & strOpen & "; errors: " & String.Join(" | ", Errors) & "; messages: " & String.Join(" | ", Messages.Distinct()))
             End If
         Finally
             EndSession()
