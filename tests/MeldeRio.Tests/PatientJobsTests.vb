@@ -112,7 +112,8 @@ Public Class PatientJobsTests
                        MeldeRioSession.AllControls(frmSave).OfType(Of ComboBox)().First(Function(c) c.Text.EndsWith(".csv")).Text = strFile
                        MeldeRioSession.AllControls(frmSave).OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
                    End Sub)
-            Assert.True(s.WaitFor(Function() s.Messages.Count > 0, 60), String.Join(" | ", s.Errors))
+            Dim strDone As String = s.OnUI(Function() rm.GetString("EXPORT_COMPLETED"))
+            Assert.True(s.WaitFor(Function() s.Messages.Contains(strDone), 60), String.Join(" | ", s.Errors.Concat(s.Messages)))
             Assert.Contains("""Συγχώνευσης""", File.ReadAllText(strFile))
             Assert.Empty(s.Errors)
         End Using
