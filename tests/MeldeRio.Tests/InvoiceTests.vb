@@ -33,33 +33,15 @@ Public Class InvoiceTests
         Return CInt(objWork.ID)
     End Function
 
-    Private Shared Function RowOf(ByVal objParent As Control, ByVal strText As String) As DataGridViewRow
-        If objParent Is Nothing Then Return Nothing
-        Return MeldeRioSession.AllControls(objParent).OfType(Of DataGridView)().SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)()).
-            FirstOrDefault(Function(r) r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) strText.Equals(Convert.ToString(c.Value))))
-    End Function
-
     Private Shared Function Texts(ByVal objRow As DataGridViewRow) As String()
         Return objRow.Cells.Cast(Of DataGridViewCell)().Select(Function(c) Convert.ToString(c.FormattedValue)).ToArray()
-    End Function
-
-    ' The user opens the patient's card from the patient list (the card makes the patient the selected one).
-    Private Shared Function ShowPatient(ByVal s As MeldeRioSession, ByVal strEponimo As String) As frmAsthenis
-        s.Click("BarPatients")
-        Assert.True(s.WaitFor(Function() RowOf(PubFrmLstAstheneis, strEponimo) IsNot Nothing), String.Join(" | ", s.Errors))
-        s.Post(Sub()
-                   Dim objRow As DataGridViewRow = RowOf(PubFrmLstAstheneis, strEponimo)
-                   objRow.DataGridView.CurrentCell = objRow.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-                   MeldeRioSession.Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
-               End Sub)
-        Return MeldeRioSession.Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault())
     End Function
 
     ' The invoice list from the main menu, with its rows loaded.
     Private Shared Function ShowList(ByVal s As MeldeRioSession, ByVal strRowText As String) As ctlListInvoices
         s.Click("BarInvoices")
         Dim ctl As ctlListInvoices = MeldeRioSession.Named(Of ctlListInvoices)(MeldeRioSession.Shown(s, Function() PubFrmListInvoices), "CtlListInvoices")
-        Assert.True(s.WaitFor(Function() strRowText Is Nothing OrElse RowOf(ctl, strRowText) IsNot Nothing), String.Join(" | ", s.Errors))
+        Assert.True(s.WaitFor(Function() strRowText Is Nothing OrElse MeldeRioSession.RowOf(ctl, strRowText) IsNot Nothing), String.Join(" | ", s.Errors))
         Return ctl
     End Function
 
@@ -108,7 +90,7 @@ Public Class InvoiceTests
         Using s As New MeldeRioSession(db, MeldeRioSession.NoList())
             ' The start (with its subscription alert, which reads the licence state) shows no error box.
             Assert.Empty(s.Errors)
-            ShowPatient(s, "Λίστας")
+            MeldeRioSession.ShowPatient(s, "Λίστας")
             Dim ctl As ctlListInvoices = ShowList(s, Nothing)
             ' The list's buttons: new, show, void, refresh.
             Assert.Equal({rm.GetString("NEW_INVOICE"), rm.GetString("SHOW"), rm.GetString("VOIDED")},
@@ -119,8 +101,8 @@ Public Class InvoiceTests
                                                "ΛΙΣ", CInt(objAsthenis.ID), "Μετρητά"))
             Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM INVOICE_LINES WHERE INVOICE_ID = @p0 AND TREATMENT_ID = @p1 AND QUANTITY = 2 AND NET_ITEM_PRICE = 45 AND NET_TOTAL = 90", intID, intWork)))
             ' The list shows the new invoice with its number, patient and total.
-            Assert.True(s.WaitFor(Function() RowOf(ctl, "ΛΙΣ") IsNot Nothing), String.Join(" | ", s.Errors))
-            Dim strRow As String() = s.OnUI(Function() Texts(RowOf(ctl, "ΛΙΣ")))
+            Assert.True(s.WaitFor(Function() MeldeRioSession.RowOf(ctl, "ΛΙΣ") IsNot Nothing), String.Join(" | ", s.Errors))
+            Dim strRow As String() = s.OnUI(Function() Texts(MeldeRioSession.RowOf(ctl, "ΛΙΣ")))
             Assert.Contains("1", strRow)
             Assert.Contains("Λίστας Ελένη", strRow)
             Assert.Contains(rm.GetString("ISSUED"), strRow)
@@ -134,7 +116,7 @@ Public Class InvoiceTests
         Dim intWork As Integer = InvoicingData("ΚΑΡ", "Έμφραξη Καρτέλας")
         Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Καρτέλας Παραστατικού")
         Using s As New MeldeRioSession(db, MeldeRioSession.NoList())
-            Dim frmCard As frmAsthenis = ShowPatient(s, "Καρτέλας Παραστατικού")
+            Dim frmCard As frmAsthenis = MeldeRioSession.ShowPatient(s, "Καρτέλας Παραστατικού")
             ' The user goes to the card's tab with the payments and presses New invoice.
             s.Post(Sub()
                        Dim btnNew As Button = MeldeRioSession.Named(Of Button)(frmCard, "btnNewInvoice")
@@ -162,12 +144,12 @@ Public Class InvoiceTests
             Dim ctl As ctlListInvoices = ShowList(s, "ΑΚΥ")
             ' The user picks the invoice's row, presses Void and answers Yes.
             s.OnUI(Sub()
-                       Dim objRow As DataGridViewRow = RowOf(ctl, "ΑΚΥ")
+                       Dim objRow As DataGridViewRow = MeldeRioSession.RowOf(ctl, "ΑΚΥ")
                        objRow.DataGridView.CurrentCell = objRow.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
                    End Sub)
             s.AnswerYes = True
             s.Post(Sub() Part(Of Button)(ctl, "btnVoid").PerformClick())
-            Assert.True(s.WaitFor(Function() Texts(RowOf(ctl, "ΑΚΥ")).Contains(rm.GetString("VOIDED"))), String.Join(" | ", s.Errors))
+            Assert.True(s.WaitFor(Function() Texts(MeldeRioSession.RowOf(ctl, "ΑΚΥ")).Contains(rm.GetString("VOIDED"))), String.Join(" | ", s.Errors))
             Assert.Equal(CInt(MainWrk.modEnums.InvoiceStatus.Voided), CInt(db.Scalar("SELECT STATUS FROM INVOICES WHERE ID = @p0", intID)))
             Assert.Equal(0, CInt(db.Scalar("SELECT SUM(THEVALUE) FROM PAYMENTS WHERE RELATED_INVOICE_ID = @p0", intID)))
             Assert.Empty(s.Errors)
@@ -181,7 +163,7 @@ Public Class InvoiceTests
         Using s As New MeldeRioSession(db, MeldeRioSession.NoList())
             Dim ctl As ctlListInvoices = ShowList(s, "ΕΚΤ")
             s.Post(Sub()
-                       Dim objRow As DataGridViewRow = RowOf(ctl, "ΕΚΤ")
+                       Dim objRow As DataGridViewRow = MeldeRioSession.RowOf(ctl, "ΕΚΤ")
                        objRow.DataGridView.CurrentCell = objRow.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
                        Part(Of Button)(ctl, "btnShow").PerformClick()
                    End Sub)

@@ -26,14 +26,7 @@ Public Class LicensedDialogsTests
 
     ' Opens the patient's card from the patient list, as the user does, on the tab strTab.
     Private Shared Function OpenCard(ByVal s As MeldeRioSession, ByVal strEponimo As String, ByVal strTab As String) As frmAsthenis
-        s.Click("BarPatients")
-        Assert.True(s.WaitFor(Function() PubFrmLstAstheneis IsNot Nothing AndAlso MeldeRioSession.Shows(PubFrmLstAstheneis, strEponimo)), String.Join(" | ", s.Errors))
-        s.Post(Sub()
-                   Dim objList As DataGridView = MeldeRioSession.AllControls(PubFrmLstAstheneis).OfType(Of DataGridView)().First()
-                   objList.CurrentCell = objList.Rows.Cast(Of DataGridViewRow)().SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)()).First(Function(c) c.Visible AndAlso strEponimo.Equals(c.Value))
-                   MeldeRioSession.Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
-               End Sub)
-        Dim frm As frmAsthenis = MeldeRioSession.Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault())
+        Dim frm As frmAsthenis = MeldeRioSession.ShowPatient(s, strEponimo)
         s.OnUI(Sub() MeldeRioSession.Named(Of TabControl)(frm, "TabControl1").SelectedTab = MeldeRioSession.Named(Of TabPage)(frm, strTab))
         Return frm
     End Function

@@ -343,6 +343,31 @@ Public Class MeldeRioSession
         Return frm
     End Function
 
+    ' The first grid row under objParent (a window, or Nothing before it opens) with a cell that holds strText.
+    Public Shared Function RowOf(ByVal objParent As Control, ByVal strText As String) As DataGridViewRow
+        If objParent Is Nothing Then Return Nothing
+        Return AllControls(objParent).OfType(Of DataGridView)().SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)()).
+            FirstOrDefault(Function(r) r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) strText.Equals(c.Value)))
+    End Function
+
+    ' The user opens the patient's card from the patient list (opened from the menu when it is not
+    ' open): picks the patient's row and presses Show. The card makes the patient the selected one.
+    Public Shared Function ShowPatient(ByVal s As MeldeRioSession, ByVal strEponimo As String) As frmAsthenis
+        If s.OnUI(Function() PubFrmLstAstheneis Is Nothing OrElse PubFrmLstAstheneis.IsDisposed) Then s.Click("BarPatients")
+        Assert.True(s.WaitFor(Function() RowOf(PubFrmLstAstheneis, strEponimo) IsNot Nothing), "The patient list does not show " & strEponimo & ": " & String.Join(" | ", s.Errors))
+        s.Post(Sub()
+                   Dim objRow As DataGridViewRow = RowOf(PubFrmLstAstheneis, strEponimo)
+                   objRow.DataGridView.CurrentCell = objRow.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+                   Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
+               End Sub)
+        Return Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault(Function(f) Not f.IsDisposed))
+    End Function
+
+    ' The patient list refuses to close while it reloads; the user closes the program once it has.
+    Public Shared Sub ListReady(ByVal s As MeldeRioSession)
+        Assert.True(s.WaitFor(Function() Named(Of ctlListAstheneis)(PubFrmLstAstheneis, "CtlListAstheneis1").CtlReady))
+    End Sub
+
     ' The strip item that the bar stand-in made for a bar item, as the user reaches it: menus are
     ' opened (which fills them) on the way down and closed again.
     Public Shared Function FindBarStripItem(ByVal frm As Form, ByVal strItemName As String) As ToolStripItem

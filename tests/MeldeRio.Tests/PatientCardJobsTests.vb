@@ -24,45 +24,19 @@ Public Class PatientCardJobsTests
 
     ' The dialog of type T that a click opened, once it shows.
     Private Shared Function Dialog(Of T As Form)(ByVal s As MeldeRioSession) As T
-        Dim frm As T = Nothing
-        Assert.True(s.WaitFor(Function()
-                                  frm = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
-                                  Return frm IsNot Nothing
-                              End Function), String.Join(" | ", s.Errors))
-        Return frm
+        Return MeldeRioSession.Shown(s, Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible))
     End Function
 
-    ' The user picks the patient's row in the list and presses Show.
-    Private Shared Function ShowPatient(ByVal s As MeldeRioSession, ByVal strEponimo As String) As frmAsthenis
-        If s.OnUI(Function() PubFrmLstAstheneis Is Nothing) Then s.Click("BarPatients")
-        Assert.True(s.WaitFor(Function() RowOf(PubFrmLstAstheneis, strEponimo) IsNot Nothing), String.Join(" | ", s.Errors))
-        s.Post(Sub()
-                   Dim objRow As DataGridViewRow = RowOf(PubFrmLstAstheneis, strEponimo)
-                   objRow.DataGridView.CurrentCell = objRow.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-                   MeldeRioSession.Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
-               End Sub)
-        Dim frm As frmAsthenis = Nothing
-        Assert.True(s.WaitFor(Function()
-                                  frm = PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault(Function(f) Not f.IsDisposed)
-                                  Return frm IsNot Nothing AndAlso frm.Visible
-                              End Function), String.Join(" | ", s.Errors))
-        Return frm
-    End Function
 
     Private Shared Sub SelectTab(ByVal s As MeldeRioSession, ByVal frm As frmAsthenis, ByVal strTab As String)
         s.OnUI(Sub() MeldeRioSession.Named(Of TabControl)(frm, "TabControl1").SelectedTab = MeldeRioSession.Named(Of TabPage)(frm, strTab))
-    End Sub
-
-    ' The list refuses to close while it reloads; the user closes the program once it has.
-    Private Shared Sub ListReady(ByVal s As MeldeRioSession)
-        Assert.True(s.WaitFor(Function() MeldeRioSession.Named(Of ctlListAstheneis)(PubFrmLstAstheneis, "CtlListAstheneis1").CtlReady))
     End Sub
 
     <Fact>
     Public Sub AChargeAndADiscountFromTheAccountTabAreStoredListedAndChangeTheBalance()
         Dim strID As String = db.NewPatient("Χρεώσεων").ID
         Using s As New MeldeRioSession(db, AddressOf MeldeRioSession.NoStartupScreens)
-            Dim frm As frmAsthenis = ShowPatient(s, "Χρεώσεων")
+            Dim frm As frmAsthenis = MeldeRioSession.ShowPatient(s, "Χρεώσεων")
             SelectTab(s, frm, "TabPage4")
             Dim txtBalance As TextBox = s.OnUI(Function() MeldeRioSession.Named(Of TextBox)(frm, "txtChargesPaymentsSum"))
             Assert.Equal(s.OnUI(Function() Format(0.0, "C")), s.OnUI(Function() txtBalance.Text))
@@ -97,7 +71,7 @@ Public Class PatientCardJobsTests
             Assert.Equal(s.OnUI(Function() Format(40.0, "C")), s.OnUI(Function() txtBalance.Text))
 
             s.CloseWindow(frm)
-            ListReady(s)
+            MeldeRioSession.ListReady(s)
             Assert.Empty(s.Errors)
         End Using
     End Sub
@@ -106,7 +80,7 @@ Public Class PatientCardJobsTests
     Public Sub ARecallMadeAndEditedFromTheCardIsStoredListedAndTheDueOneShowsInTheRecallWorklist()
         Dim strID As String = db.NewPatient("Ανακλήσεων").ID
         Using s As New MeldeRioSession(db, AddressOf MeldeRioSession.NoStartupScreens)
-            Dim frm As frmAsthenis = ShowPatient(s, "Ανακλήσεων")
+            Dim frm As frmAsthenis = MeldeRioSession.ShowPatient(s, "Ανακλήσεων")
             SelectTab(s, frm, "TabPage2")
 
             ' A new recall, due yesterday.
@@ -169,7 +143,7 @@ Public Class PatientCardJobsTests
             bmp.Save(strPhoto, Imaging.ImageFormat.Png)
         End Using
         Using s As New MeldeRioSession(db, AddressOf MeldeRioSession.NoStartupScreens)
-            Dim frm As frmAsthenis = ShowPatient(s, "Επεξεργασίας")
+            Dim frm As frmAsthenis = MeldeRioSession.ShowPatient(s, "Επεξεργασίας")
             s.OnUI(Sub()
                        Dim cboFund As ComboBox = MeldeRioSession.Named(Of ComboBox)(frm, "cboAsfalistikoTameio")
                        cboFund.SelectedItem = cboFund.Items.Cast(Of Object)().First(Function(i) i.ToString() = "Ταμείο Υγείας")
@@ -200,7 +174,7 @@ Public Class PatientCardJobsTests
             ' Opened again from the list, the card shows what was saved.
             s.CloseWindow(frm)
             Assert.True(s.WaitFor(Function() frm.IsDisposed))
-            frm = ShowPatient(s, "Επεξεργασίας")
+            frm = MeldeRioSession.ShowPatient(s, "Επεξεργασίας")
             Assert.True(s.OnUI(Function() MeldeRioSession.Named(Of ComboBox)(frm, "cboAsfalistikoTameio").Text = "Ταμείο Υγείας"))
             Assert.Contains("Παπαδόπουλος", s.OnUI(Function() MeldeRioSession.Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cboTheraponIatros").Text))
             Assert.Equal("6944000111", s.OnUI(Function() MeldeRioSession.Named(Of TextBox)(frm, "txtTil3").Text))
@@ -221,7 +195,7 @@ Public Class PatientCardJobsTests
             s.AnswerYes = True
             s.Post(Sub() frm.Close())
             Assert.True(s.WaitFor(Function() frm.IsDisposed), String.Join(" | ", s.Messages))
-            ListReady(s)
+            MeldeRioSession.ListReady(s)
             Assert.Empty(s.Errors)
         End Using
         File.Delete(strPhoto)

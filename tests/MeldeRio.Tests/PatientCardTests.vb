@@ -20,22 +20,7 @@ Public Class PatientCardTests
     Public Sub ThePatientCardOpensFromTheListWithThePatientAndSwitchesThroughItsTabs()
         db.NewPatient("Καρτέλας")
         Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
-            s.Click("BarPatients")
-            Dim objGrid As DataGridView = Nothing
-            Assert.True(s.WaitFor(Function()
-                                      objGrid = If(PubFrmLstAstheneis Is Nothing, Nothing, MeldeRioSession.AllControls(PubFrmLstAstheneis).OfType(Of DataGridView)().FirstOrDefault())
-                                      Return objGrid IsNot Nothing AndAlso RowOf(objGrid, "Καρτέλας") IsNot Nothing
-                                  End Function), String.Join(" | ", s.Errors))
-            ' The user picks the patient's row and presses Show.
-            s.Post(Sub()
-                       objGrid.CurrentCell = RowOf(objGrid, "Καρτέλας").Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-                       MeldeRioSession.Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
-                   End Sub)
-            Dim frm As frmAsthenis = Nothing
-            Assert.True(s.WaitFor(Function()
-                                      frm = PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault()
-                                      Return frm IsNot Nothing AndAlso frm.Visible
-                                  End Function), String.Join(" | ", s.Errors))
+            Dim frm As frmAsthenis = MeldeRioSession.ShowPatient(s, "Καρτέλας")
             Assert.Equal("Καρτέλας", s.OnUI(Function() MeldeRioSession.Named(Of Control)(frm, "LookUpEponimo").Text))
 
             ' Each tab loads its part of the patient on its first visit.
@@ -60,21 +45,7 @@ Public Class PatientCardTests
             .Price = "10", .DateAdded = Now, .Notes = "", .Xrwma = "", .GefyraApo = "-1", .GefyraEws = "-1", .z_order = "1"}
         objTreatment.Insert()
         Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
-            s.Click("BarPatients")
-            Dim objGrid As DataGridView = Nothing
-            Assert.True(s.WaitFor(Function()
-                                      objGrid = If(PubFrmLstAstheneis Is Nothing, Nothing, MeldeRioSession.AllControls(PubFrmLstAstheneis).OfType(Of DataGridView)().FirstOrDefault())
-                                      Return objGrid IsNot Nothing AndAlso RowOf(objGrid, "Θεραπειών") IsNot Nothing
-                                  End Function), String.Join(" | ", s.Errors))
-            s.Post(Sub()
-                       objGrid.CurrentCell = RowOf(objGrid, "Θεραπειών").Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-                       MeldeRioSession.Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
-                   End Sub)
-            Dim frm As frmAsthenis = Nothing
-            Assert.True(s.WaitFor(Function()
-                                      frm = PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault()
-                                      Return frm IsNot Nothing AndAlso frm.Visible
-                                  End Function), String.Join(" | ", s.Errors))
+            Dim frm As frmAsthenis = MeldeRioSession.ShowPatient(s, "Θεραπειών")
             ' The treatments tab loads the patient's treatments into its grid, whose row shows the description.
             Dim objTreatments As DataGridView = s.OnUI(Function() MeldeRioSession.AllControls(MeldeRioSession.Named(Of Control)(frm, "GridCtlTreat")).OfType(Of DataGridView)().First())
             s.OnUI(Sub() MeldeRioSession.Named(Of TabControl)(frm, "TabControl1").SelectedTab = MeldeRioSession.Named(Of TabPage)(frm, "TabPage6"))

@@ -152,10 +152,6 @@ Public Class StatisticsTests
         End Using
     End Sub
 
-    Private Shared Function RowOf(ByVal objGrid As DataGridView, ByVal strText As String) As DataGridViewRow
-        Return objGrid.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) strText.Equals(c.Value)))
-    End Function
-
     ' The texts of the report pages that the report form's preview shows.
     Private Shared Function PreviewTexts(ByVal frm As Form) As String()
         Return MeldeRioSession.AllControls(frm).OfType(Of DevExpress.XtraPrinting.Control.PrintControl)().
@@ -204,21 +200,7 @@ Public Class StatisticsTests
                 s.OnUI(Sub() MeldeRioSession.FindBarStripItem(PubFrmMain, strOpen).PerformClick())
             Else
                 ' The patient's card, from the patient list; its appointments' print button.
-                s.Click("BarPatients")
-                Dim objGrid As DataGridView = Nothing
-                Assert.True(s.WaitFor(Function()
-                                          objGrid = If(PubFrmLstAstheneis Is Nothing, Nothing, MeldeRioSession.AllControls(PubFrmLstAstheneis).OfType(Of DataGridView)().FirstOrDefault())
-                                          Return objGrid IsNot Nothing AndAlso RowOf(objGrid, strEponimo) IsNot Nothing
-                                      End Function), String.Join(" | ", s.Errors))
-                s.Post(Sub()
-                           objGrid.CurrentCell = RowOf(objGrid, strEponimo).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-                           MeldeRioSession.Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
-                       End Sub)
-                Dim frmCard As frmAsthenis = Nothing
-                Assert.True(s.WaitFor(Function()
-                                          frmCard = PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault()
-                                          Return frmCard IsNot Nothing AndAlso frmCard.Visible
-                                      End Function), String.Join(" | ", s.Errors))
+                Dim frmCard As frmAsthenis = MeldeRioSession.ShowPatient(s, strEponimo)
                 ' Its appointments tab (which loads them and enables the print), then the print.
                 Dim btnPrint As Button = s.OnUI(Function() MeldeRioSession.Named(Of Button)(frmCard, strOpen))
                 s.OnUI(Sub()

@@ -38,12 +38,6 @@ Public Class WorkspaceJobsTests
         Return MeldeRioSession.AllControls(ctl).OfType(Of ProgressBar)().First().Visible
     End Function
 
-    Private Shared Function RowOf(ByVal frm As Form, ByVal strText As String) As DataGridViewRow
-        If frm Is Nothing Then Return Nothing
-        Return MeldeRioSession.AllControls(frm).OfType(Of DataGridView)().SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)()).
-            FirstOrDefault(Function(r) r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) strText.Equals(c.Value)))
-    End Function
-
     ' Opens the images window and picks the patient through its patient button, as the user does.
     Private Shared Function OpenImagesOf(ByVal s As MeldeRioSession, ByVal strEponimo As String) As ctlImageScanAndBrowse
         s.Click("BarImagesAndScan")
@@ -171,19 +165,12 @@ Public Class WorkspaceJobsTests
                 Assert.True(s.WaitFor(Function() File.Exists(strCalls) AndAlso File.ReadAllLines(strCalls).Length = 1), String.Join(" | ", s.Errors))
                 Assert.Equal("/P:[.ID.];[.LastName.];[.FirstName.]", File.ReadAllLines(strCalls)(0))
                 ' The user opens the patient from the list: the patient becomes the selected one.
-                s.Click("BarPatients")
-                Assert.True(s.WaitFor(Function() RowOf(PubFrmLstAstheneis, "Γεφυρίδη") IsNot Nothing), String.Join(" | ", s.Errors))
-                s.Post(Sub()
-                           Dim objRow As DataGridViewRow = RowOf(PubFrmLstAstheneis, "Γεφυρίδη")
-                           objRow.DataGridView.CurrentCell = objRow.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-                           MeldeRioSession.Named(Of Button)(PubFrmLstAstheneis, "btnShow").PerformClick()
-                       End Sub)
-                MeldeRioSession.Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault())
+                MeldeRioSession.ShowPatient(s, "Γεφυρίδη")
                 Assert.Equal(objAsthenis.ID, s.OnUI(Function() PubEpilegmenosAsthenis?.ID))
                 s.Click("Bridge")
                 Assert.True(s.WaitFor(Function() File.ReadAllLines(strCalls).Length = 2), String.Join(" | ", s.Errors))
                 Assert.Equal("/P:" & objAsthenis.ID & ";Γεφυρίδη;Ελένη", File.ReadAllLines(strCalls)(1))
-                Assert.True(s.WaitFor(Function() MeldeRioSession.Named(Of ctlListAstheneis)(PubFrmLstAstheneis, "CtlListAstheneis1").CtlReady))
+                MeldeRioSession.ListReady(s)
                 Assert.Empty(s.Errors)
             End Using
         Finally
