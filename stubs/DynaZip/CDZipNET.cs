@@ -100,7 +100,7 @@ public class CDZipNET : Component
         return items;
     }
 
-    /// <summary>Writes a new ZIPFile. Files that do not exist are left out; with none left, ErrorCode is ZR_NOFILES and no zip is written.</summary>
+    /// <summary>Writes a new ZIPFile, making its folder when missing. Files that do not exist are left out; with none left, ErrorCode is ZR_NOFILES and no zip is written.</summary>
     private void AddAll()
     {
         List<string> files = SplitItems(ItemList).FindAll(File.Exists);
@@ -109,6 +109,7 @@ public class CDZipNET : Component
             : CompressionFactor < 5 ? CompressionLevel.Fastest : CompressionLevel.Optimal;
         try
         {
+            Directory.CreateDirectory(Path.GetDirectoryName(Path.GetFullPath(ZIPFile)));
             using (ZipArchive zip = new ZipArchive(File.Create(ZIPFile), ZipArchiveMode.Create))
             {
                 for (int n = 0; n < files.Count; n++)
