@@ -45,23 +45,36 @@ Public Class SyncAndUpdateTests
         File.WriteAllText(strFile, "BEGIN:VCALENDAR" & vbCrLf & "VERSION:2.0" & vbCrLf & "END:VCALENDAR" & vbCrLf)
         Dim objFirst = NewAppointment("Εξαγωγής", Today.AddHours(9))
         Dim objSecond = NewAppointment("Διαγραφής", Today.AddHours(11))
+        ' The server's own user writes the backup's .fbk into the all-users data folder: it is made for it as melderio.sh makes it.
+        Process.Start("install", "-d -g firebird -m 775 """ & FileIO.SpecialDirectories.AllUsersApplicationData & """").WaitForExit()
         Try
             Using s As New MeldeRioSession(db, AddressOf MeldeRioSession.NoStartupScreens)
                 s.Click("BarExportData")
                 Dim frm As frmExport = MeldeRioSession.Shown(s, Function() PubFrmExport)
-                s.OnUI(Sub()
-                           MeldeRioSession.Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cbCalendarFolderPaths").SelectedItem = "\\Personal Folders\Calendar\" & strName
-                           MeldeRioSession.Named(Of DevExpress.XtraEditors.CheckEdit)(frm, "chBackupBeforeSync").Checked = False
-                       End Sub)
+                ' The backup before the sync stays ticked, as the screen opens, for the first export.
+                s.OnUI(Sub() MeldeRioSession.Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cbCalendarFolderPaths").SelectedItem = "\\Personal Folders\Calendar\" & strName)
                 Dim Export = Sub(intRun As Integer)
                                  s.Post(Sub() MeldeRioSession.Named(Of DevExpress.XtraEditors.SimpleButton)(frm, "btnSynchronize").PerformClick())
                                  Assert.True(s.WaitFor(Function() s.Messages.Where(Function(m) m = rm.GetString("PROCESS_COMPLETED")).Count() = intRun OrElse s.Errors.Any(), 60), "Export " & intRun & ": " & String.Join(" | ", s.Messages))
                                  Assert.Empty(s.Errors)
                              End Sub
                 Export(1)
+                Assert.Equal({rm.GetString("PROCESS_COMPLETED")}, s.Messages)
                 Assert.Equal(1, IcsEvents(strFile, "Εξαγωγής Ελένη"))
                 Assert.Equal(1, IcsEvents(strFile, "Διαγραφής Ελένη"))
                 Assert.Equal(1, db.Count("SELECT COUNT(*) FROM APPOINTMENTSYNCHELPER WHERE APPOINTMENTID = @p0", CInt(objSecond.ID)))
+                ' The backup: SyncBackup\<timestamp>\DBackup.zip in the user's application data.
+                Dim strBackups As String = Path.Combine(FileIO.SpecialDirectories.CurrentUserApplicationData, "SyncBackup")
+                Using objZip As New IO.Compression.ZipArchive(File.OpenRead(Path.Combine(Directory.GetDirectories(strBackups).Single(), "DBackup.zip")))
+                    Assert.Superset({"Database.fbk", "DataVersion.txt"}.ToHashSet(), objZip.Entries.Select(Function(z) z.FullName).ToHashSet())
+                End Using
+                ' The user clicks "Διαγραφή", and runs the other exports without the backup.
+                s.OnUI(Sub()
+                           Dim lnkDelete = MeldeRioSession.Named(Of DevExpress.XtraEditors.HyperLinkEdit)(frm, "HyperLinkDeleteBackup")
+                           GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lnkDelete.MaskBox, {EventArgs.Empty})
+                           MeldeRioSession.Named(Of DevExpress.XtraEditors.CheckEdit)(frm, "chBackupBeforeSync").Checked = False
+                       End Sub)
+                Assert.False(Directory.Exists(strBackups))
                 ' Again: nothing is added twice.
                 Export(2)
                 Assert.Equal(1, IcsEvents(strFile, "Εξαγωγής Ελένη"))
