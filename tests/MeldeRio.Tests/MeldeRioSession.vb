@@ -29,6 +29,8 @@ Public Class MeldeRioSession
     Private strPhase As String = "starting"
     Private dtLastTick As Date
     Private ReadOnly objPreviousLicenseContext As System.ComponentModel.LicenseContext
+    ' A control of the UI thread, through which OnUI and Post reach it before the main window opens.
+    Private ctlUI As Control
 
     ' The session's licence context: the key that a program's compiled licences would hold for the
     ' licensed components (the chart of 020, the editors of 021), a test value of this session's.
@@ -40,8 +42,10 @@ Public Class MeldeRioSession
     End Class
 
     ' objSettings changes the loaded settings (in memory) before the program reads them; strArgs is
-    ' the program's command line; blnCheckUpdate runs CheckUpdate in Main's order.
-    Public Sub New(ByVal db As MainWrkDatabase, Optional ByVal objSettings As Action = Nothing, Optional ByVal strArgs As String() = Nothing, Optional ByVal blnCheckUpdate As Boolean = False)
+    ' the program's command line; blnCheckUpdate runs CheckUpdate in Main's order; objAtStart answers,
+    ' on the test's thread, a dialog that the start shows before the main window opens (the user role).
+    Public Sub New(ByVal db As MainWrkDatabase, Optional ByVal objSettings As Action = Nothing, Optional ByVal strArgs As String() = Nothing, Optional ByVal blnCheckUpdate As Boolean = False,
+                   Optional ByVal objAtStart As Action(Of MeldeRioSession) = Nothing)
         ' The session may write the settings file beside the exe; it is put back when the session ends.
         strConfigFile = Path.Combine(Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "AppConfig.nini.xml")
         bytConfig = File.ReadAllBytes(strConfigFile)
@@ -51,6 +55,15 @@ Public Class MeldeRioSession
         objThread = New Thread(Sub() Run(db, objSettings, strArgs, blnCheckUpdate)) With {.IsBackground = True, .Name = "UI Thread"}
         objThread.SetApartmentState(ApartmentState.STA)
         objThread.Start()
+        If objAtStart IsNot Nothing Then
+            SpinWait.SpinUntil(Function() ctlUI IsNot Nothing OrElse evReady.IsSet)
+            Try
+                If Not evReady.IsSet Then objAtStart(Me)
+            Catch
+                EndSession()
+                Throw
+            End Try
+        End If
         If Not evReady.Wait(TimeSpan.FromSeconds(60)) OrElse exStart IsNot Nothing Then
             blnEndLoop = True
             EndSession()
@@ -73,13 +86,19 @@ Public Class MeldeRioSession
     End Function
 
     Public Sub OnUI(ByVal a As Action)
-        PubFrmMain.Invoke(InCulture(a))
+        UI.Invoke(InCulture(a))
     End Sub
 
     ' Posts a to the message loop, for what may open a modal window.
     Public Sub Post(ByVal a As Action)
-        PubFrmMain.BeginInvoke(InCulture(a))
+        UI.BeginInvoke(InCulture(a))
     End Sub
+
+    Private ReadOnly Property UI As Control
+        Get
+            Return If(evReady.IsSet, PubFrmMain, ctlUI)
+        End Get
+    End Property
 
     ' The user's click on the bar item named strItem.
     Public Sub Click(ByVal strItem As String)
@@ -200,6 +219,7 @@ Public Class MeldeRioSession
             PubRestoringDatabase = False
             PubBackingupDatabase = False
             PubEpilegmenosAsthenis = Nothing
+            PubActiveProvider = Nothing
 
             ' Main before ProgressA (CheckPrevInstance sets nothing and is left out; CheckUpdate runs when asked).
             rm = Localization.Language.GetResources()
@@ -215,6 +235,10 @@ Public Class MeldeRioSession
                                            "AcceptCommandLineParams", "SetUILanguage", "CheckUpdate", "ShowSplashForm"}
                 If strStep <> "CheckUpdate" OrElse blnCheckUpdate Then CallProgram("modMain", strStep)
             Next
+            objUICulture = Thread.CurrentThread.CurrentUICulture
+            objCulture = Thread.CurrentThread.CurrentCulture
+            ctlUI = New Control
+            ctlUI.CreateControl()
             If objSettings IsNot Nothing Then objSettings()
             DevExpress.UserSkins.OfficeSkins.Register()
             CallProgram("modMain", "LoadEortologio")
@@ -257,8 +281,6 @@ Public Class MeldeRioSession
             CallProgram("modMain", "LoadPublicCollections")
             CallProgram("modMain", "StartAsyncServices")
 
-            objUICulture = Thread.CurrentThread.CurrentUICulture
-            objCulture = Thread.CurrentThread.CurrentCulture
             PubFrmMain.BeginInvoke(New Action(AddressOf evReady.Set))
             strPhase = "message loop"
             Application.Run()
