@@ -77,6 +77,55 @@ Public Class SettingsJobsTests
         End Using
     End Sub
 
+    ' With roles on, the start asks who signs in: the user picks the doctor (an administrator) from
+    ' the Χρήστης list, which then shows the name; a wrong password is refused and the dialog stays,
+    ' the right one opens the main window with the doctor's role.
+    <Fact>
+    Public Sub WithRolesOnTheStartSignsInThePickedUserWithTheirPasswordOnly()
+        db.Scalar("UPDATE PROVIDERS SET PASSWORD = @p0 WHERE ID = @p1", New MainWrk.cProvider().GetPasswordHash("odontiatros"), 100)
+        db.Scalar("UPDATE PRACTICEINFO SET ROLES_ENABLED = @p0", 1)
+        Try
+            Dim strShown As String = Nothing, blnStayed As Boolean
+            Dim SignIn = Sub(s As MeldeRioSession)
+                             Dim frm As frmRoleSelect = MeldeRioSession.Shown(s, Function() Application.OpenForms.OfType(Of frmRoleSelect)().FirstOrDefault())
+                             Dim cbo = MeldeRioSession.Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cboUser")
+                             Dim txtPassword = MeldeRioSession.Named(Of TextBox)(frm, "txtPassword")
+                             ' The combo's button opens the list; a click on the doctor picks him.
+                             s.OnUI(Sub() MeldeRioSession.AllControls(cbo).OfType(Of Button)().First().PerformClick())
+                             s.OnUI(Sub()
+                                        Dim lst As ListBox = Application.OpenForms.OfType(Of DevExpress.XtraEditors.Popup.PopupBaseForm)().SelectMany(Function(f) MeldeRioSession.AllControls(f)).OfType(Of ListBox)().First()
+                                        lst.SelectedIndex = lst.Items.Cast(Of Object)().ToList().FindIndex(Function(o) o.ToString() = "Ιατρός")
+                                        cbo.ClosePopup()
+                                        strShown = If(cbo.MaskBox.Visible, cbo.MaskBox.Text, "")
+                                    End Sub)
+                             s.Post(Sub()
+                                        txtPassword.Text = "odontotexnitis"
+                                        frm.AcceptButton.PerformClick()
+                                    End Sub)
+                             ' The watchdog reads and closes the message; the dialog then takes input again.
+                             blnStayed = s.WaitFor(Function()
+                                                       frm.Invalidate()
+                                                       Return s.Messages.Count > 0 AndAlso frm.Enabled AndAlso frm.Visible
+                                                   End Function)
+                             s.Post(Sub()
+                                        txtPassword.Text = "odontiatros"
+                                        frm.AcceptButton.PerformClick()
+                                    End Sub)
+                         End Sub
+            Using s As New MeldeRioSession(db, MeldeRioSession.NoList(), objAtStart:=SignIn)
+                Assert.Equal("Ιατρός", strShown)
+                Assert.Equal({s.OnUI(Function() rm.GetString("PASSWORD_NOT_VALID"))}, s.Messages)
+                Assert.True(blnStayed)
+                Assert.Equal(100, s.OnUI(Function() PubActiveProvider.ID))
+                Assert.Equal(2, s.OnUI(Function() PubActiveUserRole.ID))
+                Assert.Empty(s.Errors)
+            End Using
+        Finally
+            db.Scalar("UPDATE PRACTICEINFO SET ROLES_ENABLED = @p0", 0)
+            db.Scalar("UPDATE PROVIDERS SET PASSWORD = NULL WHERE ID = @p0", 100)
+        End Try
+    End Sub
+
     ' The chat connects to the IRC server of the Chat settings (ngircd on 127.0.0.1:6667 here), joins
     ' the startup channel and sends what the user types there; the menu item disconnects it again.
     <Fact>
