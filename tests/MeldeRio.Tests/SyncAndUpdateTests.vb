@@ -190,9 +190,6 @@ Public Class SyncAndUpdateTests
     <Fact>
     Public Sub TheGoogleCalendarSyncRunsFromTheStartWhenTheSettingsTurnItOnAndNotOtherwise()
         Dim objPractice As New MainWrk.cPracticeInfo(db.objDB)
-        ' The book's sync button (a field of the book's control).
-        Dim SyncButton = Function() CType(GetType(ctlAppointments).GetProperty("BarButtonCalendarSync", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
-                             GetValue(MeldeRioSession.AllControls(PubFrmAsthenisRandevou).OfType(Of ctlAppointments)().First()), DevExpress.XtraBars.BarItem)
         For Each blnOn As Boolean In {True, False}
             objPractice.LoadPracticeInfoData()
             objPractice.GoogleCalendarSyncFlag = blnOn
@@ -206,17 +203,135 @@ Public Class SyncAndUpdateTests
                 Dim objWorker = s.OnUI(Function() AsyncServiceProvider.GetFirstWorker(Of GoogleCalendarSyncWorker)())
                 If blnOn Then
                     ' The appointment book, open from the start, shows the sync button with the outcome of the worker's first run.
-                    Assert.True(s.WaitFor(Function() PubFrmAsthenisRandevou IsNot Nothing AndAlso SyncButton().Visibility = DevExpress.XtraBars.BarItemVisibility.Always AndAlso
-                                              SyncButton().Caption.StartsWith(rm.GetString("ERROR_GOOGLE_CALENDAR_SYNC"))), String.Join(" | ", s.Errors))
-                    Assert.Contains("Connection refused", s.OnUI(Function() SyncButton().Hint))
+                    Assert.True(s.WaitFor(Function() PubFrmAsthenisRandevou IsNot Nothing AndAlso CalendarSyncButton().Visibility = DevExpress.XtraBars.BarItemVisibility.Always AndAlso
+                                              CalendarSyncButton().Caption.StartsWith(rm.GetString("ERROR_GOOGLE_CALENDAR_SYNC"))), String.Join(" | ", s.Errors))
+                    Assert.Contains("Connection refused", s.OnUI(Function() CalendarSyncButton().Hint))
                     Assert.False(objWorker.Disabled)
                 Else
                     Threading.Thread.Sleep(1000)
                     Assert.True(objWorker.Disabled)
-                    Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Never, s.OnUI(Function() SyncButton().Visibility))
+                    Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Never, s.OnUI(Function() CalendarSyncButton().Visibility))
                 End If
                 Assert.Empty(s.Errors)
             End Using
         Next
     End Sub
+
+    ' The sync with the subscription service answered: GetSyncInfo is answered by a listener of the
+    ' test's own with an interval and a client ID and secret of its own, encrypted as the program
+    ' decrypts them. The calendar store of the stand-in starts empty and is put back at the end.
+    <Fact>
+    Public Sub TheGoogleCalendarSyncMovesAppointmentsBothWaysWhenTheSubscriptionServiceAnswers()
+        Dim objCrypto As New GenLib.cCryptography
+        Dim Encrypted = Function(strValue As String) objCrypto.EncryptString(strValue, "YOUR_ENCRYPTION_KEY", "YOUR_ENCRYPTION_SALT")
+        Dim objListener As New Net.HttpListener
+        Dim strUrl As String = AnswerGetSyncInfo(objListener, {"", "2000", Encrypted("MeldeRio test client"), Encrypted("MeldeRio test secret")})
+        Const SETTING As String = "MeldeRio_rennerix_com_Subscriptions_SubscriptionsWS"
+        Dim objSettings = CType(GetType(frmMain).Assembly.GetType("MeldeRio.My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+        Dim strShippedUrl As String = CStr(objSettings(SETTING))
+        Dim strStore As String = Path.Combine(strAppData, "GoogleCalendar", "calendars.xml")
+        Dim bytStore As Byte() = If(File.Exists(strStore), File.ReadAllBytes(strStore), Nothing)
+        If bytStore IsNot Nothing Then File.Delete(strStore)
+        Dim objPractice As New MainWrk.cPracticeInfo(db.objDB)
+        Try
+            ' Another client of the same account's calendar, the one the options list.
+            Dim objOther As New Elvovex.Synchronization.GoogleCalendarSynchronizer With {.ClientIdentifier = "MeldeRio test client", .RefreshToken = "refresh-token-of-the-sign-in"}
+            objOther.Authenticate()
+            Dim strCalendar As String = objOther.GetCalendarList().Single().Id
+            Dim StoreEvents = Function(strSummary As String) objOther.CalService.Events.List(strCalendar).Fetch().Items.Where(Function(ev) ev.Summary = strSummary).ToList()
+            objPractice.LoadPracticeInfoData()
+            objPractice.GoogleCalendarSyncFlag = True
+            objPractice.GooglePassword = "refresh-token-of-the-sign-in"
+            objPractice.GoogleCalendarGUID = strCalendar
+            objPractice.GoogleCalendarDaysBefore = 7
+            objPractice.GoogleCalendarDaysAfter = 30
+            objPractice.ApothikefsiStoixeiwn()
+            ' Booked tomorrow for a known patient, in the doctor's column.
+            Dim dtStart As Date = Today.AddDays(1).AddHours(9)
+            Dim objRandevou As New MainWrk.cAstheniRandevou With {.oObjDB = db.objDB, .IDAstheni = db.NewPatient("Συγχρονισμού").ID, .Simioseis = "Καθαρισμός",
+                .Enarksi = dtStart.ToString("yyyy-MM-dd HH:mm:ss"), .Liksi = dtStart.AddMinutes(30).ToString("yyyy-MM-dd HH:mm:ss")}
+            objRandevou.Insert()
+            db.Scalar("UPDATE ASTHENWNRANDEVOU SET PROVIDERID = @p0 WHERE ID = @p1", 100, CInt(objRandevou.ID))
+            Using s As New MeldeRioSession(db, Sub()
+                                                   PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False)
+                                                   PubObjNINI.Configs("Settings").Set("RecallsCheckAtStartup", False)
+                                                   PubObjNINI.Configs("Randevou").Set("GoogleCalendar_SyncWorkerInterval", 500)
+                                                   PubObjNINI.Configs("Randevou").Set("GoogleCalendar_SyncWorkerInitialDelay", 0)
+                                                   objSettings(SETTING) = strUrl
+                                               End Sub)
+                Dim objWorker = s.OnUI(Function() AsyncServiceProvider.GetFirstWorker(Of GoogleCalendarSyncWorker)())
+                ' The book, open from the start, shows the first run done.
+                Assert.True(s.WaitFor(Function() PubFrmAsthenisRandevou IsNot Nothing AndAlso CalendarSyncButton().Caption = rm.GetString("CALENDAR_IS_SYNCHRONIZED")),
+                            s.OnUI(Function() If(PubFrmAsthenisRandevou Is Nothing, "", CalendarSyncButton().Hint)))
+                Assert.Equal(2000.0, objWorker.Interval)
+                Dim objEvent = StoreEvents("Συγχρονισμού Ελένη").Single()
+                Assert.Equal("Καθαρισμός", objEvent.Description)
+                Assert.Equal(db.Scalar("SELECT NAME FROM PROVIDERS WHERE ID = @p0", 100), objEvent.Location)
+                Assert.Equal(dtStart, Xml.XmlConvert.ToDateTime(objEvent.Start.DateTime, Xml.XmlDateTimeSerializationMode.Local))
+                ' An event that the other client adds comes back as an appointment of no known patient.
+                objOther.CalService.Events.Insert(New Google.Apis.Calendar.v3.Data.Event With {.Summary = "Τηλεφωνική υπενθύμιση", .Description = "Να φέρει τις ακτινογραφίες",
+                    .Start = New Google.Apis.Calendar.v3.Data.EventDateTime With {.DateTime = Xml.XmlConvert.ToString(dtStart.AddHours(3), Xml.XmlDateTimeSerializationMode.Local)},
+                    .End = New Google.Apis.Calendar.v3.Data.EventDateTime With {.DateTime = Xml.XmlConvert.ToString(dtStart.AddHours(4), Xml.XmlDateTimeSerializationMode.Local)}}, strCalendar).Fetch()
+                Dim strNotes As String = "Τηλεφωνική υπενθύμιση" & vbCrLf & "Να φέρει τις ακτινογραφίες"
+                Const NOTES_SQL As String = "SELECT COUNT(*) FROM ASTHENWNRANDEVOU WHERE CAST(SIMIOSEIS AS VARCHAR(200)) = @p0"
+                Assert.True(s.WaitFor(Function() db.Count(NOTES_SQL, strNotes) > 0), CalendarSyncButton().Hint)
+                Assert.Equal(-1, CInt(db.Scalar("SELECT IDASTHENI FROM ASTHENWNRANDEVOU WHERE CAST(SIMIOSEIS AS VARCHAR(200)) = @p0", strNotes)))
+                ' A run that began after the one that brought it back adds nothing twice, either way (the
+                ' worker notes the end of each run; a run under way holds Date.MaxValue).
+                For intRun As Integer = 1 To 2
+                    Dim dtNow As Date = Now
+                    Assert.True(s.WaitFor(Function() objWorker.LastTimeCalled > dtNow AndAlso objWorker.LastTimeCalled < Date.MaxValue), CalendarSyncButton().Hint)
+                Next
+                Assert.Single(StoreEvents("Συγχρονισμού Ελένη"))
+                Assert.Single(StoreEvents("Τηλεφωνική υπενθύμιση"))
+                Assert.Equal(1, db.Count(NOTES_SQL, strNotes))
+                Assert.Equal(1, db.Count("SELECT COUNT(*) FROM APPOINTMENTSYNCHELPER WHERE APPOINTMENTID = @p0 AND CALENDARPATH = @p1", CInt(objRandevou.ID), strCalendar))
+                Assert.Equal(rm.GetString("CALENDAR_IS_SYNCHRONIZED"), s.OnUI(Function() CalendarSyncButton().Caption))
+                Assert.Empty(s.Errors)
+            End Using
+        Finally
+            objListener.Close()
+            objSettings(SETTING) = strShippedUrl
+            objPractice.LoadPracticeInfoData()
+            objPractice.GoogleCalendarSyncFlag = False
+            objPractice.ApothikefsiStoixeiwn()
+            If bytStore Is Nothing Then File.Delete(strStore) Else File.WriteAllBytes(strStore, bytStore)
+        End Try
+    End Sub
+
+    ' The appointment book's sync button (a field of the book's control).
+    Private Shared Function CalendarSyncButton() As DevExpress.XtraBars.BarItem
+        Return CType(GetType(ctlAppointments).GetProperty("BarButtonCalendarSync", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+                     GetValue(MeldeRioSession.AllControls(PubFrmAsthenisRandevou).OfType(Of ctlAppointments)().First()), DevExpress.XtraBars.BarItem)
+    End Function
+
+    ' The subscription service's reply to GetSyncInfo (SOAP 1.1, document/literal, wrapped) with
+    ' strValues, given to every request by objListener on a free port of 127.0.0.1 until it is
+    ' closed. Returns the service's URL there.
+    Private Shared Function AnswerGetSyncInfo(ByVal objListener As Net.HttpListener, ByVal strValues As String()) As String
+        Dim objPort As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        objPort.Start()
+        Dim strRoot As String = "http://127.0.0.1:" & CType(objPort.LocalEndpoint, Net.IPEndPoint).Port & "/"
+        objPort.Stop()
+        objListener.Prefixes.Add(strRoot)
+        objListener.Start()
+        Dim soap As XNamespace = "http://schemas.xmlsoap.org/soap/envelope/"
+        Dim tns As XNamespace = "http://tempuri.org/"
+        Dim bytReply As Byte() = Text.Encoding.UTF8.GetBytes(New XElement(soap + "Envelope", New XElement(soap + "Body", New XElement(tns + "GetSyncInfoResponse",
+            New XElement(tns + "GetSyncInfoResult", strValues.Select(Function(v) New XElement(tns + "string", v)))))).ToString())
+        Dim objThread As New Threading.Thread(Sub()
+                                                 Try
+                                                     While True
+                                                         Dim objContext As Net.HttpListenerContext = objListener.GetContext()
+                                                         objContext.Response.ContentType = "text/xml; charset=utf-8"
+                                                         objContext.Response.OutputStream.Write(bytReply, 0, bytReply.Length)
+                                                         objContext.Response.Close()
+                                                     End While
+                                                 Catch ex As Exception
+                                                     ' The listener is closed.
+                                                 End Try
+                                             End Sub) With {.IsBackground = True}
+        objThread.Start()
+        Return strRoot & "WebServices/SubscriptionsWS.asmx"
+    End Function
 End Class
