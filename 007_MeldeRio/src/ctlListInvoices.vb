@@ -95,9 +95,11 @@ Public Class ctlListInvoices
     End Function
 
     Private Sub btnNewInvoice_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNewInvoice.Click
-        Dim patientID As Integer? = Nothing
-        If PubEpilegmenosAsthenis IsNot Nothing Then patientID = CInt(PubEpilegmenosAsthenis.ID)
-        CreateInvoice(Me.ParentForm, patientID)
+        If PubEpilegmenosAsthenis Is Nothing Then
+            MessageBox.Show(rm.GetString("PLEASE_SELECT_PATIENT_FOR_INVOICE"), PubAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+        CreateInvoice(Me.ParentForm, CInt(PubEpilegmenosAsthenis.ID))
     End Sub
 
     Private Sub btnShow_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnShow.Click, GridViewInvoices.DoubleClick

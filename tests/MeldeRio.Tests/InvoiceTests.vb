@@ -2,8 +2,9 @@ Imports System.Windows.Forms
 Imports FirebirdSql.Data.FirebirdClient
 Imports MeldeRio
 
-' Invoices behind the licence check: a new invoice from the invoice list and from the patient
-' card, voiding one, its print preview, and the e-invoice connection check of the options.
+' Invoices behind the licence check, with the payment methods that the schema ships: a new invoice
+' from the invoice list (its series added in the options' series list) and from the patient card,
+' voiding one, its print preview, and the e-invoice connection check of the options.
 <Collection("MeldeRio main window")>
 Public Class InvoiceTests
     Implements IClassFixture(Of MainWrkDatabase)
@@ -21,16 +22,28 @@ Public Class InvoiceTests
         Return CType(If(objProperty IsNot Nothing, objProperty.GetValue(objOwner), objOwner.GetType().GetField(strName, ANY).GetValue(objOwner)), T)
     End Function
 
-    ' What the practice's database holds for invoicing: a receipt series, a payment method, and
-    ' the treatment work that a line names. Returns the treatment work's ID.
+    ' What the practice's database holds for invoicing besides the shipped payment methods: a
+    ' receipt series (none for Nothing) and the treatment work that a line names. Returns the
+    ' treatment work's ID.
     Private Function InvoicingData(ByVal strSeries As String, ByVal strWork As String) As Integer
-        db.Scalar("INSERT INTO SERIES (NAME, ABBREVIATION, SERIAL_NUMBER, SERIES_TYPE, E_INVOICE_TYPE, ""DEFAULT"") VALUES (@p0, @p1, 0, 1, 2, 0)", "Απόδειξη " & strSeries, strSeries)
-        If CInt(db.Scalar("SELECT COUNT(*) FROM PAYMENT_METHODS")) = 0 Then db.Scalar("INSERT INTO PAYMENT_METHODS (NAME, LISTPOSITION, E_INVOICE_TYPE) VALUES (@p0, 1, 3)", "Μετρητά")
+        If strSeries IsNot Nothing Then db.Scalar("INSERT INTO SERIES (NAME, ABBREVIATION, SERIAL_NUMBER, SERIES_TYPE, E_INVOICE_TYPE, ""DEFAULT"") VALUES (@p0, @p1, 0, 1, 2, 0)", "Απόδειξη " & strSeries, strSeries)
         Dim objWork As New MainWrk.cTreatmentWork(db.objDB) With {.Description = strWork, .DesignStyle = "0", .Price = "45", .XrwmaYparxousa = "0", .XrwmaPlano = "0", .XrwmaAllou = "0",
             .TransparentGemismatos = "0", .TransparentPerigrammatos = "0", .SxedioBrushDashColor = "0", .YparxousaBrushDashColor = "0", .AllouBrushDashColor = "0",
             .SxedioPerigrammaColor = "0", .YparxousaPerigrammaColor = "0", .AllouPerigrammaColor = "0", .BrushDashColorTrancparency = "0"}
         objWork.Prosthiki()
         Return CInt(objWork.ID)
+    End Function
+
+    ' The options' invoice settings, on their issue tab (which loads the series list).
+    Private Shared Function IssueSettings(ByVal s As MeldeRioSession) As ctlInvoiceSettings
+        s.Click("BarEpiloges")
+        Dim frm As Form = MeldeRioSession.Shown(s, Function() PubFrmEpiloges)
+        Return s.OnUI(Function()
+                          MeldeRioSession.Named(Of TabControl)(frm, "XtraTabControl1").SelectedTab = MeldeRioSession.Named(Of TabPage)(frm, "TabInvoices")
+                          Dim c As ctlInvoiceSettings = MeldeRioSession.Named(Of ctlInvoiceSettings)(frm, "CtlInvoiceSettings1")
+                          Part(Of TabControl)(c, "XtraTabControlContainer").SelectedTab = Part(Of TabPage)(c, "TabIssue")
+                          Return c
+                      End Function)
     End Function
 
     Private Shared Function Texts(ByVal objRow As DataGridViewRow) As String()
@@ -72,7 +85,7 @@ Public Class InvoiceTests
     Private Function IssuedInvoice(ByVal objAsthenis As MainWrk.cAsthenis, ByVal strSeries As String, ByVal intWork As Integer, Optional ByVal strQrUrl As String = Nothing) As Integer
         Dim objInvoice As New MainWrk.cInvoice With {.objDB = db.objDB, .PatientID = CInt(objAsthenis.ID), .PatientFullName = objAsthenis.Eponimo & " " & objAsthenis.Onoma,
             .SeriesID = CInt(db.Scalar("SELECT ID FROM SERIES WHERE ABBREVIATION = @p0", strSeries)), .SeriesName = "Απόδειξη " & strSeries, .SeriesAbbreviation = strSeries,
-            .EInvoiceInvoiceType = Invoice.InvoiceTypeEnum.Receipt, .PaymentMethodID = CInt(db.Scalar("SELECT MIN(ID) FROM PAYMENT_METHODS")), .PaymentMethodName = "Μετρητά",
+            .EInvoiceInvoiceType = Invoice.InvoiceTypeEnum.Receipt, .PaymentMethodID = CInt(db.Scalar("SELECT ID FROM PAYMENT_METHODS WHERE E_INVOICE_TYPE = @p0", CInt(Invoice.PaymentMethodsEnum.Cash))), .PaymentMethodName = "Μετρητά",
             .EInvoicePaymentMethodType = Invoice.PaymentMethodsEnum.Cash, .IssueDate = Now, .EInvoiceQrUrl = strQrUrl}
         If strQrUrl IsNot Nothing Then
             objInvoice.EInvoiceMARK = 400000000000001L
@@ -84,29 +97,61 @@ Public Class InvoiceTests
     End Function
 
     <Fact>
-    Public Sub ANewInvoiceFromTheInvoiceListIsIssuedWithItsNumberLinesAndTotalSavedAndListed()
-        Dim intWork As Integer = InvoicingData("ΛΙΣ", "Έμφραξη Λίστας")
+    Public Sub ANewInvoiceFromTheInvoiceListIsIssuedInASeriesAddedInTheOptionsWithItsNumberLinesAndTotalSavedAndListed()
+        Dim intWork As Integer = InvoicingData(Nothing, "Έμφραξη Λίστας")
         Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Λίστας")
         Using s As New MeldeRioSession(db, MeldeRioSession.NoList())
             ' The start (with its subscription alert, which reads the licence state) shows no error box.
             Assert.Empty(s.Errors)
+            ' The user adds the series in the options' series list, with the list's navigator.
+            Dim ctlSettings As ctlInvoiceSettings = IssueSettings(s)
+            Dim ctlSeries As ctlListSeries = s.OnUI(Function() MeldeRioSession.Named(Of ctlListSeries)(ctlSettings, "CtlListSeries1"))
+            Assert.True(s.WaitFor(Function() Not ctlSeries.LoadingData), String.Join(" | ", s.Errors))
+            Dim objView = s.OnUI(Function() CType(MeldeRioSession.Named(Of DevExpress.XtraGrid.GridControl)(ctlSeries, "GridCtlList").MainView, DevExpress.XtraGrid.Views.Grid.GridView))
+            Dim Navigate = Sub(strButton As String) objView.GridControl.EmbeddedNavigator.Items.Cast(Of ToolStripItem)().First(Function(t) t.Text = strButton).PerformClick()
+            Dim intSeries As Integer = db.Count("SELECT COUNT(*) FROM SERIES")
+            ' A new row (+) ended (✓) with no name is refused: nothing is stored and the row stays for editing, at the name.
+            s.OnUI(Sub()
+                       Navigate("+")
+                       Navigate("✓")
+                   End Sub)
+            Assert.Equal(intSeries, db.Count("SELECT COUNT(*) FROM SERIES"))
+            Assert.True(s.OnUI(Function() objView.IsNewItemRow(objView.FocusedRowHandle) AndAlso objView.IsRowInEdit AndAlso objView.ActiveEditor IsNot Nothing AndAlso
+                                         objView.GetColumnError(objView.FocusedColumn).StartsWith(rm.GetString("UPDATE_CONTACT_VALIDATION_ERROR")) AndAlso objView.FocusedColumn.FieldName = "NAME"))
+            ' The user types the name there and ends the row: it is stored with the abbreviation the list fills in.
+            s.OnUI(Sub()
+                       objView.ActiveEditor.EditValue = "Receipt"
+                       Navigate("✓")
+                   End Sub)
+            Assert.Equal(1, db.Count("SELECT COUNT(*) FROM SERIES WHERE NAME = @p0 AND ABBREVIATION = @p1", "Receipt", "RECEI"))
             MeldeRioSession.ShowPatient(s, "Λίστας")
             Dim ctl As ctlListInvoices = ShowList(s, Nothing)
             ' The list's buttons: new, show, void, refresh.
             Assert.Equal({rm.GetString("NEW_INVOICE"), rm.GetString("SHOW"), rm.GetString("VOIDED")},
                          s.OnUI(Function() {"btnNewInvoice", "btnShow", "btnVoid"}.Select(Function(n) Part(Of Control)(ctl, n).Text).ToArray()))
             s.Post(Sub() Part(Of Button)(ctl, "btnNewInvoice").PerformClick())
-            IssueOneLine(s, MeldeRioSession.Shown(s, Function() Application.OpenForms.OfType(Of frmInvoice)().FirstOrDefault()), "ΛΙΣ", intWork)
+            IssueOneLine(s, MeldeRioSession.Shown(s, Function() Application.OpenForms.OfType(Of frmInvoice)().FirstOrDefault()), "RECEI", intWork)
             Dim intID As Integer = CInt(db.Scalar("SELECT ID FROM INVOICES WHERE SERIES_ABBREVIATION = @p0 AND SERIAL_NUMBER = 1 AND PATIENT_ID = @p1 AND PAYMENT_METHOD_NAME = @p2 AND STATUS = 1",
-                                               "ΛΙΣ", CInt(objAsthenis.ID), "Μετρητά"))
+                                               "RECEI", CInt(objAsthenis.ID), "Μετρητά"))
             Assert.Equal(1, CInt(db.Scalar("SELECT COUNT(*) FROM INVOICE_LINES WHERE INVOICE_ID = @p0 AND TREATMENT_ID = @p1 AND QUANTITY = 2 AND NET_ITEM_PRICE = 45 AND NET_TOTAL = 90", intID, intWork)))
             ' The list shows the new invoice with its number, patient and total.
-            Assert.True(s.WaitFor(Function() MeldeRioSession.RowOf(ctl, "ΛΙΣ") IsNot Nothing), String.Join(" | ", s.Errors))
-            Dim strRow As String() = s.OnUI(Function() Texts(MeldeRioSession.RowOf(ctl, "ΛΙΣ")))
+            Assert.True(s.WaitFor(Function() MeldeRioSession.RowOf(ctl, "RECEI") IsNot Nothing), String.Join(" | ", s.Errors))
+            Dim strRow As String() = s.OnUI(Function() Texts(MeldeRioSession.RowOf(ctl, "RECEI")))
             Assert.Contains("1", strRow)
             Assert.Contains("Λίστας Ελένη", strRow)
             Assert.Contains(rm.GetString("ISSUED"), strRow)
             Assert.Contains(strRow, Function(t) t.StartsWith("90"))
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheInvoiceListsNewAsksForAPatientWhenNoneIsSelected()
+        Using s As New MeldeRioSession(db, MeldeRioSession.NoList())
+            Dim ctl As ctlListInvoices = ShowList(s, Nothing)
+            s.Post(Sub() Part(Of Button)(ctl, "btnNewInvoice").PerformClick())
+            Assert.True(s.WaitFor(Function() s.Messages.Contains(rm.GetString("PLEASE_SELECT_PATIENT_FOR_INVOICE"))), String.Join(" | ", s.Messages.Concat(s.Errors)))
+            Assert.False(s.OnUI(Function() Application.OpenForms.OfType(Of frmInvoice)().Any()))
             Assert.Empty(s.Errors)
         End Using
     End Sub
@@ -201,14 +246,7 @@ Public Class InvoiceTests
     <Fact>
     Public Sub TheEInvoiceConnectionCheckOfTheOptionsSucceedsWithCredentialsAndIsRefusedWithout()
         Using s As New MeldeRioSession(db, MeldeRioSession.NoList())
-            s.Click("BarEpiloges")
-            Dim frm As Form = MeldeRioSession.Shown(s, Function() PubFrmEpiloges)
-            Dim ctl As ctlInvoiceSettings = s.OnUI(Function()
-                                                       MeldeRioSession.Named(Of TabControl)(frm, "XtraTabControl1").SelectedTab = MeldeRioSession.Named(Of TabPage)(frm, "TabInvoices")
-                                                       Dim c As ctlInvoiceSettings = MeldeRioSession.Named(Of ctlInvoiceSettings)(frm, "CtlInvoiceSettings1")
-                                                       Part(Of TabControl)(c, "XtraTabControlContainer").SelectedTab = Part(Of TabPage)(c, "TabIssue")
-                                                       Return c
-                                                   End Function)
+            Dim ctl As ctlInvoiceSettings = IssueSettings(s)
             For Each strUser As String In {"melderio-test", ""}
                 Dim intMessages As Integer = s.Messages.Count
                 s.OnUI(Sub()

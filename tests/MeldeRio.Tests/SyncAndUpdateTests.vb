@@ -182,6 +182,8 @@ Public Class SyncAndUpdateTests
         Assert.Equal(1, db.Count("SELECT COUNT(*) FROM ASFALISTIKATAMEIA WHERE DESCRIPTION = @p0", "Private"))
         Assert.Equal(1, db.Count("SELECT COUNT(*) FROM ASFALISTIKATAMEIA WHERE DESCRIPTION = @p0", "Insurance"))
         Assert.Equal(0, db.Count("SELECT COUNT(*) FROM ASFALISTIKATAMEIA WHERE DESCRIPTION = @p0", "Ιδιώτης"))
+        ' The shipped payment methods take their English names.
+        Assert.Equal(1, db.Count("SELECT COUNT(*) FROM PAYMENT_METHODS WHERE ID = 1 AND NAME = @p0", "Cash"))
     End Sub
 
     ' The calendar sync that the practice settings turn on (the refresh token of the sign-in and the
