@@ -1041,7 +1041,7 @@ INSERT INTO PRACTICEINFO (ID, ROLES_ENABLED, BRANCH_NUMBER, EINVOICE_SANDBOX, GO
   VALUES (1, 0, 0, 1, 0, 0, 0, 'PTfuFCaMX+0=');
 INSERT INTO ROLES (ID, ENABLEROLES, DOCTORPASS, SECRETARYPASS) VALUES (1, FALSE, '', '');
 INSERT INTO GOOGLE_CALENDAR_SYNCLOCK (ID) VALUES (1);
--- The catalogues with the IDs that modMain.InsertUpdateLocalizationData renames: treatment
+-- The catalogues with the IDs that modMain.CheckRemainingParams (-updatedata) renames: treatment
 -- categories 0 (no selection) to 10, without 7; providers 100 (the doctor) and 200 (the
 -- secretariat, a room); the appointment labels and insurance carriers it rebuilds.
 -- Row 0 keeps its ID: the trigger gives new IDs to 0 and below.
