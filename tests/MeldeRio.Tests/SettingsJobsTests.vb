@@ -85,7 +85,7 @@ Public Class SettingsJobsTests
         db.Scalar("UPDATE PROVIDERS SET PASSWORD = @p0 WHERE ID = @p1", New MainWrk.cProvider().GetPasswordHash("odontiatros"), 100)
         db.Scalar("UPDATE PRACTICEINFO SET ROLES_ENABLED = @p0", 1)
         Try
-            Dim strShown As String = Nothing, blnStayed As Boolean
+            Dim strShown As String = Nothing, blnStayed, blnPasswordFocused As Boolean
             Dim SignIn = Sub(s As MeldeRioSession)
                              Dim frm As frmRoleSelect = MeldeRioSession.Shown(s, Function() Application.OpenForms.OfType(Of frmRoleSelect)().FirstOrDefault())
                              Dim cbo = MeldeRioSession.Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cboUser")
@@ -97,6 +97,7 @@ Public Class SettingsJobsTests
                                         lst.SelectedIndex = lst.Items.Cast(Of Object)().ToList().FindIndex(Function(o) o.ToString() = "Ιατρός")
                                         cbo.ClosePopup()
                                         strShown = If(cbo.MaskBox.Visible, cbo.MaskBox.Text, "")
+                                        blnPasswordFocused = txtPassword.Focused
                                     End Sub)
                              s.Post(Sub()
                                         txtPassword.Text = "odontotexnitis"
@@ -114,6 +115,7 @@ Public Class SettingsJobsTests
                          End Sub
             Using s As New MeldeRioSession(db, MeldeRioSession.NoList(), objAtStart:=SignIn)
                 Assert.Equal("Ιατρός", strShown)
+                Assert.True(blnPasswordFocused)
                 Assert.Equal({s.OnUI(Function() rm.GetString("PASSWORD_NOT_VALID"))}, s.Messages)
                 Assert.True(blnStayed)
                 Assert.Equal(100, s.OnUI(Function() PubActiveProvider.ID))

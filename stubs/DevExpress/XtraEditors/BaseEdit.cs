@@ -458,6 +458,7 @@ namespace DevExpress.XtraEditors
             var args = new CloseUpEventArgs(accept ? GetPopupValue(content) : EditValue, accept);
             Properties.RaiseCloseUp(this, args);
             var cu = CloseUp; if (cu != null) cu(this, args);
+            if (accept && CanFocus) Focus();
             if (args.AcceptValue) SetEditValue(args.Value, true);
             form.Controls.Remove(content);
             OnPopupClosed(content);
@@ -465,7 +466,6 @@ namespace DevExpress.XtraEditors
             Properties.RaiseClosed(this, ca);
             var cl = Closed; if (cl != null) cl(this, ca);
             form.Dispose();
-            if (accept && CanFocus) Focus();
         }
         protected override void OnClickButton(ButtonPressedEventArgs e)
         {
