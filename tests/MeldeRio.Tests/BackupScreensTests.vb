@@ -32,15 +32,6 @@ Public Class BackupScreensTests
                End Sub)
     End Sub
 
-    ' The server's own user (firebird) writes the .fbk into the all-users data folder, which
-    ' melderio.sh makes group-writable for it; the test does the same for the folder of the running
-    ' session (the folder is named after the entry assembly).
-    Private Shared Sub LetTheServerWriteTheDataFolder()
-        Using objP As Process = Process.Start("install", "-d -g firebird -m 775 """ & FileIO.SpecialDirectories.AllUsersApplicationData & """")
-            objP.WaitForExit()
-        End Using
-    End Sub
-
     ' A backup through its screen, a patient deleted after it, and the restore through its screen:
     ' refused while another window is open and while the test's own connection is open, then run
     ' with the question answered Yes once the test's connection is closed.
@@ -57,7 +48,7 @@ Public Class BackupScreensTests
                                                               MeldeRioSession.NoList()()
                                                               PubObjNINI.Configs("Settings").Set("LoadAppointmentsOnStartup", False)
                                                           End Sub)
-                    LetTheServerWriteTheDataFolder()
+                    MeldeRioSession.LetTheServerWrite(FileIO.SpecialDirectories.AllUsersApplicationData)
                     ChooseFolder(s, strFolder)
                     s.Click("BarBackup")
                     Assert.True(s.WaitFor(Function() PubFrmBackup IsNot Nothing AndAlso PubFrmBackup.Visible), Said(s))

@@ -385,6 +385,14 @@ Public Class MeldeRioSession
         Return Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmAsthenis)().FirstOrDefault(Function(f) Not f.IsDisposed))
     End Function
 
+    ' The server's own user (firebird) writes the backups into strFolder, which melderio.sh makes
+    ' group-writable for it (the all-users data folder is named after the running session's entry assembly).
+    Public Shared Sub LetTheServerWrite(ByVal strFolder As String)
+        Using objP As Process = Process.Start("install", "-d -g firebird -m 775 """ & strFolder & """")
+            objP.WaitForExit()
+        End Using
+    End Sub
+
     ' The patient list refuses to close while it reloads; the user closes the program once it has.
     Public Shared Sub ListReady(ByVal s As MeldeRioSession)
         Assert.True(s.WaitFor(Function() Named(Of ctlListAstheneis)(PubFrmLstAstheneis, "CtlListAstheneis1").CtlReady))

@@ -45,10 +45,9 @@ Public Class SyncAndUpdateTests
         File.WriteAllText(strFile, "BEGIN:VCALENDAR" & vbCrLf & "VERSION:2.0" & vbCrLf & "END:VCALENDAR" & vbCrLf)
         Dim objFirst = NewAppointment("Εξαγωγής", Today.AddHours(9))
         Dim objSecond = NewAppointment("Διαγραφής", Today.AddHours(11))
-        ' The server's own user writes the backup's .fbk into the all-users data folder: it is made for it as melderio.sh makes it.
-        Process.Start("install", "-d -g firebird -m 775 """ & FileIO.SpecialDirectories.AllUsersApplicationData & """").WaitForExit()
         Try
             Using s As New MeldeRioSession(db, AddressOf MeldeRioSession.NoStartupScreens)
+                MeldeRioSession.LetTheServerWrite(FileIO.SpecialDirectories.AllUsersApplicationData)
                 s.Click("BarExportData")
                 Dim frm As frmExport = MeldeRioSession.Shown(s, Function() PubFrmExport)
                 ' The backup before the sync stays ticked, as the screen opens, for the first export.
@@ -108,9 +107,8 @@ Public Class SyncAndUpdateTests
     Public Sub TheAutomaticBackupWritesItsBackupBesideTheDatabaseOnceItsInitialDelayHasPassed()
         Dim dtStart As Date = Now.AddSeconds(-1)
         Dim objBackups As New List(Of FileInfo)
-        ' The server's own user writes the backup: the folder is made for it as melderio.sh makes it.
         Dim strFolder As String = Path.Combine(Path.GetDirectoryName(db.objDB.Connection.Database), "Backup")
-        Process.Start("install", "-d -g firebird -m 775 " & strFolder).WaitForExit()
+        MeldeRioSession.LetTheServerWrite(strFolder)
         Try
             Using s As New MeldeRioSession(db, Sub()
                                                    MeldeRioSession.NoStartupScreens()
