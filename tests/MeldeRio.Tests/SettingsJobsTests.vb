@@ -78,14 +78,15 @@ Public Class SettingsJobsTests
     End Sub
 
     ' With roles on, the start asks who signs in: the user picks the doctor (an administrator) from
-    ' the Χρήστης list, which then shows the name; a wrong password is refused and the dialog stays,
+    ' the Χρήστης list, which then shows the name and hands the focus to the password box (which hides
+    ' what is typed); a wrong password is refused and the dialog stays,
     ' the right one opens the main window with the doctor's role.
     <Fact>
     Public Sub WithRolesOnTheStartSignsInThePickedUserWithTheirPasswordOnly()
         db.Scalar("UPDATE PROVIDERS SET PASSWORD = @p0 WHERE ID = @p1", New MainWrk.cProvider().GetPasswordHash("odontiatros"), 100)
         db.Scalar("UPDATE PRACTICEINFO SET ROLES_ENABLED = @p0", 1)
         Try
-            Dim strShown As String = Nothing, blnStayed, blnPasswordFocused As Boolean
+            Dim strShown As String = Nothing, blnStayed, blnPasswordNext As Boolean
             Dim SignIn = Sub(s As MeldeRioSession)
                              Dim frm As frmRoleSelect = MeldeRioSession.Shown(s, Function() Application.OpenForms.OfType(Of frmRoleSelect)().FirstOrDefault())
                              Dim cbo = MeldeRioSession.Named(Of DevExpress.XtraEditors.ComboBoxEdit)(frm, "cboUser")
@@ -97,7 +98,7 @@ Public Class SettingsJobsTests
                                         lst.SelectedIndex = lst.Items.Cast(Of Object)().ToList().FindIndex(Function(o) o.ToString() = "Ιατρός")
                                         cbo.ClosePopup()
                                         strShown = If(cbo.MaskBox.Visible, cbo.MaskBox.Text, "")
-                                        blnPasswordFocused = txtPassword.Focused
+                                        blnPasswordNext = txtPassword.Focused AndAlso txtPassword.PasswordChar = "*"c
                                     End Sub)
                              s.Post(Sub()
                                         txtPassword.Text = "odontotexnitis"
@@ -115,7 +116,7 @@ Public Class SettingsJobsTests
                          End Sub
             Using s As New MeldeRioSession(db, MeldeRioSession.NoList(), objAtStart:=SignIn)
                 Assert.Equal("Ιατρός", strShown)
-                Assert.True(blnPasswordFocused)
+                Assert.True(blnPasswordNext)
                 Assert.Equal({s.OnUI(Function() rm.GetString("PASSWORD_NOT_VALID"))}, s.Messages)
                 Assert.True(blnStayed)
                 Assert.Equal(100, s.OnUI(Function() PubActiveProvider.ID))
