@@ -346,8 +346,8 @@ namespace DevExpress.XtraEditors
             base.OnPropertiesChanged();
             if (Box == null) return;
             var st = Properties.TextEditStyle;
-            Box.Visible = st != TextEditStyles.HideTextEditor;
-            if (st == TextEditStyles.DisableTextEditor) Box.ReadOnly = true;
+            // Without a text editor the value's text is still shown, read-only.
+            if (st != TextEditStyles.Standard) Box.ReadOnly = true;
             BuildButtons();
         }
         public override ViewInfo.BaseEditViewInfo GetViewInfo() { return new ViewInfo.ButtonEditViewInfo(Properties) { Owner = this }; }

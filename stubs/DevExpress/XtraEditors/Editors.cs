@@ -54,12 +54,6 @@ namespace DevExpress.XtraEditors
             set { EditValue = ValueOf(value); }
         }
         protected virtual object ValueOf(object item) { return item; }
-        /// <summary>A combo without a text editor still shows the picked item's text, read-only; a click on it opens the list.</summary>
-        protected internal override void OnPropertiesChanged()
-        {
-            base.OnPropertiesChanged();
-            if (Box != null && Properties.TextEditStyle == TextEditStyles.HideTextEditor) { Box.Visible = true; Box.ReadOnly = true; }
-        }
         protected virtual int IndexOfValue(object value)
         {
             var items = ItemList;
