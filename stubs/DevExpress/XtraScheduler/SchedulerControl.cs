@@ -164,7 +164,7 @@ namespace DevExpress.XtraScheduler
                 for (int r = 0; r < res.Count; r++)
                 {
                     var col = ColumnRect(d, r);
-                    var apts = storage.Appointments.Items.Where(a => a.Start < day.AddDays(1) && a.End > day && (res[r] == null || a.ResourceIds.Any(id => Equals(Convert.ToString(id), Convert.ToString(res[r].Id))))).OrderBy(a => a.Start).ToList();
+                    var apts = storage.Appointments.Items.Where(a => a.Start < day.AddDays(1) && a.End > day && (res[r] == null || a.ResourceIds.Count == 0 || a.ResourceIds.Any(id => Equals(Convert.ToString(id), Convert.ToString(res[r].Id))))).OrderBy(a => a.Start).ToList();
                     var lanes = new List<DateTime>();
                     var lane = new Dictionary<Appointment, int>();
                     foreach (var a in apts)
