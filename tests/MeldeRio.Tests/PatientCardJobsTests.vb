@@ -27,7 +27,6 @@ Public Class PatientCardJobsTests
         Return MeldeRioSession.Shown(s, Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible))
     End Function
 
-
     Private Shared Sub SelectTab(ByVal s As MeldeRioSession, ByVal frm As frmAsthenis, ByVal strTab As String)
         s.OnUI(Sub() MeldeRioSession.Named(Of TabControl)(frm, "TabControl1").SelectedTab = MeldeRioSession.Named(Of TabPage)(frm, strTab))
     End Sub

@@ -12,10 +12,6 @@ Public Class PatientCardTests
         db = fixture
     End Sub
 
-    Private Shared Function RowOf(ByVal objGrid As DataGridView, ByVal strText As String) As DataGridViewRow
-        Return objGrid.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) r.Cells.Cast(Of DataGridViewCell)().Any(Function(c) strText.Equals(c.Value)))
-    End Function
-
     <Fact>
     Public Sub ThePatientCardOpensFromTheListWithThePatientAndSwitchesThroughItsTabs()
         db.NewPatient("Καρτέλας")
@@ -47,9 +43,9 @@ Public Class PatientCardTests
         Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
             Dim frm As frmAsthenis = MeldeRioSession.ShowPatient(s, "Θεραπειών")
             ' The treatments tab loads the patient's treatments into its grid, whose row shows the description.
-            Dim objTreatments As DataGridView = s.OnUI(Function() MeldeRioSession.AllControls(MeldeRioSession.Named(Of Control)(frm, "GridCtlTreat")).OfType(Of DataGridView)().First())
+            Dim ctlTreatments As Control = s.OnUI(Function() MeldeRioSession.Named(Of Control)(frm, "GridCtlTreat"))
             s.OnUI(Sub() MeldeRioSession.Named(Of TabControl)(frm, "TabControl1").SelectedTab = MeldeRioSession.Named(Of TabPage)(frm, "TabPage6"))
-            Assert.True(s.WaitFor(Function() RowOf(objTreatments, "Απονεύρωση") IsNot Nothing), "no row shows the description " & String.Join(" | ", s.Errors))
+            Assert.True(s.WaitFor(Function() MeldeRioSession.RowOf(ctlTreatments, "Απονεύρωση") IsNot Nothing), "no row shows the description " & String.Join(" | ", s.Errors))
             Assert.Empty(s.Errors)
         End Using
     End Sub

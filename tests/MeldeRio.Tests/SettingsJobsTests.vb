@@ -79,8 +79,8 @@ Public Class SettingsJobsTests
 
     ' With roles on, the start asks who signs in: the user picks the doctor (an administrator) from
     ' the Χρήστης list, which then shows the name and hands the focus to the password box (which hides
-    ' what is typed); a wrong password is refused and the dialog stays,
-    ' the right one opens the main window with the doctor's role.
+    ' what is typed); a wrong password is refused and the dialog stays, the right one opens the main
+    ' window with the doctor's role.
     <Fact>
     Public Sub WithRolesOnTheStartSignsInThePickedUserWithTheirPasswordOnly()
         db.Scalar("UPDATE PROVIDERS SET PASSWORD = @p0 WHERE ID = @p1", New MainWrk.cProvider().GetPasswordHash("odontiatros"), 100)
