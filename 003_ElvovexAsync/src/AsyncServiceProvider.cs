@@ -83,6 +83,8 @@ namespace Elvovex.Async
 			TimerCallback timerCallBack = Handle_OnTick;
 			// Interval and InitialDelay are read only here; changing them later does nothing until
 			// Start is called again.
+			if (ServiceTimer != null)
+				ServiceTimer.Dispose();
 			ServiceTimer = new Timer(timerCallBack, null, InitialDelay, Interval);
 			_ServiceState = ServiceState.Running;
 		}
