@@ -235,7 +235,6 @@ namespace Elvovex.Async
 
 		internal void _DoWork()
 		{
-			StopRequested = false;
 			
 			//Save the first call time...
 			if (FirstCallTime == null)
@@ -279,6 +278,7 @@ namespace Elvovex.Async
 
 					//Reset the OverrideIntervalOnce to default value
 					OverrideIntervalOnce = false;
+					StopRequested = false;
 
 					// set calculation to start
 					if (IntervalCalculation == IntervalCalulation.Start)
