@@ -555,7 +555,7 @@ LoadEventsListFromDatabase(
 
                                 cmd.Parameters.Add("@EVENT_START", start);
                                 cmd.Parameters.Add("@EVENT_END", end);
-                                cmd.Parameters.Add("@EVENT_LASTMOD", remoteEventEntry.Updated);
+                                cmd.Parameters.Add("@EVENT_LASTMOD", XmlConvert.ToDateTime(remoteEventEntry.Updated, XmlDateTimeSerializationMode.Local));
                                 if (!string.IsNullOrEmpty(LocalEventsTableInfo.EventAlldayField))
                                 {
                                     cmd.Parameters.Add("@EVENT_ALLDAY", remoteEventEntry.Start.Date != null);
@@ -902,7 +902,7 @@ LoadEventsListFromDatabase(
                 cmd.CommandText = GetUpdateLocalEventSQL();
                 cmd.Parameters.Add("@EVENT_START", remoteEvent.Start.Date == null ? XmlConvert.ToDateTime(remoteEvent.Start.DateTime, XmlDateTimeSerializationMode.Local) : XmlConvert.ToDateTime(remoteEvent.Start.Date, XmlDateTimeSerializationMode.Local));
                 cmd.Parameters.Add("@EVENT_END", remoteEvent.End.Date == null ? XmlConvert.ToDateTime(remoteEvent.End.DateTime, XmlDateTimeSerializationMode.Local) : XmlConvert.ToDateTime(remoteEvent.End.Date, XmlDateTimeSerializationMode.Local));
-                cmd.Parameters.Add("@EVENT_LASTMOD", remoteEvent.Updated);
+                cmd.Parameters.Add("@EVENT_LASTMOD", XmlConvert.ToDateTime(remoteEvent.Updated, XmlDateTimeSerializationMode.Local));
                 cmd.Parameters.Add("@ID", localEventID);
 
                 if (!string.IsNullOrEmpty(LocalEventsTableInfo.EventAlldayField))
