@@ -429,9 +429,9 @@ namespace Infragistics.UltraChart.Core
 					int topLabelHeight = (int)(Core.Util.Platform.GetStringSizePixels("M", x1a.Labels.Font).Height * 0.75);
 					int bottomLabelHeight = (int)(Core.Util.Platform.GetStringSizePixels("M", x2a.Labels.Font).Height * 0.75);
 
-					// The top is pushed down by the primary X label height. The width is reduced
+					// The top is pushed down by the primary X label height. The height is also reduced
 					// by the secondary X label height.
-					r = new Rectangle(r.X, r.Y+topLabelHeight, r.Width-bottomLabelHeight, r.Height-topLabelHeight);
+					r = new Rectangle(r.X, r.Y+topLabelHeight, r.Width, r.Height-topLabelHeight-bottomLabelHeight);
 
 					gridLayer.SetBounds(r);
 					r = gridLayer.GetInnerBounds();
