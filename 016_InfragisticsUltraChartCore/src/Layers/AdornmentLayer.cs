@@ -25,6 +25,9 @@ namespace Infragistics.UltraChart.Core.Layers
 
 		// overlays
 		private SceneGraph adornmentSceneGraph = new SceneGraph();
+
+		// scene receiving the tooltip during a fill, null for the overlay scene
+		private SceneGraph tooltipSceneGraph;
 	
 		// highlighted primitive
 		public Primitive highlightPrimitive;
@@ -81,7 +84,11 @@ namespace Infragistics.UltraChart.Core.Layers
 			
 				// check paint style for tool tip drawing
 				if (winTooltipApp.Display!=TooltipDisplay.Never && winTooltipApp.FormatString!=null && winTooltipApp.FormatString.Length>0)
-					DrawTooltip(winTooltipApp);		
+				{
+					tooltipSceneGraph = thisSceneGraph;
+					try { DrawTooltip(winTooltipApp); }
+					finally { tooltipSceneGraph = null; }
+				}
 			}	
 		}
 
@@ -291,7 +298,8 @@ namespace Infragistics.UltraChart.Core.Layers
 				bgBox.drawThickness = tooltipApp.BorderThickness;
 
 				// add to scene
-				adornmentSceneGraph.Add (bgBox);
+				SceneGraph targetSceneGraph = tooltipSceneGraph != null ? tooltipSceneGraph : adornmentSceneGraph;
+				targetSceneGraph.Add (bgBox);
 
 				// create text format
 				LabelStyle labelStyle = new LabelStyle();
@@ -303,7 +311,7 @@ namespace Infragistics.UltraChart.Core.Layers
 				Text tooltipText = new Text (rect, toolTipString, labelStyle);
 
 				// add to scene
-				adornmentSceneGraph.Add (tooltipText);
+				targetSceneGraph.Add (tooltipText);
 
 				// save this
 				tooltiptext = toolTipString;
