@@ -166,13 +166,13 @@ namespace Infragistics.UltraChart.Core.Layers
 			float dataMin, float dataMax, float ithData)
 		{
 			Vector3D result = new Vector3D();
-			// Math.Abs makes each axis step positive, so the point moves up from startPoint even
-			// when endPoint is smaller on that axis. When dataMin equals dataMax the divisor is
+			// Each axis step keeps its sign, so the point moves from startPoint toward endPoint
+			// on every axis. When dataMin equals dataMax the divisor is
 			// zero, and the float result is infinity or NaN rather than an exception.
 			float percentile = (ithData - dataMin) / ((float)Math.Abs(dataMax - dataMin));
-			result.x = startPoint.x + (float)Math.Abs(endPoint.x - startPoint.x) * percentile;
-			result.y = startPoint.y + (float)Math.Abs(endPoint.y - startPoint.y) * percentile;
-			result.z = startPoint.z + (float)Math.Abs(endPoint.z - startPoint.z) * percentile;
+			result.x = startPoint.x + (endPoint.x - startPoint.x) * percentile;
+			result.y = startPoint.y + (endPoint.y - startPoint.y) * percentile;
+			result.z = startPoint.z + (endPoint.z - startPoint.z) * percentile;
 			return result;
 		}
 
