@@ -67,7 +67,7 @@ namespace Infragistics.UltraChart.Core.Layers
 					rowOffsetX += averageWidth + iconWidth + columnGap;
 					// When another column would not fit, a small "more" note is placed at the
 					// bottom-right corner and the remaining entries are left out.
-					if (rowOffsetX + averageWidth > innerDrawRect.Right)
+					if (rowOffsetX + averageWidth > innerDrawRect.Width)
 					{
 						Font moreFont = new Font(FontFamily.GenericSansSerif, 7f);
 						SizeF moreSize = Platform.GetStringSizePixels(moreText, moreFont);
