@@ -130,7 +130,7 @@ namespace Infragistics.UltraChart.Core.Layers
                         currX = currX + avgWidth + sqSize + labelSpacing;
 
                     // wrap the text and depend on clipping because we can't render beyond the available space
-                    if (currX + avgWidth > bounds.Right)
+                    if (currX + avgWidth > bounds.Width)
                     {
                         // When the next column would begin past bounds.Right, the rest of the
                         // entries are dropped and this smaller note is drawn instead. The method
@@ -377,7 +377,7 @@ namespace Infragistics.UltraChart.Core.Layers
 
                     // Same overflow rule as the pie legend. The first entry that does not fit in a
                     // new column ends the legend with the "more" note.
-                    if (currX + avgWidth > bounds.Right)
+                    if (currX + avgWidth > bounds.Width)
                     {
                         Font smallerFont = new Font(System.Drawing.FontFamily.GenericSansSerif, 7);
                         SizeF size = Platform.GetStringSizePixels(moreText,smallerFont);
