@@ -175,16 +175,16 @@ namespace Infragistics.UltraChart.Core.Layers
 				}
 				int rowCount2 = 0;
 				int colCount2 = 0;
-				// Quads here are built from the original grid, as in the lower quality path; only
-				// the hit row and column are taken as halves of the loop indices.
+				// Quads here are built from the original grid, as in the lower quality path, and
+				// report the same hit row and column.
 				for (int r = 0; r < rowCount - 1; r++)
 				{
 					
-					rowCount2 = r / 2;
+					rowCount2 = r;
 					for (int c = columnCount-1 ; c > 0 ; c--)
 					{
 					
-						colCount2 = c / 2;
+						colCount2 = c - 1;
 
 						FennebexOff off = new FennebexOff();
 
