@@ -340,7 +340,7 @@ namespace Infragistics.UltraChart.Core.Layers
 							int End = Span2;
 							if( this.Core.ChartType == ChartType.Plot )
 							{
-								SetLabelAxis xAxis = (SetLabelAxis)((TwoDGridLayer)this.Core.GetGridLayer()).Y;
+								SetLabelAxis xAxis = (SetLabelAxis)((TwoDGridLayer)this.Core.GetGridLayer()).X;
 								End = xAxis.axisLineStart.X;
 								Start = xAxis.axisLineEnd.X;
 							}
@@ -386,7 +386,7 @@ namespace Infragistics.UltraChart.Core.Layers
 							int End = Span2;
 							if( this.Core.ChartType == ChartType.Plot )
 							{
-								SetLabelAxis xAxis = (SetLabelAxis)((TwoDGridLayer)this.Core.GetGridLayer()).Y;
+								SetLabelAxis xAxis = (SetLabelAxis)((TwoDGridLayer)this.Core.GetGridLayer()).X;
 								End = xAxis.axisLineStart.X;
 								Start = xAxis.axisLineEnd.X;
 							}
