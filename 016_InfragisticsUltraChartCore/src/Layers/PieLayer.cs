@@ -153,7 +153,7 @@ namespace Infragistics.UltraChart.Core.Layers
 			{
 				foreach (int filteredColumnIndex in explicitBreakIndexesList)
 				{
-					if (filteredDataColletor.IsColumnIncluded(filteredColumnIndex))
+					if (null == filteredDataColletor || filteredDataColletor.IsColumnIncluded(filteredColumnIndex))
 					{
 						breakAllSlices				= true;
 						break;
