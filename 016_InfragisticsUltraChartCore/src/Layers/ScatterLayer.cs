@@ -221,6 +221,8 @@ namespace Infragistics.UltraChart.Core.Layers
 						IChartDataFilter filter = (IChartDataFilter)this.data;
 						IChartData dataset = filter.GetRawData();
 						cellValue = dataset.GetStringValue(row, appearance.GroupByColumn).ToString();
+						if (((String)cellValue).Length == 0)
+							cellValue = "_empty";
 					}
 						
 					if (appearance.UseGroupByColumn == false || ((String)cellValue).Equals((String)seriesName))
