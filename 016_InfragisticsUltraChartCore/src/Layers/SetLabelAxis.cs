@@ -569,7 +569,7 @@ namespace Infragistics.UltraChart.Core.Layers
 				else
 				{
 					// calculate data date using dateTime
-					for (DateTime elementDate = this.startDate; elementDate.CompareTo(this.endDate) <= 0; elementDate = elementDate.Add(interval))
+					for (DateTime elementDate = this.startDate; elementDate.CompareTo(this.endDate) <= 0; elementDate = (interval.Ticks > 0) ? elementDate.Add(interval) : this.endDate.AddTicks(1))
 					{
 						// Here positions come from the date value within the start-to-end range
 						// rather than from a row index, so uneven dates are spaced by time.
