@@ -38,8 +38,8 @@ namespace Infragistics.UltraChart.Core.Layers
 			base.SetBounds(bounds);
 
 			// A hidden panel still reserves borderSize pixels, so its visible neighbours stay off
-			// the outer edge. With the top hidden and borderSize 5, the left panel starts at y =
-			// 5.
+			// the outer edge. With the top hidden and borderSize 5, the left panel starts 5 pixels
+			// below the layer top.
 			int topExtent = titlePanels[0].IsVisible() ?	titlePanels[0].GetExtent() : borderSize;
 			int leftExtent = titlePanels[1].IsVisible() ?	titlePanels[1].GetExtent() : borderSize;
 			int rightExtent = titlePanels[2].IsVisible() ?	titlePanels[2].GetExtent() : borderSize;
@@ -49,13 +49,13 @@ namespace Infragistics.UltraChart.Core.Layers
 				titlePanels[0].SetBounds(outerBounds.X,outerBounds.Y,outerBounds.Width,
 					topExtent);
 			if( titlePanels[1].IsVisible() )
-				titlePanels[1].SetBounds(outerBounds.X, topExtent,leftExtent, 
+				titlePanels[1].SetBounds(outerBounds.X, outerBounds.Y + topExtent,leftExtent, 
 					outerBounds.Height - (topExtent+bottomExtent));
 			if( titlePanels[2].IsVisible() )
-				titlePanels[2].SetBounds( outerBounds.Width - rightExtent, topExtent,rightExtent,
+				titlePanels[2].SetBounds( outerBounds.X + outerBounds.Width - rightExtent, outerBounds.Y + topExtent,rightExtent,
 					outerBounds.Height - (topExtent+bottomExtent) );		
 			if( titlePanels[3].IsVisible() )
-				 titlePanels[3].SetBounds(outerBounds.X, outerBounds.Height-bottomExtent,
+				 titlePanels[3].SetBounds(outerBounds.X, outerBounds.Y + outerBounds.Height-bottomExtent,
 					 outerBounds.Width, bottomExtent);
 
 		}
