@@ -191,9 +191,9 @@ namespace Infragistics.UltraChart.Core.Primitives
 					{
 						string[] sdata = line.Split(new char[]{' '});
 
-						vert[3 * nVertsParsed + 0] = float.Parse( sdata[0].Trim());
-						vert[3 * nVertsParsed + 1] = float.Parse( sdata[1].Trim());
-						vert[3 * nVertsParsed + 2] = float.Parse( sdata[2].Trim());
+						vert[3 * nVertsParsed + 0] = float.Parse( sdata[0].Trim(), System.Globalization.CultureInfo.InvariantCulture);
+						vert[3 * nVertsParsed + 1] = float.Parse( sdata[1].Trim(), System.Globalization.CultureInfo.InvariantCulture);
+						vert[3 * nVertsParsed + 2] = float.Parse( sdata[2].Trim(), System.Globalization.CultureInfo.InvariantCulture);
 
 						nVertsParsed++;
 
@@ -231,7 +231,7 @@ namespace Infragistics.UltraChart.Core.Primitives
 						float col;
 						if (sdata.Length > npoints + 1 )
 						{
-							col = float.Parse(sdata[npoints + 1].Trim());
+							col = float.Parse(sdata[npoints + 1].Trim(), System.Globalization.CultureInfo.InvariantCulture);
 							// Channel values of 1 or less are treated as fractions and scaled, so
 							// 0.5 becomes 127. Larger values are cast as they are.
 							if (col <= 1.0f)
@@ -243,7 +243,7 @@ namespace Infragistics.UltraChart.Core.Primitives
 
 						if (sdata.Length > npoints + 2 )
 						{
-							col = float.Parse(sdata[npoints + 2].Trim());
+							col = float.Parse(sdata[npoints + 2].Trim(), System.Globalization.CultureInfo.InvariantCulture);
 							if (col <= 1.0f)
 								col*= 255;
 							gv =  (byte)col;
@@ -253,7 +253,7 @@ namespace Infragistics.UltraChart.Core.Primitives
 
 						if (sdata.Length > npoints + 3 )
 						{
-							col = float.Parse(sdata[npoints + 3].Trim());
+							col = float.Parse(sdata[npoints + 3].Trim(), System.Globalization.CultureInfo.InvariantCulture);
 							if (col <= 1.0f)
 								col*= 255;
 							bv =  (byte)col;
@@ -264,7 +264,7 @@ namespace Infragistics.UltraChart.Core.Primitives
 						
 						if (sdata.Length > npoints + 4 )
 						{
-							col = float.Parse(sdata[npoints + 4].Trim());
+							col = float.Parse(sdata[npoints + 4].Trim(), System.Globalization.CultureInfo.InvariantCulture);
 							if (col <= 1.0f)
 								col*= 255;
 							alpha =  (byte)col;
