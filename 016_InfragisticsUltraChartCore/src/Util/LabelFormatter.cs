@@ -125,16 +125,21 @@ namespace Infragistics.UltraChart.Core.Util
 								envValue is double)
 							{
 								// Drops the fraction of float and double values under integer or
-								// hex formats, so 12.7 becomes 12. Values written in exponent form
-								// do not parse.
-								envValue = Int32.Parse(Convert.ToString(envValue, CultureInfo.InvariantCulture).Split('.')[0], CultureInfo.InvariantCulture);
+								// hex formats, so 12.7 becomes 12.
+								double truncated = Math.Truncate(Convert.ToDouble(envValue, CultureInfo.InvariantCulture));
+								if (truncated >= Int32.MinValue && truncated <= Int32.MaxValue)
+									envValue = (int)truncated;
+								else if (truncated >= Int64.MinValue && truncated < Int64.MaxValue)
+									envValue = (long)truncated;
+								else
+									envValue = truncated.ToString("F0", CultureInfo.CurrentCulture);
 							}
 						}
 
 						// If an environment value is found, process formatting
 						if (envValue != null)
 						{
-							// Types other than these six are left unreplaced when a format is
+							// Types other than these are left unreplaced when a format is
 							// given.
 							if (curFormat.Length > 0)
 							{
@@ -152,6 +157,11 @@ namespace Infragistics.UltraChart.Core.Util
 								else if (envValue is int)
 								{
 									finString = finString.Replace(replString, ((int)envValue).ToString(curFormat));
+									replCount++;
+								}
+								else if (envValue is long)
+								{
+									finString = finString.Replace(replString, ((long)envValue).ToString(curFormat));
 									replCount++;
 								}
 								else if (envValue is float)
