@@ -300,9 +300,9 @@ namespace Infragistics.UltraChart.Data
 				{
 					if (!include)
 						return;
-					// Inserts one slot before the first larger entry, so with [1,5] including 3
-					// gives [3,1,5]; index -1 is bumped to 0 so the value goes in front.
-					index = i - 1;
+					// Inserts at the position of the first larger entry, so with [1,5] including 3
+					// gives [1,3,5]; a first larger entry at 0 puts the value in front.
+					index = i;
 					if (index == -1)
 						index = 0;
 					break;
