@@ -106,8 +106,10 @@ namespace Infragistics.UltraChart.Render
 
 			//Construct a Graphics context
 			//
-			System.Drawing.Graphics g = System.Drawing.Graphics.FromImage(chartImage);
-			RenderSceneGraph(scene, g);
+			using (System.Drawing.Graphics g = System.Drawing.Graphics.FromImage(chartImage))
+			{
+				RenderSceneGraph(scene, g);
+			}
 
 		}
 
@@ -300,10 +302,12 @@ namespace Infragistics.UltraChart.Render
 		///</summary>
 		private void ClearImageBuffer()
 		{
-			System.Drawing.Graphics g = System.Drawing.Graphics.FromImage(this.chartImage);
-			// The background is filled white, not transparent, even though the format has alpha,
-			// so JPEG and BMP export look the same as PNG.
-			g.FillRectangle(new System.Drawing.SolidBrush( System.Drawing.Color.White ), 0, 0, this.chartImage.Width, this.chartImage.Height);
+			using (System.Drawing.Graphics g = System.Drawing.Graphics.FromImage(this.chartImage))
+			{
+				// The background is filled white, not transparent, even though the format has alpha,
+				// so JPEG and BMP export look the same as PNG.
+				g.FillRectangle(new System.Drawing.SolidBrush( System.Drawing.Color.White ), 0, 0, this.chartImage.Width, this.chartImage.Height);
+			}
 		}
 
 
