@@ -406,9 +406,8 @@ namespace Infragistics.UltraChart.Render
 						PC += 2;
 						minz = ( float )this.program[ PC ];
 						PC ++;
-						// The sphere radius is transformed again here as well as in Transform, so
-						// Paint draws a DeviceSphere with its radius scaled twice.
-						this.program[ PC ] = this.worldXform.Transform( ( float )this.program[ PC ] ) ;
+						// The sphere radius was already transformed in Transform, so it is left
+						// as it is here.
 						break;
 
 					case InstructionSet.DeviceLabel : 
@@ -708,7 +707,7 @@ namespace Infragistics.UltraChart.Render
 						ptr = (int)this.program[ PC ];
 						Polyline3D polyline = (Polyline3D)this.dictionary[ ptr ];
 						pen		= Render.GetLinePen( polyline.drawColor, polyline.drawThickness, polyline.lineStyle);
-						g.DrawPolygon( pen , polyLine );
+						g.DrawLines( pen , polyLine );
 						continue;
 
 					case InstructionSet.DrawPointSet	:
