@@ -57,6 +57,7 @@ namespace Infragistics.UltraChart.Render
         // Drawn as one connected path, so the joins are mitered rather than capped.
         Point[] points = new Point[ l.points.Length ];
         for ( int i=0; i < points.Length; i++ ) { points[i] = l.points[i].point; }
+        if ( points.Length < 2 ) return;
 
         if (drawColorPen != null)
         {
