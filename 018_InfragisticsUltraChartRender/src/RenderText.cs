@@ -23,11 +23,11 @@ namespace Infragistics.UltraChart.Render
     /// </summary>
     protected Rectangle CreateRightFacingText(Graphics g, Text t, StringFormat format)
     {
-      int difference = Math.Abs(t.bounds.Width - t.bounds.Height);
+      int difference = t.bounds.Width - t.bounds.Height;
       int heightAdjust = difference / 2;
 
-      Rectangle RotatedRect = new Rectangle(t.bounds.Left - heightAdjust,
-                                            t.bounds.Top + heightAdjust,
+      Rectangle RotatedRect = new Rectangle(t.bounds.Left + heightAdjust,
+                                            t.bounds.Top - heightAdjust,
                                             t.bounds.Height,
                                             t.bounds.Width);
 
@@ -169,11 +169,11 @@ namespace Infragistics.UltraChart.Render
     /// </summary>
     protected Rectangle CreateLeftFacingText(Graphics g, Text t, StringFormat format)
     {
-      int difference = Math.Abs(t.bounds.Width - t.bounds.Height);
+      int difference = t.bounds.Width - t.bounds.Height;
       int heightAdjust = difference / 2;
 
-      Rectangle RotatedRect = new Rectangle(t.bounds.Left - heightAdjust,
-                                            t.bounds.Top + heightAdjust,
+      Rectangle RotatedRect = new Rectangle(t.bounds.Left + heightAdjust,
+                                            t.bounds.Top - heightAdjust,
                                             t.bounds.Height,
                                             t.bounds.Width);
 
