@@ -79,13 +79,13 @@ namespace Infragistics.UltraChart.Resources.Appearance
 		#region Methods and Properties
 
 		/// <summary>
-		/// Does not pass the new number on to the existing labels; that happens only in the Labels
-		/// setter.
+		/// Also passes the new number on to the existing labels.
 		/// </summary>
 		[EditorBrowsable(EditorBrowsableState.Never)]
 		public void SetAxisNumber(AxisNumber number)
 		{
 			this.axisNumber = number;
+			this.labelAppearance.SetAxisNumber(number);
 		}
 
 		/// <summary>
