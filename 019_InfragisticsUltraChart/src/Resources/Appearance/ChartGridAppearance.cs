@@ -177,18 +177,14 @@ namespace Infragistics.UltraChart.Resources.Appearance
 		}
 
 		protected bool ShouldSerializeBackColor()	{ return this.BackColor != DefaultConstants.DefaultGrid3DxyPlaneColor; }
-		/// <summary>
-		/// This writes the field directly, so unlike the setter it does not call UpdateAll and no
-		/// redraw is requested.
-		/// </summary>
-		public void ResetBackColor() {this.backColor = DefaultConstants.DefaultGrid3DxyPlaneColor;}
+		public void ResetBackColor() {this.BackColor = DefaultConstants.DefaultGrid3DxyPlaneColor;}
 
 		[EditorBrowsable(EditorBrowsableState.Never)]
 		public bool ShouldSerialize()
 		{
-			// BackColor is not part of this test. A grid whose only change is its back colour
-			// reports false here.
-			return ShouldSerializeX() || ShouldSerializeY() || ShouldSerializeZ();     
+			// BackColor is part of this test. A grid whose only change is its back colour
+			// reports true here.
+			return ShouldSerializeX() || ShouldSerializeY() || ShouldSerializeZ() || ShouldSerializeBackColor();     
 		}
 
 		public override string ToString()
