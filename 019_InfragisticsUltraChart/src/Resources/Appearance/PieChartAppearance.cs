@@ -81,7 +81,8 @@ namespace Infragistics.UltraChart.Resources.Appearance
 	/// </summary>
 	public void ResetLabels() 
 	{ 
-		this.labelAppearance = new PieLabelAppearance();
+		this.labelAppearance = new PieLabelAppearance(this, "Labels");
+		UpdateAll(false, true);
 	}
 
 	/// <summary> 
@@ -307,7 +308,7 @@ namespace Infragistics.UltraChart.Resources.Appearance
 	/// </summary>
 	public void ResetPieThickness() 
 	{ 
-		this.pieThickness = DefaultConstants.DefaultPieThickness;
+		this.PieThickness = DefaultConstants.DefaultPieThickness;
 	}
 
 
