@@ -241,7 +241,7 @@ namespace Infragistics.Win.UltraWinEditors
 			}
 			set 
 			{
-				if ( value == null )
+				if ( value == null || value == System.DBNull.Value )
 				{
 					if ( this.valueIsNull )
 						return;
@@ -267,9 +267,8 @@ namespace Infragistics.Win.UltraWinEditors
 				{
 					try
 					{
-						// Only DBNull can reach this branch, because a plain null is handled by
-						// the outer if. DBNull sets the flag without the UI refresh or
-						// ValueChanged event that the null branch performs.
+						// Neither null nor DBNull reaches this branch, because both are handled
+						// by the outer if.
 						if ( value == null || value == System.DBNull.Value )
 						{
 							this.valueIsNull = true;
