@@ -1072,6 +1072,8 @@ namespace Infragistics.Win.UltraWinEditors
 				// matched against the list. A match is cached so the next read skips the lookup.
 				// Text that matches no item is returned as the value itself, except in
 				// DropDownList style, where free text never counts as a value.
+				this.VerifySelectedIndex( ref this.cachedSelectedIndex );
+
 				if ( cachedSelectedIndex == -1 )
 				{
 					if ( this.DropDownStyle == DropDownStyle.DropDownList )
@@ -2590,7 +2592,12 @@ namespace Infragistics.Win.UltraWinEditors
 				// ExitEditMode fails then we don't set the focus to some other control.
 				//
 				if ( this.IsInEditMode && ! this.AlwaysInEditMode)
+				{
 					this.ExitEditMode( );
+
+					if ( this.IsInEditMode )
+						return;
+				}
 				
 				// Set this flag here so even if we attempt to get into edit mode by the time
 				// the focus switches, the control won't be able to.
