@@ -471,7 +471,7 @@ namespace Infragistics.Win.UltraWinEditors
 				return -1;
 
 			// Check if the display text of the item in the combobox matches the searched text.
-			if ( s.Equals( FontNameEditor.InternalValueList.ValueListItems[ dataIdx ].DisplayText ) )
+			if ( 0 == string.Compare( s, FontNameEditor.InternalValueList.ValueListItems[ dataIdx ].DisplayText, true ) )
 				return dataIdx;
 
 			return -1;
@@ -505,7 +505,7 @@ namespace Infragistics.Win.UltraWinEditors
 				return -1;
 			
 			// Check if the display text of the item in the combobox matches the searched text.
-			if ( s.Equals( FontNameEditor.InternalValueList.ValueListItems[ dataIdx ].DisplayText ) )
+			if ( 0 == string.Compare( s, FontNameEditor.InternalValueList.ValueListItems[ dataIdx ].DisplayText, true ) )
 				return dataIdx;
 
 			return -1;
