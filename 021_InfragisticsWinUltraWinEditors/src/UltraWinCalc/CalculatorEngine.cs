@@ -369,8 +369,8 @@ namespace Infragistics.Win.UltraWinEditors.UltraWinCalc
 						: double.Parse( this.MemoryValue.Key, this.FormatProvider );
 
 					memoryValue += tempValue;
-					// A double sum is stored using the current culture's ToString.
-					MemoryValue.Key = memoryValue.ToString();
+					// A double sum is stored in invariant form.
+					MemoryValue.Key = memoryValue.ToString( this.FormatProvider );
 				}
 			}
 			catch 
@@ -399,7 +399,7 @@ namespace Infragistics.Win.UltraWinEditors.UltraWinCalc
 				}
 
 				memoryValue += number;
-				this.MemoryValue.Key = memoryValue.ToString( );
+				this.MemoryValue.Key = memoryValue.ToString( this.FormatProvider );
 			}
 			catch 
 			{
@@ -453,7 +453,7 @@ namespace Infragistics.Win.UltraWinEditors.UltraWinCalc
 		/// <param name="number">Number to store in memory.</param>
 		public void MemoryStore(decimal number)
 		{
-			this.memoryValue.Key = number.ToString();
+			this.memoryValue.Key = number.ToString( this.FormatProvider );
 		}
 
 		/// <summary>
@@ -801,11 +801,11 @@ namespace Infragistics.Win.UltraWinEditors.UltraWinCalc
 				{
 					negSign = System.Globalization.NumberFormatInfo.CurrentInfo.NegativeSign;
 
-					decimal.Parse( this.CurrentValue.Key, this.FormatProvider );
+					decimal parsedValue = decimal.Parse( this.CurrentValue.Key, this.FormatProvider );
 					// A dummySignValue below 1 means +/- was toggled to negative. The sign is
-					// added to both the display and the stored key only when the display has none
-					// yet. The parse above skips this when the key is not a plain number.
-					if ( this.dummySignValue < 1 && Microsoft.VisualBasic.Strings.InStr( displayText, negSign, Microsoft.VisualBasic.CompareMethod.Text ) == 0 )
+					// added to both the display and the stored key only when the value is zero
+					// and the display has none yet. The parse above skips this when the key is not a plain number.
+					if ( this.dummySignValue < 1 && parsedValue == 0 && Microsoft.VisualBasic.Strings.InStr( displayText, negSign, Microsoft.VisualBasic.CompareMethod.Text ) == 0 )
 					{
 						displayText = negSign + displayText;
 						this.CurrentValue.Key = negSign + this.CurrentValue.Key;
@@ -1180,7 +1180,7 @@ namespace Infragistics.Win.UltraWinEditors.UltraWinCalc
 								// The whole pending expression collapses into a single numeric
 								// result, which becomes the new current value.
 								ButtonArrayList.Clear();
-								CalculatorButton resultButton = new CalculatorButton( currentNumberObject.ToString( ), 
+								CalculatorButton resultButton = new CalculatorButton( ((IFormattable)currentNumberObject).ToString( null, this.FormatProvider ), 
 									CalculatorButtonType.Numeric );
 							
 								ButtonArrayList.Insert(0,resultButton);
