@@ -101,6 +101,33 @@ namespace Charts.Tests
             Assert.Subset(Texts(scene).ToList().ToHashSet(), Legenda.Concat(Mines).ToHashSet());
             Assert.NotNull(chart.Render());
         }
+
+        [Fact]
+        public void BarChart_LegendOnTheRight_ThatRunsOutOfRoom_ShowsTheMoreNoteInsideTheChart()
+        {
+            // The account statistics' bar chart: legend on the right, a quarter of the width, with
+            // that screen's margins, in a low chart so that the entries need more columns than fit.
+            ChartHost chart = new ChartHost(800, 140);
+            chart.ResetData();
+            chart.Legend.Visible = true;
+            chart.ChartType = ChartType.BarChart;
+            chart.Legend.Location = LegendLocation.Right;
+            chart.Legend.SpanPercentage = 25;
+            chart.Legend.Margins.Left = 5;
+            chart.Legend.Margins.Right = 10;
+            chart.Legend.Margins.Top = 15;
+            chart.Legend.Margins.Bottom = 90;
+            chart.Data.DataSource = YearlyStatistics();
+            chart.Data.DataBind();
+            for (int c = 1; c <= 4; c++) chart.Data.IncludeColumn(c, true);
+            chart.Data.SetColumnLabels(Legenda);
+            chart.Data.SetRowLabels(Mines);
+            SceneGraph scene = chart.Draw();
+            Text[] entries = scene.Cast<Primitive>().OfType<Text>().Where(t => Legenda.Contains(t.GetTextString()) && t.bounds.Width > 0).ToArray();
+            Assert.NotEmpty(entries);
+            Assert.All(entries, t => Assert.True(t.bounds.X < 800, t.GetTextString() + " drawn at x=" + t.bounds.X));
+            Assert.Contains("more...", Texts(scene));
+        }
     }
 
     /// <summary>
