@@ -128,6 +128,23 @@ namespace Charts.Tests
             Assert.All(entries, t => Assert.True(t.bounds.X < 800, t.GetTextString() + " drawn at x=" + t.bounds.X));
             Assert.Contains("more...", Texts(scene));
         }
+
+        [Fact]
+        public void ColumnChart_WithBorder_DrawsTheBottomTitleBetweenTheColumnsAndTheBorder()
+        {
+            ChartHost chart = SetUp(ChartType.ColumnChart);
+            IChartComponent component = chart;
+            ((BorderAppearance)component.GetChartAppearance(ChartAppearanceTypes.Border)).Thickness = 10;
+            TitleAppearance bottom = (TitleAppearance)component.GetChartAppearance(ChartAppearanceTypes.TitleBottom);
+            bottom.Visible = true;
+            bottom.Extent = 30;
+            bottom.Text = "Months";
+            SceneGraph scene = chart.Draw();
+            Text title = scene.Cast<Primitive>().OfType<Text>().Single(t => t.GetTextString() == "Months");
+            int columnsBottom = scene.Cast<Primitive>().OfType<Box>().Where(b => b.row >= 0 && b.column >= 0).Max(b => b.rect.Bottom);
+            Assert.True(title.bounds.Top >= columnsBottom, "title at y=" + title.bounds.Top + ", columns down to y=" + columnsBottom);
+            Assert.Equal(500 - 10, title.bounds.Bottom);
+        }
     }
 
     /// <summary>
