@@ -145,6 +145,18 @@ namespace Charts.Tests
             Assert.True(title.bounds.Top >= columnsBottom, "title at y=" + title.bounds.Top + ", columns down to y=" + columnsBottom);
             Assert.Equal(500 - 10, title.bounds.Bottom);
         }
+
+        [Fact]
+        public void DataFilter_ColumnIncludedBetweenOthers_KeepsSourceOrder()
+        {
+            Infragistics.UltraChart.Data.ChartDataFilter filter = new Infragistics.UltraChart.Data.ChartDataFilter(new Infragistics.UltraChart.Data.DataTableToChartAdapter(YearlyStatistics()));
+            filter.IncludeColumn(1, true);
+            filter.IncludeColumn(4, true);
+            filter.IncludeColumn(2, true);
+            Assert.Equal(new[] { 1, 2, 4 }, Enumerable.Range(0, 3).Select(filter.GetRealColumnNumber).ToArray());
+            Assert.True(filter.IsColumnIncluded(1));
+            Assert.Equal(16.0, filter.GetValue(6, 0));
+        }
     }
 
     /// <summary>
