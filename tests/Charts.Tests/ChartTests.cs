@@ -157,6 +157,19 @@ namespace Charts.Tests
             Assert.True(filter.IsColumnIncluded(1));
             Assert.Equal(16.0, filter.GetValue(6, 0));
         }
+
+        [Fact]
+        public void ColumnChart_IntegerAxisLabels_ShowSumsPastInt32()
+        {
+            ChartHost chart = SetUp(ChartType.ColumnChart);
+            DataTable t = YearlyStatistics().Clone();
+            foreach (DataColumn c in t.Columns) if (c.DataType == typeof(int)) c.DataType = typeof(double);
+            foreach (DataRow r in YearlyStatistics().Rows) t.Rows.Add(r[0], r[1], r[2], r[3], 3e9);
+            chart.Data.DataSource = t;
+            chart.Data.DataBind();
+            chart.Axis.Y.Labels.ItemFormatString = "<DATA_VALUE:D>";
+            Assert.Contains("3000000000", Texts(chart.Draw()));
+        }
     }
 
     /// <summary>
