@@ -93,8 +93,6 @@ namespace Infragistics.UltraChart.Resources.Appearance
 			}
 			set
 			{
-				// The colour setters redraw the chart, but their Reset methods write the field
-				// directly and do not notify anything.
 				this.positiverangecolor = value;
 				UpdateAll( false, true );
 			}
@@ -114,9 +112,7 @@ namespace Infragistics.UltraChart.Resources.Appearance
 		/// </summary>
 		public void ResetPositiveRangeColor()
 		{
-			// Resetting does not redraw the chart, so the old colour stays on screen until the
-			// next update.
-			this.positiverangecolor = DefaultConstants.DefaultCandlePositiveRangeColor;
+			this.PositiveRangeColor = DefaultConstants.DefaultCandlePositiveRangeColor;
 		}
 		#endregion // PositiveRangeColor Property
 
@@ -153,7 +149,7 @@ namespace Infragistics.UltraChart.Resources.Appearance
 		/// </summary>
 		public void ResetNegativeRangeColor()
 		{
-			this.negativerangecolor = DefaultConstants.DefaultCandleNegativeRangeColor;
+			this.NegativeRangeColor = DefaultConstants.DefaultCandleNegativeRangeColor;
 		}
 		#endregion // NegativeRangeColor Property
 		
@@ -190,7 +186,7 @@ namespace Infragistics.UltraChart.Resources.Appearance
 		/// </summary>
 		public void ResetWickColor()
 		{
-			this.candlelinecolor = DefaultConstants.DefaultCandleLineColor;
+			this.WickColor = DefaultConstants.DefaultCandleLineColor;
 		}
 		#endregion //WickColor Property
 
@@ -227,7 +223,7 @@ namespace Infragistics.UltraChart.Resources.Appearance
 		/// </summary>
 		public void ResetVolumeColor()
 		{
-			this.volumeBarColor = DefaultConstants.DefaultCandleVolumeBarColor;
+			this.VolumeColor = DefaultConstants.DefaultCandleVolumeBarColor;
 		}
 		#endregion //VolumeColor Property
 
@@ -267,7 +263,7 @@ namespace Infragistics.UltraChart.Resources.Appearance
 		/// </summary>
 		public void ResetWickThickness()
 		{
-			this.candlelinethickness = DefaultConstants.DefaultCandleLineThickness;
+			this.WickThickness = DefaultConstants.DefaultCandleLineThickness;
 		}
 		#endregion // WickThickness Property
 
@@ -304,9 +300,7 @@ namespace Infragistics.UltraChart.Resources.Appearance
 		/// </summary>
 		public void ResetVolumeVisible()
 		{
-			// Like the other candle resets, this writes the field only and does not call
-			// UpdateAll.
-			this.showvolume = DefaultConstants.DefaultCandleShowVolume;
+			this.VolumeVisible = DefaultConstants.DefaultCandleShowVolume;
 		}
 		#endregion // VolumeVisible Property
 
@@ -343,7 +337,7 @@ namespace Infragistics.UltraChart.Resources.Appearance
 		/// </summary>
 		public void ResetHighLowVisible()
 		{
-			this.showhighlow = DefaultConstants.DefaultCandleHighLow;
+			this.HighLowVisible = DefaultConstants.DefaultCandleHighLow;
 		}
 		#endregion // HighLowVisible Property
 
@@ -380,7 +374,7 @@ namespace Infragistics.UltraChart.Resources.Appearance
 		/// </summary>
 		public void ResetOpenCloseVisible()
 		{
-			this.showopenclose = DefaultConstants.DefaultCandleOpenClose;
+			this.OpenCloseVisible = DefaultConstants.DefaultCandleOpenClose;
 		}
 		#endregion // OpenCloseVisible Property
 
@@ -420,8 +414,7 @@ namespace Infragistics.UltraChart.Resources.Appearance
 		/// </summary>
 		public void ResetSkipN()
 		{
-			// The default is restored without a redraw.
-			this.skipn = DefaultConstants.DefaultCandleSkipN;
+			this.SkipN = DefaultConstants.DefaultCandleSkipN;
 		}
 		#endregion // SkipN Property
 		
