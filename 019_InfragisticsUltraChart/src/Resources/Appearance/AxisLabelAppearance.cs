@@ -386,8 +386,7 @@ namespace Infragistics.UltraChart.Resources.Appearance
 		/// </summary>
 		public void ResetFontColor()
 		{
-			// This writes the field directly, so no parent update happens on reset.
-			this.fontColor = DefaultConstants.DefaultTitleFontColor; 
+			this.FontColor = DefaultConstants.DefaultTitleFontColor; 
 		}
 		
 		
