@@ -715,11 +715,11 @@ namespace Infragistics.UltraChart.Resources.Appearance
 		[EditorBrowsable(EditorBrowsableState.Never)]
 		public bool ShouldSerialize()
 		{
-			// The || operator stops at the first true result. FontColor and Margins are not part
-			// of this check.
+			// The || operator stops at the first true result. Margins is not part of this check.
 			return ShouldSerializeClipText() ||
 			ShouldSerializeExtent() ||
 			ShouldSerializeFont() ||
+			ShouldSerializeFontColor() ||
 			ShouldSerializeFontSizeBestFit() ||
 			ShouldSerializeHorizontalAlign() ||
 			ShouldSerializeLocation() ||
