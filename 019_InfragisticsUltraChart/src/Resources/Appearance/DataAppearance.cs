@@ -94,9 +94,7 @@ namespace Infragistics.UltraChart.Resources.Appearance
         [EditorBrowsable(EditorBrowsableState.Never)]
         public bool ShouldSerialize()
 		{
-			// DataMember is not included here, so a chart whose only change is DataMember reports
-			// false.
-			return ShouldSerializeDataSource() || ShouldSerializeRowLabelsColumn() || ShouldSerializeSwapRowsAndColumns() || 
+			return ShouldSerializeDataSource() || ShouldSerializeDataMember() || ShouldSerializeRowLabelsColumn() || ShouldSerializeSwapRowsAndColumns() || 
 				ShouldSerializeUseRowLabelsColumn() || ShouldSerializeZeroAligned();
 		}
 
