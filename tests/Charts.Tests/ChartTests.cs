@@ -101,6 +101,75 @@ namespace Charts.Tests
             Assert.Subset(Texts(scene).ToList().ToHashSet(), Legenda.Concat(Mines).ToHashSet());
             Assert.NotNull(chart.Render());
         }
+
+        [Fact]
+        public void BarChart_LegendOnTheRight_ThatRunsOutOfRoom_ShowsTheMoreNoteInsideTheChart()
+        {
+            // The account statistics' bar chart: legend on the right, a quarter of the width, with
+            // that screen's margins, in a low chart so that the entries need more columns than fit.
+            ChartHost chart = new ChartHost(800, 140);
+            chart.ResetData();
+            chart.Legend.Visible = true;
+            chart.ChartType = ChartType.BarChart;
+            chart.Legend.Location = LegendLocation.Right;
+            chart.Legend.SpanPercentage = 25;
+            chart.Legend.Margins.Left = 5;
+            chart.Legend.Margins.Right = 10;
+            chart.Legend.Margins.Top = 15;
+            chart.Legend.Margins.Bottom = 90;
+            chart.Data.DataSource = YearlyStatistics();
+            chart.Data.DataBind();
+            for (int c = 1; c <= 4; c++) chart.Data.IncludeColumn(c, true);
+            chart.Data.SetColumnLabels(Legenda);
+            chart.Data.SetRowLabels(Mines);
+            SceneGraph scene = chart.Draw();
+            Text[] entries = scene.Cast<Primitive>().OfType<Text>().Where(t => Legenda.Contains(t.GetTextString()) && t.bounds.Width > 0).ToArray();
+            Assert.NotEmpty(entries);
+            Assert.All(entries, t => Assert.True(t.bounds.X < 800, t.GetTextString() + " drawn at x=" + t.bounds.X));
+            Assert.Contains("more...", Texts(scene));
+        }
+
+        [Fact]
+        public void ColumnChart_WithBorder_DrawsTheBottomTitleBetweenTheColumnsAndTheBorder()
+        {
+            ChartHost chart = SetUp(ChartType.ColumnChart);
+            IChartComponent component = chart;
+            ((BorderAppearance)component.GetChartAppearance(ChartAppearanceTypes.Border)).Thickness = 10;
+            TitleAppearance bottom = (TitleAppearance)component.GetChartAppearance(ChartAppearanceTypes.TitleBottom);
+            bottom.Visible = true;
+            bottom.Extent = 30;
+            bottom.Text = "Months";
+            SceneGraph scene = chart.Draw();
+            Text title = scene.Cast<Primitive>().OfType<Text>().Single(t => t.GetTextString() == "Months");
+            int columnsBottom = scene.Cast<Primitive>().OfType<Box>().Where(b => b.row >= 0 && b.column >= 0).Max(b => b.rect.Bottom);
+            Assert.True(title.bounds.Top >= columnsBottom, "title at y=" + title.bounds.Top + ", columns down to y=" + columnsBottom);
+            Assert.Equal(500 - 10, title.bounds.Bottom);
+        }
+
+        [Fact]
+        public void DataFilter_ColumnIncludedBetweenOthers_KeepsSourceOrder()
+        {
+            Infragistics.UltraChart.Data.ChartDataFilter filter = new Infragistics.UltraChart.Data.ChartDataFilter(new Infragistics.UltraChart.Data.DataTableToChartAdapter(YearlyStatistics()));
+            filter.IncludeColumn(1, true);
+            filter.IncludeColumn(4, true);
+            filter.IncludeColumn(2, true);
+            Assert.Equal(new[] { 1, 2, 4 }, Enumerable.Range(0, 3).Select(filter.GetRealColumnNumber).ToArray());
+            Assert.True(filter.IsColumnIncluded(1));
+            Assert.Equal(16.0, filter.GetValue(6, 0));
+        }
+
+        [Fact]
+        public void ColumnChart_IntegerAxisLabels_ShowSumsPastInt32()
+        {
+            ChartHost chart = SetUp(ChartType.ColumnChart);
+            DataTable t = YearlyStatistics().Clone();
+            foreach (DataColumn c in t.Columns) if (c.DataType == typeof(int)) c.DataType = typeof(double);
+            foreach (DataRow r in YearlyStatistics().Rows) t.Rows.Add(r[0], r[1], r[2], r[3], 3e9);
+            chart.Data.DataSource = t;
+            chart.Data.DataBind();
+            chart.Axis.Y.Labels.ItemFormatString = "<DATA_VALUE:D>";
+            Assert.Contains("3000000000", Texts(chart.Draw()));
+        }
     }
 
     /// <summary>
