@@ -1,5 +1,5 @@
 ''' <summary>
-''' The control's layout, which the first commit lacks: the nav bar with its four groups (data
+''' The control's layout: the nav bar with its four groups (data
 ''' entry keys, plaque/calculus/bleeding/suppuration marks, exams, red-flag limits) left, the chart
 ''' grid right. The grid's rows are bound to dsPerio.PerioGrid: a three-site row reads the columns
 ''' "<row name>|0" to "|2", a one-cell row the column named like the row.
