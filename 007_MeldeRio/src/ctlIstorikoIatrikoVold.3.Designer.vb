@@ -1,4 +1,0 @@
-Partial Class ctlIstorikoIatrikoVold
-    Inherits MeldeRio.ctlIstorikoBase
-
-End Class
