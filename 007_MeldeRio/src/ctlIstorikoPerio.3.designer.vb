@@ -1,4 +1,0 @@
-Partial Class ctlIstorikoPerio
-    Inherits MeldeRio.ctlIstorikoBase
-
-End Class
