@@ -435,7 +435,7 @@ namespace Infragistics.UltraChart.Core.Layers
 			return (p);
 		}
 
-		public static double AataToAngleLinear (double dataMin, double dataMax, double thetaMin, double thetaMax, double ithData)
+		public static double DataToAngleLinear (double dataMin, double dataMax, double thetaMin, double thetaMax, double ithData)
 		{
 			// Scales ithData itself by the angle range per data unit; neither thetaMin nor dataMin
 			// is used as an offset.

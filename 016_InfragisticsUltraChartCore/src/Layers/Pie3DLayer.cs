@@ -228,7 +228,7 @@ namespace Infragistics.UltraChart.Core.Layers
 
 				// This is the slice's sweep in degrees, proportional to its share. Example: 25 out
 				// of 100 adds 90 degrees.
-				endAngleDegree = firstSliceAngleDegree + 180*Axis.AataToAngleLinear(
+				endAngleDegree = firstSliceAngleDegree + 180*Axis.DataToAngleLinear(
 					0, tempTotalVal, 0, 2*Math.PI, Math.Abs(cumulative)
 					)/Math.PI;
 
@@ -340,7 +340,7 @@ namespace Infragistics.UltraChart.Core.Layers
 			{
 				percent=Math.Abs(this.othersCumulativeTotal)*100/tempTotalVal;
 
-				endAngleDegree = firstSliceAngleDegree + 180*Axis.AataToAngleLinear(
+				endAngleDegree = firstSliceAngleDegree + 180*Axis.DataToAngleLinear(
 					0, tempTotalVal, 0, 2*Math.PI, Math.Abs(this.othersCumulativeTotal)
 					)/Math.PI;
 			

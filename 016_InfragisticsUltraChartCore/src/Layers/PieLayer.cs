@@ -192,7 +192,7 @@ namespace Infragistics.UltraChart.Core.Layers
 				// the minimum of the data... So we would just use Math.Abs(angle)
 				// instead of (MinRadiusForUse + Math.Abs(angle)).
 				
-				fraction						= Axis.AataToAngleLinear(0, total,
+				fraction						= Axis.DataToAngleLinear(0, total,
 																			0, 2*Math.PI,
 																			Math.Abs(angle));
 
@@ -269,7 +269,7 @@ namespace Infragistics.UltraChart.Core.Layers
 				percent						= Math.Abs(othersCumulativeTotal)*100/total;
 								
 
-				fraction				    = Axis.AataToAngleLinear(0,												total,
+				fraction				    = Axis.DataToAngleLinear(0,												total,
 																		0,												Math.PI*2,
 																		Math.Abs(othersCumulativeTotal));
 
