@@ -55,20 +55,20 @@ namespace Infragistics.UltraChart.Core {
 
 			// Children are searched before their parent, depth first, so the first nested match
 			// wins over the container that holds it.
-			for (int x1=0; x1 < primitives.Count; x1++) {
+			for (int i=0; i < primitives.Count; i++) {
 
-				if (((Primitive)(primitives[x1])).GetPrimitives() != null) {
-					Primitive ptmp = RecursePrimitivesRowColumn((IList)((Primitive)(primitives[x1])).GetPrimitives(), row, column);
-					if (ptmp != null) 
-						return ptmp;
+				if (((Primitive)(primitives[i])).GetPrimitives() != null) {
+					Primitive childMatch = RecursePrimitivesRowColumn((IList)((Primitive)(primitives[i])).GetPrimitives(), row, column);
+					if (childMatch != null) 
+						return childMatch;
 				}
 
 				// Only primitives with hitMe set can match; with duplicate row and column pairs
 				// the earliest in list order is returned.
-				if (((Primitive)(primitives[x1])).hitMe && 
-					((Primitive)(primitives[x1])).row == row &&
-					((Primitive)(primitives[x1])).column == column)
-					return (Primitive)(primitives[x1]);
+				if (((Primitive)(primitives[i])).hitMe && 
+					((Primitive)(primitives[i])).row == row &&
+					((Primitive)(primitives[i])).column == column)
+					return (Primitive)(primitives[i]);
 			}
 			// Null means no hit-enabled primitive carries this row and column, including when the
 			// scene is empty.
@@ -84,16 +84,16 @@ namespace Infragistics.UltraChart.Core {
 		Primitive RecursePrimitivesHitTest(IList primitives, Point point) {
 			// Children are tested before the parent, so a shape drawn inside a group is found
 			// ahead of the group's own bounds.
-			for (int x1=0; x1 < primitives.Count; x1++) {
+			for (int i=0; i < primitives.Count; i++) {
 
-				if (((Primitive)(primitives[x1])).GetPrimitives() != null) {
-					Primitive ptmp = RecursePrimitivesHitTest((IList)((Primitive)(primitives[x1])).GetPrimitives(), point);
-					if (ptmp != null) 
-						return ptmp;
+				if (((Primitive)(primitives[i])).GetPrimitives() != null) {
+					Primitive childMatch = RecursePrimitivesHitTest((IList)((Primitive)(primitives[i])).GetPrimitives(), point);
+					if (childMatch != null) 
+						return childMatch;
 				} 
 				
-				if (((Primitive)(primitives[x1])).HitTest(point)) {
-					return (Primitive)(primitives[x1]);
+				if (((Primitive)(primitives[i])).HitTest(point)) {
+					return (Primitive)(primitives[i]);
 				}
 			}
 			return null;

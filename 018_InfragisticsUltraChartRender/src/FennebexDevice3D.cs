@@ -648,8 +648,8 @@ namespace Infragistics.UltraChart.Render
 						startX = ( float )this.program[ ++PC ];
 						startY = ( float )this.program[ ++PC ];
 						PC ++; 	
-						int  ofss = ( int )this.program[ ++PC ];
-						object legend = this.dictionary[ ofss ];
+						int  labelEntry = ( int )this.program[ ++PC ];
+						object legend = this.dictionary[ labelEntry ];
 						if ( legend is Text3D )
 						{
 							Text3D lgnd = ( Text3D )legend;

@@ -213,9 +213,9 @@ namespace Infragistics.UltraChart.Render
 			// WedgeThickness along the orientation axis.
 			for ( i = 0; i < 2; i++ )  // make the top and bottom faces
 			{
-				int thisSeteist;
+				int vertexCount;
 
-				thisSeteist = 0;
+				vertexCount = 0;
 				index[i]    = new int[totalparts];
         
 				// The centre vertex comes first so each face is a fan starting at the hub; an
@@ -223,30 +223,30 @@ namespace Infragistics.UltraChart.Render
 				switch (pie.Orientation)
 				{
 					case 0: // X Orientation
-						points[pIndex++] = index[i][thisSeteist++] =
+						points[pIndex++] = index[i][vertexCount++] =
 							AddVector3D ( new Primitives.Vector3D( ( pie.Center.x + i*pie.WedgeThickness ),
 							pie.Center.y, pie.Center.z) ); break;
 					case 1: // Y Orientation
-						points[pIndex++] = index[i][thisSeteist++] =
+						points[pIndex++] = index[i][vertexCount++] =
 							AddVector3D ( new Primitives.Vector3D( pie.Center.x,
 							( pie.Center.y + i*pie.WedgeThickness ), pie.Center.z) ); break;
 					case 2: // Z Orientation
-						points[pIndex++] = index[i][thisSeteist++] =
+						points[pIndex++] = index[i][vertexCount++] =
 							AddVector3D ( new Primitives.Vector3D( pie.Center.x, pie.Center.y,
 							( pie.Center.z + i*pie.WedgeThickness ) ) ); break;
 
 				}
-				points[pIndex++] = index[i][thisSeteist++] = AddVector3D(getPartitionVector(pie, i, pie.StartAngle));
+				points[pIndex++] = index[i][vertexCount++] = AddVector3D(getPartitionVector(pie, i, pie.StartAngle));
 
 				// The step loop is skipped when the span is no larger than one increment, leaving
 				// only the start and end edge vertices.
 				for (j = pie.StartAngle + increment; ((increment < angleSpan) &
 					(j <= pie.EndAngle)); j += increment)
-					points[pIndex++] = index[i][thisSeteist++] = AddVector3D(getPartitionVector(pie, i, j));
+					points[pIndex++] = index[i][vertexCount++] = AddVector3D(getPartitionVector(pie, i, j));
 				
 				// The end angle is always added explicitly so the edge lands exactly on EndAngle
 				// even when the span is not a multiple of the increment.
-				points[pIndex++] = index[i][thisSeteist++] = AddVector3D(getPartitionVector(pie, i, pie.EndAngle));
+				points[pIndex++] = index[i][vertexCount++] = AddVector3D(getPartitionVector(pie, i, pie.EndAngle));
 
 				if ( i == 0 )
 				{

@@ -136,7 +136,7 @@ namespace Infragistics.UltraChart.Core.Layers
 
 			// These labels are only measured to estimate the leader length; the real slice labels
 			// are rebuilt in the slice loop.
-			string[] temp = new string[rows];
+			string[] labelTexts = new string[rows];
 
 			ChartCore.Environment["LABEL_RENDER_LOCATION"]=LabelRenderLocation.AboveLayers;
 			for (i = 0; i < rows; i++)
@@ -146,11 +146,11 @@ namespace Infragistics.UltraChart.Core.Layers
 				ChartCore.Environment[DefaultConstants.EnvDataValue]=data.GetValue(i,column);
   			    ChartCore.Environment[DefaultConstants.EnvPercentValue]=(Math.Abs(data.GetValue(i,column))*100)/tempTotalVal;
 					
-				temp[i]=LabelFormatter.ReplaceKeywords(pca.Labels.FormatString);
+				labelTexts[i]=LabelFormatter.ReplaceKeywords(pca.Labels.FormatString);
 			}
 				
 			int lableOffset = 15;
-			int labelsWidth = Infragistics.UltraChart.Core.Util.Platform.GetStringArrayAverageSizePixels(temp,pca.Labels.Font,100);
+			int labelsWidth = Infragistics.UltraChart.Core.Util.Platform.GetStringArrayAverageSizePixels(labelTexts,pca.Labels.Font,100);
 
 			int defaultLeaderLength = labelsWidth+lableOffset;
 
