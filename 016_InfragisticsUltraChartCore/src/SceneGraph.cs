@@ -58,7 +58,7 @@ namespace Infragistics.UltraChart.Core {
 			for (int i=0; i < primitives.Count; i++) {
 
 				if (((Primitive)(primitives[i])).GetPrimitives() != null) {
-					Primitive childMatch = RecursePrimitivesRowColumn((IList)((Primitive)(primitives[i])).GetPrimitives(), row, column);
+					Primitive childMatch = RecursePrimitivesRowColumn(((Primitive)(primitives[i])).GetPrimitives(), row, column);
 					if (childMatch != null) 
 						return childMatch;
 				}
@@ -87,7 +87,7 @@ namespace Infragistics.UltraChart.Core {
 			for (int i=0; i < primitives.Count; i++) {
 
 				if (((Primitive)(primitives[i])).GetPrimitives() != null) {
-					Primitive childMatch = RecursePrimitivesHitTest((IList)((Primitive)(primitives[i])).GetPrimitives(), point);
+					Primitive childMatch = RecursePrimitivesHitTest(((Primitive)(primitives[i])).GetPrimitives(), point);
 					if (childMatch != null) 
 						return childMatch;
 				} 

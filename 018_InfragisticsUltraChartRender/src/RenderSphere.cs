@@ -18,22 +18,22 @@ namespace Infragistics.UltraChart.Render
 
       // The position is scaled by 300 into device pixels and used as the ellipse's top-left
       // corner.
-      float posx = ( (float)s.pos.x * 300f );
-      float posy = ( (float)s.pos.y * 300f );
+      float posx = ( s.pos.x * 300f );
+      float posy = ( s.pos.y * 300f );
 
       if (s.drawColor != Color.Transparent)
       {
         // The radius is used as the full width and height of the ellipse.
         g.DrawEllipse(Render.GetLinePen(s.drawColor, s.drawThickness, s.lineStyle), 
                       posx, posy, 
-                      (float)s.radius, (float)s.radius);
+                      s.radius, s.radius);
       }
 
       if (s.fillColor != Color.Transparent)
       {
         g.FillEllipse(new SolidBrush(s.fillColor), 
                       posx, posy, 
-                      (float)s.radius, (float)s.radius);
+                      s.radius, s.radius);
       }
     }
   }

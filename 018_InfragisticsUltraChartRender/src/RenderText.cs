@@ -67,7 +67,7 @@ namespace Infragistics.UltraChart.Render
         // 6pt minimum above.
         float inc = (float)Math.Round((double)(specificFontSize * 0.15f), 0);
         double minTestSizeMult = 0.6;
-        if (((LabelStyle)ls).WrapText)
+        if (ls.WrapText)
         {
           // With wrapping, the limit is the width times the number of lines that fit the height.
           // For example, 60 high with 15-pixel lines gives 4 lines. The low mark is 60% of that.
@@ -99,7 +99,7 @@ namespace Infragistics.UltraChart.Render
 
             deleteFont = new Font(prev.FontFamily, specificFontSize);
             txtSize = g.MeasureString(t.GetTextString(), deleteFont);
-            ((LabelStyle)ls).Font = deleteFont;
+            ls.Font = deleteFont;
             prev = deleteFont;
             
             if (ls.WrapText)

@@ -36,7 +36,7 @@ namespace Infragistics.UltraChart.Render
           g.DrawPie( Render.GetLinePen(w.drawColor, w.drawThickness, w.lineStyle),
                              (float)w.topLeft.X, (float)w.topLeft.Y,
                              (float)pieW, (float)pieH,
-                             (float)w.startAngle, (float)w.angleSweep );
+                             w.startAngle, w.angleSweep );
         }
       }
 
@@ -47,7 +47,7 @@ namespace Infragistics.UltraChart.Render
         g.FillPie( new SolidBrush(w.fillColor), 
                            (float)w.topLeft.X, (float)w.topLeft.Y, 
                            (float)pieW, (float)pieH,
-                           (float)w.startAngle, (float)w.angleSweep );
+                           w.startAngle, w.angleSweep );
       }
     }
   }

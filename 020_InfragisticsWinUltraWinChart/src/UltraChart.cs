@@ -104,10 +104,10 @@ namespace Infragistics.Win.UltraWinChart
 			renderCS = new ChartRender(this);
 			renderCSForAdornments = new ChartRender(this);
 
-			chartLayer = (ChartLayer) chartCore.GetChartLayer();
-			titleLayer = (TitleLayer) chartCore.GetTitleLayer();
-			borderLayer = (BorderLayer) chartCore.GetBorderLayer();
-			adornmentLayer = (AdornmentLayer) chartCore.GetAdornmentLayer();
+			chartLayer = chartCore.GetChartLayer();
+			titleLayer = chartCore.GetTitleLayer();
+			borderLayer = chartCore.GetBorderLayer();
+			adornmentLayer = chartCore.GetAdornmentLayer();
 			crossHair = new CrossHairLayer(this, null);
 
 			// Opaque skips background erasing because Paint always draws a full image.
@@ -470,7 +470,7 @@ namespace Infragistics.Win.UltraWinChart
 				typeChanged = true;
 				// The chart layer is fetched again because ChartCore may supply a different layer
 				// for the new type.
-				this.chartLayer = (ChartLayer) chartCore.GetChartLayer();
+				this.chartLayer = chartCore.GetChartLayer();
 
 				this.InitializeChartTypeAppearance(value);
 
@@ -1668,7 +1668,7 @@ namespace Infragistics.Win.UltraWinChart
 			// The level is stored before the switch because Paint reads it to decide whether to
 			// rebuild.
 			this.cacheLevel = cacheLevel;
-			switch ((Infragistics.UltraChart.Shared.Styles.CacheLevel)cacheLevel)
+			switch (cacheLevel)
 			{
 				case Infragistics.UltraChart.Shared.Styles.CacheLevel.NO_CHART :
 				case Infragistics.UltraChart.Shared.Styles.CacheLevel.LAYOUT :

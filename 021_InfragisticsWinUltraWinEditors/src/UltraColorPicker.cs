@@ -394,7 +394,7 @@ namespace Infragistics.Win.UltraWinEditors
 			get { return ColorTranslator.ToOle(this.Color); }
 			// FromOle maps OLE system color indexes to system colors, so a set followed by a get
 			// need not return the same int.
-			set { this.Color = ColorTranslator.FromOle((int)value); }
+			set { this.Color = ColorTranslator.FromOle(value); }
 		}
 		
 		/// <summary>

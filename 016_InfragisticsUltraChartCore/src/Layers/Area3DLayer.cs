@@ -90,7 +90,7 @@ namespace Infragistics.UltraChart.Core.Layers
 			float zeroMappedToY = (float) Axis.DataToDoubleLinear(min, (double) max, 0f, (double) this.volume.y, zero);
 			// Each row's slab is 0.7 of one row's share of depth. For example, 4 rows in a depth
 			// of 300 gives 0.7 * 300 / 4 = 52.5.
-			float zwidth = (float) Axis.DataToDoubleLinear(0.0, (double) this.data.GetRowCount(), 0.0, (double) this.volume.z, (double) 0.7);
+			float zwidth = (float) Axis.DataToDoubleLinear(0.0, (double) this.data.GetRowCount(), 0.0, (double) this.volume.z, 0.7);
 
 			FennebexOff ifgone, ifgtwo;
 			Color fillColor, outlineColor;

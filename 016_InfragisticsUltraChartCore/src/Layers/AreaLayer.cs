@@ -121,7 +121,7 @@ namespace Infragistics.UltraChart.Core.Layers
 
 				}
 
-				LineStyle lineStyle = new LineStyle(((AreaChartAppearance)areaChartApp).LineStartCapStyle, ((AreaChartAppearance)areaChartApp).LineEndCapStyle, ((AreaChartAppearance)areaChartApp).LineDrawStyle);
+				LineStyle lineStyle = new LineStyle(areaChartApp.LineStartCapStyle, areaChartApp.LineEndCapStyle, areaChartApp.LineDrawStyle);
 				lineStyle.MidPointAnchors = areaChartApp.MidPointAnchors;
 
 				Polyline outerLine = new Polyline (pts, lineStyle);

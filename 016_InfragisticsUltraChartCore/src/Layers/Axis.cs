@@ -210,7 +210,7 @@ namespace Infragistics.UltraChart.Core.Layers
 			if ((drawingStyle & AxisStyle.AxisLineVisible)>0)
 			{
 				Line axisLine = new Line (axisLineStart, axisLineEnd);
-				axisLine.lineStyle = (LineStyle)lineStyle;
+				axisLine.lineStyle = lineStyle;
 				axisLine.drawColor = lineColor;
 				// A hidden line is still added to the scene, but with zero thickness.
 				if (lineVisible)
@@ -628,7 +628,7 @@ namespace Infragistics.UltraChart.Core.Layers
 			blueValue = blueValue < 0 ? 0 : blueValue;
 			
 			// get a new desired color
-			Color desiredColor = Color.FromArgb((int)startColor.A, (int)redValue, (int)greenValue, (int)blueValue);
+			Color desiredColor = Color.FromArgb((int)startColor.A, redValue, greenValue, blueValue);
 			return (desiredColor);
 		}		
 	}

@@ -236,7 +236,7 @@ namespace Infragistics.UltraChart.Core.Layers
 				Point here = new Point (innerDrawRect.X+currentHt+boundsBuffer, innerDrawRect.Bottom-currentHt-boundsBuffer);
 				Point labelStart = new Point (here.X, here.Y);
 				// Bubbles are stacked from the bottom upward until the top edge is reached.
-				while ((int)here.Y > (innerDrawRect.Y+currentHt+boundsBuffer))
+				while (here.Y > (innerDrawRect.Y+currentHt+boundsBuffer))
 				{
 					bubblePrimitive = GetBubble (bubbleAppearance.BubbleShape, here, currentHt);
 					bubblePrimitive.drawColor = colorModel.GetOutlineColor (0,0,0);
@@ -298,7 +298,7 @@ namespace Infragistics.UltraChart.Core.Layers
 
 			Point heretotop = new Point (innerDrawRect.Right-currentHeight-boundsBuffer, innerDrawRect.Top+currentHeight+boundsBuffer);
 			Point heretobottom = new Point (heretotop.X, heretotop.Y);
-			while ((int)heretotop.X > (innerDrawRect.X+currentHeight+boundsBuffer))
+			while (heretotop.X > (innerDrawRect.X+currentHeight+boundsBuffer))
 			{
 				bubblePrimitive = GetBubble (bubbleAppearance.BubbleShape, heretotop, currentHeight);
 				bubblePrimitive.drawColor = colorModel.GetOutlineColor (0,0,0);

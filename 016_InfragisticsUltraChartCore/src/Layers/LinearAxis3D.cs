@@ -113,7 +113,7 @@ namespace Infragistics.UltraChart.Core.Layers
 						}
 						else
 						{
-							ChartCore.Environment[DefaultConstants.EnvDataValue] = (double)value;
+							ChartCore.Environment[DefaultConstants.EnvDataValue] = value;
 						}
 						
 						ChartCore.Environment["LABEL_RENDER_LOCATION"] = LabelRenderLocation.AxisLine;
@@ -143,7 +143,7 @@ namespace Infragistics.UltraChart.Core.Layers
 						}
 						else
 						{
-							ChartCore.Environment[DefaultConstants.EnvDataValue] = (double)value;
+							ChartCore.Environment[DefaultConstants.EnvDataValue] = value;
 						}
 						
 						ChartCore.Environment["LABEL_RENDER_LOCATION"] = LabelRenderLocation.AxisLine;

@@ -242,7 +242,7 @@ namespace Infragistics.UltraChart.Core.Layers
 				{
 					// Example: a radius of 100 with a break percentage of 10 gives a drawn radius
 					// of 90.
-					breakDisplacement=	radius-(int)(pca.BreakDistancePercentage*radius/100);
+					breakDisplacement=	radius-(pca.BreakDistancePercentage*radius/100);
 				}
 				
 				if ( 
@@ -351,7 +351,7 @@ namespace Infragistics.UltraChart.Core.Layers
 
 				if(hasBrokenSlices)
 				{
-					breakDisplacement=	radius-(int)(pca.BreakDistancePercentage*radius/100);
+					breakDisplacement=	radius-(pca.BreakDistancePercentage*radius/100);
 				}
                     
 				if ( 

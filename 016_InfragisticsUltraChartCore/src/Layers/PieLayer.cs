@@ -135,7 +135,7 @@ namespace Infragistics.UltraChart.Core.Layers
 
 			int radius							= (outerBounds.Width < outerBounds.Height ? outerBounds.Width : outerBounds.Height)/2 - labelRoom;
 
-			int breakDistance					= (int)(appearance.BreakDistancePercentage * radius/100);
+			int breakDistance					= appearance.BreakDistancePercentage * radius/100;
 
 
 			double theta						= DegreeToRadian(appearance.StartAngle);
@@ -204,7 +204,7 @@ namespace Infragistics.UltraChart.Core.Layers
 
 				if (breakAllSlices)
 				{
-					maxRadius					= radius - (int)(appearance.BreakDistancePercentage * radius/100);
+					maxRadius					= radius - (appearance.BreakDistancePercentage * radius/100);
 				}
 
 				if (appearance.BreakAllSlices	 ||
@@ -278,7 +278,7 @@ namespace Infragistics.UltraChart.Core.Layers
 
 				if (breakAllSlices)
 				{
-					internalRadius			= radius - (int)(appearance.BreakDistancePercentage * radius/100);
+					internalRadius			= radius - (appearance.BreakDistancePercentage * radius/100);
 				}
 
 				if (appearance.BreakAllSlices	 ||

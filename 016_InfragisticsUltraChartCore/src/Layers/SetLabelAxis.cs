@@ -212,8 +212,8 @@ namespace Infragistics.UltraChart.Core.Layers
 							// (from bottom to top).
 							if ( (drawingStyle & AxisStyle.OrientationVertical ) > 0 )
 							{
-								int reverseColumnIdx = (int)this.data.GetColumnCount() - j - 1;
-								int reverseRowIdx = (int)this.data.GetRowCount() - i - 1;
+								int reverseColumnIdx = this.data.GetColumnCount() - j - 1;
+								int reverseRowIdx = this.data.GetRowCount() - i - 1;
 								// On a vertical axis the value is read from the mirrored row and
 								// column, so that it matches the reversed label order drawn bottom
 								// to top.
