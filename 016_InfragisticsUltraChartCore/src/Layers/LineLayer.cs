@@ -33,9 +33,7 @@ namespace Infragistics.UltraChart.Core.Layers
 		}
 		public override  Infragistics.UltraChart.Resources.Appearance.ChartAppearance GetAppearance()
 		{
-            ChartAppearance temp = component.GetChartAppearance(ChartAppearanceTypes.Linear);
-
-            return temp;
+            return component.GetChartAppearance(ChartAppearanceTypes.Linear);
 		}
 
 		/// <summary>
