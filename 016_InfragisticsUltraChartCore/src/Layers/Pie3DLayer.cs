@@ -136,7 +136,7 @@ namespace Infragistics.UltraChart.Core.Layers
 
 			// These labels are only measured to estimate the leader length; the real slice labels
 			// are rebuilt in the slice loop.
-			string[] temp = new string[rows];
+			string[] labelTexts = new string[rows];
 
 			ChartCore.Environment["LABEL_RENDER_LOCATION"]=LabelRenderLocation.AboveLayers;
 			for (i = 0; i < rows; i++)
@@ -146,11 +146,11 @@ namespace Infragistics.UltraChart.Core.Layers
 				ChartCore.Environment[DefaultConstants.EnvDataValue]=data.GetValue(i,column);
   			    ChartCore.Environment[DefaultConstants.EnvPercentValue]=(Math.Abs(data.GetValue(i,column))*100)/tempTotalVal;
 					
-				temp[i]=LabelFormatter.ReplaceKeywords(pca.Labels.FormatString);
+				labelTexts[i]=LabelFormatter.ReplaceKeywords(pca.Labels.FormatString);
 			}
 				
 			int lableOffset = 15;
-			int labelsWidth = Infragistics.UltraChart.Core.Util.Platform.GetStringArrayAverageSizePixels(temp,pca.Labels.Font,100);
+			int labelsWidth = Infragistics.UltraChart.Core.Util.Platform.GetStringArrayAverageSizePixels(labelTexts,pca.Labels.Font,100);
 
 			int defaultLeaderLength = labelsWidth+lableOffset;
 
@@ -228,7 +228,7 @@ namespace Infragistics.UltraChart.Core.Layers
 
 				// This is the slice's sweep in degrees, proportional to its share. Example: 25 out
 				// of 100 adds 90 degrees.
-				endAngleDegree = firstSliceAngleDegree + 180*Axis.AataToAngleLinear(
+				endAngleDegree = firstSliceAngleDegree + 180*Axis.DataToAngleLinear(
 					0, tempTotalVal, 0, 2*Math.PI, Math.Abs(cumulative)
 					)/Math.PI;
 
@@ -242,7 +242,7 @@ namespace Infragistics.UltraChart.Core.Layers
 				{
 					// Example: a radius of 100 with a break percentage of 10 gives a drawn radius
 					// of 90.
-					breakDisplacement=	radius-(int)(pca.BreakDistancePercentage*radius/100);
+					breakDisplacement=	radius-(pca.BreakDistancePercentage*radius/100);
 				}
 				
 				if ( 
@@ -340,7 +340,7 @@ namespace Infragistics.UltraChart.Core.Layers
 			{
 				percent=Math.Abs(this.othersCumulativeTotal)*100/tempTotalVal;
 
-				endAngleDegree = firstSliceAngleDegree + 180*Axis.AataToAngleLinear(
+				endAngleDegree = firstSliceAngleDegree + 180*Axis.DataToAngleLinear(
 					0, tempTotalVal, 0, 2*Math.PI, Math.Abs(this.othersCumulativeTotal)
 					)/Math.PI;
 			
@@ -351,7 +351,7 @@ namespace Infragistics.UltraChart.Core.Layers
 
 				if(hasBrokenSlices)
 				{
-					breakDisplacement=	radius-(int)(pca.BreakDistancePercentage*radius/100);
+					breakDisplacement=	radius-(pca.BreakDistancePercentage*radius/100);
 				}
                     
 				if ( 

@@ -135,7 +135,7 @@ namespace Infragistics.UltraChart.Core.Layers
 
 			int radius							= (outerBounds.Width < outerBounds.Height ? outerBounds.Width : outerBounds.Height)/2 - labelRoom;
 
-			int breakDistance					= (int)(appearance.BreakDistancePercentage * radius/100);
+			int breakDistance					= appearance.BreakDistancePercentage * radius/100;
 
 
 			double theta						= DegreeToRadian(appearance.StartAngle);
@@ -192,7 +192,7 @@ namespace Infragistics.UltraChart.Core.Layers
 				// the minimum of the data... So we would just use Math.Abs(angle)
 				// instead of (MinRadiusForUse + Math.Abs(angle)).
 				
-				fraction						= Axis.AataToAngleLinear(0, total,
+				fraction						= Axis.DataToAngleLinear(0, total,
 																			0, 2*Math.PI,
 																			Math.Abs(angle));
 
@@ -204,7 +204,7 @@ namespace Infragistics.UltraChart.Core.Layers
 
 				if (breakAllSlices)
 				{
-					maxRadius					= radius - (int)(appearance.BreakDistancePercentage * radius/100);
+					maxRadius					= radius - (appearance.BreakDistancePercentage * radius/100);
 				}
 
 				if (appearance.BreakAllSlices	 ||
@@ -269,7 +269,7 @@ namespace Infragistics.UltraChart.Core.Layers
 				percent						= Math.Abs(othersCumulativeTotal)*100/total;
 								
 
-				fraction				    = Axis.AataToAngleLinear(0,												total,
+				fraction				    = Axis.DataToAngleLinear(0,												total,
 																		0,												Math.PI*2,
 																		Math.Abs(othersCumulativeTotal));
 
@@ -278,7 +278,7 @@ namespace Infragistics.UltraChart.Core.Layers
 
 				if (breakAllSlices)
 				{
-					internalRadius			= radius - (int)(appearance.BreakDistancePercentage * radius/100);
+					internalRadius			= radius - (appearance.BreakDistancePercentage * radius/100);
 				}
 
 				if (appearance.BreakAllSlices	 ||
