@@ -15,27 +15,27 @@ Public Class frmMore
         '
 
         '-- Current year
-        Dim MyInt As Integer
-        Dim Tolist As Integer
-        Dim Fromlist As Integer
-        Dim o As GenLib.cGeneralObject
-        Dim o1 As GenLib.cGeneralObject
+        Dim YearOffset As Integer
+        Dim FromYear As Integer
+        Dim UntilYear As Integer
+        Dim oFrom As GenLib.cGeneralObject
+        Dim oUntil As GenLib.cGeneralObject
 
-        MyInt = 0
+        YearOffset = 0
 
         ' This builds 21 years for each list. cboFrom counts down from the current year, and
         ' cboUntil counts up from it.
         Do
-            Tolist = Now.Year - MyInt
-            Fromlist = Now.Year + MyInt
+            FromYear = Now.Year - YearOffset
+            UntilYear = Now.Year + YearOffset
 
-            o = New GenLib.cGeneralObject(Tolist.ToString, Tolist.ToString)
-            o1 = New GenLib.cGeneralObject(Fromlist.ToString, Fromlist.ToString)
+            oFrom = New GenLib.cGeneralObject(FromYear.ToString, FromYear.ToString)
+            oUntil = New GenLib.cGeneralObject(UntilYear.ToString, UntilYear.ToString)
 
-            cboFrom.Items.Add(o)
-            cboUntil.Items.Add(o1)
-            MyInt = MyInt + 1
-        Loop While MyInt <= 20
+            cboFrom.Items.Add(oFrom)
+            cboUntil.Items.Add(oUntil)
+            YearOffset = YearOffset + 1
+        Loop While YearOffset <= 20
 
         ' With the current year Y, the defaults are Y-1 in cboFrom and Y+3 in cboUntil. Both
         ' indices must stay below 21.
