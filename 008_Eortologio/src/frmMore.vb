@@ -317,16 +317,16 @@ Public Class frmMore
     End Sub
 
     Private Sub frmMore_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim Infra As New GenLib.cColors
+        Dim objColors As New GenLib.cColors
 
         ' Colours are stored as ARGB integer strings, the same form SaveFormData writes with
         ' ToArgb. The second argument is the default when a key is absent.
-        cboOnomastikes.SelectedColor = Color.FromKnownColor(Infra.ArgbToKnownColor(CType(PubSettings.Options.GetOption("ONOMASTIKES_COLOR", Color.DarkOrange.ToArgb.ToString), Integer)))
-        cboThriskeftikes.SelectedColor = Color.FromKnownColor(Infra.ArgbToKnownColor(CType(PubSettings.Options.GetOption("THRISKEFTIKES_COLOR", Color.ForestGreen.ToArgb.ToString), Integer)))
-        cboEthnikes.SelectedColor = Color.FromKnownColor(Infra.ArgbToKnownColor(CType(PubSettings.Options.GetOption("ETHNIKES_COLOR", Color.RoyalBlue.ToArgb.ToString), Integer)))
-        cboPagosmies.SelectedColor = Color.FromKnownColor(Infra.ArgbToKnownColor(CType(PubSettings.Options.GetOption("PAGOSMIES_COLOR", Color.Goldenrod.ToArgb.ToString), Integer)))
-        cboKinites.SelectedColor = Color.FromKnownColor(Infra.ArgbToKnownColor(CType(PubSettings.Options.GetOption("KINITES_COLOR", Color.ForestGreen.ToArgb.ToString), Integer)))
-        cboSimeiwseis.SelectedColor = Color.FromKnownColor(Infra.ArgbToKnownColor(CType(PubSettings.Options.GetOption("SIMEIWSEIS_COLOR", Color.Sienna.ToArgb.ToString), Integer)))
+        cboOnomastikes.SelectedColor = Color.FromKnownColor(objColors.ArgbToKnownColor(CType(PubSettings.Options.GetOption("ONOMASTIKES_COLOR", Color.DarkOrange.ToArgb.ToString), Integer)))
+        cboThriskeftikes.SelectedColor = Color.FromKnownColor(objColors.ArgbToKnownColor(CType(PubSettings.Options.GetOption("THRISKEFTIKES_COLOR", Color.ForestGreen.ToArgb.ToString), Integer)))
+        cboEthnikes.SelectedColor = Color.FromKnownColor(objColors.ArgbToKnownColor(CType(PubSettings.Options.GetOption("ETHNIKES_COLOR", Color.RoyalBlue.ToArgb.ToString), Integer)))
+        cboPagosmies.SelectedColor = Color.FromKnownColor(objColors.ArgbToKnownColor(CType(PubSettings.Options.GetOption("PAGOSMIES_COLOR", Color.Goldenrod.ToArgb.ToString), Integer)))
+        cboKinites.SelectedColor = Color.FromKnownColor(objColors.ArgbToKnownColor(CType(PubSettings.Options.GetOption("KINITES_COLOR", Color.ForestGreen.ToArgb.ToString), Integer)))
+        cboSimeiwseis.SelectedColor = Color.FromKnownColor(objColors.ArgbToKnownColor(CType(PubSettings.Options.GetOption("SIMEIWSEIS_COLOR", Color.Sienna.ToArgb.ToString), Integer)))
         ' The stored value is Boolean.ToString, "True" or "False", as written at 1424.
         chTray.Checked = CType(PubSettings.Options.GetOption("SYSTEM_TRAY", "False"), Boolean)
 
