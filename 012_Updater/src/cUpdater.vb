@@ -20,8 +20,8 @@ Public Class cUpdater
     ''' script runs and no setting changes.
     ''' </summary>
     Public Function UpdateFireBird(ByRef StartXML As GenLib.cINI_XML, ByVal RootDir As DirectoryInfo, ByRef ObjNINI As Nini.Config.XmlConfigSource, ByVal PleaseWaitProcess As Process) As UpdaterResult
-        Dim ObjectData As New DataWrk.cData
-        Dim ObjectData2 As New DataWrk.cData
+        Dim LocalData As New DataWrk.cData
+        Dim RemoteData As New DataWrk.cData
 
         Dim DBConnectString As String
 
@@ -42,13 +42,13 @@ Public Class cUpdater
             DocFolder = New DirectoryInfo(RootDir.FullName & "\" & GRTempEXEPath & "\Data")
             DbFile = New FileInfo(DocFolder.FullName & System.IO.Path.DirectorySeparatorChar & "Database.fdb")
 
-            ObjectData.DBFace = New DataFace.Firebird_DBFace
+            LocalData.DBFace = New DataFace.Firebird_DBFace
 
             DBConnectString = String.Format(ObjNINI.Configs("Database").GetString("Connectionstring"), "localhost", DbFile.FullName, 1)
 
-            ObjectData.CreateConnection(DBConnectString, False)
+            LocalData.CreateConnection(DBConnectString, False)
 
-            ObjectData2.DBFace = New DataFace.Firebird_DBFace
+            RemoteData.DBFace = New DataFace.Firebird_DBFace
 
             Dim UseRemoteDB As Boolean
             Dim DBCanBeUpdated As Boolean
@@ -73,12 +73,12 @@ Public Class cUpdater
 
                 DBConnectString = String.Format(ObjNINI.Configs("Database").GetString("Connectionstring"), someHost, someRemotePath, 0)
 
-                ObjectData2.CreateConnection(DBConnectString, False)
+                RemoteData.CreateConnection(DBConnectString, False)
 
                 DBAppVersion = New Version 'Version of the Program
                 DBAppDataVersion = New Version 'Database-Version
 
-                DataWrk.DataFunctions.CheckAppAndDBCompatibility(My.Application.Info.Version, ObjectData2, DBAppVersion, DBAppDataVersion)
+                DataWrk.DataFunctions.CheckAppAndDBCompatibility(My.Application.Info.Version, RemoteData, DBAppVersion, DBAppDataVersion)
 
                 ' The remote database is updated only when it is older than this program;
                 ' otherwise the scripts run on the local database alone.
@@ -91,13 +91,13 @@ Public Class cUpdater
                             PleaseWaitProcess.Start()
                         End If
                         ' One active user is this updater's own connection opened above.
-                        If ObjectData2.DBFace.ActiveUsers(ObjectData2).Count = 1 Then
+                        If RemoteData.DBFace.ActiveUsers(RemoteData).Count = 1 Then
                             DBCanBeUpdated = True
                             Exit Do
                         Else
                             PleaseWaitProcess.Kill()
                         End If
-                    Loop Until MessageBox.Show(String.Format(rm.GetString("UPDATE_DATABASE_NOT_POSSIBLE_CONNECTED_USERS"), ObjectData2.DBFace.ActiveUsers(ObjectData2).Count), My.Application.Info.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.No
+                    Loop Until MessageBox.Show(String.Format(rm.GetString("UPDATE_DATABASE_NOT_POSSIBLE_CONNECTED_USERS"), RemoteData.DBFace.ActiveUsers(RemoteData).Count), My.Application.Info.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.No
 
                     ' Reached with False only when the user answered No while other users were
                     ' still connected.
@@ -113,9 +113,9 @@ Public Class cUpdater
             If File.Exists(Path.Combine(Path.Combine(RootDir.FullName, GRTempEXEPath), "UpdateSQLScript.sql")) Then
                 ' Each script runs on the local database first, and on the remote one only after
                 ' the user check passed.
-                ObjectData.DBFace.ExecuteScript(Path.Combine(Path.Combine(RootDir.FullName, GRTempEXEPath), "UpdateSQLScript.sql"), ObjectData)
+                LocalData.DBFace.ExecuteScript(Path.Combine(Path.Combine(RootDir.FullName, GRTempEXEPath), "UpdateSQLScript.sql"), LocalData)
                 If DBCanBeUpdated Then
-                    ObjectData2.DBFace.ExecuteScript(Path.Combine(Path.Combine(RootDir.FullName, GRTempEXEPath), "UpdateSQLScript.sql"), ObjectData2)
+                    RemoteData.DBFace.ExecuteScript(Path.Combine(Path.Combine(RootDir.FullName, GRTempEXEPath), "UpdateSQLScript.sql"), RemoteData)
                 End If
             End If
 
@@ -123,9 +123,9 @@ Public Class cUpdater
 
             'Try to update language specific DB-Scripts
             If File.Exists(Path.Combine(Path.Combine(RootDir.FullName, GRTempEXEPath), String.Format("UpdateSQLScript.{0}.sql", System.Threading.Thread.CurrentThread.CurrentUICulture.Name))) Then
-                ObjectData.DBFace.ExecuteScript(Path.Combine(Path.Combine(RootDir.FullName, GRTempEXEPath), String.Format("UpdateSQLScript.{0}.sql", System.Threading.Thread.CurrentThread.CurrentUICulture.Name)), ObjectData)
+                LocalData.DBFace.ExecuteScript(Path.Combine(Path.Combine(RootDir.FullName, GRTempEXEPath), String.Format("UpdateSQLScript.{0}.sql", System.Threading.Thread.CurrentThread.CurrentUICulture.Name)), LocalData)
                 If DBCanBeUpdated Then
-                    ObjectData2.DBFace.ExecuteScript(Path.Combine(Path.Combine(RootDir.FullName, GRTempEXEPath), String.Format("UpdateSQLScript.{0}.sql", System.Threading.Thread.CurrentThread.CurrentUICulture.Name)), ObjectData2)
+                    RemoteData.DBFace.ExecuteScript(Path.Combine(Path.Combine(RootDir.FullName, GRTempEXEPath), String.Format("UpdateSQLScript.{0}.sql", System.Threading.Thread.CurrentThread.CurrentUICulture.Name)), RemoteData)
                 End If
             End If
 
@@ -161,14 +161,14 @@ Public Class cUpdater
             End If
 
             ' Runs on every exit, including the ManyConnectedUsers return and exceptions.
-            If ObjectData.Connection IsNot Nothing Then
-                ObjectData.CloseConnection()
-                ObjectData.Connection.Dispose()
+            If LocalData.Connection IsNot Nothing Then
+                LocalData.CloseConnection()
+                LocalData.Connection.Dispose()
             End If
 
-            If ObjectData2.Connection IsNot Nothing Then
-                ObjectData2.CloseConnection()
-                ObjectData2.Connection.Dispose()
+            If RemoteData.Connection IsNot Nothing Then
+                RemoteData.CloseConnection()
+                RemoteData.Connection.Dispose()
             End If
 
         End Try
