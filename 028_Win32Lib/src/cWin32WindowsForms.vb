@@ -15,9 +15,9 @@ Public Class cWin32WindowsForms
     Private Delegate Sub dlg_SetFocusWithNewThread(ByVal strAppName As String, ByVal timeout As Integer, ByVal errorsAllowed As Integer, ByVal ErrorSleepDuration As Integer)
 
     Public Sub SetFocusWithNewThread(ByVal strAppName As String, ByVal timeout As Integer, ByVal errorsAllowed As Integer, ByVal ErrorSleepDuration As Integer)
-        Dim dlgFoo As New dlg_SetFocusWithNewThread(AddressOf SetFocus)
+        Dim dlgSetFocus As New dlg_SetFocusWithNewThread(AddressOf SetFocus)
         ' Runs SetFocus on a thread-pool thread, so the caller returns without waiting.
-        dlgFoo.BeginInvoke(strAppName, timeout, errorsAllowed, ErrorSleepDuration, Nothing, Nothing)
+        dlgSetFocus.BeginInvoke(strAppName, timeout, errorsAllowed, ErrorSleepDuration, Nothing, Nothing)
     End Sub
 
     Public Sub SetFocus(ByVal strAppName As String, ByVal timeout As Integer, ByVal errorsAllowed As Integer, ByVal ErrorSleepDuration As Integer)
