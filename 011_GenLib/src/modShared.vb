@@ -21,10 +21,8 @@ Public Module modShared
         ' CDate parses with the current culture and throws InvalidCastException if the text is not
         ' a date.
         Dim dt As Date = CDate(strDate)
-        Dim tmp As String
         ' Month and day are written without leading zeros, and the year is written in full.
-        tmp = dt.Month & Slash & dt.Day & Slash & dt.Year
-        Return tmp
+        Return dt.Month & Slash & dt.Day & Slash & dt.Year
     End Function
 
 
@@ -286,14 +284,12 @@ Public Module modShared
         If pos > 0 Then
             strString = strString.Substring(0, pos)
         End If
-        Dim strTmp As String
         Dim SysDate As String = System.Globalization.DateTimeFormatInfo.CurrentInfo.DateSeparator
         Dim SysTime As String = System.Globalization.DateTimeFormatInfo.CurrentInfo.TimeSeparator
         ' The stamp follows the current culture's Now.ToString with date and time separators
         ' turned into "-" and the space into "_", so its shape changes with the culture.
         Dim strDate As String = Now.ToString.Replace(SysDate, "-").Replace(" ", "_").Replace(SysTime, "-")
-        strTmp = String.Concat(strString, "@@@", strDate)
-        Return strTmp
+        Return String.Concat(strString, "@@@", strDate)
 
     End Function
 

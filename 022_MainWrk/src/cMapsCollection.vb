@@ -297,16 +297,14 @@ Public Class cMapsCollection
 
         ' The resource key is the enum name. ResourceManager.GetString returns Nothing for a
         ' missing key.
-        Dim strResourceString As String = rm.GetString(GetPerioxiFragmou(ToothNumber).ToString)
-        Return strResourceString
+        Return rm.GetString(GetPerioxiFragmou(ToothNumber).ToString)
 
     End Function
 
     Public Shared Function GetPerioxiFragmouDescription(ByRef rm As Resources.ResourceManager, _
                                                         ByVal enumPerioxiFragmou As modEnums.PerioxiFragmou) As String
 
-        Dim strResourceString As String = rm.GetString(enumPerioxiFragmou.ToString)
-        Return strResourceString
+        Return rm.GetString(enumPerioxiFragmou.ToString)
 
     End Function
 
@@ -315,16 +313,14 @@ Public Class cMapsCollection
                                                         ByVal enumPerioxiFragmou As modEnums.PerioxiFragmou) As String
 
         ' The key gets the suffix "Abbr", so AnwGnathos reads "AnwGnathosAbbr".
-        Dim strResourceString As String = rm.GetString(enumPerioxiFragmou.ToString & "Abbr")
-        Return strResourceString
+        Return rm.GetString(enumPerioxiFragmou.ToString & "Abbr")
 
     End Function
     Public Shared Function GetPerioxiFragmouDescription(ByVal PerioxiFragmou As modEnums.PerioxiFragmou, _
                                                         ByRef rm As Resources.ResourceManager) As String
 
 
-        Dim strResourceString As String = rm.GetString(PerioxiFragmou.ToString)
-        Return strResourceString
+        Return rm.GetString(PerioxiFragmou.ToString)
 
     End Function
 

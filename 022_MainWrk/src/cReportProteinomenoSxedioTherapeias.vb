@@ -33,9 +33,7 @@ Public Class cReportProteinomenoSxedioTherapeias
             ' Renamed so callers and bindings can find the table as PatientTreatment.
             ds.Tables(0).TableName = "PatientTreatment"
 
-            Dim dv As New DataView
-            dv = ds.Tables(0).DefaultView
-            Return dv
+            Return ds.Tables(0).DefaultView
         Catch excp As Exception
             Throw excp
         End Try

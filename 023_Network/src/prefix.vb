@@ -27,12 +27,10 @@ Public Class prefix
     End Function
 
     Friend Function getUser() As String
-        Dim strTemp As String = ""
-        Return strTemp
+        Return ""
     End Function
 
     Friend Function getHost() As String
-        Dim strTemp As String = ""
-        Return strTemp
+        Return ""
     End Function
 End Class
