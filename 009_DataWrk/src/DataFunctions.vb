@@ -89,7 +89,7 @@ Public Class DataFunctions
         Dim drrow As DataRow         'row within the datatable
         Dim i, u As Integer
         Dim tableName As String
-        Dim u1 As Integer
+        Dim iColumn As Integer
 
         Beep()
         If smsg IsNot Nothing Then
@@ -133,14 +133,14 @@ Public Class DataFunctions
                 i += 1
                 u = 0
                 While sourceReader.Read
-                    u1 = 0
+                    iColumn = 0
                     For Each cmdParam In cmdTarget.Parameters
                         If sourceReader(cmdParam.SourceColumn) IsNot Nothing AndAlso sourceReader(cmdParam.SourceColumn).GetType Is GetType(String) Then
-                            cmdParam.Value = sourceReader.GetString(u1)
+                            cmdParam.Value = sourceReader.GetString(iColumn)
                         Else
                             cmdParam.Value = sourceReader(cmdParam.SourceColumn)
                         End If
-                        u1 += 1
+                        iColumn += 1
                     Next
                     cmdTarget.ExecuteNonQuery()
                     u += 1
