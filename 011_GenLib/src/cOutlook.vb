@@ -25,7 +25,7 @@ Public Class cOutlook
         ' Ορισμός ημερομηνίας έναρξης
         OutlookNewAppt.Start = DateFrom
         OutlookNewAppt.End = DateUntil
-        OutlookNewAppt.BusyStatus = 0
+        OutlookNewAppt.BusyStatus = OlBusyStatus.olFree
         OutlookNewAppt.Body = sBody
 
         ' Ορισμός τίτλου συμβάντος
@@ -58,7 +58,7 @@ Public Class cOutlook
         ' Ορισμός ημερομηνίας έναρξης
         OutlookNewAppt.Start = DateFrom
         OutlookNewAppt.End = DateUntil
-        OutlookNewAppt.BusyStatus = 0
+        OutlookNewAppt.BusyStatus = OlBusyStatus.olFree
         OutlookNewAppt.Body = sBody
 
         ' Ορισμός τίτλου συμβάντος
