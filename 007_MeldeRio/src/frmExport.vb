@@ -134,7 +134,7 @@ Public Class frmExport
                 ' using the PubObjDB connection.
                 Dim ObjData As New DataWrk.cData() With {.DBFace = New DataFace.Firebird_DBFace}
                 ObjData.CreateConnection(PubObjDB.Connection.ConnectionString, False)
-                Dim Aptheon As New MainWrk.cAsthenwnRandevouCollection() With {.oDB = ObjData}
+                Dim objAsthenwnRandevouCollection As New MainWrk.cAsthenwnRandevouCollection() With {.oDB = ObjData}
                 Dim DateFuncs As New GenLib.cDateFuncs()
                 ' Create the AppointmentSynchronization object
                 Dim m_AppointmentSynchronization As New AppointmentsSynchronization() With {
@@ -149,7 +149,7 @@ Public Class frmExport
                 End If
 
                 ' Loads the full date range. The age limit is applied only through SyncFromDate.
-                Aptheon.LoadAsthenwnRandevouInCollection(DataWrk.DataFunctions.getMySQLDateAndTime(Date.MinValue),
+                objAsthenwnRandevouCollection.LoadAsthenwnRandevouInCollection(DataWrk.DataFunctions.getMySQLDateAndTime(Date.MinValue),
                                                          DataWrk.DataFunctions.getMySQLDateAndTime(Date.MaxValue),
                                                          -1,
                                                          MainWrk.AppointmentSyncHelper.CurrentUserID,
@@ -160,7 +160,7 @@ Public Class frmExport
                 m_AppointmentSynchronization.MySyncWorker = sender
                 m_AppointmentSynchronization.MySyncE = e
                 ' X. Load the appointments
-                m_AppointmentSynchronization.LoadAppointmentInStorage(Aptheon)
+                m_AppointmentSynchronization.LoadAppointmentInStorage(objAsthenwnRandevouCollection)
                 ' X. Synchronize with outlook
                 m_AppointmentSynchronization.SynchronizeWithOutlook()
                 ' The worker's own connection is closed when the sync is done.

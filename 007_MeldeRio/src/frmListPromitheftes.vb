@@ -305,17 +305,17 @@ Public Class frmListPromitheftes
 
         ' Any error while setting widths is ignored, so a resize never shows an error.
         Try
-            Dim dbltwo As Integer
+            Dim intColumnsWidth As Integer
             Dim intWdth As Integer
 
             ' ----- Set the width of the grids -----
-            dblTwo = DGSearchPromitheftes.Width - 80
+            intColumnsWidth = DGSearchPromitheftes.Width - 80
 
 
             ' Example: with a search grid 580 wide, (580 - 80) \ 5 = 100 for each of the four
             ' columns and 140 for Promitheftis, 540 in total. \ is integer division, so any
             ' remainder is dropped.
-            intWdth = dblTwo \ 5
+            intWdth = intColumnsWidth \ 5
 
 
             DGListPromitheftes.DisplayLayout.Bands(0).Columns("Dieftinsi").Width = intWdth

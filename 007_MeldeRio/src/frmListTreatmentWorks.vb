@@ -240,10 +240,10 @@ Public Class frmListTreatmentWorks
     ''' </summary>
     Private Sub DGSearchPromitheftes_CellChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles DGSearchTreatmentWorks.CellChange
         Try
-            Dim vista As New DataView
+            Dim dvView As New DataView
             Dim objDataFunctions As New DataFunctions
             Dim strFilter As String
-            vista = ListTreatmentWorksDataSet11.Tables("TreatmentWorks").DefaultView
+            dvView = ListTreatmentWorksDataSet11.Tables("TreatmentWorks").DefaultView
             'Searches by Description field, and also by Price when a numeric price is given
             If IsNumeric(DGSearchTreatmentWorks.ActiveRow.Cells("Price").Text) Then
                 strFilter = "Description LIKE '*" & objDataFunctions.GetStrForLike(DGSearchTreatmentWorks.ActiveRow.Cells("Description").Text) & _
@@ -257,7 +257,7 @@ Public Class frmListTreatmentWorks
                     "*'"
             End If
 
-            vista.RowFilter = strFilter
+            dvView.RowFilter = strFilter
             ' Keeps the list aligned with the search row after the filter changes the rows.
             DGListTreatmentWorks.ActiveColScrollRegion.Position = DGSearchTreatmentWorks.ActiveColScrollRegion.Position
             DGListTreatmentWorks.Refresh()

@@ -569,14 +569,14 @@ Public Class frmTreatmentWork
     ''' Yes lets the form close and drops unsaved changes. No keeps it open. Nothing is saved here.
     ''' </summary>
     Private Sub frmTreatmentWork_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        Dim zust As MsgBoxResult
-        Dim Schalter As MsgBoxStyle
+        Dim msgResult As MsgBoxResult
+        Dim msgStyle As MsgBoxStyle
 
-        Schalter = vbYesNo Or vbCritical Or vbQuestion Or vbDefaultButton2
+        msgStyle = vbYesNo Or vbCritical Or vbQuestion Or vbDefaultButton2
 
         If Not DataSaved Then
-            zust = MsgBox(rm.GetString("Q_SAVE_CLOSE_WINDOW"), Schalter, PubAppName)
-            Select Case zust
+            msgResult = MsgBox(rm.GetString("Q_SAVE_CLOSE_WINDOW"), msgStyle, PubAppName)
+            Select Case msgResult
                 Case MsgBoxResult.Yes
                     e.Cancel = False
                 Case MsgBoxResult.No
