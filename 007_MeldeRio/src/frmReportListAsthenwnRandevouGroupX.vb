@@ -52,7 +52,7 @@ Public Class frmReportListAsthenwnRandevouGroupX
                 ColorRecalls = Color.Red
             ElseIf CInt(cboKatastRandev.Value) = KatastasiRandevou.Pragmatopoiithike Then
                 ColorRecalls = Color.Green
-            ElseIf CInt(cboKatastRandev.Value) = -1 Then
+            ElseIf CInt(cboKatastRandev.Value) = KatastasiRandevou.Olos Then
                 ColorRecalls = Color.Blue
             End If
             Report.txtPeriodos.ForeColor = ColorRecalls
@@ -102,7 +102,7 @@ Public Class frmReportListAsthenwnRandevouGroupX
 
         cboKatastRandev.BeginUpdate()
         Dim itemAkirwto As New Infragistics.Win.ValueListItem
-        itemAkirwto.DataValue = -1
+        itemAkirwto.DataValue = CInt(KatastasiRandevou.Olos)
         itemAkirwto.Appearance.ForeColor = Color.Blue
         itemAkirwto.DisplayText = "Όλα τα Ραντεβού"
         cboKatastRandev.Items.Add(itemAkirwto)
@@ -132,7 +132,7 @@ Public Class frmReportListAsthenwnRandevouGroupX
 
     Private Sub cboKatastRandev_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboKatastRandev.SelectionChanged
         ' Gives the closed combo the same colour as the chosen item, then rebuilds the report.
-        If CInt(cboKatastRandev.SelectedItem.DataValue) = -1 Then cboKatastRandev.ForeColor = Color.Blue
+        If CInt(cboKatastRandev.SelectedItem.DataValue) = KatastasiRandevou.Olos Then cboKatastRandev.ForeColor = Color.Blue
         If CInt(cboKatastRandev.SelectedItem.DataValue) = KatastasiRandevou.Ekkremei Then cboKatastRandev.ForeColor = Color.Red
         If CInt(cboKatastRandev.SelectedItem.DataValue) = KatastasiRandevou.Pragmatopoiithike Then cboKatastRandev.ForeColor = Color.Green
         If CInt(cboKatastRandev.SelectedItem.DataValue) = KatastasiRandevou.DenProsilthan Then cboKatastRandev.ForeColor = Color.Orange

@@ -52,7 +52,7 @@ Public Class frmReportListAsthenwnRandevouX
                 MyColor = Color.Red
             ElseIf CInt(cboKatastRandev.Value) = modEnums.KatastasiRandevou.SinditheikeSeEksel Then
                 MyColor = Color.Green
-            ElseIf CInt(cboKatastRandev.Value) = -1 Then
+            ElseIf CInt(cboKatastRandev.Value) = modEnums.KatastasiRandevou.Olos Then
                 MyColor = Color.Blue
 
             End If
@@ -118,7 +118,7 @@ Public Class frmReportListAsthenwnRandevouX
         Dim vlItem As New Infragistics.Win.ValueListItem
 
         With vlItem
-            .DataValue = -1
+            .DataValue = CInt(KatastasiRandevou.Olos)
             .Appearance.ForeColor = Color.Blue
             .DisplayText = rm.GetString("RPT_ALL_APPOINTMENTS")
         End With
@@ -164,7 +164,7 @@ Public Class frmReportListAsthenwnRandevouX
 
     Private Sub cboKatastRandev_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboKatastRandev.SelectionChanged
         ' Gives the closed combo the same colour as the chosen item's colour in the list.
-        If CInt(cboKatastRandev.SelectedItem.DataValue) = -1 Then
+        If CInt(cboKatastRandev.SelectedItem.DataValue) = KatastasiRandevou.Olos Then
             cboKatastRandev.ForeColor = Color.Blue
         End If
         If CInt(cboKatastRandev.SelectedItem.DataValue) = KatastasiRandevou.Gemato Then

@@ -133,7 +133,7 @@ Public Class frmStatistikaRandevou
         Dim vl0 As New Infragistics.Win.ValueListItem
         ' -1 stands for all statuses and is tested in LoadStatistics and
         ' cboKatastRandev_SelectionChanged.
-        vl0.DataValue = -1
+        vl0.DataValue = CInt(KatastasiRandevou.Olos)
         ' Each item color matches that status's palette color in LoadStatistics and the combo fore
         ' color set on selection.
         vl0.Appearance.ForeColor = Drawing.Color.Blue
@@ -184,7 +184,7 @@ Public Class frmStatistikaRandevou
 
     Private Sub cboKatastRandev_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboKatastRandev.SelectionChanged
         ' Gives the closed combo the same color as the selected item in the list.
-        If CInt(Me.cboKatastRandev.SelectedItem.DataValue) = -1 Then
+        If CInt(Me.cboKatastRandev.SelectedItem.DataValue) = KatastasiRandevou.Olos Then
             Me.cboKatastRandev.ForeColor = Drawing.Color.Blue
         End If
         If CInt(Me.cboKatastRandev.SelectedItem.DataValue) = KatastasiRandevou.PENDING Then
@@ -308,7 +308,7 @@ Public Class frmStatistikaRandevou
 
             If CStr(Me.cboPeriodos.SelectedItem.DataValue) = "Etisia" Then
 
-                If CInt(Me.cboKatastRandev.SelectedItem.DataValue) = -1 Then
+                If CInt(Me.cboKatastRandev.SelectedItem.DataValue) = KatastasiRandevou.Olos Then
                     Dim Legenda() As String = {rm.GetString("RPT_COMPLETED"), _
                             rm.GetString("RPT_PENDING"), rm.GetString("RPT_NO_ARRIVE"), rm.GetString("OVERALL")}
                     arrColors = New Color(3) {}
@@ -333,9 +333,7 @@ Public Class frmStatistikaRandevou
                     Me.UltraChart1.Data.SetRowLabels(Mines)
                 End If
 
-                ' The literal 1 must equal KatastasiRandevou.COMPLETED, the value stored in the
-                ' combo item, or this branch never runs.
-                If CInt(Me.cboKatastRandev.SelectedItem.DataValue) = 1 Then
+                If CInt(Me.cboKatastRandev.SelectedItem.DataValue) = KatastasiRandevou.COMPLETED Then
                     Dim Legenda() As String = {rm.GetString("RPT_COMPLETED")}
                     arrColors = New Color(0) {}
                     arrColors(0) = Color.Green
@@ -354,8 +352,7 @@ Public Class frmStatistikaRandevou
                     Me.UltraChart1.Data.SetRowLabels(Mines)
                 End If
 
-                ' The literal 0 must equal KatastasiRandevou.PENDING as stored in the combo item.
-                If CInt(Me.cboKatastRandev.SelectedItem.DataValue) = 0 Then
+                If CInt(Me.cboKatastRandev.SelectedItem.DataValue) = KatastasiRandevou.PENDING Then
                     Dim Legenda() As String = {rm.GetString("RPT_PENDING")}
                     arrColors = New Color(0) {}
                     arrColors(0) = Color.Red
@@ -395,7 +392,7 @@ Public Class frmStatistikaRandevou
 
             If CStr(Me.cboPeriodos.SelectedItem.DataValue) = "Miniaia" Then
 
-                If CInt(Me.cboKatastRandev.SelectedItem.DataValue) = -1 Then
+                If CInt(Me.cboKatastRandev.SelectedItem.DataValue) = KatastasiRandevou.Olos Then
                     Dim Legenda() As String = {rm.GetString("RPT_COMPLETED"), _
                             rm.GetString("RPT_PENDING"), rm.GetString("RPT_NO_ARRIVE"), rm.GetString("OVERALL")}
                     arrColors = New Color(3) {}
@@ -418,7 +415,7 @@ Public Class frmStatistikaRandevou
                     Me.UltraChart1.Data.SetColumnLabels(Legenda)
                 End If
 
-                If CInt(Me.cboKatastRandev.SelectedItem.DataValue) = 1 Then 'Completed 
+                If CInt(Me.cboKatastRandev.SelectedItem.DataValue) = KatastasiRandevou.COMPLETED Then
                     Dim Legenda() As String = {rm.GetString("RPT_COMPLETED")}
                     arrColors = New Color(0) {}
                     arrColors(0) = Color.Green
@@ -435,7 +432,7 @@ Public Class frmStatistikaRandevou
                     Me.UltraChart1.Data.SetColumnLabels(Legenda)
                 End If
 
-                If CInt(Me.cboKatastRandev.SelectedItem.DataValue) = 0 Then
+                If CInt(Me.cboKatastRandev.SelectedItem.DataValue) = KatastasiRandevou.PENDING Then
                     Dim Legenda() As String = {rm.GetString("RPT_PENDING")}
                     arrColors = New Color(0) {}
                     arrColors(0) = Color.Red
@@ -452,9 +449,7 @@ Public Class frmStatistikaRandevou
                     Me.UltraChart1.Data.SetColumnLabels(Legenda)
                 End If
 
-                ' The literal 2 must equal KatastasiRandevou.NO_ARRIVED as stored in the combo
-                ' item.
-                If CInt(Me.cboKatastRandev.SelectedItem.DataValue) = 2 Then
+                If CInt(Me.cboKatastRandev.SelectedItem.DataValue) = KatastasiRandevou.NO_ARRIVED Then
                     Dim Legenda() As String = {rm.GetString("RPT_NO_ARRIVE")}
                     arrColors = New Color(0) {}
                     arrColors(0) = Color.Orange
