@@ -44,7 +44,7 @@ Public Class frmReportPistopOdontolEksetasis
             .lblIatrosSign.Text = objPracticeInfo.Onoma & " " & objPracticeInfo.Eponimo
             .lblEidikotitaSign.Text = objPracticeInfo.Eidikotita
             ' A missing setting falls back to False, which hides the page number.
-            .lblPageInfo.Visible = CBool(PubObjNINI.Configs("Settings").GetBoolean("ReportPistopOdontolExetasis.lblPageInfo.Visible", False))
+            .lblPageInfo.Visible = PubObjNINI.Configs("Settings").GetBoolean("ReportPistopOdontolExetasis.lblPageInfo.Visible", False)
 
             'Create Text format
             Dim Text As String = String.Format(rm.GetString("RPT_DENT_EXAMINATION"), _
