@@ -37,7 +37,7 @@ Partial Public Class frmEpiloges
         RadioScrollbarsPlanoy.EditValue = PubObjNINI.Configs("Settings").GetString("ScrollbarsPlanoy", "0")
         ' The default is the name of the enum member with value 0, so the stored value is a member
         ' name rather than a number.
-        RadioProvoliOdontPraksewn.EditValue = PubObjNINI.Configs("Settings").GetString("ProvoliOdontiatrikwnPraksewn", CType(0, modEnums.ProvoliOdontiatrikwnPraksewn).ToString)
+        RadioProvoliOdontPraksewn.EditValue = PubObjNINI.Configs("Settings").GetString("ProvoliOdontiatrikwnPraksewn", modEnums.ProvoliOdontiatrikwnPraksewn.ProtinomenesApoXamenesKaiThesi.ToString)
 
         Dim GREEK_LANG As New GenLib.cGeneralObject("el-GR", rm.GetString("LANG_GREEK"))
         Dim ENGLISH_LANG As New GenLib.cGeneralObject("en-US", rm.GetString("LANG_ENGLISH"))
