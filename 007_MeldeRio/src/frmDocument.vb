@@ -188,8 +188,7 @@ Public Class frmDocument
     End Sub
 
     Public Sub FillFormWithObjectData()
-        Dim oFile As cDocument = Me.oDoc
-        With oFile
+        With Me.oDoc
             Me.dtDateAdded.DateTime = .DateAdded
             If .isImage = True Then
                 Me.CtlPicEdit1.picDocument.EditValue = .DocumentBLOB
