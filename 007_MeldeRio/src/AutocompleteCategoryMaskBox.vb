@@ -32,11 +32,11 @@ Friend Class AutocompleteCategoryMaskBox
     ''' </summary>
     Private Sub DrawAutocompleteText()
         If MyRepository.ResultsList.Count > 0 Then
-            Dim mourel As MainWrk.modEnums.FoundPosition = CType(MyRepository.ResultsList(MyRepository.ResultsIndexPosition), AutocompleteEsodaEksodaCategoryItem).Position
+            Dim matchPosition As MainWrk.modEnums.FoundPosition = CType(MyRepository.ResultsList(MyRepository.ResultsIndexPosition), AutocompleteEsodaEksodaCategoryItem).Position
             Dim resString As String
             ' A prefix match shows only the missing tail: typing "Den" for "Dental" draws
             ' "tal". Any other match shows the full name after " - ".
-            If mourel = MainWrk.modEnums.FoundPosition.FoundFirst Then
+            If matchPosition = MainWrk.modEnums.FoundPosition.FoundFirst Then
                 resString = MyRepository.ResultsList(MyRepository.ResultsIndexPosition).ToString.Substring(MaskBoxText.Length)
             Else
                 resString = " - " & MyRepository.ResultsList(MyRepository.ResultsIndexPosition).ToString

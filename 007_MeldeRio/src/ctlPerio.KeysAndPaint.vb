@@ -279,7 +279,7 @@ Partial Public Class ctlPerio
         ' ellipsis when the 40 px band is too short.
         sf.FormatFlags = StringFormatFlags.DirectionVertical Or StringFormatFlags.NoWrap Or StringFormatFlags.DirectionRightToLeft
 
-        Dim Palatino As String = rm.GetString("FACIAL")
+        Dim Pareiako As String = rm.GetString("FACIAL")
         Dim Glwssiko As String = rm.GetString("LINGUAL")
         Dim Ypereia As String = rm.GetString("YPEROIA")
 
@@ -297,7 +297,7 @@ Partial Public Class ctlPerio
             ' The band is 40 px wide at the header's left edge. It runs from the first visible row
             ' down to the middle of TEETH_ANW.
             Rct = New Rectangle(BaseViewInfo(FirstRow.Row).HeaderInfo.HeaderRect.Left, BaseViewInfo(FirstRow.Row).HeaderInfo.HeaderRect.Top, 40, MidHeaderPos - BaseViewInfo(FirstRow.Row).HeaderInfo.HeaderRect.Top)
-            e.Graphics.DrawString(Palatino, VPerioGrid.Appearance.RowHeaderPanel.GetFont, Brushes.Orange, Rct, sf)
+            e.Graphics.DrawString(Pareiako, VPerioGrid.Appearance.RowHeaderPanel.GetFont, Brushes.Orange, Rct, sf)
 
 
 #Region "Ypereia"
@@ -329,7 +329,7 @@ Partial Public Class ctlPerio
                 e.Graphics.DrawString(Glwssiko, VPerioGrid.Appearance.RowHeaderPanel.GetFont, Brushes.Orange, Rct, sf)
             End If
             Rct = New Rectangle(BaseViewInfo(FirstRow.Row).HeaderInfo.HeaderRect.Left, MidHeaderPos, 40, LastRow.RowRect.Bottom - MidHeaderPos)
-            e.Graphics.DrawString(Palatino, VPerioGrid.Appearance.RowHeaderPanel.GetFont, Brushes.Orange, Rct, sf)
+            e.Graphics.DrawString(Pareiako, VPerioGrid.Appearance.RowHeaderPanel.GetFont, Brushes.Orange, Rct, sf)
         End If
 #End Region
 

@@ -318,14 +318,14 @@ Module modPublicMethods
         ' two or more MDI children are open, for example 3 children giving a bound of 2. A single
         ' child, usually the caller, returns False.
         If PubFrmMain.MdiChildren.GetUpperBound(0) > 0 Then
-            Dim strBuild = 1
+            Dim intCounter = 1
             Dim strMsg = rm.GetString("PLEASE_CLOSE_ALL_WINDOWS") & vbNewLine & vbNewLine & rm.GetString("OPEN_WINDOWS")
             For Each frm As Form In PubFrmMain.MdiChildren
                 ' Children are matched by Name, so any other open window with the caller's form
                 ' name is also left out of the list.
                 If frm.Name <> myfrm.Name Then
-                    strMsg &= vbNewLine & strBuild.ToString & ". " & frm.Text
-                    strBuild = strBuild + 1
+                    strMsg &= vbNewLine & intCounter.ToString & ". " & frm.Text
+                    intCounter = intCounter + 1
                 End If
             Next
 

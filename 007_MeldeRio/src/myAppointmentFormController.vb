@@ -65,13 +65,13 @@ Public Class MyAppointmentFormController : Inherits AppointmentFormController
    ''' </summary>
    Public Property CustomAsthenis() As cAsthenis
       Get
-         Dim foo As New cAsthenis(PubObjDB)
-         With foo
+         Dim objAsthenis As New cAsthenis(PubObjDB)
+         With objAsthenis
             ' A missing ID, or one at or below zero, means no patient, and the getter returns
             ' Nothing. OrElse keeps the cast from running on a missing field.
             If EditedAppointmentCopy.CustomFields.Item("IDASTHENI") Is Nothing OrElse CType(EditedAppointmentCopy.CustomFields.Item("IDASTHENI"), Int32) <= 0 Then
-               foo = Nothing
-               Return foo
+               objAsthenis = Nothing
+               Return objAsthenis
             End If
             ' Each CStr turns a field that is Nothing into "" and throws on DBNull.
             .ID = CStr(EditedAppointmentCopy.CustomFields.Item("IDASTHENI"))
@@ -86,7 +86,7 @@ Public Class MyAppointmentFormController : Inherits AppointmentFormController
             .Til3 = CStr(EditedAppointmentCopy.CustomFields.Item("TIL3"))
             .Til4 = CStr(EditedAppointmentCopy.CustomFields.Item("TIL4"))
          End With
-         Return foo
+         Return objAsthenis
       End Get
       Set(ByVal value As cAsthenis)
          ' Clearing writes "-1" as a string. The getter converts it to -1, which is <= 0, so a
@@ -208,11 +208,11 @@ Public Class MyAppointmentFormController : Inherits AppointmentFormController
    ''' </summary>
    Public Property SourceCustomAsthenis() As cAsthenis
       Get
-         Dim foo As New cAsthenis(PubObjDB)
-         With foo
+         Dim objAsthenis As New cAsthenis(PubObjDB)
+         With objAsthenis
             If SourceAppointment.CustomFields.Item("IDASTHENI") Is Nothing OrElse CType(SourceAppointment.CustomFields.Item("IDASTHENI"), Int32) <= 0 Then
-               foo = Nothing
-               Return foo
+               objAsthenis = Nothing
+               Return objAsthenis
             End If
             .ID = CStr(SourceAppointment.CustomFields.Item("IDASTHENI"))
             .Onoma = CStr(SourceAppointment.CustomFields.Item("ONOMA"))
@@ -226,7 +226,7 @@ Public Class MyAppointmentFormController : Inherits AppointmentFormController
             .Til3 = CStr(SourceAppointment.CustomFields.Item("TIL3"))
             .Til4 = CStr(SourceAppointment.CustomFields.Item("TIL4"))
          End With
-         Return foo
+         Return objAsthenis
       End Get
       Set(ByVal value As cAsthenis)
          If value Is Nothing Then
