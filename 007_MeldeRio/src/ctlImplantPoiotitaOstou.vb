@@ -16,8 +16,7 @@ Public Class ctlImplantPoiotitaOstou
 
     Public Overrides Function ShouldHighlightControl() As Boolean
 
-        Dim shouldHighlightParent As Boolean = MyBase.ShouldHighlightControl()
-        Return shouldHighlightParent Or CtlRadioImage1.Checked Or CtlRadioImage2.Checked _
+        Return MyBase.ShouldHighlightControl() Or CtlRadioImage1.Checked Or CtlRadioImage2.Checked _
             Or CtlRadioImage3.Checked Or CtlRadioImage4.Checked
 
     End Function

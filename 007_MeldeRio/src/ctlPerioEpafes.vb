@@ -159,8 +159,7 @@ Public Class ctlPerioEpafes
             lst.Add(pc.ToString)
         Next
         ' This is the format SetSelectedContacts reads back. No contacts gives an empty string.
-        Dim toRet As String = String.Join("|", lst.ToArray)
-        Return toRet
+        Return String.Join("|", lst.ToArray)
     End Function
 
     Private Sub ctlPerioEpafes_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseLeave

@@ -309,7 +309,7 @@ Public Class ctlPerioRiskRadarPrognwsi
     Public Overrides Function ShouldHighlightControl() As Boolean
         ' Or is used instead of OrElse, so every editor is checked. A single non-zero spin value
         ' or one selected radio option makes the control count as filled in.
-        Dim result As Boolean = MyBase.ShouldHighlightControl() Or _
+        Return MyBase.ShouldHighlightControl() Or _
                                 (SpinAge.Value <> 0) Or _
                                 (SpinNumOfTeethAndImp.SpinEdit.Value <> 0) Or _
                                 (RadioGroupNumSPerTooth.SelectedIndex > -1) Or _
@@ -319,7 +319,6 @@ Public Class ctlPerioRiskRadarPrognwsi
                                 (SpinBoneLoss.Value <> 0) Or _
                                 (RadioGen.SelectedIndex > -1) Or _
                                 (RadioEnvirSmoke.SelectedIndex > -1)
-        Return result
     End Function
 
     Public Overrides Sub LoadData(ByVal record As System.Data.IDataReader)

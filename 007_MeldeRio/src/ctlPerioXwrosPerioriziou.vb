@@ -12,9 +12,8 @@ Public Class ctlPerioXwrosPerioriziou
   Public Overrides Function ShouldHighlightControl() As Boolean
     ' Highlighted when any box is checked or either selector has teeth. CStr of Nothing is
     ' Nothing, which counts as empty.
-    Dim result = MyBase.ShouldHighlightControl() Or CheckEditFysiologikos.Checked Or CheckEditHanoidis.Checked Or CheckEditOliki.Checked Or
+    Return MyBase.ShouldHighlightControl() Or CheckEditFysiologikos.Checked Or CheckEditHanoidis.Checked Or CheckEditOliki.Checked Or
       Not String.IsNullOrEmpty(CStr(CtlCboTeethSelectorHanoidis.SelectedTeeth)) Or Not String.IsNullOrEmpty(CStr(CtlCboTeethSelectorOliki.SelectedTeeth))
-    Return result
   End Function
 
   Public Overrides Sub LoadData(ByVal record As System.Data.IDataReader)

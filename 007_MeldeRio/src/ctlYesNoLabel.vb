@@ -11,8 +11,7 @@ Public Class ctlYesNoLabel
 
   Public Overrides Function ShouldHighlightControl() As Boolean
     ' Only a Yes answer highlights; No does not.
-    Dim result = MyBase.ShouldHighlightControl() Or chYes.Checked
-    Return result
+    Return MyBase.ShouldHighlightControl() Or chYes.Checked
   End Function
 
   ''' <summary>
@@ -43,8 +42,7 @@ Public Class ctlYesNoLabel
   End Sub
 
   Public Overrides Function GetDataParameters() As System.Collections.Generic.List(Of System.Data.IDbDataParameter)
-    Dim result = GetDataStoreParameters("_BOOL1")
-    Return result
+    Return GetDataStoreParameters("_BOOL1")
   End Function
 
   ''' <summary>

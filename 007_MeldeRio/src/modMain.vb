@@ -150,8 +150,7 @@ Module modMain
     Private Function ShowThreadExceptionDialog(ByVal title As String, ByVal e As Exception) As DialogResult
         Dim errorMsg As String = "An application error occurred with the following information:" & ControlChars.Lf & ControlChars.Lf
         errorMsg = errorMsg & e.Message & ControlChars.Lf & ControlChars.Lf & "Stack Trace:" & ControlChars.Lf & e.StackTrace
-        Dim result As DialogResult = MessageBox.Show(errorMsg, title, MessageBoxButtons.AbortRetryIgnore, MessageBoxIcon.Stop)
-        Return result
+        Return MessageBox.Show(errorMsg, title, MessageBoxButtons.AbortRetryIgnore, MessageBoxIcon.Stop)
     End Function
 
     Private Sub StartAsyncServices()
