@@ -10,10 +10,9 @@ Public Class ctlPerioXwrosPerioriziou
   End Sub
 
   Public Overrides Function ShouldHighlightControl() As Boolean
-    ' Highlighted when any box is checked or either selector has teeth. CStr of Nothing is
-    ' Nothing, which counts as empty.
+    ' Highlighted when any box is checked or either selector has teeth.
     Return MyBase.ShouldHighlightControl() Or CheckEditFysiologikos.Checked Or CheckEditHanoidis.Checked Or CheckEditOliki.Checked Or
-      Not String.IsNullOrEmpty(CStr(CtlCboTeethSelectorHanoidis.SelectedTeeth)) Or Not String.IsNullOrEmpty(CStr(CtlCboTeethSelectorOliki.SelectedTeeth))
+      Not String.IsNullOrEmpty(CtlCboTeethSelectorHanoidis.SelectedTeeth) Or Not String.IsNullOrEmpty(CtlCboTeethSelectorOliki.SelectedTeeth)
   End Function
 
   Public Overrides Sub LoadData(ByVal record As System.Data.IDataReader)

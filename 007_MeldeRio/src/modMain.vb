@@ -160,7 +160,7 @@ Module modMain
         AddHandler AsyncServiceProvider.AsyncWorkDone, AddressOf Handle_AsyncWorkDone
 
         ' Backup defaults to on when the Database/AutomaticBackup key is missing.
-        If CBool(pubObjNINI.Configs("Database").GetBoolean("AutomaticBackup", True)) = True Then
+        If pubObjNINI.Configs("Database").GetBoolean("AutomaticBackup", True) = True Then
             AddBackupWorker()
         End If
 
@@ -307,7 +307,7 @@ Module modMain
         LoadBridgeButtons()
         PubFrmSplash.Close()
 
-        If CBool(pubObjNINI.Configs("Chat").GetBoolean("SyzitiseisSyndesiAtStartup", True)) Then
+        If pubObjNINI.Configs("Chat").GetBoolean("SyzitiseisSyndesiAtStartup", True) Then
             PubFrmMain.StartThreadSyzitiseis()
         End If
 
@@ -469,19 +469,19 @@ Module modMain
                 SubscriptionAlert(PubFrmMain, False)
             End If
 
-            If CBool(pubObjNINI.Configs("Settings").GetBoolean("LoadPatientListOnStartup", False)) = True Then
+            If pubObjNINI.Configs("Settings").GetBoolean("LoadPatientListOnStartup", False) = True Then
                 LoadListAstheneis(PubFrmMain)
             End If
 
-            If CBool(pubObjNINI.Configs("Settings").GetBoolean("LoadAppointmentsOnStartup", True)) = True Then
+            If pubObjNINI.Configs("Settings").GetBoolean("LoadAppointmentsOnStartup", True) = True Then
                 LoadAppointments(PubFrmMain, True, Date.MinValue)
             End If
 
-            If CBool(pubObjNINI.Configs("Settings").GetBoolean("LoadInvoiceListOnStartup", False)) = True Then
+            If pubObjNINI.Configs("Settings").GetBoolean("LoadInvoiceListOnStartup", False) = True Then
                 LoadInvoiceList(PubFrmMain)
             End If
 
-            If CBool(pubObjNINI.Configs("Settings").GetBoolean("RecallsCheckAtStartup", False)) = True Then
+            If pubObjNINI.Configs("Settings").GetBoolean("RecallsCheckAtStartup", False) = True Then
                 pubFrmMain.EidopoiiseisClick(True)
             End If
         Catch ex As Exception
@@ -767,7 +767,7 @@ Module modMain
         ' WaitOne(0) returns at once. The mutex is a module field, so the copy that acquires it
         ' keeps it while it runs. With AllowApplicationMultipleInstances true, a second copy
         ' starts without owning it. End stops the process immediately.
-        If Not prevInstanceMutex.WaitOne(0, False) AndAlso Not CBool(pubObjNINI.Configs("Settings").GetBoolean("AllowApplicationMultipleInstances", False)) Then
+        If Not prevInstanceMutex.WaitOne(0, False) AndAlso Not pubObjNINI.Configs("Settings").GetBoolean("AllowApplicationMultipleInstances", False) Then
             MessageBox.Show(rm.GetString("INSTANCE_EXISTS"), pubAppName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End
         End If
@@ -790,7 +790,7 @@ Module modMain
 
         ' On first run, with no saved Locale, the chooser opens preselected to el-GR on Greek
         ' systems and en-US otherwise.
-        If CBool(pubObjNINI.Configs("Settings").GetString("Locale", "NO_LOCALE") = "NO_LOCALE") Then
+        If pubObjNINI.Configs("Settings").GetString("Locale", "NO_LOCALE") = "NO_LOCALE" Then
             Dim cultureNameStr As String
             Select Case My.Application.UICulture.TwoLetterISOLanguageName
                 Case "el"
