@@ -169,11 +169,11 @@ Public Class ctlPatientTreatment
             Dim OrigRowHandle As Integer = -1
             While GridViewTreat.IsValidRowHandle(OrigRowHandle)
                 Dim NewRow As dsPatientTreatment.PatientTreatmentRow = CType(GridViewTreat.GetDataRow(OrigRowHandle), dsPatientTreatment.PatientTreatmentRow)
-                If NewRow.TreatmentCategory = 0 Then
+                If NewRow.TreatmentCategory = TreatmentCategory.ExistingTreatment Then
                     ExistingTreatmentFound = True
-                ElseIf NewRow.TreatmentCategory = 1 Then
+                ElseIf NewRow.TreatmentCategory = TreatmentCategory.RecommendedTreatment Then
                     RecommendedTreatmentFound = True
-                ElseIf NewRow.TreatmentCategory = 2 Then
+                ElseIf NewRow.TreatmentCategory = TreatmentCategory.AlternativeTreatment Then
                     AltTreatmentFound = True
                 End If
                 OrigRowHandle = OrigRowHandle - 1
