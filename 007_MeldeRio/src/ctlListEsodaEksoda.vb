@@ -362,9 +362,9 @@ Public Class ctlListEsodaEksoda
                     End If
                 ElseIf Me.GridViewList.FocusedColumn Is colEKSODA_AMOUNT Or Me.GridViewList.FocusedColumn Is colESODA_AMOUNT Then
                     Me.GridViewList.PostEditor()
-                    Dim ekswrid As Object = Me.GridViewList.GetFocusedRowCellValue(colEKSODA_AMOUNT)
-                    Dim eswrid As Object = Me.GridViewList.GetFocusedRowCellValue(colESODA_AMOUNT)
-                    If TypeOf (ekswrid) Is Double OrElse TypeOf (eswrid) Is Double Then
+                    Dim eksodaAmount As Object = Me.GridViewList.GetFocusedRowCellValue(colEKSODA_AMOUNT)
+                    Dim esodaAmount As Object = Me.GridViewList.GetFocusedRowCellValue(colESODA_AMOUNT)
+                    If TypeOf (eksodaAmount) Is Double OrElse TypeOf (esodaAmount) Is Double Then
                         Me.GridViewList.FocusedColumn = colNOTES
                         Me.GridViewList.ShowEditor()
                     End If
