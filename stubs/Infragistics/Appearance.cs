@@ -155,6 +155,6 @@ namespace Infragistics.Win
         public AppearanceBase RootAppearance { get { return appearance; } }
         public bool ShouldSerialize() { return appearance != null && appearance.ShouldSerialize(); }
         public void Reset() { if (appearance != null) appearance.Reset(); }
-        private void Relay(PropChangeInfo info) { NotifyPropChange(info.PropId as Enum ?? AppearancePropIds.BackColor, info); }
+        private void Relay(PropChangeInfo info) { NotifyPropChange(info.PropId ?? AppearancePropIds.BackColor, info); }
     }
 }
