@@ -128,7 +128,7 @@ namespace DevExpress.XtraBars
         public bool CausesValidation { get; set; }
         public string AccessibleName { get; set; }
         public string AccessibleDescription { get; set; }
-        public BarItemLinkCollection Links { get { var c = new BarItemLinkCollection(); return c; } }
+        public BarItemLinkCollection Links { get { return new BarItemLinkCollection(); } }
         internal bool OpenedStrip { get { foreach (var s in strips) { var d = s as ToolStripDropDownItem; if (d != null && d.DropDown.Visible) return true; } return false; } }
 
         public virtual void PerformClick() { PerformClick(null); }

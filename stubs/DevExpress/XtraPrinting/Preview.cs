@@ -139,7 +139,7 @@ namespace DevExpress.XtraPrinting.Preview
     /// <summary>The bar manager of a preview window; its main menu is an empty bar the forms hide.</summary>
     public class PrintBarManager : DevExpress.XtraBars.BarManager
     {
-        public PrintBarManager() { var menu = new DevExpress.XtraBars.Bar(this, "Main Menu"); MainMenu = menu; }
+        public PrintBarManager() { MainMenu = new DevExpress.XtraBars.Bar(this, "Main Menu"); }
         public PrintBarManager(IContainer container) : this() { container?.Add(this); }
         public DevExpress.XtraPrinting.Control.PrintControl PrintControl { get; set; }
     }

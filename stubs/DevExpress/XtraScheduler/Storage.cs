@@ -462,7 +462,7 @@ namespace DevExpress.XtraScheduler
             if (loading || a.row == null || !Appointments.items.Contains(a)) { RaiseChanged(); return; }
             var ch = new PersistentObjectCancelEventArgs(a);
             AppointmentChanging?.Invoke(this, ch);
-            if (ch.Cancel) { a.suspendWrite = true; var fresh = Read(a.row); a.Assign(fresh); a.suspendWrite = false; RaiseChanged(); return; }
+            if (ch.Cancel) { a.suspendWrite = true; a.Assign(Read(a.row)); a.suspendWrite = false; RaiseChanged(); return; }
             Write(a);
             AppointmentsChanged?.Invoke(this, new PersistentObjectsEventArgs(new[] { a }));
             RaiseChanged();
