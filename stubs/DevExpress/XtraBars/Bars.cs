@@ -332,9 +332,8 @@ namespace DevExpress.XtraBars
             var form = Manager != null ? Manager.Form as Form : null;
             if (form == null || !form.IsMdiContainer) { target.Add(new ToolStripMenuItem("") { Enabled = false }); return; }
             int n = 1;
-            foreach (var child in form.MdiChildren)
+            foreach (var c in form.MdiChildren)
             {
-                var c = child;
                 var mi = new ToolStripMenuItem((n <= 9 ? "&" + n + " " : "") + c.Text) { Checked = c == form.ActiveMdiChild };
                 mi.Click += (s, e) => { if (c.WindowState == FormWindowState.Minimized) c.WindowState = FormWindowState.Normal; c.Activate(); };
                 target.Add(mi); n++;
@@ -350,10 +349,9 @@ namespace DevExpress.XtraBars
         {
             target.Clear();
             if (Manager == null) return;
-            foreach (Bar b in Manager.Bars)
+            foreach (Bar bar in Manager.Bars)
             {
-                if (b == Manager.MainMenu) continue;
-                var bar = b;
+                if (bar == Manager.MainMenu) continue;
                 var mi = new ToolStripMenuItem(bar.Text ?? bar.BarName) { Checked = bar.Visible };
                 mi.Click += (s, e) => bar.Visible = !bar.Visible;
                 target.Add(mi);

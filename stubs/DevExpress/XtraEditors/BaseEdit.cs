@@ -332,11 +332,10 @@ namespace DevExpress.XtraEditors
         protected void AddButton(EditorButton b)
         {
             {
-                var eb = b;
                 var btn = new EditorButtonControl { Text = b.Image == null ? b.DisplayCaption() : "", Image = b.Image, Enabled = b.Enabled, Margin = Padding.Empty, TabStop = false, Tag = b };
                 btn.Size = new Size(b.Width > 0 ? b.Width : Math.Max(20, TextRenderer.MeasureText(btn.Text, Font).Width + 8), 20);
-                btn.MouseDown += (s, e) => { if (e.Button == MouseButtons.Left) RaiseButtonPressed(eb); };
-                btn.Click += (s, e) => PerformClick(eb);
+                btn.MouseDown += (s, e) => { if (e.Button == MouseButtons.Left) RaiseButtonPressed(b); };
+                btn.Click += (s, e) => PerformClick(b);
                 Hook(btn);
                 (b.IsLeft ? leftPanel : buttonsPanel).Controls.Add(btn);
             }

@@ -66,8 +66,7 @@ namespace DevExpress.XtraEditors
             GripStyle = ToolStripGripStyle.Hidden; Dock = DockStyle.Bottom; RenderMode = ToolStripRenderMode.System;
             foreach (var b in buttons.All)
             {
-                var nb = b;
-                nb.Strip.Click += (s, e) => PerformClick(nb);
+                b.Strip.Click += (s, e) => PerformClick(b);
                 if (b.ButtonType == NavigatorButtonType.PrevPage || b.ButtonType == NavigatorButtonType.NextPage || b.ButtonType == NavigatorButtonType.Edit) b.Visible = false;
                 Items.Add(b.Strip);
                 if (b.ButtonType == NavigatorButtonType.Prev) Items.Add(info);

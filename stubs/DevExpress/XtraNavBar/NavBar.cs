@@ -197,9 +197,8 @@ namespace DevExpress.XtraNavBar
                         foreach (NavBarItemLink link in g.ItemLinks)
                         {
                             if (!link.Visible) continue;
-                            var lk = link;
                             var ll = new LinkLabel { Text = link.Caption, AutoSize = false, Bounds = new Rectangle(ExplorerBarGroupOuterIndent + 8, y + 2, w - 8, 20), Image = link.Item.SmallImage, ImageAlign = ContentAlignment.MiddleLeft, Padding = new Padding(link.Item.SmallImage != null ? 20 : 0, 0, 0, 0), Enabled = link.Item.Enabled };
-                            ll.LinkClicked += (s, e) => { lk.Item.RaiseClicked(lk); var h = LinkClicked; if (h != null) h(this, new NavBarLinkEventArgs(lk)); };
+                            ll.LinkClicked += (s, e) => { link.Item.RaiseClicked(link); var h = LinkClicked; if (h != null) h(this, new NavBarLinkEventArgs(link)); };
                             Controls.Add(ll); linkLabels.Add(ll);
                             y += 22;
                         }

@@ -88,9 +88,8 @@ namespace DevExpress.XtraBars.Alerter
             StartPosition = FormStartPosition.Manual; Text = info.Caption; Width = 350;
             var tools = new FlowLayoutPanel { Dock = DockStyle.Top, FlowDirection = FlowDirection.RightToLeft, AutoSize = true };
             var tips = new ToolTip();
-            foreach (var b in control.Buttons)
+            foreach (var btn in control.Buttons)
             {
-                var btn = b;
                 var cb = new CheckBox { Appearance = Appearance.Button, Image = btn.Image, Text = btn.Image == null ? btn.Hint : "", AutoSize = true, Checked = btn.Down };
                 tips.SetToolTip(cb, btn.Hint);
                 if (btn.Style == AlertButtonStyle.CheckButton) cb.CheckedChanged += (s, e) => { btn.Down = cb.Checked; control.RaiseButtonDownChanged(this, btn); };
