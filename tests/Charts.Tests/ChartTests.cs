@@ -237,10 +237,10 @@ namespace Charts.Tests
                 case ChartAppearanceTypes.ColorModel: return ColorModel;
                 case ChartAppearanceTypes.Data: return Data;
                 case ChartAppearanceTypes.Legend: return Legend;
-                case ChartAppearanceTypes.TitleTop: return titles[0];
-                case ChartAppearanceTypes.TitleLeft: return titles[1];
-                case ChartAppearanceTypes.TitleRight: return titles[2];
-                case ChartAppearanceTypes.TitleBottom: return titles[3];
+                case ChartAppearanceTypes.TitleTop: return titles[(int)TitleLocation.Top];
+                case ChartAppearanceTypes.TitleLeft: return titles[(int)TitleLocation.Left];
+                case ChartAppearanceTypes.TitleRight: return titles[(int)TitleLocation.Right];
+                case ChartAppearanceTypes.TitleBottom: return titles[(int)TitleLocation.Bottom];
                 case ChartAppearanceTypes.Tooltip: return Tooltips;
                 case ChartAppearanceTypes.View3D: return view3d;
                 case ChartAppearanceTypes.ChartGrid: return Axis;
