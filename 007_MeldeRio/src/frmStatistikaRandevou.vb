@@ -131,7 +131,7 @@ Public Class frmStatistikaRandevou
         Me.cboKatastRandev.BeginUpdate()
 
         Dim vl0 As New Infragistics.Win.ValueListItem
-        ' -1 stands for all statuses and is tested in LoadStatistics and
+        ' KatastasiRandevou.Olos (-1) stands for all statuses and is tested in LoadStatistics and
         ' cboKatastRandev_SelectionChanged.
         vl0.DataValue = CInt(KatastasiRandevou.Olos)
         ' Each item color matches that status's palette color in LoadStatistics and the combo fore

@@ -303,8 +303,6 @@ namespace Infragistics.UltraChart.Data
 					// Inserts at the position of the first larger entry, so with [1,5] including 3
 					// gives [1,3,5]; a first larger entry at 0 puts the value in front.
 					index = i;
-					if (index == -1)
-						index = 0;
 					break;
 				}
 			}

@@ -267,18 +267,9 @@ namespace Infragistics.Win.UltraWinEditors
 				{
 					try
 					{
-						// Neither null nor DBNull reaches this branch, because both are handled
-						// by the outer if.
-						if ( value == null || value == System.DBNull.Value )
-						{
-							this.valueIsNull = true;
-						}
-						else
-						{
-							Decimal dec = Convert.ToDecimal( value, this.FormatProvider );
+						Decimal dec = Convert.ToDecimal( value, this.FormatProvider );
 
-							this.Value = dec;
-						}
+						this.Value = dec;
 
 						base.NotifyPropChange( PropertyID.ValueObject );
 					}

@@ -804,7 +804,8 @@ namespace Infragistics.Win.UltraWinEditors.UltraWinCalc
 					decimal parsedValue = decimal.Parse( this.CurrentValue.Key, this.FormatProvider );
 					// A dummySignValue below 1 means +/- was toggled to negative. The sign is
 					// added to both the display and the stored key only when the value is zero
-					// and the display has none yet. The parse above skips this when the key is not a plain number.
+					// and the display has none yet. The parse above skips this when the key is not
+					// a plain number.
 					if ( this.dummySignValue < 1 && parsedValue == 0 && Microsoft.VisualBasic.Strings.InStr( displayText, negSign, Microsoft.VisualBasic.CompareMethod.Text ) == 0 )
 					{
 						displayText = negSign + displayText;
