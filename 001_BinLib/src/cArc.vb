@@ -6,7 +6,6 @@
         End Get
         Set(ByVal value As System.Drawing.Rectangle)
             mRectangle = value
-            Dim gp As New System.Drawing.Drawing2D.GraphicsPath
         End Set
     End Property
 
