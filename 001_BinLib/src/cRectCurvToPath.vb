@@ -81,6 +81,16 @@ Public Class cRectCurvToPath
             gp.StartFigure()
             gp.AddLine(line.startPoint, line.endPoint)
         Next
+
+        Dim arc As cArc
+        For Each arc In oRectCurv1.ArcsCollection
+            gp.StartFigure()
+            gp.AddArc(arc.Rectangle, arc.Radius, arc.SweepAngle)
+        Next
+        For Each arc In oRectCurv2.ArcsCollection
+            gp.StartFigure()
+            gp.AddArc(arc.Rectangle, arc.Radius, arc.SweepAngle)
+        Next
         Return gp
     End Function
 
@@ -112,6 +122,12 @@ Public Class cRectCurvToPath
                 gp.StartFigure()
                 gp.AddLine(line.startPoint, line.endPoint)
             Next
+
+            Dim arc As cArc
+            For Each arc In oRectCurv.ArcsCollection
+                gp.StartFigure()
+                gp.AddArc(arc.Rectangle, arc.Radius, arc.SweepAngle)
+            Next
         Next
         Return gp
     End Function
@@ -137,6 +153,11 @@ Public Class cRectCurvToPath
         Dim line As cLine
         For Each line In RectCurvSource.LinesCollection
             RectCurvTarget.LinesCollection.Add(line)
+        Next
+
+        Dim arc As cArc
+        For Each arc In RectCurvSource.ArcsCollection
+            RectCurvTarget.ArcsCollection.Add(arc)
         Next
     End Sub
 
