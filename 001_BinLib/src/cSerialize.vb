@@ -25,9 +25,9 @@ Public Class cSerialize
                                  ByVal oRectCurv As cRectanglesAndCurvesCollection)
         Try
             Dim Serializer As New BinaryFormatter
-            Dim Dest As New FileStream(filename, FileMode.Create, FileAccess.Write, FileShare.ReadWrite)
-            Serializer.Serialize(Dest, oRectCurv)
-            Dest.Close()
+            Using Dest As New FileStream(filename, FileMode.Create, FileAccess.Write, FileShare.ReadWrite)
+                Serializer.Serialize(Dest, oRectCurv)
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
@@ -37,9 +37,9 @@ Public Class cSerialize
         Try
             Dim Deserializer As New BinaryFormatter()
             Dim obj As Object
-            Dim Source As New FileStream(Filename, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-            obj = Deserializer.Deserialize(Source)
-            Source.Close()
+            Using Source As New FileStream(Filename, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+                obj = Deserializer.Deserialize(Source)
+            End Using
             Return CType(obj, cRectanglesAndCurvesCollection)
         Catch ex As Exception
             Throw ex
@@ -52,9 +52,9 @@ Public Class cSerialize
         Try
             Dim Deserializer As New BinaryFormatter()
             Dim obj As Object
-            Dim Source As New FileStream(Filename, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-            obj = Deserializer.Deserialize(Source)
-            Source.Close()
+            Using Source As New FileStream(Filename, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+                obj = Deserializer.Deserialize(Source)
+            End Using
             Return CType(obj, cRectanglesAndCurvesCollectionMID)
         Catch ex As Exception
             Throw ex
@@ -66,9 +66,9 @@ Public Class cSerialize
     Public Sub SerializeObject(ByVal filename As String, ByVal obj As Object)
         Try
             Dim Serializer As New BinaryFormatter
-            Dim Dest As New FileStream(filename, FileMode.Create, FileAccess.Write, FileShare.ReadWrite)
-            Serializer.Serialize(Dest, obj)
-            Dest.Close()
+            Using Dest As New FileStream(filename, FileMode.Create, FileAccess.Write, FileShare.ReadWrite)
+                Serializer.Serialize(Dest, obj)
+            End Using
         Catch ex As Exception
             Throw ex
         End Try
@@ -78,9 +78,9 @@ Public Class cSerialize
         Try
             Dim Deserializer As New BinaryFormatter()
             Dim obj As Object
-            Dim Source As New FileStream(Filename, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-            obj = Deserializer.Deserialize(Source)
-            Source.Close()
+            Using Source As New FileStream(Filename, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+                obj = Deserializer.Deserialize(Source)
+            End Using
             Return obj
         Catch ex As Exception
             Throw ex
