@@ -97,7 +97,7 @@ Module modMain
     For Each st In j
       If st.Trim = "" Then Continue For
 
-      modUnmanaged.ExecCmd(strCommand, "MjLinkWndClass")
+      modUnmanaged.ExecCmd(st, "MjLinkWndClass")
     Next
 
   End Sub
@@ -224,7 +224,7 @@ Module modMain
   Private Function ConvertToGreeklish(ByVal strIn As StringBuilder) As String
     ' Pairs are applied in list order, so "ου" must come before "ο" and "υ". Spaces are stripped
     ' from the map, so no entry may contain one.
-    Dim map As String = "ου|ou, ού|ou, α|a, β|v, γ|g, δ|d, ε|e, ζ|z, η|i, θ|th, ι|i, κ|k, λ|l, μ|m, ν|n, ξ|ks, ο|o, π|p, ρ|r, σ|s, τ|t, υ|y, φ|f, χ|x, ψ|ps, ω|w, ά|a, έ|e, ί|i, ή|i, ό|o, ύ|y, ώ|w, Ου|ou, Ού|Ou, Α|A, Β|B, Γ|G, Δ|D, Ε|E, Ζ|Z, Η|H, Θ|TH, Ι|I, Κ|K, Λ|L, Μ|M, Ν|N, Ξ|KS, Ο|O, Π|P, Ρ|R, Σ|S, Τ|T, Υ|Y, Φ|F, Χ|X, Ψ|PS, Ω|W, ς|s, Ά|a, Έ|`E, Ή|`H, Ί|`I, Ό|`O, Ύ|`Y, Ώ|`W, ϊ|i, ΐ|i"
+    Dim map As String = "Ου|Ou, Ού|Ou, ου|ou, ού|ou, α|a, β|v, γ|g, δ|d, ε|e, ζ|z, η|i, θ|th, ι|i, κ|k, λ|l, μ|m, ν|n, ξ|ks, ο|o, π|p, ρ|r, σ|s, τ|t, υ|y, φ|f, χ|x, ψ|ps, ω|w, ά|a, έ|e, ί|i, ή|i, ό|o, ύ|y, ώ|w, Α|A, Β|B, Γ|G, Δ|D, Ε|E, Ζ|Z, Η|H, Θ|TH, Ι|I, Κ|K, Λ|L, Μ|M, Ν|N, Ξ|KS, Ο|O, Π|P, Ρ|R, Σ|S, Τ|T, Υ|Y, Φ|F, Χ|X, Ψ|PS, Ω|W, ς|s, Ά|a, Έ|`E, Ή|`H, Ί|`I, Ό|`O, Ύ|`Y, Ώ|`W, ϊ|i, ΐ|i"
     map = map.Replace(" ", "")
 
     Dim pieces As String() = map.Split(",".ToCharArray(), StringSplitOptions.RemoveEmptyEntries)
