@@ -118,7 +118,7 @@ Namespace AppointmentCustomEvents
             ExportSynchronizer = SchedulerStorage1.CreateOutlookExportSynchronizer()
             TryCast(ExportSynchronizer, DevExpress.XtraScheduler.Outlook.ISupportCalendarFolders).CalendarFolderName = SelectedCalendarPath
             ' The synchronizer matches scheduler rows to Outlook items by this field.
-            ExportSynchronizer.ForeignIdFieldName = "OutlookEntryId"
+            ExportSynchronizer.ForeignIdFieldName = "OutlookId"
             Dim Importer As AppointmentImporter = SchedulerStorage1.CreateOutlookImporter()
             TryCast(Importer, DevExpress.XtraScheduler.Outlook.ISupportCalendarFolders).CalendarFolderName = SelectedCalendarPath
 
@@ -131,6 +131,7 @@ Namespace AppointmentCustomEvents
             ' This keeps the counter at one or more, so the percentage division never divides by
             ' zero when both sides are empty.
             If objectCount = 0 Then objectCount = 1
+            iProgress = 0
 
             ExportSynchronizer.Synchronize()
         End Sub
@@ -164,7 +165,7 @@ Namespace AppointmentCustomEvents
                 iProgress = iProgress + 1
                 ' Example: with a counter of 40, the 10th event reports (10 / 40) * 100 = 25
                 ' percent.
-                Dim iPercCompleted As Integer = CInt((iProgress / objectCount) * 100)
+                Dim iPercCompleted As Integer = Math.Min(100, CInt((iProgress / objectCount) * 100))
                 MySyncWorker.ReportProgress(iPercCompleted)
 
                 Dim ev As Outlook.OutlookAppointmentSynchronizingEventArgs = CType(e, Outlook.OutlookAppointmentSynchronizingEventArgs)
