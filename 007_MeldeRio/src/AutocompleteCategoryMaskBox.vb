@@ -43,11 +43,12 @@ Friend Class AutocompleteCategoryMaskBox
             End If
             ' With several matches a counter is added, for example "  (2/5)".
             If MyRepository.ResultsList.Count > 1 Then
-                resString = String.Format(resString & "  ({0}/{1})", MyRepository.ResultsIndexPosition + 1, MyRepository.ResultsList.Count)
+                resString = resString & String.Format("  ({0}/{1})", MyRepository.ResultsIndexPosition + 1, MyRepository.ResultsList.Count)
             End If
-            Dim gr As Graphics = Me.CreateGraphics
-            Dim TxtWidth As Integer = TextRenderer.MeasureText(gr, MaskBoxText, Font).Width
-            TextRenderer.DrawText(gr, resString, Font, New Point(-10 + TxtWidth, 0), Color.Gray)
+            Using gr As Graphics = Me.CreateGraphics
+                Dim TxtWidth As Integer = TextRenderer.MeasureText(gr, MaskBoxText, Font).Width
+                TextRenderer.DrawText(gr, resString, Font, New Point(-10 + TxtWidth, 0), Color.Gray)
+            End Using
             SetSelectedValue()
         Else
             SelectedValue = Nothing
