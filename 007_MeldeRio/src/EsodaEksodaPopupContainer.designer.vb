@@ -4,11 +4,12 @@ Public Class EsodaEksodaPopupContainer
 
   Public Sub New()
     MyBase.New()
+    MyBase.Font = New Font("Arial", 8.25!, FontStyle.Regular)
   End Sub
 
   Public Overrides Property Font() As Drawing.Font
     Get
-      Return New Font("Arial", 8.25!, FontStyle.Regular)
+      Return MyBase.Font
     End Get
     Set(ByVal value As Drawing.Font)
       MyBase.Font = value
@@ -17,9 +18,9 @@ Public Class EsodaEksodaPopupContainer
 
   Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
     MyBase.OnPaint(e)
-    TextRenderer.DrawText(e.Graphics, Text, Me.Parent.Font, New Point(e.ClipRectangle.X - 2, e.ClipRectangle.Y + 1), Color.Black)
+    TextRenderer.DrawText(e.Graphics, Text, Me.Parent.Font, New Point(-2, 1), Color.Black)
     Dim w = TextRenderer.MeasureText(e.Graphics, Text, Me.Parent.Font).Width
-    TextRenderer.DrawText(e.Graphics, "tade string", Me.Parent.Font, New Point(e.ClipRectangle.X - 8 + w, e.ClipRectangle.Y + 1), Color.Gray)
+    TextRenderer.DrawText(e.Graphics, "tade string", Me.Parent.Font, New Point(-8 + w, 1), Color.Gray)
   End Sub
 
   Protected Overrides Sub OnTextChanged(ByVal e As System.EventArgs)
