@@ -60,12 +60,15 @@ Public Class InvoiceHelper
         ' ECC level Q lets about a quarter of the code be damaged and still read, and
         ' GetGraphic(2) draws each module 2 pixels wide.
         If Not invoice.EInvoiceQrUrl Is Nothing Then
-            Dim qrGenerator As New QRCoder.QRCodeGenerator()
-            Dim qrCodeData As QRCoder. _
-                QRCodeData = qrGenerator.CreateQrCode(invoice.EInvoiceQrUrl, _
-                QRCoder.QRCodeGenerator.ECCLevel.Q)
-            Dim qrCode = New QRCoder.QRCode(qrCodeData)
-            ci.AADE_QRURL_BITMAP = qrCode.GetGraphic(2)
+            Using qrGenerator As New QRCoder.QRCodeGenerator()
+                Using qrCodeData As QRCoder. _
+                    QRCodeData = qrGenerator.CreateQrCode(invoice.EInvoiceQrUrl, _
+                    QRCoder.QRCodeGenerator.ECCLevel.Q)
+                    Using qrCode As New QRCoder.QRCode(qrCodeData)
+                        ci.AADE_QRURL_BITMAP = qrCode.GetGraphic(2)
+                    End Using
+                End Using
+            End Using
         End If
 
         ' Only the Canceled status marks the printed document as voided.
