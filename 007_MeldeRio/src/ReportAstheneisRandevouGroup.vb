@@ -23,7 +23,7 @@ Public Class ReportAstheneisRandevouGroup
 
 
     Private Sub txtLiksi_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles txtLiksi.BeforePrint
-        Dim DBDate As Date = Report.GetCurrentColumnValue("Liksi")
+        Dim DBDate As Date = ConvertDBNull(Of Date)(Report.GetCurrentColumnValue("Liksi"), Nothing)
         ' CDate(Nothing) is Date.MinValue, so a default date is skipped and the label keeps its
         ' bound text.
         If DBDate.Date <> CDate(Nothing).Date Then
@@ -32,7 +32,7 @@ Public Class ReportAstheneisRandevouGroup
     End Sub
 
     Private Sub txtEnarksi_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles txtEnarksi.BeforePrint
-        Dim DBDate As Date = Report.GetCurrentColumnValue("Enarksi")
+        Dim DBDate As Date = ConvertDBNull(Of Date)(Report.GetCurrentColumnValue("Enarksi"), Nothing)
         ' Same MinValue check as Liksi; the text is weekday, short date, then long time in the
         ' current culture.
         If DBDate.Date <> CDate(Nothing).Date Then
