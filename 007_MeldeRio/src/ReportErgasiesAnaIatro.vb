@@ -24,7 +24,7 @@ Public Class ReportErgasiesAnaIatro
 
     Private Sub XrTableCellDateAdded_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles XrTableCellDateAdded.BeforePrint
         ' With no value the cell prints blank.
-        If Me.Report.GetCurrentColumnValue("DATEADDED") IsNot Nothing Then
+        If Me.Report.GetCurrentColumnValue("DATEADDED") IsNot Nothing AndAlso Not IsDBNull(Me.Report.GetCurrentColumnValue("DATEADDED")) Then
             Dim dteAdded As Date = Me.Report.GetCurrentColumnValue("DATEADDED")
             XrTableCellDateAdded.Text = dteAdded.ToShortDateString
         Else
