@@ -784,7 +784,7 @@ Public Class ReportListAstheneis
     End Sub
 
     Private Sub lblGenisi_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles lblGenisi.BeforePrint
-        If CDate(Report.GetCurrentColumnValue("Genisi")) = Nothing Then
+        If IsDBNull(Report.GetCurrentColumnValue("Genisi")) OrElse CDate(Report.GetCurrentColumnValue("Genisi")) = Nothing Then
             lblGenisi.Text = ""
         Else
             lblGenisi.Text = CDate(Report.GetCurrentColumnValue("Genisi")).ToShortDateString
