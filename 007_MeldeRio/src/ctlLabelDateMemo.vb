@@ -11,9 +11,11 @@ Public Class ctlLabelDateMemo
     End Function
     Public Overrides Sub LoadData(ByVal record As System.Data.IDataReader)
         MyBase.LoadData(record)
-        ' A null column keeps whatever date is already shown instead of clearing it.
+        ' A null column clears whatever date is already shown.
         If Not record.IsDBNull(record.GetOrdinal(Me.Name & "_DATE1")) Then
             Me.DateEditMain.EditValue = CType(record.Item(Me.Name & "_DATE1"), Date)
+        Else
+            Me.DateEditMain.EditValue = Nothing
         End If
     End Sub
     Public Overrides Function GetDataParameters() As System.Collections.Generic.List(Of System.Data.IDbDataParameter)
