@@ -13,9 +13,11 @@ Public Class ctlLabelMemo
     End Function
     Public Overrides Sub LoadData(ByVal record As System.Data.IDataReader)
         MyBase.LoadData(record)
-        ' A null column keeps the current text rather than clearing it.
+        ' A null column clears the current text.
         If Not record.IsDBNull(record.GetOrdinal(Me.Name & "_MEMO1")) Then
             Me.MemoEdit.EditValue = CType(record.Item(Me.Name & "_MEMO1"), String)
+        Else
+            Me.MemoEdit.EditValue = Nothing
         End If
     End Sub
     Public Overrides Function GetDataParameters() As System.Collections.Generic.List(Of System.Data.IDbDataParameter)

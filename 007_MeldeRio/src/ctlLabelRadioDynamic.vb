@@ -35,8 +35,8 @@ System.ComponentModel.Localizable(True), _
     End Function
     Public Overrides Sub LoadData(ByVal record As System.Data.IDataReader)
         MyBase.LoadData(record)
-        ' The stored integer must equal one item's Value to select it. Unlike the memo controls, a
-        ' null column clears the choice.
+        ' The stored integer must equal one item's Value to select it. A null column clears the
+        ' choice.
         If Not record.IsDBNull(record.GetOrdinal(Me.Name & "_INTEGER1")) Then
             Me.RadioGroup.EditValue = CType(record.Item(Me.Name & "_INTEGER1"), Integer)
         Else
