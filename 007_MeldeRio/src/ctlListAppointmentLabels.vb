@@ -134,6 +134,7 @@ Public Class ctlListAppointmentLabels
     End Sub
 
     Private Sub GridViewListAptLabels_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridViewListAptLabels.KeyDown
+        ClickCount = -1
         If e.KeyCode = Keys.Escape Then
             ' Escape discards the uncommitted row, including a half-filled new item row. This is
             ' the way out that the validation message points to.
@@ -184,7 +185,7 @@ Public Class ctlListAppointmentLabels
     End Sub
 
     ''' <summary>
-    ''' -1 means no left click has been recorded. Only left-button MouseDown changes ClickCount.
+    ''' -1 means no left click has been recorded. Left-button MouseDown sets ClickCount and a key press clears it.
     ''' </summary>
     Private ClickCount As Integer = -1
     Private Sub GridViewListAptLabels_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GridViewListAptLabels.MouseDown
