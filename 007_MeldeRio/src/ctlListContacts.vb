@@ -136,9 +136,9 @@ Public Class ctlListContacts
             If GridViewListContacts.FocusedRowHandle <> GridControl.AutoFilterRowHandle Then
                 GridViewListContacts.FocusedRowHandle = GridControl.AutoFilterRowHandle
                 GridViewListContacts.FocusedColumn = colLASTNAME
-                ' The editor is opened only when the parent form has focus, so a background load
+                ' The editor is opened only when focus lies within the parent form, so a background load
                 ' does not open a cell for editing while the user is elsewhere.
-                If Me.ParentForm.Focused Then
+                If Me.ParentForm.ContainsFocus Then
                     GridViewListContacts.ShowEditor()
                 End If
             End If
