@@ -235,7 +235,7 @@ Public Class ctlListEsodaEksoda
             ' LoadingData stays True until both flags are set. The flags are cleared at the start
             ' of every LoadGridData call, so a second load cannot start while either query is
             ' outstanding.
-            Me.LoadingData = Not (Me.IsEsodaEksodaCategoriesLoaded And Me.IsEsodaEksodaLoaded)
+            If Me.LoadingData Then Me.LoadingData = Not (Me.IsEsodaEksodaCategoriesLoaded And Me.IsEsodaEksodaLoaded)
             If Not Me.LoadingData Then SelectRow()
         End Try
     End Sub
@@ -559,12 +559,13 @@ Public Class ctlListEsodaEksoda
             Dim optionsXls As New DevExpress.XtraPrinting.XlsExportOptions()
             optionsXls.ShowGridLines = True
             optionsXls.TextExportMode = TextExportMode.Text
-            Dim sfdXls As New SaveFileDialog
-            sfdXls.FileName = "ExpensesAndIncomes.xls"
-            ' A blank file name writes nothing.
-            If sfdXls.ShowDialog = DialogResult.OK AndAlso sfdXls.FileName.Trim <> "" Then
-                Me.GridViewList.ExportToXls(sfdXls.FileName, optionsXls)
-            End If
+            Using sfdXls As New SaveFileDialog
+                sfdXls.FileName = "ExpensesAndIncomes.xls"
+                ' A blank file name writes nothing.
+                If sfdXls.ShowDialog = DialogResult.OK AndAlso sfdXls.FileName.Trim <> "" Then
+                    Me.GridViewList.ExportToXls(sfdXls.FileName, optionsXls)
+                End If
+            End Using
             optionsXls = Nothing
         Catch ex As Exception
             PubObjErr.ShowBadError(ex, "")
@@ -667,7 +668,7 @@ Public Class ctlListEsodaEksoda
         Else
             Me.PanelTop.Width = Me.btnPrint.Right - Me.btnExport.Left
         End If
-        Me.PanelTop.Left = Me.Right - Me.PanelTop.Width - 5
+        Me.PanelTop.Left = Me.Width - Me.PanelTop.Width - 5
     End Sub
 
     Private Sub GridViewList_ShownEditor(sender As System.Object, e As System.EventArgs) Handles GridViewList.ShownEditor
