@@ -128,9 +128,9 @@ Public Class ctlListSeries
             If GridViewListData.FocusedRowHandle <> DevExpress.XtraGrid.GridControl.AutoFilterRowHandle Then
                 GridViewListData.FocusedRowHandle = DevExpress.XtraGrid.GridControl.AutoFilterRowHandle
                 GridViewListData.FocusedColumn = colNAME
-                ' The editor is opened only when the parent form has focus, so a background load
-                ' does not pull input into the grid.
-                If Me.ParentForm.Focused = True Then
+                ' The editor is opened only when the parent form or one of its controls has focus,
+                ' so a background load does not pull input into the grid.
+                If Me.ParentForm.ContainsFocus = True Then
                     GridViewListData.ShowEditor()
                 End If
             End If
