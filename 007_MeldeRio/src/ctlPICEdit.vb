@@ -95,9 +95,9 @@ Public Class ctlPicEdit
         Dim oFile As FileInfo
 
         RaiseEvent PopupMenuItemClicked(MenuItemEnum.Copy)
-        ' This branches on oDocument.isImage, not on the control's isImage, so oDocument must be
-        ' set before copying.
-        If oDocument.isImage Then
+        ' This branches on the control's isImage, so oDocument is only needed when copying a
+        ' non-image document.
+        If isImage Then
             My.Computer.Clipboard.SetImage(picDocument.Image)
         Else
             oPreviewer = New GenLib.cFilePreviewer()
@@ -172,7 +172,6 @@ Public Class ctlPicEdit
                 oPreviewer.DoImagePreview(PubTmpPath, picDocument.Image, cDocument.GetFileTitle(Nothing), cDocument.GetFileExtension(Nothing), True, True, True)
             Else
                 oPreviewer.DoFilePreview(PubTmpPath, cDocument.GetFileTitle(oDocument), cDocument.GetFileExtension(oDocument), oDocument.DocumentBLOB, True, True, True)
-                oDocument = Nothing
             End If
 
 
