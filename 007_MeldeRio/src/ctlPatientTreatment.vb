@@ -92,6 +92,7 @@ Public Class ctlPatientTreatment
         End Try
     End Sub
     Private Sub AsyncDataReciever_onDatasetReturn(ByVal oDataset As System.Data.DataSet) Handles AsyncDataReciever.onDatasetReturn
+        Dim UpdateEnded As Boolean = False
         Try
             Me.GridCtlTreat.BeginUpdate()
             Dim SelectedRowHandle As Integer
@@ -116,6 +117,7 @@ Public Class ctlPatientTreatment
             ' get their placeholder group.
             FixGroupRows()
 
+            UpdateEnded = True
             GridCtlTreat.EndUpdate()
 
             ' On the first load the default category is focused. A focused group is restored by
@@ -135,7 +137,7 @@ Public Class ctlPatientTreatment
         Catch Ex As Exception
             pubObjErr.ShowBadError(Ex, "")
         Finally
-            GridCtlTreat.EndUpdate()
+            If Not UpdateEnded Then GridCtlTreat.EndUpdate()
             LoadingData = False
         End Try
     End Sub
@@ -329,7 +331,7 @@ Public Class ctlPatientTreatment
         Dim GroupRowValue_Str As String = CStr(Me.GridViewTreat.GetGroupRowValue(e.RowHandle))
         ' Strips the leading category digit from the grouping key. For example, "1Plan B" becomes
         ' "Plan B", and a key of just "1" gives Nothing.
-        If GroupRowValue_Str.Length > 1 Then
+        If GroupRowValue_Str IsNot Nothing AndAlso GroupRowValue_Str.Length > 1 Then
             'remove Treatment Category from begining
             Me.SelectedAltTreatDescription = GroupRowValue_Str.Substring(1)
         Else
