@@ -127,7 +127,7 @@ Public Class ctlPatientTreatmentDetails
             chVothriou.Checked = .Vothriou
 
             ' When the charge field is hidden, txtCharge stays empty, and FillObjectWithFrmData
-            ' still copies that empty value into Price.
+            ' leaves Price as it was.
             If objPatientTreatment.AutoXrewsiAstheni Then
                 txtCharge.EditValue = System.Convert.ToDecimal(.Price)
             Else
@@ -352,7 +352,10 @@ Public Class ctlPatientTreatmentDetails
             ' MouseMove runs after the fill so the hover mark is drawn over the filled faces.
             .MouseMove(sender, e)
         End With
+        Dim oldImage As Image = picToothFaces.Image
         picToothFaces.Image = myBitmap
+        myGraphics.Dispose()
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
     Private Sub picToothFaces_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picToothFaces.MouseLeave
         Dim myBitmap As Bitmap
@@ -375,7 +378,7 @@ Public Class ctlPatientTreatmentDetails
         With objPatientTreatment
             .DateAdded = dtKataxwrisi.DateTime
             ' Price is held as a string, and the same value goes into Charge.Value when saving.
-            .Price = CType(txtCharge.EditValue, String)
+            If .AutoXrewsiAstheni Then .Price = CType(txtCharge.EditValue, String)
             .Notes = txtNotes.Text
             .Photo = CtlPicEdit1.picDocument.Image
 
@@ -424,8 +427,8 @@ Public Class ctlPatientTreatmentDetails
     End Property
     Private Function Validation() As GenLib.modEnums.Validation
         If TreatWrk.EpilogiGefyras Then
-            Dim idApo As String = CType(cboGefyraApo.SelectedItem, cTooth).ToothID
-            Dim idEws As String = CType(cboGefyraEws.SelectedItem, cTooth).ToothID
+            Dim idApo As String = If(cboGefyraApo.SelectedItem Is Nothing, "-1", CType(cboGefyraApo.SelectedItem, cTooth).ToothID)
+            Dim idEws As String = If(cboGefyraEws.SelectedItem Is Nothing, "-1", CType(cboGefyraEws.SelectedItem, cTooth).ToothID)
 
             idApo = cTooth.GetPermamentToothID(idApo)
             idEws = cTooth.GetPermamentToothID(idEws)
@@ -626,7 +629,7 @@ Public Class ctlPatientTreatmentDetails
     End Sub
     Private Sub form_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         ' DefaultButton2 makes No the default answer, so pressing Enter keeps the window open.
-        Dim style As MsgBoxStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
+        Dim style As MsgBoxStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
         Dim response As MsgBoxResult
         If Not DataSaved Then
             response = MsgBox(rm.GetString("Q_SAVE_CLOSE_WINDOW"), style, PubAppName)
