@@ -64,7 +64,7 @@ Partial Public Class ctlPerio
         End If
         ' Row names follow "{measurement}_{ANW|KATW}_{surface}". A row renamed in the designer
         ' will not be found here.
-        VPerioGrid.FocusedRow = VPerioGrid.Rows(String.Format("{0}_{1}_{2}", TrexMetr.MetrisiEnumToString, sAnwKatw, EpomMetr.EpifaneiaEnumToString))
+        VPerioGrid.FocusedRow = VPerioGrid.Rows(String.Format("{0}_{1}_{2}", EpomMetr.MetrisiEnumToString, sAnwKatw, EpomMetr.EpifaneiaEnumToString))
         VPerioGrid.FocusedRecordCellIndex = EpomMetr.MetrisiIndex
         VPerioGrid.ShowEditor()
         ' When the target is the current measurement, the focus setters above leave the cell
