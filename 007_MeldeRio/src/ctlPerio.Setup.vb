@@ -230,9 +230,13 @@ Partial Public Class ctlPerio
         If Plaque Then
             ' The outline marks the flag as set. Within the 12 by 8 bitmap, only its top and left
             ' edges land inside.
-            g.DrawRectangle(New Pen(cPlaqueColor), 1, 1, 12, 8)
+            Using p As New Pen(cPlaqueColor)
+                g.DrawRectangle(p, 1, 1, 12, 8)
+            End Using
         End If
-        btnPlaque.Image = b
+        g.Dispose()
+        SolidBrush.Dispose()
+        ReplaceButtonImage(btnPlaque, b)
 
         Dim b1 As New System.Drawing.Bitmap(12, 8)
         cCalculusColor = System.Drawing.Color.FromArgb(PubObjNINI.Configs("Settings").GetInt("PerioCalculusColor", System.Drawing.Color.Green.ToArgb))
@@ -241,9 +245,13 @@ Partial Public Class ctlPerio
         g1 = Graphics.FromImage(b1)
         g1.FillRectangle(SolidBrush, 3, 3, 9, 5)
         If Calculus Then
-            g1.DrawRectangle(New Pen(cCalculusColor), 1, 1, 12, 8)
+            Using p As New Pen(cCalculusColor)
+                g1.DrawRectangle(p, 1, 1, 12, 8)
+            End Using
         End If
-        btnCalculus.Image = b1
+        g1.Dispose()
+        SolidBrush.Dispose()
+        ReplaceButtonImage(btnCalculus, b1)
 
 
         Dim b2 As New System.Drawing.Bitmap(12, 8)
@@ -253,9 +261,13 @@ Partial Public Class ctlPerio
         g2 = Graphics.FromImage(b2)
         g2.FillRectangle(SolidBrush, 3, 3, 9, 5)
         If Bleeding Then
-            g2.DrawRectangle(New Pen(cBleedingColor), 1, 1, 12, 8)
+            Using p As New Pen(cBleedingColor)
+                g2.DrawRectangle(p, 1, 1, 12, 8)
+            End Using
         End If
-        btnBleeding.Image = b2
+        g2.Dispose()
+        SolidBrush.Dispose()
+        ReplaceButtonImage(btnBleeding, b2)
 
         Dim b3 As New System.Drawing.Bitmap(12, 8)
         cSuppurationColor = System.Drawing.Color.FromArgb(PubObjNINI.Configs("Settings").GetInt("PerioSuppurationColor", System.Drawing.Color.Orange.ToArgb))
@@ -264,11 +276,20 @@ Partial Public Class ctlPerio
         g3 = Graphics.FromImage(b3)
         g3.FillRectangle(SolidBrush, 3, 3, 9, 5)
         If Suppuration Then
-            g3.DrawRectangle(New Pen(cSuppurationColor), 1, 1, 12, 8)
+            Using p As New Pen(cSuppurationColor)
+                g3.DrawRectangle(p, 1, 1, 12, 8)
+            End Using
         End If
-        btnSuppuration.Image = b3
+        g3.Dispose()
+        SolidBrush.Dispose()
+        ReplaceButtonImage(btnSuppuration, b3)
 
 
+    End Sub
+    Private Sub ReplaceButtonImage(ByVal btn As DevExpress.XtraEditors.DropDownButton, ByVal img As System.Drawing.Image)
+        Dim oldImage As System.Drawing.Image = btn.Image
+        btn.Image = img
+        If oldImage IsNot Nothing AndAlso oldImage IsNot img Then oldImage.Dispose()
     End Sub
 #Region "Grid"
     Public Sub InitGrid()
@@ -355,8 +376,9 @@ Partial Public Class ctlPerio
         If ColorEdit1.Tag Is btnSuppuration Then
             PubObjNINI.Configs("Settings").Set("PerioSuppurationColor", ColorEdit1.Color.ToArgb)
         End If
-        ' Redraws all four buttons with the new colours, showing every flag as clear.
+        ' Redraws all four buttons with the new colours, then shows the focused site's flags.
         PrepareIndexControls(False, False, False, False)
+        ShowButtonIndexes()
     End Sub
 
     Private Sub DropDownButton_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPlaque.LostFocus, btnSuppuration.LostFocus, btnBleeding.LostFocus, btnCalculus.LostFocus
