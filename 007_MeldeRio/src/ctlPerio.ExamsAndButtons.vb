@@ -336,6 +336,7 @@ Partial Public Class ctlPerio
                 Me.VPerioGrid.FocusedRecordCellIndex = CurrentRecordCellIndex
 
             End If
+            Frm.Dispose()
         Catch ex As Exception
             PubObjErr.ShowBadError(ex, "")
         End Try
@@ -534,10 +535,12 @@ Partial Public Class ctlPerio
 
 			If TypeOf VPerioGrid.FocusedRow.Properties.RowEdit Is DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox Then
 
-                ' The editor is opened first so an image combo row has an active editor. The
-                ' result of the check is not used, so a digit above 4 only beeps.
+                ' The editor is opened first so an image combo row has an active editor. A digit
+                ' above 4 only beeps; an accepted digit is passed on to the grid.
                 VPerioGrid.ShowEditor()
-                ImageComboKeyDown(Key, VPerioGrid.ActiveEditor)
+                If Not ImageComboKeyDown(Key, VPerioGrid.ActiveEditor) Then
+                    PerioGridKeyPress(Key, False)
+                End If
             Else
                 ' Rows without an image combo get the key directly, together with the checked
                 ' state of btnKey10.
