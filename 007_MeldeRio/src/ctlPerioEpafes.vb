@@ -63,8 +63,8 @@ Public Class ctlPerioEpafes
         Dim selectedContactBrush As SolidBrush
         Dim tmpContactRect As Rectangle
         For Each contact As PerioContact In SelectedContacts
-            selectedContactBrush = IIf(contact.ContactType = PerioContact.PerioContactType.Red, _
-                                       New SolidBrush(Color.Red), New SolidBrush(Color.Blue))
+            selectedContactBrush = New SolidBrush(If(contact.ContactType = PerioContact.PerioContactType.Red, _
+                                       Color.Red, Color.Blue))
             Dim diameter As Integer = 10
             Dim cLength As Integer = diameter
             ' Centres a 10 by 10 square on the contact: a contact at (40, 30) gets the rectangle
@@ -73,6 +73,7 @@ Public Class ctlPerioEpafes
                                            contact.Location.Y - CInt(Math.Round(cLength / 2, 0)), _
                                            cLength, cLength)
             e.Graphics.FillEllipse(selectedContactBrush, tmpContactRect)
+            selectedContactBrush.Dispose()
             ' MouseDown hit-tests against this rectangle, so a contact can only be removed by
             ' clicking after it has been painted once.
             contact.DrawRectangle = tmpContactRect
@@ -81,8 +82,9 @@ Public Class ctlPerioEpafes
             ' by explicitly specifying the type of circle we don't need a color check...the mouse over behavior is independent
             ' of the color
             If MouseLocation <> Nothing AndAlso tmpContactRect.Contains(MouseLocation) Then
-                Dim mousePen As New Pen(New SolidBrush(Color.Blue), 3)
+                Dim mousePen As New Pen(Color.Blue, 3)
                 e.Graphics.DrawEllipse(mousePen, tmpContactRect)
+                mousePen.Dispose()
             End If
         Next
 
@@ -90,12 +92,13 @@ Public Class ctlPerioEpafes
         ' mouse is outside. A pointer at exactly (0, 0) is treated the same.
         If MouseLocation <> Nothing Then
             ' constantly draw a black empty circle where the mouse is moving
-            Dim myPen As New Pen(New SolidBrush(Color.Black), 1)
+            Dim myPen As New Pen(Color.Black, 1)
             Dim diameter As Integer = 10
             Dim myRectangle As New Rectangle(MouseLocation.X - CInt(Math.Round(diameter / 2, 0)), _
                                              MouseLocation.Y - CInt(Math.Round(diameter / 2, 0)), _
                                              diameter, diameter)
             e.Graphics.DrawEllipse(myPen, myRectangle)
+            myPen.Dispose()
         End If
     End Sub
 
