@@ -28,9 +28,11 @@ Public Class ctlPerioOrizontiaOstikiApoleia
     ''' </summary>
     Public Overrides Sub LoadData(ByVal record As System.Data.IDataReader)
         MyBase.LoadData(record)
-        ' A null memo skips the call and leaves the teeth already in the selector.
+        ' A null memo clears the teeth already in the selector.
         If (Not (record.IsDBNull((record.GetOrdinal(Me.Name & "_MEMO1"))))) Then
             CtlCboTeethSelectorEntopismeni.SetSelectedTeeth(CStr(record.Item(Me.Name & "_MEMO1")), True)
+        Else
+            CtlCboTeethSelectorEntopismeni.SetSelectedTeeth(String.Empty, True)
         End If
         SpinEditEntopismeni.EditValue = If(record.IsDBNull((record.GetOrdinal(Me.Name & "_INTEGER1"))), Nothing, record.Item(Me.Name & "_INTEGER1"))
         SpinEditGenikevmeni.EditValue = If(record.IsDBNull((record.GetOrdinal(Me.Name & "_INTEGER2"))), Nothing, record.Item(Me.Name & "_INTEGER2"))
