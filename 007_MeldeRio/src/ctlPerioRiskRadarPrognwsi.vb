@@ -99,6 +99,8 @@ Public Class ctlPerioRiskRadarPrognwsi
         ' division below is then skipped because LabelValue is also 0.
         If SpinNumOfTeethAndImp.SpinEdit.Value = 0 Then
             rsBOP.Value = rsBOP.AxisY.MaxValue
+        ElseIf SpinNumOfBOP.LabelValue = 0 Then
+            rsBOP.Value = rsBOP.AxisY.MinValue
         End If
         ' Missing teeth can never be set above the current tooth count.
         SpinMissingTeeth.Properties.MaxValue = SpinNumOfTeethAndImp.SpinEdit.Value
