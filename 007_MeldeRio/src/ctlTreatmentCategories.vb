@@ -165,9 +165,9 @@ Public Class ctlTreatmentCategories
                 GridViewTreatCat.FocusedRowHandle = -2147483647
                 GridViewTreatCat.FocusedColumn = colDESCRIPTION
 
-                ' The editor is opened only while the parent form has focus, so a background
+                ' The editor is opened only while focus is within the parent form, so a background
                 ' reload does not take the caret.
-                If Me.ParentForm.Focused Then GridViewTreatCat.ShowEditor()
+                If Me.ParentForm.ContainsFocus Then GridViewTreatCat.ShowEditor()
 
             End If
 
