@@ -2,7 +2,7 @@ Public Class ctlYesNoLabelDateMemo
 
 
     Private Sub DateEdit1_EditValueChanged(sender As Object, e As System.EventArgs) Handles DateEditMain.EditValueChanged
-        Highlighted = Not DateEditMain.EditValue Is Nothing
+        Highlighted = ShouldHighlightControl()
         NotifyParentForDataChanged(Me, e)
     End Sub
 
