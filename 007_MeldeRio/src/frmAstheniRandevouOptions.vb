@@ -105,6 +105,7 @@ Public Class frmAstheniRandevouOptions
             PubObjNINI.Configs("Randevou").Set("WorkDayThursday", IIf(chThursday.Checked = True, 16, 0))
             PubObjNINI.Configs("Randevou").Set("WorkDayFriday", IIf(chFriday.Checked = True, 32, 0))
             PubObjNINI.Configs("Randevou").Set("WorkDaySaturday", IIf(chSaturday.Checked = True, 64, 0))
+            PubObjNINI.Save()
 
             ofrmAstheneisRandevou.LoadWorkDays() 'from frmAstheneisRandevou
 
