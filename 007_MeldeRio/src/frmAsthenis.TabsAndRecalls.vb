@@ -210,8 +210,11 @@ Partial Public Class frmAsthenis
             ToolTip.SetToolTip(txtHlikiaAstheni, CDate(txtGenisi.Text).ToLongDateString())
             Dim lngHlikiaAstheni As Long
             ' DateDiff with DateInterval.Year counts calendar year boundaries crossed, not
-            ' completed years. A birth on the last day of a year already gives 1 on the next day.
+            ' completed years, so one year is taken off while this year's birthday is still ahead.
             lngHlikiaAstheni = DateDiff(DateInterval.Year, CDate(txtGenisi.Text), Now())
+            If CDate(txtGenisi.Text).AddYears(CInt(lngHlikiaAstheni)) > Now() Then
+                lngHlikiaAstheni -= 1
+            End If
             If lngHlikiaAstheni > 1 Then
                 txtHlikiaAstheni.Text = CStr(lngHlikiaAstheni) & rm.GetString("YEAR_OLD_MORE")   'ετών"
             End If
