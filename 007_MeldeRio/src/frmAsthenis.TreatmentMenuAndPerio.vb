@@ -33,6 +33,7 @@ Partial Public Class frmAsthenis
             oFrm.CtlPatientTreatmentDetails1.mblnDataSaved = True
             oFrm.StartPosition = FormStartPosition.CenterScreen
             oFrm.ShowDialog()
+            oFrm.Dispose()
         Catch ex As Exception
             PubObjErr.ShowBadError(ex, "")
         Finally
