@@ -508,6 +508,8 @@ Public Class frmAsthenisRandevou
 
             UltraDayView1.EndUpdate()
 
+            UltraCalendarInfo1.EventManager.SetEnabled(CalendarInfoEventIds.AppointmentPropertyChanged, True)
+
         End Try
 
     End Sub
@@ -709,12 +711,12 @@ Public Class frmAsthenisRandevou
 
                 oAR.Delete(oAR.ID, True)
 
-                ' AppointmentsRemoved is muted around this Remove and switched back on straight
+                ' BeforeAppointmentRemoved is muted around this Remove and switched back on straight
                 ' after it.
-                UltraCalendarInfo1.EventManager.SetEnabled(CalendarInfoEventIds.AppointmentsRemoved, False)
+                UltraCalendarInfo1.EventManager.SetEnabled(CalendarInfoEventIds.BeforeAppointmentRemoved, False)
                 UltraCalendarInfo1.Appointments.Remove(e.Appointment)
                 oAR = Nothing
-                UltraCalendarInfo1.EventManager.SetEnabled(CalendarInfoEventIds.AppointmentsRemoved, True)
+                UltraCalendarInfo1.EventManager.SetEnabled(CalendarInfoEventIds.BeforeAppointmentRemoved, True)
 
                 UpdateRandevouAndRecalls()
 

@@ -9,7 +9,7 @@ using Infragistics.Shared;
 
 namespace Infragistics.Win.UltraWinSchedule
 {
-    public enum CalendarInfoEventIds { AppointmentAdded, AppointmentChanged, AppointmentPropertyChanged, AppointmentsRemoved, AppointmentRemoved, ActiveDayChanged, SelectedDateRangeChange, SelectedAppointmentsChange, CalendarInfoChanged }
+    public enum CalendarInfoEventIds { AppointmentAdded, AppointmentChanged, AppointmentPropertyChanged, AppointmentsRemoved, AppointmentRemoved, BeforeAppointmentRemoved, ActiveDayChanged, SelectedDateRangeChange, SelectedAppointmentsChange, CalendarInfoChanged }
     public enum TimeDisplayStyleEnum { Standard, MilitaryTime }
     public enum AppointmentPropIds { StartDateTime, EndDateTime, Subject, Description, Tag, BarColor, Appearance, AllDayEvent, Location }
 
@@ -111,7 +111,7 @@ namespace Infragistics.Win.UltraWinSchedule
         public void Remove(Appointment appointment)
         {
             if (!List.Contains(appointment)) return;
-            if (info.EventManager.IsEnabled(CalendarInfoEventIds.AppointmentsRemoved) && !info.RaiseBeforeRemove(appointment)) return;
+            if (info.EventManager.IsEnabled(CalendarInfoEventIds.BeforeAppointmentRemoved) && !info.RaiseBeforeRemove(appointment)) return;
             List.Remove(appointment);
             info.SelectedAppointments.Remove(appointment);
             appointment.CalendarInfo = null;
