@@ -15,7 +15,7 @@ Public Class frmBackup
                 Button1_Click(sender, e)
                 Exit Sub
             End If
-            If File.Exists(txtSelectedPath.Text) Then
+            If File.Exists(System.IO.Path.Combine(FolderBrowserDialog1.SelectedPath, "DBackup.zip")) Then
                 ' Answering No reopens the picker rather than cancelling outright.
                 If MessageBox.Show(String.Format(rm.GetString("FILE_EXIST"), "DBackup.zip") & Chr(13) & Chr(10) & rm.GetString("Q_REPLACE_FILE"), _
                                    rm.GetString("BACKUP"), _
