@@ -7,12 +7,14 @@ Public Class frmCompactDB
 
     Private Sub CompactDB()
         Dim objP As New Process
+        Dim blnStarted As Boolean = False
         Try
             Dim FileProgress As String = My.Computer.FileSystem.CombinePath(PubAppPath, "Progress.exe")
             objP.StartInfo.FileName = FileProgress
             ' Passes the current UI culture so the progress window uses the same language.
             objP.StartInfo.Arguments = String.Format("/lang {0} /showmarquee", Thread.CurrentThread.CurrentUICulture.Name)
             objP.Start()
+            blnStarted = True
             PubObjDB.DBFace.PackDatabase(PubDatabaseLocation, "", "", PubObjDB)
             ' Closed before the message box, so the result is not shown alongside a running
             ' progress window.
@@ -22,7 +24,8 @@ Public Class frmCompactDB
             PubObjErr.ShowBadError(ex, rm.GetString("COMPACT_NOT_COMPLETED"))
         Finally
             ' Also runs when packing fails, so the progress window never outlives the attempt.
-            If Not objP.HasExited Then objP.Kill()
+            If blnStarted AndAlso Not objP.HasExited Then objP.Kill()
+            objP.Dispose()
         End Try
     End Sub
 
