@@ -139,7 +139,7 @@ Public Class frmFarmako
 
         ' Yes lets the window close without saving and No keeps it open. Any other result leaves
         ' e.Cancel as it is.
-        Dim MsgStyle As MsgBoxStyle = vbYesNo Or vbCritical Or vbQuestion Or vbDefaultButton2
+        Dim MsgStyle As MsgBoxStyle = vbYesNo Or vbQuestion Or vbDefaultButton2
 
         If Not DataSaved Then
             Select Case MsgBox(rm.GetString("Q_SAVE_CLOSE_WINDOW"), _
