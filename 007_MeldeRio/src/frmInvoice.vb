@@ -6,7 +6,7 @@ Public Class frmInvoice
                                        ByVal e As System.Windows.Forms.FormClosingEventArgs) _
                                        Handles MyBase.FormClosing
         ' Yes closes and drops the unsaved invoice changes. No keeps the window open.
-        Dim MsgStyle As MsgBoxStyle = vbYesNo Or vbCritical Or vbQuestion Or vbDefaultButton2
+        Dim MsgStyle As MsgBoxStyle = vbYesNo Or vbQuestion Or vbDefaultButton2
 
         If CtlInvoice.IsDirty Then
 
