@@ -71,6 +71,7 @@ Public Class frmListAsfalistikaTameia
             frmAT.FillFormWithObjectData()
             frmAT.DataSaved = True
             frmAT.ShowDialog()
+            frmAT.Dispose()
         Catch ex As Exception
             PubObjErr.ShowBadError(ex, "")
         Finally
