@@ -14,20 +14,22 @@ Public Class frmListAstheneisEpilogi_old
 
         sSQL = "SELECT ID, Onoma, Eponimo, Patronimo, Dieftinsi, NomosPerioxi, Poli, TK, Epagelma, Taftotita, Simioseis, Sistisas, PerTil1, PerTil2, PerTil3, PerTil4, Til1, Til2, Til3, Til4  FROM Astheneis"
         DGListAstheneis.BeginUpdate()
-        ' Drops any filter left from before, so the merged rows are not hidden by stale search
-        ' text.
-        Me.BaseListAstheneis1.Tables("Astheneis").DefaultView.RowFilter = ""
-        ds = PubObjDB.GetDataSet(sSQL)
-        ' Merge places rows by table name, so the result must be called Astheneis to land in the
-        ' typed table the grid is bound to.
-        ds.Tables(0).TableName = "Astheneis"
-        Me.BaseListAstheneis1.Merge(ds.Tables(0))
-        Me.DGListAstheneis.UpdateData()
-        ' Reapplies the current search text to the fresh rows. The handler reads neither argument,
-        ' so passing Nothing is fine.
-        Call DGSearchAstheneis_CellChange(Nothing, Nothing)
-
-        DGListAstheneis.EndUpdate()
+        Try
+            ' Drops any filter left from before, so the merged rows are not hidden by stale search
+            ' text.
+            Me.BaseListAstheneis1.Tables("Astheneis").DefaultView.RowFilter = ""
+            ds = PubObjDB.GetDataSet(sSQL)
+            ' Merge places rows by table name, so the result must be called Astheneis to land in the
+            ' typed table the grid is bound to.
+            ds.Tables(0).TableName = "Astheneis"
+            Me.BaseListAstheneis1.Merge(ds.Tables(0))
+            Me.DGListAstheneis.UpdateData()
+            ' Reapplies the current search text to the fresh rows. The handler reads neither argument,
+            ' so passing Nothing is fine.
+            Call DGSearchAstheneis_CellChange(Nothing, Nothing)
+        Finally
+            DGListAstheneis.EndUpdate()
+        End Try
     End Sub
 
     Private Sub LocalizeControls()
@@ -66,9 +68,9 @@ Public Class frmListAstheneisEpilogi_old
             Me.DGListAstheneis.BeginUpdate()
             dvw = Me.BaseListAstheneis1.Tables("Astheneis").DefaultView
 
-            ' A numeric ID cell matches that exact ID. An empty ID cell becomes "ID >0". Any other
+            ' A whole-number ID cell matches that exact ID. An empty ID cell becomes "ID >0". Any other
             ' text becomes "ID =-1", so only a row with ID -1 could still show.
-            If IsNumeric(DGSearchAstheneis.ActiveRow.Cells("ID").Text) Then
+            If Long.TryParse(DGSearchAstheneis.ActiveRow.Cells("ID").Text, 0L) Then
                 ' The filter names UBColumnPhone, so the Astheneis table must have that column
                 ' even though the SELECT does not fill it.
                 dvw.RowFilter = "Onoma LIKE '" & oData.GetStrForLike(DGSearchAstheneis.ActiveRow.Cells("Onoma").Text) & "*' AND ID = " & DGSearchAstheneis.ActiveRow.Cells("ID").Text & " AND Eponimo LIKE '" & oData.GetStrForLike(DGSearchAstheneis.ActiveRow.Cells("Eponimo").Text) & "*' AND Patronimo LIKE '" & oData.GetStrForLike(DGSearchAstheneis.ActiveRow.Cells("Patronimo").Text) & "*' AND Dieftinsi LIKE '*" & oData.GetStrForLike(DGSearchAstheneis.ActiveRow.Cells("Dieftinsi").Text) & "*' AND Poli LIKE '*" & oData.GetStrForLike(DGSearchAstheneis.ActiveRow.Cells("Poli").Text) & "*' AND NomosPerioxi LIKE '*" & oData.GetStrForLike(DGSearchAstheneis.ActiveRow.Cells("NomosPerioxi").Text) & "*' AND tk LIKE '*" & oData.GetStrForLike(DGSearchAstheneis.ActiveRow.Cells("tk").Text) & "*' AND Epagelma LIKE '*" & oData.GetStrForLike(DGSearchAstheneis.ActiveRow.Cells("Epagelma").Text) & "*' AND Taftotita LIKE '*" & oData.GetStrForLike(DGSearchAstheneis.ActiveRow.Cells("Taftotita").Text) & "*' AND Simioseis LIKE '*" & oData.GetStrForLike(DGSearchAstheneis.ActiveRow.Cells("Simioseis").Text) & "*' AND Sistisas LIKE '*" & oData.GetStrForLike(DGSearchAstheneis.ActiveRow.Cells("Sistisas").Text) & "*' AND UBColumnPhone LIKE '*" & oData.GetStrForLike(DGSearchAstheneis.ActiveRow.Cells("UBColumnPhone").Text) & "*'"
@@ -95,9 +97,10 @@ Public Class frmListAstheneisEpilogi_old
 
             Call LoadGridSort(Me, Me.DGSearchAstheneis, 0, False)
 
-            Me.DGListAstheneis.EndUpdate()
         Catch ex As Exception
             PubObjErr.ShowBadError(ex, "")
+        Finally
+            Me.DGListAstheneis.EndUpdate()
         End Try
 
     End Sub
@@ -254,10 +257,9 @@ Public Class frmListAstheneisEpilogi_old
     Private Sub DGSearchAstheneis_AfterSortChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.BandEventArgs) Handles DGSearchAstheneis.AfterSortChange
         Dim col As Infragistics.Win.UltraWinGrid.UltraGridColumn
 
+        ' The list's sort is cleared once, then every sort column is copied across in order.
+        Me.DGListAstheneis.DisplayLayout.Bands(0).SortedColumns.Clear()
         For Each col In e.Band.SortedColumns
-            ' The list's sort is cleared on each pass, so with several sort columns the list keeps
-            ' only the last one's indicator.
-            Me.DGListAstheneis.DisplayLayout.Bands(0).SortedColumns.Clear()
             Me.DGListAstheneis.DisplayLayout.Bands(0).Columns(col.Key).SortIndicator = col.SortIndicator
 
             Call SaveGridSort(Me, Me.DGSearchAstheneis, 0)
