@@ -278,14 +278,24 @@ Public Class frmListFarmaka
         Dim intRow As Integer
         Dim objRow As Infragistics.Win.UltraWinGrid.UltraGridRow
         Dim drRow As DataRow
+        Dim intOldStates(,) As Integer = _intArrayListGridCheckBoxStates
+        Dim intOldRow As Integer
 
         If Me.ListFarmakaDataSet1.Tables(0).Rows.Count > 0 Then
-            ' ReDim without Preserve zeroes every state. An ID whose row the grid is not showing
-            ' is therefore stored as unticked.
+            ' ReDim without Preserve zeroes every state, so each ID first takes its state from
+            ' the previous array, which keeps ticks on rows the grid is not showing.
             ReDim _intArrayListGridCheckBoxStates(Me.ListFarmakaDataSet1.Tables(0).Rows.Count - 1, 1)
             intRow = 0
             For Each drRow In Me.ListFarmakaDataSet1.Tables(0).Rows
                 _intArrayListGridCheckBoxStates(intRow, 0) = drRow("ID")
+                If intOldStates.GetUpperBound(1) >= 1 Then
+                    For intOldRow = 0 To intOldStates.GetUpperBound(0)
+                        If intOldStates(intOldRow, 0) = _intArrayListGridCheckBoxStates(intRow, 0) Then
+                            _intArrayListGridCheckBoxStates(intRow, 1) = intOldStates(intOldRow, 1)
+                            Exit For
+                        End If
+                    Next
+                End If
 
                 intRow = intRow + 1
             Next
