@@ -93,6 +93,9 @@ Public Class frmListOdontotexnites
             LoadGridData()
             DGListOdontotexnites.Refresh()
             RefreshButtonStates()
+            btnAdd.Enabled = True
+            DGListOdontotexnites.Enabled = True
+            DGSearchOdontotexnites.Enabled = True
             SelectUltraGridRow(DGListOdontotexnites, "ID", numOdontotexnitisID)
         Catch err As Exception
             PubObjErr.ShowBadError(err, "")
@@ -254,8 +257,8 @@ Public Class frmListOdontotexnites
         Dim Column As UltraGridColumn
         ' Copies the search grid's sort indicator onto the matching list column and saves the sort
         ' for the next load.
+        DGListOdontotexnites.DisplayLayout.Bands(0).SortedColumns.Clear()
         For Each Column In e.Band.SortedColumns
-            DGListOdontotexnites.DisplayLayout.Bands(0).SortedColumns.Clear()
             DGListOdontotexnites.DisplayLayout.Bands(0).Columns(Column.Key).SortIndicator = Column.SortIndicator
             SaveGridSort(Me, DGSearchOdontotexnites, 0)
         Next
