@@ -376,9 +376,9 @@ Public Class frmListTreatmentWorks
     End Sub
     Private Sub DGSearchTreatmentWorks_AfterSortChange(ByVal sender As Object, ByVal e As BandEventArgs) Handles DGSearchTreatmentWorks.AfterSortChange
         Dim ugc As UltraGridColumn
+        DGListTreatmentWorks.DisplayLayout.
+            Bands(0).SortedColumns.Clear()
         For Each ugc In e.Band.SortedColumns
-            DGListTreatmentWorks.DisplayLayout.
-                Bands(0).SortedColumns.Clear()
             DGListTreatmentWorks.DisplayLayout.
                 Bands(0).Columns(ugc.Key).SortIndicator = (ugc.SortIndicator)
             ' The search grid's sort is the one saved and restored by LoadGridSort on load.
