@@ -153,6 +153,7 @@ Partial Public Class frmMain
         If e.KeyChar = ChrW(Keys.Enter) Then
             ' The status box sends its text with CR LF added, the line ending IRC expects.
             Me.IRC.SendStatusMessage(Me.txtChanBaseMsg.Text + Chr(13) + Chr(10))
+            Me.txtChanBaseMsg.Text = ""
         End If
     End Sub
 
@@ -386,6 +387,12 @@ ExitSub:
                 Me.BarEpikalipsi.Enabled = True
                 Me.BarMinimizeAll.Enabled = True
                 Me.BarNormalAll.Enabled = True
+            Else
+                Me.BarOrizontiaParathesi.Enabled = False
+                Me.BarKatakorifiParathesi.Enabled = False
+                Me.BarEpikalipsi.Enabled = False
+                Me.BarMinimizeAll.Enabled = False
+                Me.BarNormalAll.Enabled = False
             End If
             Me.BarCloseAll.Enabled = True
         End If
