@@ -95,7 +95,9 @@ Partial Public Class frmMain
                     End If
                 Catch ex As Exception
                     PubObjErr.ShowBadError(ex)
-                    PubFrmUserPermissions.Dispose()
+                    If PubFrmUserPermissions IsNot Nothing Then
+                        PubFrmUserPermissions.Dispose()
+                    End If
                     ' Clearing the field after disposing means the next click builds a new form
                     ' instead of activating a disposed one.
                     PubFrmUserPermissions = Nothing
@@ -314,7 +316,9 @@ Partial Public Class frmMain
                 Catch ex As Exception
 
                     PubObjErr.ShowBadError(ex)
-                    PubFrmLstAsfalistikaTameia.Dispose()
+                    If PubFrmLstAsfalistikaTameia IsNot Nothing Then
+                        PubFrmLstAsfalistikaTameia.Dispose()
+                    End If
                     ' The insurers list is disposed and cleared on failure so that a later click
                     ' creates a fresh form.
                     PubFrmLstAsfalistikaTameia = Nothing
@@ -629,6 +633,7 @@ Partial Public Class frmMain
                             ' seconds if read as milliseconds, so a long export can outlive it.
                             prc.StartInfo.Arguments = String.Format("/lang {0} /timeout 180000 /showmarquee", Thread.CurrentThread.CurrentUICulture.Name)
                             prc.Start()
+                            Try
                             Dim oColAstheneis As cColAstheneis = New cColAstheneis
                             oColAstheneis.oDB = PubObjDB
                             Dim objDT As DataTable
@@ -671,10 +676,13 @@ Partial Public Class frmMain
                             'convert datatable to csv file
                             CreateCSVFile(objDT, .FileName, columsTranslation)
 
+                            Finally
                             'kill progress bar if not already exited
                             If Not prc.HasExited Then
                                 prc.Kill()
                             End If
+                            prc.Dispose()
+                            End Try
                             ' Focus is brought back to the main window, away from the external
                             ' progress process, before the completion message is shown.
                             Focus()
