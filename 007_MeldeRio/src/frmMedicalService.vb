@@ -2,7 +2,7 @@ Public Class frmMedicalService
 
     Private Sub frmMedicalService_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' DefaultButton2 makes No the default, so Enter keeps the window open.
-        Dim MsgBoxStyle As MsgBoxStyle = Microsoft.VisualBasic.MsgBoxStyle.Critical Or Microsoft.VisualBasic.MsgBoxStyle.Question Or Microsoft.VisualBasic.MsgBoxStyle.YesNo Or Microsoft.VisualBasic.MsgBoxStyle.DefaultButton2
+        Dim MsgBoxStyle As MsgBoxStyle = Microsoft.VisualBasic.MsgBoxStyle.Question Or Microsoft.VisualBasic.MsgBoxStyle.YesNo Or Microsoft.VisualBasic.MsgBoxStyle.DefaultButton2
 
         If CtlMedicalService1.IsDirty Then
             Select Case MsgBox(rm.GetString("Q_SAVE_CLOSE_WINDOW"), MsgBoxStyle, PubAppName)
