@@ -134,9 +134,9 @@ Partial Public Class frmOdontotexitis
             .Odontotexnitis = Me.txtOdontotexnitis.Text
             .Dieftinsi = Me.txtDieftinsi.Text
             .EMail = Me.txtEMail.Text
-            ' The registration date is overwritten with today's date on every save, including
-            ' edits.
-            .ImerominiaKataxorisis = DataWrk.DataFunctions.getMySQLDate(Date.Now.Date)
+            ' The registration date is set to today's date only when a new record is saved.
+            ' Edits keep the date loaded with the record.
+            If NewRecord Then .ImerominiaKataxorisis = DataWrk.DataFunctions.getMySQLDate(Date.Now.Date)
             .Istoselida = Me.txtIstoselida.Text
             .NomosPerioxi = Me.txtNomosPerioxi.Text
             .PerTil1 = Me.lblPerTil1.Text
