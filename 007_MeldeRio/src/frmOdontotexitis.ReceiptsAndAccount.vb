@@ -172,7 +172,7 @@ Partial Public Class frmOdontotexitis
             ' return, and zero or positive as a receipt.
             SynoloParalaviasHEpistrofis = CDec(DGParalaves.ActiveRow.Cells("Synolo").Value)
             ' DefaultButton2 makes No the default answer, so pressing Enter cancels the deletion.
-            myStyle = MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2
+            myStyle = MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2
 
             DelMessage = ""
             DelMessageTitle = ""
@@ -574,7 +574,7 @@ Partial Public Class frmOdontotexitis
                 Dim myStyle As MsgBoxStyle
                 Dim Msg, MsgTitle As String
 
-                myStyle = MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2
+                myStyle = MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2
 
                 Msg = rm.GetString("Q_DELETE_CHARGE")   'Θέλετε να διαγράψετε αυτή την χρέωση στον Odontotexniti?
                 MsgTitle = rm.GetString("DEL_CHARGE")   'Διαγραφή Χρέωσης
@@ -607,7 +607,7 @@ Partial Public Class frmOdontotexitis
             Dim myStyle As MsgBoxStyle
             Dim Msg, MsgTitle As String
 
-            myStyle = MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2
+            myStyle = MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2
 
             Msg = rm.GetString("Q_DELETE_PAYMENT")
             MsgTitle = rm.GetString("DELETE_PAYMENT")
