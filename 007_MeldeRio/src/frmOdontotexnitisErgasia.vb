@@ -156,8 +156,7 @@ Public Class frmOdontotexnitisErgasia
     Private Sub frmOdontotexnitisErgasia_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Const Style As Integer = MsgBoxStyle.YesNo + _
                     MsgBoxStyle.Question + _
-                    MsgBoxStyle.DefaultButton2 + _
-                    MsgBoxStyle.Critical
+                    MsgBoxStyle.DefaultButton2
 
         If Not DataSaved Then
             ' No is the default button and keeps the dialog open. Yes closes it and drops the
