@@ -217,11 +217,11 @@ Public Class frmPatientTreatment
 
     Public Sub ShowToothFacesSelector()
         Dim g As Graphics
-        Dim picImage As New Bitmap(picToothFaces.Width + 1, CtlPicEdit1.picDocument.Height + 1)
+        Dim picImage As Bitmap
 
         ' The bitmap matches the picture box, so the faces drawing fills it exactly.
         picImage = New Bitmap(picToothFaces.Width, picToothFaces.Height)
-        picToothFaces.Image = picImage
+        ReplaceFacesImage(picImage)
         g = Graphics.FromImage(picImage)
         g.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
 
@@ -232,7 +232,13 @@ Public Class frmPatientTreatment
             .DrawToothFaces()
             .FillToothFaces()
         End With
+        g.Dispose()
         picToothFaces.Image = picImage
+    End Sub
+    Private Sub ReplaceFacesImage(ByVal img As Image)
+        Dim oldImage As Image = picToothFaces.Image
+        picToothFaces.Image = img
+        If oldImage IsNot Nothing AndAlso oldImage IsNot img Then oldImage.Dispose()
     End Sub
     ''' <summary>
     ''' Every mouse event redraws the faces on a fresh bitmap instead of drawing on the shown image.
@@ -256,8 +262,9 @@ Public Class frmPatientTreatment
             ' areas.
             .MouseMove(sender, e)
         End With
+        g.Dispose()
 
-        picToothFaces.Image = picImage
+        ReplaceFacesImage(picImage)
     End Sub
     Private Sub picToothFaces_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picToothFaces.MouseLeave
         Dim g As Graphics
@@ -274,14 +281,15 @@ Public Class frmPatientTreatment
             .DrawToothFaces()
             .FillToothFaces()
         End With
+        g.Dispose()
 
-        picToothFaces.Image = picImage
+        ReplaceFacesImage(picImage)
     End Sub
   
     Private Sub FillObjectWithFrmData()
         With objPatientTreatment
             .DateAdded = dtKataxwrisi.Value
-            .Price = txtCharge.Value.ToString()
+            If .AutoXrewsiAstheni Then .Price = txtCharge.Value.ToString()
             .Notes = txtNotes.Text
             .Photo = CtlPicEdit1.picDocument.Image
             .Panw = tf.Panw
@@ -326,10 +334,12 @@ Public Class frmPatientTreatment
     Private Function Validation() As GenLib.modEnums.Validation
         'Εάν επιλέχθηκε gefyra απο & εώς θα πρέπει να ισχύει το εξής
         If TreatWrk.EpilogiGefyras Then
-            ' SelectedItem is not checked for Nothing here. FillFormWithObjPatientTreatmentData
+            ' An unselected combo counts as "-1". FillFormWithObjPatientTreatmentData
             ' leaves a combo unselected when no item's ToothID matches the stored value.
-            Dim GefApoID As String = CType(cboGefyraApo.SelectedItem, cTooth).ToothID
-            Dim GefEwsID As String = CType(cboGefyraEws.SelectedItem, cTooth).ToothID
+            Dim GefApoID As String = "-1"
+            Dim GefEwsID As String = "-1"
+            If cboGefyraApo.SelectedItem IsNot Nothing Then GefApoID = CType(cboGefyraApo.SelectedItem, cTooth).ToothID
+            If cboGefyraEws.SelectedItem IsNot Nothing Then GefEwsID = CType(cboGefyraEws.SelectedItem, cTooth).ToothID
             GefApoID = MainWrk.cTooth.GetPermamentToothID(GefApoID)
             GefEwsID = MainWrk.cTooth.GetPermamentToothID(GefEwsID)
             If GefApoID = "-1" And GefEwsID <> "-1" Then
@@ -515,7 +525,7 @@ Public Class frmPatientTreatment
     End Sub
 
     Private Sub frmPatientTreatment_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        Dim styleYesNo As MsgBoxStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or  _
+        Dim styleYesNo As MsgBoxStyle = MsgBoxStyle.YesNo Or  _
         MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
         ' DataSaved only becomes True after a save or delete. Loading the data fires the change
         ' handlers, so an untouched window still asks. Answering No cancels the close.
@@ -558,7 +568,8 @@ Public Class frmPatientTreatment
             .MouseUp(sender, e)
             .FillToothFaces()
         End With
-        picToothFaces.Image = picImage
+        g.Dispose()
+        ReplaceFacesImage(picImage)
     End Sub
     Dim m_CallerControl As ctlImageScanAndBrowse
     Public Property CallerControl() As ctlImageScanAndBrowse
