@@ -106,9 +106,9 @@ Public Class frmPracticeInfo
     End Sub
 
     Private Function ValidateFields() As GenLib.modEnums.Validation
-        ' An empty branch fails IsNumeric, but IsNumeric also passes values such as "2.5" or
-        ' "3000000000".
-        If Not IsNumeric(txtBranch.Text) Then
+        ' An empty branch fails IsNumeric, and a fraction such as "2.5" fails the whole-number
+        ' test. IsNumeric still passes values such as "3000000000".
+        If Not IsNumeric(txtBranch.Text) OrElse CDbl(txtBranch.Text) <> Math.Truncate(CDbl(txtBranch.Text)) Then
             MessageBox.Show(rm.GetString("PLEASE_ENTER_PRACTICE_BRANCH"), rm.GetString("CANNOT_SAVE"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             txtBranch.Focus()
             Return GenLib.modEnums.Validation.ValidationError
@@ -141,9 +141,8 @@ Public Class frmPracticeInfo
             .Alla = txtAlla.Text
             .Simioseis = txtNotes.Text
             .AFM = txtAFM.Text
-            ' CInt rounds to even, so "2.5" becomes 2 and "3.5" becomes 4. A value outside the
-            ' Integer range throws OverflowException, which the Save handler reports, and nothing
-            ' is stored.
+            ' A value outside the Integer range throws OverflowException, which the Save handler
+            ' reports, and nothing is stored.
             .Branch = CInt(txtBranch.Text)
         End With
     End Sub
@@ -157,7 +156,7 @@ Public Class frmPracticeInfo
         Const vbDefButton2 As MsgBoxStyle = &H100
 
         Dim MsgBoxStyle As MsgBoxStyle
-        MsgBoxStyle = vbYesNo Or vbCritical Or vbQuestion Or vbDefButton2
+        MsgBoxStyle = vbYesNo Or vbQuestion Or vbDefButton2
 
         ' The user is asked only when there are unsaved edits.
         If btnSave.Enabled Then
