@@ -93,6 +93,11 @@ Public Class frmPromitheftiXrewseis
 
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Try
+            If txtPoso.EditValue Is Nothing Then
+                txtPoso.Focus()
+                Exit Sub
+            End If
+
             FillObjectWithData()
 
             If Me.NewRecord Then
@@ -155,7 +160,7 @@ Public Class frmPromitheftiXrewseis
     Private Sub frmPromitheftisParagelia_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Yes lets the close go ahead without saving and No cancels it. DefaultButton2 makes No
         ' the default answer.
-        Dim msgStyles As MsgBoxStyle = MsgBoxStyle.YesNo or MsgBoxStyle.Critical or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
+        Dim msgStyles As MsgBoxStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
         Dim msgRes As MsgBoxResult
 
         If Not Me.DataSaved Then
@@ -221,7 +226,7 @@ Public Class frmPromitheftiXrewseis
                 msgStyles = MsgBoxStyle.Information
                 msgBox(strMessage, msgStyles, msgTitle)
             Else
-                msgStyles = MsgBoxStyle.YesNo or MsgBoxStyle.Critical or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
+                msgStyles = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
 
                 msgRes = msgBox(rm.GetString("Q_DELETE_CHARGE"), msgStyles, rm.GetString("DEL_CHARGE"))
 
