@@ -115,7 +115,7 @@ Public Class frmPromitheftisParagelia
     End Sub
     Private Sub frmPromitheftisParagelia_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         ' DefaultButton2 makes No the default, so pressing Enter keeps the form open.
-        Dim MB_STYLE As MsgBoxStyle = MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2
+        Dim MB_STYLE As MsgBoxStyle = MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2
         If DataSaved = False Then
             Select Case MsgBox(rm.GetString("Q_SAVE_CLOSE_WINDOW"), MB_STYLE, PubAppName)
                 Case MsgBoxResult.No
