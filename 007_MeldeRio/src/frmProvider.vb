@@ -191,8 +191,7 @@ Public Class frmProvider
 
         intStyle = MsgBoxStyle.YesNo Or _
                     MsgBoxStyle.Question Or _
-                    MsgBoxStyle.DefaultButton2 Or _
-                    MsgBoxStyle.Critical
+                    MsgBoxStyle.DefaultButton2
 
         If DataSaved = False Then
             ' Yes lets the form close and discards the edits without saving, and No cancels the
