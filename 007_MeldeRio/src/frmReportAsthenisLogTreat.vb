@@ -156,24 +156,36 @@ Public Class frmReportAsthenisLogTreatΧ
             ' The image is 19 smaller in each dimension than its report control, e.g. a 300 x 200
             ' control gets a 281 x 181 bitmap.
             Dim scaledSize As Size = New Size(Me.Report.XrPicChartYparxousa.Width - 19, Me.Report.XrPicChartYparxousa.Height - 19)
-            Dim bmpScaled As Bitmap = New Bitmap(GetScaledBitmap(xSrcImage, scaledSize))
+            Dim xScaled As Image = GetScaledBitmap(xSrcImage, scaledSize)
+            Dim bmpScaled As Bitmap = New Bitmap(xScaled)
+            xScaled.Dispose()
+            Dim xOldImage As Image = Me.Report.XrPicChartYparxousa.Image
             Me.Report.XrPicChartYparxousa.Image = bmpScaled
+            If xOldImage IsNot Nothing Then xOldImage.Dispose()
         End If
 
         If Me.chTreatmentPlan.Checked Then
             TreatmentInit(modEnums.TreatmentCategory.TreatmentPlan)
             Dim xSrcImage As Bitmap = Me.PicChart.Image
             Dim scaledSize As Size = New Size(Me.Report.XrPicChartSxedio.Width - 19, Me.Report.XrPicChartSxedio.Height - 19)
-            Dim bmpScaled As Bitmap = New Bitmap(GetScaledBitmap(xSrcImage, scaledSize))
+            Dim xScaled As Image = GetScaledBitmap(xSrcImage, scaledSize)
+            Dim bmpScaled As Bitmap = New Bitmap(xScaled)
+            xScaled.Dispose()
+            Dim xOldImage As Image = Me.Report.XrPicChartSxedio.Image
             Me.Report.XrPicChartSxedio.Image = bmpScaled
+            If xOldImage IsNot Nothing Then xOldImage.Dispose()
         End If
 
         If Me.chOtherDoctorTreatment.Checked Then
             TreatmentInit(modEnums.TreatmentCategory.OtherDoctorTreatment)
             Dim xSrcImage As Bitmap = Me.PicChart.Image
             Dim scaledSize As Size = New Size(Me.Report.XrPicChartAllouIatrou.Width - 19, Me.Report.XrPicChartAllouIatrou.Height - 19)
-            Dim bmpScaled As Bitmap = New Bitmap(GetScaledBitmap(xSrcImage, scaledSize))
+            Dim xScaled As Image = GetScaledBitmap(xSrcImage, scaledSize)
+            Dim bmpScaled As Bitmap = New Bitmap(xScaled)
+            xScaled.Dispose()
+            Dim xOldImage As Image = Me.Report.XrPicChartAllouIatrou.Image
             Me.Report.XrPicChartAllouIatrou.Image = bmpScaled
+            If xOldImage IsNot Nothing Then xOldImage.Dispose()
         End If
 
         ' Every label, footer visibility and image must be set before the document is built.
@@ -190,8 +202,8 @@ Public Class frmReportAsthenisLogTreatΧ
         End If
 
         ' This compares the pickers' text, so only the shown short dates count, and equal dates
-        ' pass. The check also runs when the whole record is chosen and the pickers are disabled.
-        If CDate(dateEws.Text) < CDate(dateApo.Text) Then
+        ' pass. The check is skipped when the whole record is chosen and the pickers are disabled.
+        If Not optPliri.Checked AndAlso CDate(dateEws.Text) < CDate(dateApo.Text) Then
             MsgBox(rm.GetString("END_BIG_EQUAL_THAN_START_DATE"), MsgBoxStyle.Exclamation, PubAppName)
             Return GenLib.modEnums.Validation.Failed
         End If
@@ -285,8 +297,10 @@ Public Class frmReportAsthenisLogTreatΧ
     Private Sub LoadOptionsButtons()
         ' Setting these fires opt_CheckedChanged, which sets picker enablement and saves the
         ' settings back.
-        optPliri.Checked = My.Settings.frmReportAsthenisLogTreatΧoptPliri
-        optPeriod.Checked = My.Settings.frmReportAsthenisLogTreatXoptPeriod
+        Dim xPliri As Boolean = My.Settings.frmReportAsthenisLogTreatΧoptPliri
+        Dim xPeriod As Boolean = My.Settings.frmReportAsthenisLogTreatXoptPeriod
+        optPliri.Checked = xPliri
+        optPeriod.Checked = xPeriod
     End Sub
 
     ''' <summary>
