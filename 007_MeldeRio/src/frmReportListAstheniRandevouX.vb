@@ -117,17 +117,26 @@ Public Class frmReportListAstheniRandevouX
         ' picture gets a 281x181 chart.
         If Me.chExistingTreatment.Checked = True Then
             TreatmentInit(MainWrk.modEnums.TreatmentCategory.ExistingCase)
-            bmp = New Bitmap(GenLib.modShared.GetScaledBitmap(CType(Me.PicChart.Image, Bitmap), New Size(Report.XrPicChartYparxousa.Width - 19, Report.XrPicChartYparxousa.Height - 19)))
+            Using scaled As Image = GenLib.modShared.GetScaledBitmap(CType(Me.PicChart.Image, Bitmap), New Size(Report.XrPicChartYparxousa.Width - 19, Report.XrPicChartYparxousa.Height - 19))
+                bmp = New Bitmap(scaled)
+            End Using
+            If Report.XrPicChartYparxousa.Image IsNot Nothing Then Report.XrPicChartYparxousa.Image.Dispose()
             Report.XrPicChartYparxousa.Image = bmp
         End If
         If Me.chTreatmentPlan.Checked = True Then
             TreatmentInit(MainWrk.modEnums.TreatmentCategory.TheraphyPlan)
-            bmp = New Bitmap(GenLib.modShared.GetScaledBitmap(CType(Me.PicChart.Image, Bitmap), New Size(Report.XrPicChartSxedio.Width - 19, Report.XrPicChartSxedio.Height - 19)))
+            Using scaled As Image = GenLib.modShared.GetScaledBitmap(CType(Me.PicChart.Image, Bitmap), New Size(Report.XrPicChartSxedio.Width - 19, Report.XrPicChartSxedio.Height - 19))
+                bmp = New Bitmap(scaled)
+            End Using
+            If Report.XrPicChartSxedio.Image IsNot Nothing Then Report.XrPicChartSxedio.Image.Dispose()
             Report.XrPicChartSxedio.Image = bmp
         End If
         If Me.chOtherDoctorTreatment.Checked = True Then
             TreatmentInit(MainWrk.modEnums.TreatmentCategory.TheraphyOfOthers)
-            bmp = New Bitmap(GenLib.modShared.GetScaledBitmap(CType(Me.PicChart.Image, Bitmap), New Size(Report.XrPicChartAllouIatrou.Width - 19, Report.XrPicChartAllouIatrou.Height - 19)))
+            Using scaled As Image = GenLib.modShared.GetScaledBitmap(CType(Me.PicChart.Image, Bitmap), New Size(Report.XrPicChartAllouIatrou.Width - 19, Report.XrPicChartAllouIatrou.Height - 19))
+                bmp = New Bitmap(scaled)
+            End Using
+            If Report.XrPicChartAllouIatrou.Image IsNot Nothing Then Report.XrPicChartAllouIatrou.Image.Dispose()
             Report.XrPicChartAllouIatrou.Image = bmp
         End If
 
@@ -204,8 +213,9 @@ Public Class frmReportListAstheniRandevouX
     End Sub
     Private Function ValidateFields() As GenLib.modEnums.Validation
         ' The pickers' text is compared, not their values. With the short format the time is
-        ' dropped, so equal days pass. This runs even when the pickers are disabled.
-        If (CDate(dateEws.Text) < CDate(dateApo.Text)) Then
+        ' dropped, so equal days pass. This is skipped in full-history mode, where the pickers are
+        ' disabled and unused.
+        If Not optPliri.Checked AndAlso (CDate(dateEws.Text) < CDate(dateApo.Text)) Then
             MsgBox(modPublicVariables.rm.GetString("END_BIG_EQUAL_THAN_START_DATE"), MsgBoxStyle.Exclamation, PubAppName)
             Return GenLib.modEnums.Validation.Failed
         End If
@@ -252,8 +262,10 @@ Public Class frmReportListAstheniRandevouX
     Private Sub LoadOptionsButtons()
         ' Setting these raises CheckedChanged, which enables or disables the date pickers to match
         ' the saved choice.
-        optPliri.Checked = My.Settings.frmReportListAsthenwnRandevouXPliri
-        optPeriod.Checked = My.Settings.frmReportListAsthenwnRandevouPeriod
+        Dim blnPliri As Boolean = My.Settings.frmReportListAsthenwnRandevouXPliri
+        Dim blnPeriod As Boolean = My.Settings.frmReportListAsthenwnRandevouPeriod
+        optPliri.Checked = blnPliri
+        optPeriod.Checked = blnPeriod
     End Sub
     ''' <summary>
     ''' Both buttons share this handler, and a toggle raises it for each of them. Both settings are
