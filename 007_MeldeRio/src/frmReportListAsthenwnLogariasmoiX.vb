@@ -101,6 +101,7 @@ Public Class frmReportListAsthenwnLogariasmoiX : Inherits DevExpress.XtraPrintin
         ' pickers are enabled and saves both settings again.
         Me.optPliri.Checked = My.Settings.frmReportListAsthenwnLogariasmoiXPliri
         Me.optPeriod.Checked = My.Settings.frmReportListAsthenwnLogariasmoiXPeriod
+        VisibleControls()
 
     End Sub
 
