@@ -181,9 +181,9 @@ Public Class frmReportListAsthenwnRandevouX
     End Sub
 
     Private Function ValidateFields() As GenLib.modEnums.Validation
-        ' Parses the pickers' text with the current culture. It also runs when the whole history
-        ' is chosen, so a reversed range in the disabled pickers still blocks the report.
-        If CDate(dateEws.Text) < CDate(dateApo.Text) Then
+        ' Parses the pickers' text with the current culture. It is skipped when the whole history
+        ' is chosen, since the disabled pickers play no part then.
+        If Not optPliri.Checked AndAlso CDate(dateEws.Text) < CDate(dateApo.Text) Then
             MsgBox(rm.GetString("END_BIG_EQUAL_THAN_START_DATE"), MsgBoxStyle.Exclamation, PubAppName)
             Return GenLib.modEnums.Validation.Failed
         End If
