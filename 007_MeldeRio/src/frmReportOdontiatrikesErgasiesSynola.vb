@@ -37,7 +37,7 @@ Public Class frmReportOdontiatrikesErgasiesSynola
                 Me.Report.txtPeriodos.Text = rm.GetString("RPT_PERIOD_FROM") & " " & Me.dateApo.Value.ToLongDateString _
                                             & " " & rm.GetString("RPT_PERIOD_UNTIL") & " " & Me.dateEws.Value.ToLongDateString & ", " _
                                             & rm.GetString("CATEGORY") & " : " & Me.cboKatigoria.SelectedItem.ToString
-                objData.GetOdontiatrikesErgasiesSynola(TreatmentCategory.NotFinished, dateApo.Value, dateEws.Value, Report.ReportOdontiatrikesErgasiesSynolaDataset1)
+                objData.GetOdontiatrikesErgasiesSynola(CShort(cboKatigoria.SelectedItem.DataValue), dateApo.Value, dateEws.Value, Report.ReportOdontiatrikesErgasiesSynolaDataset1)
                 Report.txtPeriodos.ForeColor = cboKatigoria.SelectedItem.Appearance.ForeColor
             End If
 
