@@ -108,6 +108,7 @@ Public Class frmReportProteinomenoSxedioTherapeias
 
 
         With Report
+            RemoveHandler .PrintingSystem.StartPrint, AddressOf Me.ReportOnStartPrint
             AddHandler .PrintingSystem.StartPrint, AddressOf Me.ReportOnStartPrint
             .XrTableStoixeiaIatreiou.Visible = Me.ChStoixeiaIatreiou.Checked
             .txtName.Visible = Me.ChStoixeiaAstheni.Checked
@@ -188,7 +189,10 @@ Public Class frmReportProteinomenoSxedioTherapeias
             ' The report gets its own Bitmap built from the scaled one, not a reference to the
             ' image held by PicChart.
             Dim bit2 = New Bitmap(bit)
+            If bit IsNot BitmapWithWorks Then bit.Dispose()
+            Dim oldImage = Report.XrPicChartYparxousa.Image
             Report.XrPicChartYparxousa.Image = bit2
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End If
 
         If chTreatmentPlan.Checked Then
@@ -197,7 +201,10 @@ Public Class frmReportProteinomenoSxedioTherapeias
             Dim NewSize As New Size(Report.XrPicChartSxedio.Width - 19, Report.XrPicChartSxedio.Height - 19)
             Dim bit = GetScaledBitmap(BitmapWithWorks, NewSize)
             Dim bit2 = New Bitmap(bit)
+            If bit IsNot BitmapWithWorks Then bit.Dispose()
+            Dim oldImage = Report.XrPicChartSxedio.Image
             Report.XrPicChartSxedio.Image = bit2
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End If
 
         If chOtherDoctorTreatment.Checked Then
@@ -206,7 +213,10 @@ Public Class frmReportProteinomenoSxedioTherapeias
             Dim NewSize As New Size(Report.XrPicChartAllouIatrou.Width - 19, Report.XrPicChartAllouIatrou.Height - 19)
             Dim bit = GetScaledBitmap(BitmapWithWorks, NewSize)
             Dim bit2 = New Bitmap(bit)
+            If bit IsNot BitmapWithWorks Then bit.Dispose()
+            Dim oldImage = Report.XrPicChartAllouIatrou.Image
             Report.XrPicChartAllouIatrou.Image = bit2
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End If
 
         Report.CreateDocument(True)
