@@ -6,6 +6,7 @@ Public Class frmRestore
         ' Every Exit Sub below still runs the Finally block, which reopens the connection,
         ' re-enables both buttons and the timers, and restarts AsyncServiceProvider, even when the
         ' user answered No.
+        Dim RestorePath As String = Nothing
         Try
             If OpenForms(Me) Then Exit Sub
 
@@ -70,6 +71,7 @@ Public Class frmRestore
 
                     If .ErrorCode <> CDUnZipNET.UNZIPRESPONSE.SUCCESS Then
                         MessageBox.Show(rm.GetString("RESTORE_CANNOT_COMPLETE") & vbNewLine & rm.GetString("ERROR_CODE") & CInt(.ErrorCode), rm.GetString("RESTORE"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        DirRestore.Delete(True)
                         Exit Sub
                     End If
                 End With
@@ -87,6 +89,7 @@ Public Class frmRestore
 
                 ' Attached before RestoreDatabase so its output appears in the text box; the
                 ' Finally block detaches it.
+                RestorePath = txtSelectedPath.Text
                 AddHandler PubObjDB.DBFace.ServiceOutput, AddressOf SOutputDlg
                 Dim FileFbk As New FileInfo(My.Computer.FileSystem.CombinePath(DirRestore.FullName, "Database.fbk"))
                 PubObjDB.DBFace.RestoreDatabase(PubObjDB, FileFbk)
@@ -123,6 +126,7 @@ Public Class frmRestore
                     PubFrmMain.tmrCheckForUpdates.Enabled = True
                 End If
                 RemoveHandler PubObjDB.DBFace.ServiceOutput, AddressOf SOutputDlg
+                If RestorePath IsNot Nothing Then txtSelectedPath.Text = RestorePath
                 If Not AsyncServiceProvider Is Nothing Then AsyncServiceProvider.Start()
             Catch ex As Exception
                 PubObjErr.ShowBadError(ex, "")
