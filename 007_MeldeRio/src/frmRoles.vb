@@ -118,7 +118,7 @@ Public Class frmRoles
     Private Sub frmRoles_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Εικόνα ερωτήματος
         If btnSave.Enabled = True Then
-            Select Case MsgBox(rm.GetString("Q_SAVE_CLOSE_WINDOW"), MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2, "MeldeRio")
+            Select Case MsgBox(rm.GetString("Q_SAVE_CLOSE_WINDOW"), MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "MeldeRio")
                 Case MsgBoxResult.Yes
                     e.Cancel = False
                 Case MsgBoxResult.No
