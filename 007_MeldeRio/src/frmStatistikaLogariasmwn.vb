@@ -231,6 +231,7 @@ Public Class frmStatistikaLogariasmwn
           UltraChart1.Data.SwapRowsAndColumns = False
           UltraChart1.ChartType = Infragistics.UltraChart.Shared.Styles.ChartType.ColumnChart
           UltraChart1.Axis.X.Labels.ItemFormat = Infragistics.UltraChart.Shared.Styles.AxisItemLabelFormat.Custom
+          UltraChart1.Axis.X.Labels.ItemFormatString = "<ITEM_LABEL>"
           UltraChart1.Legend.Location = Infragistics.UltraChart.Shared.Styles.LegendLocation.Bottom
           UltraChart1.Legend.Margins.Bottom = 1
           UltraChart1.Legend.Margins.Left = 80
@@ -259,6 +260,7 @@ Public Class frmStatistikaLogariasmwn
 
           UltraChart1.Data.SwapRowsAndColumns = True
           UltraChart1.ChartType = Infragistics.UltraChart.Shared.Styles.ChartType.LineChart
+          UltraChart1.Axis.X.Labels.ItemFormatString = "<ITEM_LABEL>"
           UltraChart1.Legend.Location = Infragistics.UltraChart.Shared.Styles.LegendLocation.Bottom
           UltraChart1.Legend.Margins.Bottom = 1
           UltraChart1.Legend.Margins.Left = 80
