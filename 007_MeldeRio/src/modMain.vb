@@ -366,6 +366,7 @@ Module modMain
         If bolAreNewVersions = True Then
             Dim objUpdater As New Updater.cUpdater
             Dim objProcessProgress As New Process
+            Dim progressStarted As Boolean = False
 
             Try
                 ' Progress.exe shows a marquee in the current UI language during the update, e.g.
@@ -374,7 +375,7 @@ Module modMain
                 objProcessProgress.StartInfo.FileName = My.Computer.FileSystem.CombinePath(pubAppPath, "Progress.exe")
                 objProcessProgress.StartInfo.Arguments = _
                     String.Format("/lang {0} /showmarquee", Threading.Thread.CurrentThread.CurrentUICulture.Name)
-                objProcessProgress.Start()
+                progressStarted = objProcessProgress.Start()
 
                 Updater.modMain.rm = rm
                 Dim result As Updater.cUpdater.UpdaterResult = objUpdater.UpdateFireBird( _
@@ -397,7 +398,7 @@ Module modMain
                 pubObjErr.ShowBadError(ex, rm.GetString("UPDATE_ERROR"))
 
             Finally
-                If objProcessProgress IsNot Nothing AndAlso objProcessProgress.HasExited = False Then
+                If progressStarted AndAlso objProcessProgress IsNot Nothing AndAlso objProcessProgress.HasExited = False Then
                     objProcessProgress.Kill()
                 End If
             End Try
