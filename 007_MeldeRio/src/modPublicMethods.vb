@@ -302,6 +302,7 @@ Module modPublicMethods
         Catch ex As Exception
             Throw ex 'H akolouthi sinartisi tha kanei to ShowBadError    
         Finally
+            If mObjDB.Connection IsNot Nothing AndAlso mObjDB.Connection.State = ConnectionState.Open Then mObjDB.Connection.Close()
             mObjDB = Nothing
         End Try
     End Function
@@ -776,7 +777,8 @@ Module modPublicMethods
         Try
             ' The file counts as an image only if a Bitmap can be built from it without an
             ' exception.
-            Dim img As New System.Drawing.Bitmap(File.FullName)
+            Using img As New System.Drawing.Bitmap(File.FullName)
+            End Using
             Return True
         Catch ex As Exception
             Return False
