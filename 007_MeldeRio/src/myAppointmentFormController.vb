@@ -90,10 +90,12 @@ Public Class MyAppointmentFormController : Inherits AppointmentFormController
       End Get
       Set(ByVal value As cAsthenis)
          ' Clearing writes "-1" as a string. The getter converts it to -1, which is <= 0, so a
-         ' cleared appointment reads back as having no patient. ONOMA and EPONIMO are not written
-         ' on this branch.
+         ' cleared appointment reads back as having no patient. ONOMA and EPONIMO are cleared
+         ' on this branch too.
          If value Is Nothing Then
             EditedAppointmentCopy.CustomFields.Item("IDASTHENI") = "-1"
+            EditedAppointmentCopy.CustomFields.Item("ONOMA") = ""
+            EditedAppointmentCopy.CustomFields.Item("EPONIMO") = ""
             EditedAppointmentCopy.CustomFields.Item("PERTIL1") = ""
             EditedAppointmentCopy.CustomFields.Item("PERTIL2") = ""
             EditedAppointmentCopy.CustomFields.Item("PERTIL3") = ""
