@@ -650,9 +650,10 @@ Public Class cSettingsDatabase
             DBDataset.ReadXml(DatabaseFile.FullName)
             Me.Modified = False
         End If
-        ' sDefault is returned only when there is no row at all. Once the row exists, the column
-        ' value is returned.
+        ' sDefault is returned when there is no row at all or the column holds no value. Otherwise
+        ' the column value is returned.
         If DBDataset.Database.Count <= 0 Then Return sDefault
+        If DBDataset.Database.Rows(0).IsNull(pKey(sKey)) Then Return sDefault
 
         Return DBDataset.Database.Rows(0).Item(pKey(sKey))
     End Function
@@ -705,6 +706,7 @@ Public Class csettingsLanguages
             Me.Modified = False
         End If
         If DBDataset.Languages.Count <= 0 Then Return sDefault
+        If DBDataset.Languages.Rows(0).IsNull(pKey(sKey)) Then Return sDefault
 
         Return DBDataset.Languages.Rows(0).Item(pKey(sKey))
     End Function
