@@ -407,8 +407,8 @@ Public Class cEortiKiniti
         Return myEortes
     End Function
     Public Function LipsiMonthEortes(ByVal Month As Integer, ByVal Year As Integer) As Integer()
-        ' 32 slots. Days come back in row order, and the same day repeats when two feasts fall on
-        ' it.
+        ' Starts with 32 slots and grows when more are needed. Days come back in row order, and the
+        ' same day repeats when two feasts fall on it.
         Dim myEorti(31) As Integer
         Dim i As Integer
         Dim j As Integer
@@ -442,6 +442,9 @@ Public Class cEortiKiniti
             ' Only dates from the first through the last day of the month are counted. Feasts from
             ' other months are skipped.
             If oDate >= monthfirst And oDate <= monthlast Then
+                If i > myEorti.GetUpperBound(0) Then
+                    ReDim Preserve myEorti(i * 2)
+                End If
                 myEorti(i) = oDate.Day
                 i = i + 1
             End If
