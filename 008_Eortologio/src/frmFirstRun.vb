@@ -20,6 +20,7 @@ Public Class frmFirstRun
 
             Close()
         Catch ex As Exception
+            Selected = False
             PubErr.ShowBadError(ex, "")
         End Try
 
