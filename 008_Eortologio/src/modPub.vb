@@ -67,7 +67,7 @@ Public Module modPub
         'Set the filename according to the active data file
         pubEortologioFile = New FileInfo(PubAppPath & "\" & GetEortologioFilename)
 
-        Return filEort
+        Return pubEortologioFile
     End Function
 
     Public Function CreateEortologioFileByISOLang(ByVal ISOLang As String) As FileInfo
@@ -100,6 +100,7 @@ Public Module modPub
     Public Sub LoadLangAndDataCombos(ByVal cboLang As System.Windows.Forms.ComboBox, ByVal cboData As System.Windows.Forms.ComboBox)
         Dim idx As Integer
         Dim activeLang As Integer
+        Dim descrLang As Integer
         Dim activeEort As Integer
         Dim saLanguages() As String
         Dim saAvail As String()
@@ -115,7 +116,10 @@ Public Module modPub
         ' Active must be stored as a whole number here, because the empty default cannot be
         ' converted.
         activeLang = CInt(PubSettings.Languages.GetOption(csettingsLanguages.iKey.Active, ""))
-        saLanguages = saAvailDescr(activeLang).Split("#".ToCharArray)
+        ' With no language chosen (-1), the names follow the current interface culture.
+        descrLang = activeLang
+        If descrLang = -1 Then descrLang = Math.Max(0, Array.IndexOf(saAvail, System.Threading.Thread.CurrentThread.CurrentUICulture.TwoLetterISOLanguageName))
+        saLanguages = saAvailDescr(descrLang).Split("#".ToCharArray)
         For Each s As String In saAvail
             Dim lang As New cGeneralObject(idx.ToString, saLanguages(idx))
             cboLang.Items.Add(lang)
@@ -131,7 +135,7 @@ Public Module modPub
         activeEort = CInt(PubSettings.Database.GetOption(cSettingsDatabase.iKey.Active, ""))
         ' This is picked by the interface language, not by the active data file, so file names
         ' show in the current language.
-        saLanguages = saEortDescr(activeLang).Split("#".ToCharArray)
+        saLanguages = saEortDescr(descrLang).Split("#".ToCharArray)
         ' Reset because the language loop left idx at its count.
         idx = 0
         For Each s As String In saEort
