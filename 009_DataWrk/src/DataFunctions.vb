@@ -164,6 +164,8 @@ Public Class DataFunctions
         Catch ex As System.Exception
             Throw ex
         Finally
+            If sourceReader IsNot Nothing Then sourceReader.Dispose()
+            If cmdTarget IsNot Nothing Then cmdTarget.Dispose()
             cmd.Dispose()
             Beep()
             Beep()
@@ -198,9 +200,11 @@ Public Class DataFunctions
         Catch ex As System.Exception
             Throw ex
         Finally
-            dr.Close()
-            dr.Dispose()
-            cmd.Dispose()
+            If dr IsNot Nothing Then
+                dr.Close()
+                dr.Dispose()
+            End If
+            If cmd IsNot Nothing Then cmd.Dispose()
         End Try
     End Function
 #End Region
