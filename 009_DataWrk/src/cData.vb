@@ -72,7 +72,11 @@
         Catch ex As System.Exception
             If Not ForceNoRetry Then
                 Me.RetryAndRepairConnection(ex, strConnectionString)
-                CreateConnection(strConnectionString)
+                If Me.Connection.State <> ConnectionState.Open Then
+                    CreateConnection(strConnectionString)
+                Else
+                    Me.ConnectionAttemptsCounter = 0
+                End If
             Else
                 Throw ex
             End If
@@ -115,6 +119,7 @@
                 Me.ConnectionAttemptsCounter = 0
             End Using
         Catch ex As System.Exception
+            If transaction IsNot Nothing Then Throw
             Me.RetryAndRepairConnection(ex, strSQL)
             ExecuteSQL(strSQL)
         End Try
@@ -147,7 +152,7 @@
                 Me.ConnectionAttemptsCounter = 0
             End Using
         Catch ex
-            Me.RetryAndRepairConnection(ex, strSQLArray.ToString)
+            Me.RetryAndRepairConnection(ex, String.Join(Environment.NewLine, strSQLArray))
             ExecuteSQLArray(strSQLArray)
         End Try
     End Sub
@@ -242,6 +247,7 @@
     ''' <remarks></remarks>
     Public Sub FillTableUsingDataReader(ByVal sSQL As String, ByRef dataTable As DataTable, ByVal ClearTable As Boolean)
         Dim dataReader As IDataReader
+        Dim readerCmd As IDbCommand = Nothing
 
         Try
             If ClearTable Then
@@ -249,7 +255,7 @@
             End If
 
             'Load the data into the table
-            dataReader = Me.GetDataReader(sSQL)
+            dataReader = Me.GetDataReader(sSQL, readerCmd)
             Using dataReader
                 dataTable.Load(dataReader)
                 dataReader.Close()
@@ -259,6 +265,8 @@
         Catch ex As System.Exception
             Me.RetryAndRepairConnection(ex, sSQL)
             FillTableUsingDataReader(sSQL, dataTable, ClearTable)
+        Finally
+            If readerCmd IsNot Nothing Then readerCmd.Dispose()
         End Try
 
     End Sub
@@ -282,7 +290,9 @@
             End If
         End If
         System.Threading.Thread.Sleep(300)
+        If Conn Is Nothing Then Throw ex
         strConnStr = Conn.ConnectionString
+        Conn.Dispose()
         Try
             CreateConnection(strConnStr, True)
         Catch exc As System.Exception
