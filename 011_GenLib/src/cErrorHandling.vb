@@ -21,6 +21,7 @@ Public Class cErrorHandling
         frmGreek.StartPosition = FormStartPosition.CenterParent
         frmGreek.TopMost = True
         frmGreek.ShowDialog()
+        frmGreek.Dispose()
     End Sub
 
     Public Sub ShowBadError(ByVal ex As Exception, ByVal strCustomMsg As String, ByVal frmTitle As String)
@@ -38,5 +39,6 @@ Public Class cErrorHandling
         frmGreek.StartPosition = FormStartPosition.CenterParent
         frmGreek.TopMost = True
         frmGreek.ShowDialog()
+        frmGreek.Dispose()
     End Sub
 End Class
