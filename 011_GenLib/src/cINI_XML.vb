@@ -54,6 +54,8 @@ Public Class cINI_XML
 
         Catch ex As System.Exception
             Return strDefaultValue
+        Finally
+            Interlocked.Exchange(Busy, False)
         End Try
 
     End Function
@@ -73,6 +75,8 @@ Public Class cINI_XML
 
         Catch ex As System.Exception
             Return strDefaultValue
+        Finally
+            Interlocked.Exchange(Busy, False)
         End Try
     End Function
 
