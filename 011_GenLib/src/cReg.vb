@@ -36,16 +36,22 @@ Public Class cReg
         moQuery = New ObjectQuery(qry)
 
         moSearch = New ManagementObjectSearcher(moQuery)
+        Using moSearch
         moCollection = moSearch.Get()
+        Using moCollection
         Dim mo As ManagementObject
         Dim i As Integer
         For Each mo In moCollection
+            Using mo
             ' The array grows by one for each item because the collection's count is not read
             ' first.
             ReDim Preserve result(i)
             result(i) = mo.Properties(WMI_Property).Value
             i = i + 1
+            End Using
         Next mo
+        End Using
+        End Using
         WMI_QUERY = result
     End Function
 
@@ -142,7 +148,7 @@ Public Class cReg
 
     End Function
     ''' <summary>
-    ''' Builds the same string as the ID_Moth_Cpu case, but without Trim checks or error handling.
+    ''' Builds the same string as the ID_Moth_Cpu case, but without error handling.
     ''' </summary>
     Public Function GetMothOSDate() As String
         Dim PCSerial As String = MergeArrayToString(WMI_QUERY("Win32_BaseBoard", "SerialNumber"))
@@ -150,7 +156,7 @@ Public Class cReg
         Dim PCCpu As String = MergeArrayToString(WMI_QUERY("Win32_Processor", "ProcessorId"))
         Dim PCCpuName As String = MergeArrayToString(WMI_QUERY("Win32_Processor", "Name"))
 
-        If PCSerial <> "" And PCCpu <> "" Then
+        If PCSerial.Trim <> "" And PCCpu.Trim <> "" Then
             Return PCSerial & " " & PCMoth & "  , " & PCCpu & " " & PCCpuName
         End If
 
