@@ -13,11 +13,11 @@ Public Class cVersion
         Dim strAryVer() As String
 
         strAryVer = strVer.Split(".")
-        Major = strAryVer(0)
+        Integer.TryParse(strAryVer(0), Major)
 
-        Minor = strAryVer(1)
-        Build = strAryVer(2)
-        Revision = strAryVer(3)
+        If strAryVer.Length > 1 Then Integer.TryParse(strAryVer(1), Minor)
+        If strAryVer.Length > 2 Then Integer.TryParse(strAryVer(2), Build)
+        If strAryVer.Length > 3 Then Integer.TryParse(strAryVer(3), Revision)
 
         All = strVer
         Return Me
