@@ -18,9 +18,9 @@ Public Module modShared
 
     Public Function GetAmericanDate(ByVal strDate As String) As String
 
-        ' CDate parses with the current culture and throws InvalidCastException if the text is not
+        ' Date.Parse reads the day before the month and throws FormatException if the text is not
         ' a date.
-        Dim dt As Date = CDate(strDate)
+        Dim dt As Date = Date.Parse(strDate, New System.Globalization.CultureInfo("vi-VN"))
         ' Month and day are written without leading zeros, and the year is written in full.
         Return dt.Month & Slash & dt.Day & Slash & dt.Year
     End Function
@@ -103,6 +103,7 @@ Public Module modShared
 
         ' The white fill shows wherever the child does not cover the parent.
         ImageGraphics.FillRectangle(BackgroundColor, ParentRectangle)
+        BackgroundColor.Dispose()
 
         ImageGraphics.DrawImage(Image, ChildRectangle)
 
@@ -374,7 +375,8 @@ Public Module modShared
         ScaledImageGraphics.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.High
         ScaledImageGraphics.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality
 
-        ScaledImageGraphics.DrawImage(Img, 1, 1, size.Width, size.Height)
+        ScaledImageGraphics.DrawImage(Img, 0, 0, size.Width, size.Height)
+        ScaledImageGraphics.Dispose()
 
         Return ImgScaledBitmap
 
@@ -440,7 +442,7 @@ Public Class SubclassHWND
         Dim SBar As ScrollBar
 
         Try
-            SBar = CType(m.GetLParam(SBar.GetType), ScrollBar)
+            SBar = TryCast(Control.FromHandle(m.LParam), ScrollBar)
             If Not SBar Is Nothing Then
                 MessageBox.Show(SBar.Maximum)
             End If
