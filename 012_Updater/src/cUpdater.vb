@@ -194,7 +194,7 @@ Public Class cUpdater
             For Each localProcess In Process.GetProcessesByName("start")
                 If localProcess.MainWindowTitle.Trim() = "" Then
                     Try
-                        localProcess.Close()
+                        localProcess.CloseMainWindow()
                         localProcess.WaitForExit(5000)
                         localProcess.Kill()
                         localProcess.Dispose()
