@@ -47,6 +47,8 @@ Public Class cTwain
                 oTwain.ShowUI = True
 
                 oTwain.Acquire()
+            Else
+                DeviceManager.Close()
             End If
         Catch exp As Exception
             If DeviceManager.State <> DeviceManagerState.Closed Then
