@@ -61,7 +61,7 @@ Public Class cPromitheftiYlikaCollection
             Throw ex
         Finally
             ' The IsClosed check skips closing a reader that is already closed.
-            If rd.IsClosed = False Then rd.Close()
+            If rd IsNot Nothing AndAlso rd.IsClosed = False Then rd.Close()
         End Try
     End Sub
 
@@ -133,7 +133,7 @@ Public Class cPromitheftiYliko
         Catch ex As Exception
             Throw ex
         Finally
-            rd.Close()
+            If rd IsNot Nothing Then rd.Close()
         End Try
     End Sub
 
@@ -164,7 +164,7 @@ Public Class cPromitheftiYliko
         Catch ex As Exception
             Throw ex
         Finally
-            rd.Close()
+            If rd IsNot Nothing Then rd.Close()
         End Try
 
     End Function
