@@ -42,20 +42,19 @@ Public Class cAsfalistikaTameiaCollection
                 AsfalistikoTameio = New cAsfalistikoTameio
                 AsfalistikoTameio.ID = CStr(DR.Item("ID"))
                 AsfalistikoTameio.Description = CStr(DR.Item("Description"))
-                ' CStr throws on a DBNull column, which stops the load and keeps only the items
-                ' read so far.
-                AsfalistikoTameio.Sxolia = CStr(DR.Item("Sxolia"))
+                ' A DBNull comments column is read as an empty string.
+                AsfalistikoTameio.Sxolia = If(IsDBNull(DR.Item("Sxolia")), String.Empty, CStr(DR.Item("Sxolia")))
                 Me.Add(AsfalistikoTameio)
             End While
         Catch ex As Exception
             Throw ex
         Finally
             ' The reader and command are released whether or not reading succeeded.
-            If Not DR.IsClosed Then
+            If DR IsNot Nothing AndAlso Not DR.IsClosed Then
                 DR.Close()
                 DR.Dispose()
             End If
-            DbCommand.Dispose()
+            If DbCommand IsNot Nothing Then DbCommand.Dispose()
         End Try
     End Sub
 
