@@ -238,7 +238,9 @@ Public Class cAstheniRandevou
         Catch ex As Exception
             Throw ex
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then
+                dr.Close()
+            End If
         End Try
     End Sub
     Public Sub ExecuteSQL(ByVal strSQL As String)
@@ -272,8 +274,10 @@ Public Class cAstheniRandevou
         Catch ex As Exception
             Throw ex
         Finally
-            dr.Close()
-            dr.Dispose()
+            If dr IsNot Nothing Then
+                dr.Close()
+                dr.Dispose()
+            End If
         End Try
     End Function
 
@@ -299,8 +303,10 @@ Public Class cAstheniRandevou
         Catch ex As Exception
             Throw ex
         Finally
-            dr.Close()
-            dr.Dispose()
+            If dr IsNot Nothing Then
+                dr.Close()
+                dr.Dispose()
+            End If
             cmd.Dispose()
         End Try
     End Function
@@ -326,8 +332,10 @@ Public Class cAstheniRandevou
         Catch ex As Exception
             Throw ex
         Finally
-            dr.Close()
-            dr.Dispose()
+            If dr IsNot Nothing Then
+                dr.Close()
+                dr.Dispose()
+            End If
         End Try
     End Function
 
