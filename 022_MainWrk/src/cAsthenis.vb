@@ -363,6 +363,7 @@ Public Class cAsthenis
         Catch excp As Exception
             Throw excp
         End Try
+        Return True
     End Function
 
     ''' <summary>
@@ -447,7 +448,7 @@ Public Class cAsthenis
         Catch excp As Exception
             Throw excp
         Finally
-            odr.Close()
+            If odr IsNot Nothing Then odr.Close()
         End Try
     End Sub
 
@@ -520,7 +521,7 @@ Public Class cAsthenis
         Catch excp As Exception
             Throw excp
         Finally
-            odr.Close()
+            If odr IsNot Nothing Then odr.Close()
         End Try
 
     End Function
@@ -556,7 +557,7 @@ Public Class cAsthenis
         Catch excp As Exception
             Throw excp
         Finally
-            r.Close()
+            If r IsNot Nothing Then r.Close()
         End Try
 
     End Sub
