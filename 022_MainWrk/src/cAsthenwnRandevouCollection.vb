@@ -102,7 +102,7 @@ Public Class cAsthenwnRandevouCollection
             Throw ex
 
         Finally
-            If Not objDR.IsClosed Then
+            If objDR IsNot Nothing AndAlso Not objDR.IsClosed Then
                 objDR.Close()
             End If
 
@@ -150,7 +150,7 @@ Public Class cAsthenwnRandevouCollection
             Throw ex
 
         Finally
-            If Not objDR.IsClosed Then
+            If objDR IsNot Nothing AndAlso Not objDR.IsClosed Then
                 objDR.Close()
             End If
 
@@ -205,7 +205,7 @@ Public Class cAsthenwnRandevouCollection
             Throw ex
 
         Finally
-            If Not objDR.IsClosed Then
+            If objDR IsNot Nothing AndAlso Not objDR.IsClosed Then
                 objDR.Close()
             End If
 
@@ -362,7 +362,7 @@ Public Class cAsthenwnRandevouCollection
         Catch ex As Exception
             Throw ex
         Finally
-            If Not objDR.IsClosed Then
+            If objDR IsNot Nothing AndAlso Not objDR.IsClosed Then
                 objDR.Close()
             End If
         End Try
