@@ -53,7 +53,7 @@ Public Class cAsyncDataReceiver
     '*
     Private Sub FillDataset(ByVal sSQL As String, ByVal oDataset As DataSet, ByVal TableName As String, ByVal clearTable As Boolean, ByVal ForceDelay As Integer)
         'To prevent thread-thunder, allow a forced delay
-        Dim AsyncDB As DataWrk.cData
+        Dim AsyncDB As DataWrk.cData = Nothing
         ' Staggers several loads started together, so they do not all query at the same instant.
         If ForceDelay > 0 Then System.Threading.Thread.Sleep(ForceDelay)
         Try
@@ -83,6 +83,14 @@ Public Class cAsyncDataReceiver
                 Me.Ctl.Invoke(oInvoker, New Object() {oDataset})
             End If
         Catch ex As Exception
+            If AsyncDB IsNot Nothing Then
+                RemoveHandler AsyncDB.onConnectionError, AddressOf Me.PubObjDB_onConnectionError
+                If AsyncDB.Connection IsNot Nothing Then
+                    AsyncDB.Connection.Close()
+                    AsyncDB.Connection.Dispose()
+                End If
+                AsyncDB = Nothing
+            End If
             ' This also catches exceptions thrown inside onDatasetReturn handlers, because
             ' Control.Invoke rethrows them on this thread.
             If Me.Ctl.IsHandleCreated Then
