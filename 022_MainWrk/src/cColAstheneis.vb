@@ -145,7 +145,7 @@ Public Class cColAstheneis
         Catch ex As Exception
             Throw ex
         Finally
-            If Not dr.IsClosed Then dr.Close()
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         End Try
 
     End Function
