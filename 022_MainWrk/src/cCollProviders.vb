@@ -78,9 +78,11 @@ Public Class cCollProviders
         Catch ex As Exception
             Throw ex
         Finally
-            dr.Close()
-            dr.Dispose()
-            cmd.Dispose()
+            If Not dr Is Nothing Then
+                dr.Close()
+                dr.Dispose()
+            End If
+            If Not cmd Is Nothing Then cmd.Dispose()
         End Try
     End Function
 
