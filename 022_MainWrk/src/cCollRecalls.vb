@@ -74,7 +74,7 @@ Public Class cCollRecalls
         Catch ex As Exception
             Throw ex
         Finally
-            If Not rs.IsClosed Then rs.Close()
+            If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
         End Try
 
     End Sub
