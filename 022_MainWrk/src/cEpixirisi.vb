@@ -17,7 +17,7 @@ Public Class cEpixirisi
         Dim dfCleanData As DataFunctions = New DataFunctions
         ID = objDB.GetNewID
         Dim strSQL As String = "INSERT INTO Epixiriseis(ID,Epixirisi,Epagelma,Ypefthinos,Dieftinsi,NomosPerioxi,Poli,TK,PerTil1,PerTil2,PerTil3,PerTil4,Til1,Til2,Til3,Til4,Email,Istoselida,AFM,DOY,Sistisas,ImerominiaKataxorisis,Simioseis) VALUES ('" & _
-                                ID & "','" & dfCleanData.GetStrForSQL(Epixirisi) & " ','" & _
+                                ID & "','" & dfCleanData.GetStrForSQL(Epixirisi) & "','" & _
                                 dfCleanData.GetStrForSQL(Epagelma) & "','" & dfCleanData.GetStrForSQL(Ypefthinos) & "','" & _
                                 dfCleanData.GetStrForSQL(Dieftinsi) & "','" & dfCleanData.GetStrForSQL(NomosPerioxi) & "','" & _
                                 dfCleanData.GetStrForSQL(Poli) & "','" & dfCleanData.GetStrForSQL(TK) & "','" & _
@@ -109,7 +109,7 @@ Public Class cEpixirisi
             PerTil4 = rs.Item("PerTil4") & ""
             Poli = rs.Item("Poli") & ""
             Simioseis = rs.Item("Simioseis") & ""
-            Sistisas = "0"
+            Sistisas = rs.Item("Sistisas") & ""
             Til1 = rs.Item("Til1") & ""
             Til2 = rs.Item("Til2") & ""
             Til3 = rs.Item("Til3") & ""
@@ -119,7 +119,7 @@ Public Class cEpixirisi
         Catch ex As Exception
             Throw ex
         Finally
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
 
         End Try
     End Sub
