@@ -105,7 +105,7 @@ Public Class cFarmako
         Catch ex As Exception
             Throw ex
         Finally
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
         End Try
     End Sub
 
@@ -128,7 +128,7 @@ Public Class cFarmako
         Catch ex As Exception
             Throw ex
         Finally
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
         End Try
 
     End Sub
