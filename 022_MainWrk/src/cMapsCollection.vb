@@ -261,7 +261,8 @@ Public Class cMapsCollection
 
         Dim objMap As New cMap
         objMap.FillMeMEMORY(Tooth, FileTitle, MapsPath, ToothFaces)
-        Me.Item(FindToothMapIndex(Tooth.ToothID)) = objMap
+        Dim iIndex As Integer = FindToothMapIndex(Tooth.ToothID)
+        If Count > 0 AndAlso Me(iIndex).ToothNumber = Tooth.ToothID Then Me.Item(iIndex) = objMap
 
         Return objMap
 
@@ -376,7 +377,7 @@ Public Class cMapsCollection
 
 
     ''' <summary>
-    ''' Returns the index of the first entry whose ToothNumber matches.
+    ''' Returns the index of the first entry whose ToothNumber matches, or 0 when none does.
     ''' </summary>
     Public Function FindToothMapIndex(ByVal ToothNumber As String) As Integer
 
