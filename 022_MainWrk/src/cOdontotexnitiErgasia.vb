@@ -65,7 +65,9 @@ Public Class cOdontotexnitiErgasia
 
         Try
             rdr = Me.objDB.GetDataReader(strSQL)
-            rdr.Read()
+            If Not rdr.Read() Then
+                Throw New InvalidOperationException("No row in OdontotexnitiErgasies with ID '" & strID & "'.")
+            End If
 
             Me.ID = String.Concat(rdr("ID"))
             Me.IDPromithefti = String.Concat(rdr("IDPromithefti"))
@@ -102,7 +104,9 @@ Public Class cOdontotexnitiErgasia
         Dim rdr As IDataReader
         Try
             rdr = objDB.GetDataReader(strSQL)
-            rdr.Read()
+            If Not rdr.Read() Then
+                Return String.Empty
+            End If
 
             Return String.Concat(rdr("Description"))
 
