@@ -75,7 +75,7 @@ Public Class cOdontotexnitiXrewsi
         Catch ex As Exception
             Throw ex
         Finally
-            objDR.Close()
+            If objDR IsNot Nothing Then objDR.Close()
         End Try
     End Sub
 
@@ -86,19 +86,20 @@ Public Class cOdontotexnitiXrewsi
         strSQL = "SELECT * FROM OdontotexnitiXrewseis WHERE ParalaviID = " & strParalaviID
         Try
             objDR = objDB.GetDataReader(strSQL)
-            objDR.Read()
+            If objDR.Read() Then
 
-            ID = String.Concat(objDR("ID"))
-            HostID = String.Concat(objDR("HostID"))
-            ParalaviID = String.Concat(objDR("ParalaviID"))
-            ImerominiaKataxwrisis = String.Concat(objDR("ImerominiaKataxwrisis"))
-            Poso = String.Concat(objDR("Poso"))
-            Notes = String.Concat(objDR("Notes"))
+                ID = String.Concat(objDR("ID"))
+                HostID = String.Concat(objDR("HostID"))
+                ParalaviID = String.Concat(objDR("ParalaviID"))
+                ImerominiaKataxwrisis = String.Concat(objDR("ImerominiaKataxwrisis"))
+                Poso = String.Concat(objDR("Poso"))
+                Notes = String.Concat(objDR("Notes"))
+            End If
 
         Catch ex As Exception
             Throw ex
         Finally
-            objDR.Close()
+            If objDR IsNot Nothing Then objDR.Close()
         End Try
     End Sub
 
@@ -133,7 +134,7 @@ Public Class cOdontotexnitiXrewsi
         Catch ex As Exception
             Throw ex
         Finally
-            objDR.Close()
+            If objDR IsNot Nothing Then objDR.Close()
         End Try
 
     End Function
@@ -153,7 +154,7 @@ Public Class cOdontotexnitiXrewsi
         Catch ex As Exception
             Throw ex
         Finally
-            objDR.Close()
+            If objDR IsNot Nothing Then objDR.Close()
         End Try
 
     End Function
