@@ -100,7 +100,7 @@ Public Class cOdontotexnitis
         Catch exc As Exception
             Throw exc
         Finally
-            rs.Close()
+            If Not rs Is Nothing Then rs.Close()
         End Try
 
     End Sub
