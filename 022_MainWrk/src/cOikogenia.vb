@@ -37,7 +37,7 @@ Public Class cOikogenia
             "Simioseis" & _
             ") VALUES ('" & _
                 ID & "','" & _
-                DataWrk.DataFunctions.GetStrForSQL(Onoma) & " ','" & _
+                DataWrk.DataFunctions.GetStrForSQL(Onoma) & "','" & _
                 DataWrk.DataFunctions.GetStrForSQL(Eponimo) & "','" & _
                 DataWrk.DataFunctions.GetStrForSQL(Patronimo) & "','" & _
                 DataWrk.DataFunctions.GetStrForSQL(Dieftinsi) & "','" & _
@@ -149,9 +149,8 @@ Public Class cOikogenia
             PerTil4 = String.Concat(objDR("PerTil4"))
             Poli = String.Concat(objDR("Poli"))
             Simioseis = String.Concat(objDR("Simioseis"))
-            Sistisas = "0"
+            Sistisas = String.Concat(objDR("Sistisas"))
             Taftotita = String.Concat(objDR("Taftotita"))
-            AsfalistikoTameioID = "0"
             Til1 = String.Concat(objDR("Til1"))
             Til2 = String.Concat(objDR("Til2"))
             Til3 = String.Concat(objDR("Til3"))
@@ -160,7 +159,7 @@ Public Class cOikogenia
         Catch ex As Exception
             Throw ex
         Finally
-            objDR.Close()
+            If objDR IsNot Nothing Then objDR.Close()
         End Try
     End Sub
 
