@@ -288,12 +288,14 @@ Public Class cPatientTreatment
 
             imgPhoto = value
             If Not value Is Nothing Then
-                Dim stream As New MemoryStream
-                value.Save(stream, System.Drawing.Imaging.ImageFormat.Jpeg)
-                Dim bmp1 As New Bitmap(stream)
+                Using stream As New MemoryStream
+                    value.Save(stream, System.Drawing.Imaging.ImageFormat.Jpeg)
+                    Using bmp1 As New Bitmap(stream)
 
-                mPhoto = New System.IO.MemoryStream
-                bPhoto.Serialize(mPhoto, bmp1)
+                        mPhoto = New System.IO.MemoryStream
+                        bPhoto.Serialize(mPhoto, bmp1)
+                    End Using
+                End Using
 
             End If
 
@@ -650,7 +652,7 @@ Public Class cPatientTreatment
         Catch myException As Exception
             Throw myException
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
 
     End Function
@@ -672,7 +674,7 @@ Public Class cPatientTreatment
         Catch myException As Exception
             Throw myException
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
 
     End Function
@@ -814,7 +816,7 @@ Public Class cPatientTreatment
             Catch ex As Exception
                 Throw ex
             Finally
-                dr.Close()
+                If dr IsNot Nothing Then dr.Close()
             End Try
         End Using
         Return ReturnList
