@@ -55,11 +55,11 @@ Public Class cPatientTreatmentCollection
 
             Throw ex
         Finally
-            If objDR.IsClosed = False Then
+            If objDR IsNot Nothing AndAlso objDR.IsClosed = False Then
                 objDR.Close()
                 objDR.Dispose()
             End If
-            objCmd.Dispose()
+            If objCmd IsNot Nothing Then objCmd.Dispose()
         End Try
     End Sub
 
@@ -88,7 +88,7 @@ Public Class cPatientTreatmentCollection
         Catch ex As Exception
             Throw ex
         Finally
-            If objDR.IsClosed = False Then
+            If objDR IsNot Nothing AndAlso objDR.IsClosed = False Then
                 objDR.Close()
             End If
         End Try
@@ -115,7 +115,7 @@ Public Class cPatientTreatmentCollection
         Catch ex As Exception
             Throw ex
         Finally
-            If objDR.IsClosed = False Then
+            If objDR IsNot Nothing AndAlso objDR.IsClosed = False Then
                 objDR.Close()
             End If
         End Try
@@ -155,7 +155,7 @@ Public Class cPatientTreatmentCollection
         Catch ex As Exception
             Throw ex
         Finally
-            If objDR.IsClosed = False Then
+            If objDR IsNot Nothing AndAlso objDR.IsClosed = False Then
                 objDR.Close()
             End If
         End Try
