@@ -191,6 +191,10 @@ Public Class cPerioDesigner
             VerticalDistance -= Me.LineDistance
 
         Next
+        oPen.Dispose()
+        oFont.Dispose()
+        oBrush.Dispose()
+        oStringFormat.Dispose()
     End Sub
 
     Public Sub LoadToothX()
