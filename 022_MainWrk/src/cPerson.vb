@@ -179,7 +179,7 @@ Public Class cPerson
             If mstrGenisi.Trim = "" Then
                 VGenisi = "Null"
             Else
-                VGenisi = "'" & mstrGenisi & "'"
+                VGenisi = "'" & mstrGenisi.Replace("'", "''") & "'"
             End If
         End Set
     End Property
@@ -454,6 +454,8 @@ Public Class cPerson
                 Dim bm As New Bitmap(m)
                 mPhoto = New MemoryStream
                 bPhoto.Serialize(mPhoto, bm)
+                bm.Dispose()
+                m.Dispose()
             End If
         End Set
     End Property
@@ -476,12 +478,13 @@ Public Class cPerson
     Public Function PhotoFromBLOB(ByVal Bin() As Byte) As Image
         Dim i As Integer
 
-        ' Each byte overwrites mPhoto from offset 0 onward, so the stream's length only ever
-        ' grows.
+        ' Each byte overwrites mPhoto from offset 0 onward, and the stream is then cut to the
+        ' new blob's length.
         For i = 0 To UBound(Bin)
             mPhoto.Seek(i, SeekOrigin.Begin)
             mPhoto.WriteByte(Bin(i))
         Next
+        mPhoto.SetLength(Bin.Length)
 
         ' Rewinds mPhoto after the writes have left it at the end.
         mPhoto.Position = 0 ' VIMP else it fucks up
