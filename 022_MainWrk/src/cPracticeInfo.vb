@@ -204,7 +204,7 @@ Public Class cPracticeInfo
             Throw ex
         Finally
             ' Runs whether or not a column read fails, so the reader is closed on both paths.
-            DR.Close()
+            If DR IsNot Nothing Then DR.Close()
         End Try
     End Sub
 
