@@ -44,7 +44,7 @@ Public Class cPromitheftiParageliaParalavi
     End Sub
 
     Public Sub LoadObjectWithData(ByVal strID As String) Implements IObjectDataWorks.LoadObjectWithData
-        Dim objDataReader As IDataReader
+        Dim objDataReader As IDataReader = Nothing
         Dim strSQL As String
 
         strSQL = "SELECT * FROM PromitheftiParageliesParalaves WHERE ID = " & strID
@@ -71,7 +71,7 @@ Public Class cPromitheftiParageliaParalavi
         Catch ex As Exception
             Throw ex
         Finally
-            objDataReader.Close()
+            If Not objDataReader Is Nothing Then objDataReader.Close()
         End Try
     End Sub
 
@@ -127,7 +127,7 @@ Public Class cPromitheftiParageliaParalavi
         Catch ex As Exception
             Throw ex
         Finally
-            objDataReader.Close()
+            If Not objDataReader Is Nothing Then objDataReader.Close()
         End Try
     End Function
 
