@@ -33,7 +33,7 @@ Public Class cPromitheftiPlirwmi
     Public Sub Delete(ByVal strID As String) Implements IObjectDataWorks.Delete
         Dim strSQL As String
 
-        strSQL = "DELETE FROM PromitheftiPlirwmes WHERE ID = " & strID
+        strSQL = "DELETE FROM PromitheftiPlirwmes WHERE ID = " & SqlId(strID)
 
         ExecuteSQL(strSQL)
     End Sub
@@ -42,7 +42,7 @@ Public Class cPromitheftiPlirwmi
         Dim objDataReader As IDataReader = Nothing
         Dim strSQL As String
 
-        strSQL = "SELECT * FROM PromitheftiPlirwmes WHERE ID = " & strID
+        strSQL = "SELECT * FROM PromitheftiPlirwmes WHERE ID = " & SqlId(strID)
 
         Try
             objDataReader = objDB.GetDataReader(strSQL)
@@ -55,7 +55,7 @@ Public Class cPromitheftiPlirwmi
         Catch ex As Exception
             Throw ex
         Finally
-            objDataReader.Close()
+            If objDataReader IsNot Nothing Then objDataReader.Close()
         End Try
     End Sub
 
@@ -67,11 +67,15 @@ Public Class cPromitheftiPlirwmi
         End Try
     End Sub
 
+    Private Shared Function SqlId(ByVal Value As String) As String
+        Return Long.Parse(Value, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture).ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
+
     Public Function Sum(ByVal strIDPromithefti As String) As String
         Dim objDataReader As IDataReader = Nothing
         Dim strSQL As String
 
-        strSQL = "SELECT SUM(Poso) FROM PromitheftiPlirwmes WHERE HostID = " & strIDPromithefti
+        strSQL = "SELECT SUM(Poso) FROM PromitheftiPlirwmes WHERE HostID = " & SqlId(strIDPromithefti)
 
         Try
             objDataReader = objDB.GetDataReader(strSQL)
@@ -84,7 +88,7 @@ Public Class cPromitheftiPlirwmi
         Catch ex As Exception
             Throw ex
         Finally
-            objDataReader.Close()
+            If objDataReader IsNot Nothing Then objDataReader.Close()
         End Try
     End Function
 
