@@ -78,7 +78,7 @@ Public Class cPromitheftiXrewsi
         Catch ex As Exception
             Throw ex
         Finally
-            rd.Close()
+            If rd IsNot Nothing Then rd.Close()
         End Try
     End Sub
 
@@ -103,7 +103,7 @@ Public Class cPromitheftiXrewsi
         Catch ex As Exception
             Throw ex
         Finally
-            rd.Close()
+            If rd IsNot Nothing Then rd.Close()
         End Try
     End Sub
 
@@ -146,7 +146,7 @@ Public Class cPromitheftiXrewsi
         Catch ex As Exception
             Throw ex
         Finally
-            rd.Close()
+            If rd IsNot Nothing Then rd.Close()
         End Try
     End Function
 
@@ -168,7 +168,7 @@ Public Class cPromitheftiXrewsi
         Catch ex As Exception
             Throw ex
         Finally
-            rd.Close()
+            If rd IsNot Nothing Then rd.Close()
         End Try
     End Function
 
