@@ -46,6 +46,7 @@ Public Class cPromitheftis
     Public Sub DiagrafiPromitheftiKaiSxetikwnEgrafwn(ByVal strPromitheftiID As String)
         Dim strSQL(4) As String
         Try
+            strPromitheftiID = Long.Parse(strPromitheftiID, Globalization.NumberStyles.Integer, Globalization.CultureInfo.InvariantCulture).ToString(Globalization.CultureInfo.InvariantCulture)
             strSQL(0) = "DELETE FROM PromitheftiPlirwmes WHERE HostID = " & strPromitheftiID
             strSQL(1) = "DELETE FROM PromitheftiXrewseis WHERE HostID = " & strPromitheftiID
             strSQL(2) = "DELETE FROM PromitheftiParageliesParalaves WHERE IDPromithefti = " & strPromitheftiID
