@@ -116,9 +116,11 @@ Public Class cRecall
         Catch ex As Exception
             Throw ex
         Finally
-            datareader.Close()
-            datareader.Dispose()
-            objCARecs.Dispose()
+            If datareader IsNot Nothing Then
+                datareader.Close()
+                datareader.Dispose()
+            End If
+            If objCARecs IsNot Nothing Then objCARecs.Dispose()
         End Try
 
     End Sub
@@ -159,9 +161,11 @@ Public Class cRecall
         Catch ex As Exception
             Throw ex
         Finally
-            datareader.Close()
-            datareader.Dispose()
-            objCARecs.Dispose()
+            If datareader IsNot Nothing Then
+                datareader.Close()
+                datareader.Dispose()
+            End If
+            If objCARecs IsNot Nothing Then objCARecs.Dispose()
         End Try
     End Function
     ''' <summary>
