@@ -44,7 +44,7 @@ Public Class cReportAstheneisXrewseisPlirwmes
                 & "WHERE     (ChargesJoin.SumXrewseis > 0 OR " _
                 & "                      PaymentsJoin.SumPlirwmes > 0) {2} {3} {4}",
                 objDB.DBFace.GetDateSQLChar & DataWrk.DataFunctions.getMySQLDate(dtFrom) & objDB.DBFace.GetDateSQLChar,
-                objDB.DBFace.GetDateSQLChar & DataWrk.DataFunctions.getMySQLDate(dtUntil) & objDB.DBFace.GetDateSQLChar,
+                objDB.DBFace.GetDateSQLChar & DataWrk.DataFunctions.getMySQLDateAndTime(New GenLib.cDateFuncs().MaxDate(dtUntil)) & objDB.DBFace.GetDateSQLChar,
                 IIf(AstheniID = 0, "", "AND Astheneis.ID = " & AstheniID.ToString),
                 AdditionalWHERE,
                 OrderBY)
