@@ -18,11 +18,11 @@ Public Class cReportOdontiatrikesErgasiesSynola
         Dim strSQL, myWhere As String
 
         Try
-            ' The leading AND lets this clause follow the category condition directly. Unlike the
-            ' patient report, only the date part is formatted here, and BETWEEN includes both
-            ' ends.
+            ' The leading AND lets this clause follow the category condition directly. As in the
+            ' patient report, the upper bound keeps MaxDate's time, so BETWEEN includes the whole
+            ' last day.
             DateWhere = String.Format("AND DateAdded BETWEEN {0}{1}{0} AND {0}{2}{0}", _
-                        objDB.DBFace.GetDateSQLChar(), datefuncs.GetAmericanDate(datefuncs.MinDate(apo)), datefuncs.GetAmericanDate(datefuncs.MaxDate(ews)))
+                        objDB.DBFace.GetDateSQLChar(), datefuncs.GetAmericanDate(datefuncs.MinDate(apo)), datefuncs.GetAmericanDateAndTime(datefuncs.MaxDate(ews)))
 
             ' OlesOiErgasies takes every category except -1, and Yparxousa_kai_Sxedio takes
             ' categories 0 and 1 together. Any other value filters on its own integer.

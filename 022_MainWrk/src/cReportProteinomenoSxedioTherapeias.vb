@@ -17,7 +17,7 @@ Public Class cReportProteinomenoSxedioTherapeias
         Dim strSQL As String
 
         Try
-            ' Dates here carry time of day, unlike the totals report.
+            ' Dates here carry time of day.
             DateWhere = String.Format("AND DateAdded >= {0}{1}{0} AND DateAdded <= {0}{2}{0} ", _
                                       objDB.DBFace.GetDateSQLChar(), datefuncs.GetAmericanDateAndTime(datefuncs.MinDate(apo)), datefuncs.GetAmericanDateAndTime(datefuncs.MaxDate(ews)))
 
