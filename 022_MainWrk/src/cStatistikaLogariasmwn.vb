@@ -77,9 +77,11 @@ Public Class cStatistikaLogariasmwn
         Catch excp As Exception
             Throw excp
         Finally
-            objReader.Close()
-            objReader.Dispose()
-            objCmd.Dispose()
+            If Not objReader Is Nothing Then
+                objReader.Close()
+                objReader.Dispose()
+            End If
+            If Not objCmd Is Nothing Then objCmd.Dispose()
         End Try
 
     End Function
@@ -121,9 +123,11 @@ Public Class cStatistikaLogariasmwn
         Catch excp As Exception
             Throw excp
         Finally
-            objReader.Close()
-            objReader.Dispose()
-            objCmd.Dispose()
+            If Not objReader Is Nothing Then
+                objReader.Close()
+                objReader.Dispose()
+            End If
+            If Not objCmd Is Nothing Then objCmd.Dispose()
         End Try
 
     End Function
@@ -165,9 +169,11 @@ Public Class cStatistikaLogariasmwn
         Catch excp As Exception
             Throw excp
         Finally
-            objReader.Close()
-            objReader.Dispose()
-            objCmd.Dispose()
+            If Not objReader Is Nothing Then
+                objReader.Close()
+                objReader.Dispose()
+            End If
+            If Not objCmd Is Nothing Then objCmd.Dispose()
         End Try
 
     End Function
@@ -229,9 +235,11 @@ Public Class cStatistikaLogariasmwn
         Catch excp As Exception
             Throw excp
         Finally
-            objReader.Close()
-            objReader.Dispose()
-            objCmd.Dispose()
+            If Not objReader Is Nothing Then
+                objReader.Close()
+                objReader.Dispose()
+            End If
+            If Not objCmd Is Nothing Then objCmd.Dispose()
         End Try
 
     End Function
@@ -273,9 +281,11 @@ Public Class cStatistikaLogariasmwn
         Catch excp As Exception
             Throw excp
         Finally
-            objReader.Close()
-            objReader.Dispose()
-            objCmd.Dispose()
+            If Not objReader Is Nothing Then
+                objReader.Close()
+                objReader.Dispose()
+            End If
+            If Not objCmd Is Nothing Then objCmd.Dispose()
         End Try
 
     End Function
@@ -320,9 +330,11 @@ Public Class cStatistikaLogariasmwn
         Catch excp As Exception
             Throw excp
         Finally
-            objReader.Close()
-            objReader.Dispose()
-            objCmd.Dispose()
+            If Not objReader Is Nothing Then
+                objReader.Close()
+                objReader.Dispose()
+            End If
+            If Not objCmd Is Nothing Then objCmd.Dispose()
         End Try
 
     End Function
