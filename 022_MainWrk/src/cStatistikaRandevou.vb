@@ -55,9 +55,11 @@ Public Class cStatistikaRandevou
         Catch ex As Exception
             Throw ex
         Finally
-            dr.Close()
-            dr.Dispose()
-            objCmd.Dispose()
+            If Not dr Is Nothing Then
+                dr.Close()
+                dr.Dispose()
+            End If
+            If Not objCmd Is Nothing Then objCmd.Dispose()
         End Try
     End Function
 
@@ -87,9 +89,11 @@ Public Class cStatistikaRandevou
         Catch ex As Exception
             Throw ex
         Finally
-            dr.Close()
-            dr.Dispose()
-            objCmd.Dispose()
+            If Not dr Is Nothing Then
+                dr.Close()
+                dr.Dispose()
+            End If
+            If Not objCmd Is Nothing Then objCmd.Dispose()
         End Try
     End Function
 
@@ -156,9 +160,11 @@ Public Class cStatistikaRandevou
         Catch ex As Exception
             Throw ex
         Finally
-            dr.Close()
-            dr.Dispose()
-            objCmd.Dispose()
+            If Not dr Is Nothing Then
+                dr.Close()
+                dr.Dispose()
+            End If
+            If Not objCmd Is Nothing Then objCmd.Dispose()
         End Try
     End Function
 
@@ -199,9 +205,11 @@ Public Class cStatistikaRandevou
         Catch ex As Exception
             Throw ex
         Finally
-            dr.Close()
-            dr.Dispose()
-            objCmd.Dispose()
+            If Not dr Is Nothing Then
+                dr.Close()
+                dr.Dispose()
+            End If
+            If Not objCmd Is Nothing Then objCmd.Dispose()
         End Try
     End Function
 
@@ -242,9 +250,11 @@ Public Class cStatistikaRandevou
         Catch ex As Exception
             Throw ex
         Finally
-            dr.Close()
-            dr.Dispose()
-            objCmd.Dispose()
+            If Not dr Is Nothing Then
+                dr.Close()
+                dr.Dispose()
+            End If
+            If Not objCmd Is Nothing Then objCmd.Dispose()
         End Try
     End Function
 
@@ -285,9 +295,11 @@ Public Class cStatistikaRandevou
         Catch ex As Exception
             Throw ex
         Finally
-            dr.Close()
-            dr.Dispose()
-            objCmd.Dispose()
+            If Not dr Is Nothing Then
+                dr.Close()
+                dr.Dispose()
+            End If
+            If Not objCmd Is Nothing Then objCmd.Dispose()
         End Try
     End Function
 
@@ -315,7 +327,7 @@ Public Class cStatistikaRandevou
                 strSQL = "SELECT Count(*) AS DayTotals FROM AsthenwnRandevou WHERE " _
                       & objDB.DBFace.GetFunc(IDBFace.FUNC.YEAR, "Enarksi") & " = " & CInt(Year).ToString & " AND " _
                       & objDB.DBFace.GetFunc(IDBFace.FUNC.MONTH, "Enarksi") & " = " & CInt(Month).ToString _
-                      & "AND " & objDB.DBFace.GetFunc(IDBFace.FUNC.DAY, "Enarksi") & " = " & intCounter.ToString & " AND Katastasi=" & 1
+                      & " AND " & objDB.DBFace.GetFunc(IDBFace.FUNC.DAY, "Enarksi") & " = " & intCounter.ToString & " AND Katastasi=" & 1
                 dr = objDB.GetDataReader(strSQL, objCmd)
                 dr.Read()
                 strDayTotalsPragmatopoiithikan = String.Concat(dr("DayTotals"))
@@ -325,7 +337,7 @@ Public Class cStatistikaRandevou
                 strSQL = "SELECT Count(*) AS DayTotals FROM AsthenwnRandevou WHERE " _
                       & objDB.DBFace.GetFunc(IDBFace.FUNC.YEAR, "Enarksi") & " = " & CInt(Year).ToString & " AND " _
                       & objDB.DBFace.GetFunc(IDBFace.FUNC.MONTH, "Enarksi") & " = " & CInt(Month).ToString _
-                      & "AND " & objDB.DBFace.GetFunc(IDBFace.FUNC.DAY, "Enarksi") & " = " & intCounter.ToString & " AND Katastasi=" & 2
+                      & " AND " & objDB.DBFace.GetFunc(IDBFace.FUNC.DAY, "Enarksi") & " = " & intCounter.ToString & " AND Katastasi=" & 2
                 dr = objDB.GetDataReader(strSQL, objCmd)
                 dr.Read()
                 strDayTotalsDenProsilthan = String.Concat(dr("DayTotals"))
@@ -335,7 +347,7 @@ Public Class cStatistikaRandevou
                 strSQL = "SELECT Count(*) AS DayTotals FROM AsthenwnRandevou WHERE " _
                       & objDB.DBFace.GetFunc(IDBFace.FUNC.YEAR, "Enarksi") & " = " & CInt(Year).ToString & " AND " _
                       & objDB.DBFace.GetFunc(IDBFace.FUNC.MONTH, "Enarksi") & " = " & CInt(Month).ToString _
-                      & "AND " & objDB.DBFace.GetFunc(IDBFace.FUNC.DAY, "Enarksi") & " = " & intCounter.ToString & " AND Katastasi=" & 0
+                      & " AND " & objDB.DBFace.GetFunc(IDBFace.FUNC.DAY, "Enarksi") & " = " & intCounter.ToString & " AND Katastasi=" & 0
                 dr = objDB.GetDataReader(strSQL, objCmd)
                 dr.Read()
                 strDayTotalsEkkremoun = String.Concat(dr("DayTotals"))
@@ -357,9 +369,11 @@ Public Class cStatistikaRandevou
         Catch ex As Exception
             Throw ex
         Finally
-            dr.Close()
-            dr.Dispose()
-            objCmd.Dispose()
+            If Not dr Is Nothing Then
+                dr.Close()
+                dr.Dispose()
+            End If
+            If Not objCmd Is Nothing Then objCmd.Dispose()
         End Try
     End Function
 
@@ -381,7 +395,7 @@ Public Class cStatistikaRandevou
                 strSQL = "SELECT Count(*) AS DayTotals FROM AsthenwnRandevou WHERE " _
                       & objDB.DBFace.GetFunc(IDBFace.FUNC.YEAR, "Enarksi") & " = " & CInt(Year).ToString & " AND " _
                       & objDB.DBFace.GetFunc(IDBFace.FUNC.MONTH, "Enarksi") & " = " & CInt(Month).ToString _
-                      & "AND " & objDB.DBFace.GetFunc(IDBFace.FUNC.DAY, "Enarksi") & " = " & intCounter.ToString & " AND Katastasi=" & 1
+                      & " AND " & objDB.DBFace.GetFunc(IDBFace.FUNC.DAY, "Enarksi") & " = " & intCounter.ToString & " AND Katastasi=" & 1
                 dr = objDB.GetDataReader(strSQL, objCmd)
                 dr.Read()
                 strDayTotalsPragmatopoiithikan = String.Concat(dr("DayTotals"))
@@ -401,9 +415,11 @@ Public Class cStatistikaRandevou
         Catch ex As Exception
             Throw ex
         Finally
-            dr.Close()
-            dr.Dispose()
-            objCmd.Dispose()
+            If Not dr Is Nothing Then
+                dr.Close()
+                dr.Dispose()
+            End If
+            If Not objCmd Is Nothing Then objCmd.Dispose()
         End Try
     End Function
 
@@ -425,7 +441,7 @@ Public Class cStatistikaRandevou
                 strSQL = "SELECT Count(*) AS DayTotals FROM AsthenwnRandevou WHERE " _
                       & objDB.DBFace.GetFunc(IDBFace.FUNC.YEAR, "Enarksi") & " = " & CInt(Year).ToString & " AND " _
                       & objDB.DBFace.GetFunc(IDBFace.FUNC.MONTH, "Enarksi") & " = " & CInt(Month).ToString _
-                      & "AND " & objDB.DBFace.GetFunc(IDBFace.FUNC.DAY, "Enarksi") & " = " & intCounter.ToString & " AND Katastasi=" & 0
+                      & " AND " & objDB.DBFace.GetFunc(IDBFace.FUNC.DAY, "Enarksi") & " = " & intCounter.ToString & " AND Katastasi=" & 0
                 dr = objDB.GetDataReader(strSQL, objCmd)
                 dr.Read()
                 strDayTotalsEkkremoun = String.Concat(dr("DayTotals"))
@@ -445,9 +461,11 @@ Public Class cStatistikaRandevou
         Catch ex As Exception
             Throw ex
         Finally
-            dr.Close()
-            dr.Dispose()
-            objCmd.Dispose()
+            If Not dr Is Nothing Then
+                dr.Close()
+                dr.Dispose()
+            End If
+            If Not objCmd Is Nothing Then objCmd.Dispose()
         End Try
     End Function
 
@@ -469,7 +487,7 @@ Public Class cStatistikaRandevou
                 strSQL = "SELECT Count(*) AS DayTotals FROM AsthenwnRandevou WHERE " _
                       & objDB.DBFace.GetFunc(IDBFace.FUNC.YEAR, "Enarksi") & " = " & CInt(Year).ToString & " AND " _
                       & objDB.DBFace.GetFunc(IDBFace.FUNC.MONTH, "Enarksi") & " = " & CInt(Month).ToString _
-                      & "AND " & objDB.DBFace.GetFunc(IDBFace.FUNC.DAY, "Enarksi") & " = " & intCounter.ToString & " AND Katastasi=" & 2
+                      & " AND " & objDB.DBFace.GetFunc(IDBFace.FUNC.DAY, "Enarksi") & " = " & intCounter.ToString & " AND Katastasi=" & 2
                 dr = objDB.GetDataReader(strSQL, objCmd)
                 dr.Read()
                 strDayTotalsDenProsilthan = String.Concat(dr("DayTotals"))
@@ -489,9 +507,11 @@ Public Class cStatistikaRandevou
         Catch ex As Exception
             Throw ex
         Finally
-            dr.Close()
-            dr.Dispose()
-            objCmd.Dispose()
+            If Not dr Is Nothing Then
+                dr.Close()
+                dr.Dispose()
+            End If
+            If Not objCmd Is Nothing Then objCmd.Dispose()
         End Try
     End Function
 
