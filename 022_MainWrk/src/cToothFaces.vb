@@ -105,6 +105,8 @@ Public Class cToothFaces
 
         mGraphics.DrawLine(Gramh, xRightBigRec, mLocation.Y, xRightSmallRec, yTopSmallRec)
         mGraphics.DrawLine(Gramh, xRightBigRec, yBottomBigRec, xRightSmallRec, yBottomSmallRec)
+        Bolith.Dispose()
+        Gramh.Dispose()
 
     End Sub
 
@@ -155,39 +157,51 @@ Public Class cToothFaces
         Dim Color1 As Color = New Color
         Color1 = Color.FromArgb(110, Color.GreenYellow.R, Color.GreenYellow.G, Color.GreenYellow.B)
 
-        mGraphics.FillPath(New SolidBrush(Color1), mPathPanw)
+        Using Brush1 As New SolidBrush(Color1)
+            mGraphics.FillPath(Brush1, mPathPanw)
+        End Using
     End Sub
 
     Public Sub FillPathKatw()
         Dim Color1 As Color = New Color
         Color1 = Color.FromArgb(110, Color.GreenYellow.R, Color.GreenYellow.G, Color.GreenYellow.B)
 
-        mGraphics.FillPath(New SolidBrush(Color1), mPathKatw)
+        Using Brush1 As New SolidBrush(Color1)
+            mGraphics.FillPath(Brush1, mPathKatw)
+        End Using
     End Sub
 
     Public Sub FillPathAristera()
         Dim Color1 As Color = New Color
         Color1 = Color.FromArgb(110, Color.GreenYellow.R, Color.GreenYellow.G, Color.GreenYellow.B)
-        mGraphics.FillPath(New SolidBrush(Color1), mPathAristera)
+        Using Brush1 As New SolidBrush(Color1)
+            mGraphics.FillPath(Brush1, mPathAristera)
+        End Using
     End Sub
 
 
     Public Sub FillPathDeksia()
         Dim Color1 As Color = New Color
         Color1 = Color.FromArgb(110, Color.GreenYellow.R, Color.GreenYellow.G, Color.GreenYellow.B)
-        mGraphics.FillPath(New SolidBrush(Color1), mPathDeksia)
+        Using Brush1 As New SolidBrush(Color1)
+            mGraphics.FillPath(Brush1, mPathDeksia)
+        End Using
     End Sub
 
     Public Sub FillPathKentroA()
         Dim Color1 As Color = New Color
         Color1 = Color.FromArgb(110, Color.GreenYellow.R, Color.GreenYellow.G, Color.GreenYellow.B)
-        mGraphics.FillPath(New SolidBrush(Color1), mPathKentroA)
+        Using Brush1 As New SolidBrush(Color1)
+            mGraphics.FillPath(Brush1, mPathKentroA)
+        End Using
     End Sub
 
     Public Sub FillPathKentroD()
         Dim Color1 As Color = New Color
         Color1 = Color.FromArgb(110, Color.GreenYellow.R, Color.GreenYellow.G, Color.GreenYellow.B)
-        mGraphics.FillPath(New SolidBrush(Color1), mPathKentroD)
+        Using Brush1 As New SolidBrush(Color1)
+            mGraphics.FillPath(Brush1, mPathKentroD)
+        End Using
     End Sub
 
     ''' <summary>
