@@ -282,7 +282,7 @@ Public Class cTreatmentWork
         Catch ex As Exception
             Throw (ex)
         Finally
-            objRead.Close()
+            If objRead IsNot Nothing Then objRead.Close()
         End Try
     End Function
 
@@ -396,7 +396,7 @@ Public Class cTreatmentWork
         Catch ex As Exception
             Throw (ex)
         Finally
-            objRead.Close()
+            If objRead IsNot Nothing Then objRead.Close()
         End Try
     End Sub
     Public Function LipsiMonoDescription(ByVal strTreatmentID As String) As String
@@ -412,9 +412,11 @@ Public Class cTreatmentWork
         Catch ex As Exception
             Throw (ex)
         Finally
-            objRead.Close()
-            objRead.Dispose()
-            objCMD.Dispose()
+            If objRead IsNot Nothing Then
+                objRead.Close()
+                objRead.Dispose()
+            End If
+            If objCMD IsNot Nothing Then objCMD.Dispose()
         End Try
     End Function
     Public Sub SetLastSelected(ByVal strID As String, ByVal WorkCategory As Integer)
@@ -444,7 +446,7 @@ Public Class cTreatmentWork
         Catch ex As Exception
             Throw (ex)
         Finally
-            objRead.Close()
+            If objRead IsNot Nothing Then objRead.Close()
         End Try
     End Function
     Public Shared Function GetDefaultInvoiceTreatment(objDB As DataWrk.cData) As cTreatmentWork
