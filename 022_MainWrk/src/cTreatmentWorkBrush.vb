@@ -43,7 +43,10 @@ Public Class cTreatmentWorkBrush
         grafea.FillRectangle(brush, New Rectangle(0, 0, bmp.Width, bmp.Height))
         ' The outline is 19 x 14 so its right and bottom edges land on pixel column 19 and row 14,
         ' the last ones inside the 20 x 15 bitmap.
-        grafea.DrawRectangle(New Pen(System.Drawing.Color.Black), New Rectangle(0, 0, bmp.Width - 1, bmp.Height - 1))
+        Using outline As New Pen(System.Drawing.Color.Black)
+            grafea.DrawRectangle(outline, New Rectangle(0, 0, bmp.Width - 1, bmp.Height - 1))
+        End Using
+        grafea.Dispose()
 
         BrushImage = bmp
 
