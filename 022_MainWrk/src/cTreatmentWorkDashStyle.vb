@@ -60,10 +60,16 @@ Public Class cTreatmentWorkDashStyle
         Dim myGraphics As Graphics = Graphics.FromImage(myBitmap)
         ' The sizes are one less than the bitmap so the border's right and bottom edges land
         ' on pixels 19 and 14, inside the image.
-        myGraphics.FillRectangle(New SolidBrush(Color.DarkGray), New Rectangle(0, 0, myImageWidth - 1, myImageHeight - 1))
+        Using myBrush As New SolidBrush(Color.DarkGray)
+            myGraphics.FillRectangle(myBrush, New Rectangle(0, 0, myImageWidth - 1, myImageHeight - 1))
+        End Using
         ' Row 7 is the middle of the 15-pixel height.
         myGraphics.DrawLine(myPen, 1, 7, myImageWidth - 1, 7)
-        myGraphics.DrawRectangle(New Pen(Color.Black), New Rectangle(0, 0, myImageWidth - 1, myImageHeight - 1))
+        Using myBorderPen As New Pen(Color.Black)
+            myGraphics.DrawRectangle(myBorderPen, New Rectangle(0, 0, myImageWidth - 1, myImageHeight - 1))
+        End Using
+        myGraphics.Dispose()
+        myPen.Dispose()
 
         mDashImage = myBitmap
 
