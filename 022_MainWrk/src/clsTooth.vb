@@ -144,8 +144,8 @@ Public Class cTooth
     Public Function GetGnathos() As modEnums.Gnathos
         ' ToothID is a String, and this implicit conversion throws if it is not numeric.
         Dim iToothID As Integer = ToothID
-        ' Permanent FDI numbers 11-28 are the upper jaw.
-        If iToothID < 29 Then
+        ' Permanent FDI numbers 11-28 and primary numbers 51-65 are the upper jaw.
+        If iToothID < 29 Or (iToothID >= 51 And iToothID <= 65) Then
             Return modEnums.Gnathos.Anw
         Else
             Return modEnums.Gnathos.Katw
