@@ -97,9 +97,11 @@ Public Class cXreosiPliromiInherits
         Catch ex As System.Exception
             Throw ex
         Finally
-            dataReader.Close()
-            dataReader.Dispose()
-            objCommand.Dispose()
+            If dataReader IsNot Nothing Then
+                dataReader.Close()
+                dataReader.Dispose()
+            End If
+            If objCommand IsNot Nothing Then objCommand.Dispose()
         End Try
 
     End Function
@@ -157,9 +159,11 @@ Public Class cXreosiPliromiInherits
         Catch ex As System.Exception
             Throw ex
         Finally
-            dataReader.Close()
-            dataReader.Dispose()
-            objCommand.Dispose()
+            If dataReader IsNot Nothing Then
+                dataReader.Close()
+                dataReader.Dispose()
+            End If
+            If objCommand IsNot Nothing Then objCommand.Dispose()
         End Try
 
     End Function
@@ -298,7 +302,7 @@ Public Class cCharge
         Catch ex As System.Exception
             Throw ex
         Finally
-            dataReader.Close()
+            If dataReader IsNot Nothing Then dataReader.Close()
         End Try
     End Function
 
@@ -355,7 +359,7 @@ Public Class cCharge
         Catch ex As System.Exception
             Throw ex
         Finally
-            dataReader.Close()
+            If dataReader IsNot Nothing Then dataReader.Close()
         End Try
     End Sub
 
