@@ -172,13 +172,13 @@ Public Class cDownloader
     Public Sub DownloadToFile()
         DownLoadInformation.m_ToFile = True
         ResetDownLoadInfo()
+
+        'Create file for write
+        FileSTR = New FileStream(DownLoadInformation.m_LocalFile, FileMode.Append, FileAccess.Write)
         DownLoadInformation.ClientThread = New System.Threading.Thread(AddressOf inDownload)
         DownLoadInformation.ClientThread.Name = DownLoadInformation.m_ThreadName
         DownLoadInformation.ClientThread.Start()
         Active = True
-
-        'Create file for write
-        FileSTR = New FileStream(DownLoadInformation.m_LocalFile, FileMode.Append, FileAccess.Write)
     End Sub
 
     ''' <summary>
@@ -186,6 +186,8 @@ Public Class cDownloader
     ''' DownloadError, except an abort caught before the request, which only clears Active.
     ''' </summary>
     Public Sub inDownload()
+        Dim myResp As HttpWebResponse = Nothing
+        Dim ReadStream As Stream = Nothing
         Try
             Const bUseTls12 As Boolean = True
 
@@ -198,6 +200,7 @@ Public Class cDownloader
             ' DownloadToString and DownloadToFile clear m_Abort before starting the thread, so
             ' this only catches an Abort set after Start.
             If DownLoadInformation.m_Abort Then
+                If FileSTR IsNot Nothing Then FileSTR.Close()
                 Active = False
                 Exit Sub
             End If
@@ -208,6 +211,8 @@ Public Class cDownloader
             ' array.
             Dim arrByte((DownLoadInformation.m_Buffersize)) As Byte
             Dim sBuffer As String
+            Dim arrChar((DownLoadInformation.m_Buffersize)) As Char
+            Dim oDecoder As System.Text.Decoder = System.Text.Encoding.UTF8.GetDecoder()
 
             Dim myReq As HttpWebRequest = CType(HttpWebRequest.Create(DownLoadInformation.m_RemoteFile), HttpWebRequest)
 
@@ -223,9 +228,8 @@ Public Class cDownloader
             ' GetResponse throws a WebException for non-success statuses, so the status fields
             ' below are only filled for successful responses; failures go to the Catch and
             ' DownloadError.
-            Dim myResp As HttpWebResponse = CType(myReq.GetResponse(), HttpWebResponse)
+            myResp = CType(myReq.GetResponse(), HttpWebResponse)
 
-            Dim ReadStream As Stream
             ReadStream = myResp.GetResponseStream
 
             'Lets set some information
@@ -277,11 +281,10 @@ Public Class cDownloader
                 'Update Progress var
                 DownLoadInformation.m_FilePosition = DownLoadInformation.m_FilePosition + DownLoadInformation.m_BytesRead
 
-                ' ASCII maps each byte to one character (bytes above 127 become "?"), so the
-                ' first BytesRead characters match the bytes just read; Mid drops stale bytes
-                ' left in the array by earlier, longer reads.
-                sBuffer = System.Text.Encoding.ASCII.GetString(arrByte)
-                sBuffer = Mid(sBuffer, 1, Me.BytesRead)
+                ' The decoder keeps a UTF-8 sequence split across reads until its remaining
+                ' bytes arrive; only the BytesRead bytes just read are decoded, so stale bytes
+                ' left in the array by earlier, longer reads are ignored.
+                sBuffer = New String(arrChar, 0, oDecoder.GetChars(arrByte, 0, Me.BytesRead, arrChar, 0))
 
                 'Check if we write to string or to file
                 If DownLoadInformation.m_ToFile = False Then
@@ -333,17 +336,21 @@ Public Class cDownloader
                 SyncObject.Invoke(dc, Nothing)
             Else
                 RaiseEvent DownloadComplete()
+                Active = False
             End If
 
         Catch ex As Exception
             ' close file
             If FileSTR IsNot Nothing Then FileSTR.Close()
+            If ReadStream IsNot Nothing Then ReadStream.Close()
+            If myResp IsNot Nothing Then myResp.Close()
             If Not SyncObject Is Nothing Then
                 Dim de As New DownloadErrorDelegate(AddressOf DownloadErrorDlg)
                 Dim args() As Object = {ex}
                 SyncObject.Invoke(de, args)
             Else
                 RaiseEvent DownloadError(ex)
+                Active = False
             End If
         End Try
 
