@@ -279,9 +279,10 @@ Public Class cIRC
 #End Region
 
     ''' <summary>
-    ''' buf is Shared, so every cIRC instance appends to and clears this one pending buffer.
+    ''' buf is Shared; each cIRC instance keeps its own pending text in mstrBuf.
     ''' </summary>
     Public Shared buf As String
+    Private mstrBuf As String
 
     Private Sub DataArrive(ByVal Data() As Byte, ByVal TotalBytes As Integer) Handles Winsock.onDataArrival
         Try
@@ -291,7 +292,7 @@ Public Class cIRC
 
             leidomeno = BytestoString(Data)
 
-            ' An empty decode returns before touching buf.
+            ' An empty decode returns before touching mstrBuf.
             If leidomeno = "" Then
                 Exit Sub
             End If
@@ -300,14 +301,14 @@ Public Class cIRC
             lastcrlf = leidomeno.Length - 2
             ' The chunk is appended before the check, so a completing chunk is split together with
             ' any partial text kept from earlier chunks.
-            buf = buf & leidomeno
+            mstrBuf = mstrBuf & leidomeno
 
             ' A chunk counts as complete only when its last LF sits at the second-to-last
             ' position. With a 10-character chunk, an LF at index 8 triggers the split and an LF
-            ' at index 9 does not. Otherwise the text waits in buf for the next chunk.
+            ' at index 9 does not. Otherwise the text waits in mstrBuf for the next chunk.
             If lastlf = lastcrlf Then
-                SplitData(buf)
-                buf = ""
+                SplitData(mstrBuf)
+                mstrBuf = ""
             End If
         Catch ex As Exception
 
@@ -351,6 +352,7 @@ Public Class cIRC
         ' onDisconect is raised here only when the socket reports that it is no longer connected;
         ' other errors raise nothing.
         If Winsock.Connected() = False Then
+            Connected = False
             RaiseEvent onDisconect()
         End If
 
