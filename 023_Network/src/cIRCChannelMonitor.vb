@@ -316,9 +316,10 @@ Public Class cIRCChannelMonitor
 			args(0) = Me.ctlUsersList
 			args(1) = UserCount
 			Dim result As System.IAsyncResult = Me.ctlUsersList.BeginInvoke(d, args)
-			Return CType(Me.ctlUsersList.EndInvoke(result), Integer)
+			UserCount = CType(Me.ctlUsersList.EndInvoke(result), Integer)
+			Return UserCount
 		Else
-			Users_Count(Me.ctlUsersList, UserCount)
+			Return Users_Count(Me.ctlUsersList, UserCount)
 		End If
 	End Function
 
