@@ -33,13 +33,14 @@ Public Class cIRCChannelMonitorCollection
 	End Sub
 
 	''' <summary>
-	''' Matches on the isPrivate flag and an exact, case-sensitive SenderNick. Exit Sub must
+	''' Matches on the isPrivate flag and an exact, case-sensitive SenderNick, and for panes
+	''' that are not private also on an exact Channel. Exit Sub must
 	''' follow Remove, because changing the list during For Each would throw on the next step.
 	''' </summary>
 	Public Sub Remove(ByVal obj As cIRCChannelMonitor)
 		Dim monitor As cIRCChannelMonitor
 		For Each monitor In Me.List
-			If monitor.isPrivate = obj.isPrivate AndAlso monitor.SenderNick = obj.SenderNick Then
+			If monitor.isPrivate = obj.isPrivate AndAlso monitor.SenderNick = obj.SenderNick AndAlso (obj.isPrivate OrElse monitor.Channel = obj.Channel) Then
 				Me.List.Remove(monitor)
 				Exit Sub
 			End If
