@@ -51,7 +51,7 @@ Public Class cIRCMessage
 
         iPosisiSpasi = mstrValue.IndexOf(" ")
         'cari titik dua yang ke-2
-        iPosisiTitikDua = mstrValue.IndexOf(":", 1)
+        iPosisiTitikDua = mstrValue.IndexOf(":", iPosisiSpasi + 1)
         If iPosisiTitikDua > -1 Then
             ' When there is no colon, Trailing keeps whatever it held before unless Clear ran.
             Params.Trailing = mstrValue.Substring(iPosisiTitikDua + 1)
