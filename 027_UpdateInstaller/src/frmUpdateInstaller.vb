@@ -3,8 +3,8 @@ Public Class frmUpdateInstaller
     Dim UpdateOk As Boolean = False
 
     Private Sub frmUpdateInstaller_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        ' Any close before a successful update counts as a user cancel.
-        If UpdateOk = False Then
+        ' Any close before a successful update counts as a user cancel, unless an error was reported.
+        If UpdateOk = False AndAlso Environment.ExitCode <> -1 Then
             Environment.ExitCode = 1
         End If
         Application.Exit()
@@ -31,6 +31,7 @@ Public Class frmUpdateInstaller
             Me.BeginInvoke(New MethodInvoker(AddressOf Application.Exit))
 
         Catch ex As Exception
+            Environment.ExitCode = -1
             If pShowErrors = True Then MessageBox.Show(ex.ToString)
             Me.BeginInvoke(New MethodInvoker(AddressOf Application.Exit))
         End Try
