@@ -79,7 +79,7 @@ Public Class cSectorsReadWrite
 
     End Function
 
-    Private Function DirectReadFloppyNT(ByVal sDrive As String, ByVal iStartSec As Integer, ByVal iOffset As Short, ByVal cBytes As Integer) As Byte()
+    Private Function DirectReadFloppyNT(ByVal sDrive As String, ByVal iStartSec As Integer, ByVal iOffset As Short, ByVal cBytes As Integer, Optional ByRef bReadOk As Boolean = False) As Byte()
         Dim hFile As Integer
         Dim bytesReturned As Integer
 
@@ -110,7 +110,7 @@ Public Class cSectorsReadWrite
         ' Keeps the request a whole number of sectors, as raw volume reads require, even when
         ' fewer bytes are wanted.
         ReDim nberRead(((nToRead * FLOPPY_SECTOR_SIZE) - 1))
-        ReadFile(hFile, nberRead, UBound(nberRead) + 1, bytesReturned, 0)
+        bReadOk = ReadFile(hFile, nberRead, UBound(nberRead) + 1, bytesReturned, 0) <> 0 AndAlso bytesReturned >= iOffset + cBytes
 
         'Close the file handle
         CloseHandle(hFile)
@@ -142,7 +142,12 @@ Public Class cSectorsReadWrite
 
         ' Read-modify-write: whole sectors are read first, so bytes outside the new text are
         ' written back unchanged. This read opens its own handle.
-        bBootSecBuffer = DirectReadFloppyNT(sDrive, iStartSec, 0, nToRead * FLOPPY_SECTOR_SIZE)
+        Dim bReadOk As Boolean
+        bBootSecBuffer = DirectReadFloppyNT(sDrive, iStartSec, 0, nToRead * FLOPPY_SECTOR_SIZE, bReadOk)
+        If Not bReadOk Then
+            CloseHandle(hFile)
+            Exit Function
+        End If
         bWriteBuffer = System.Text.Encoding.Default.GetBytes(sWrite)
 
         bHand = System.Runtime.InteropServices.GCHandle.Alloc(bBootSecBuffer, System.Runtime.InteropServices.GCHandleType.Pinned)
