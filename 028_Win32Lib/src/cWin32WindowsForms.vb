@@ -44,7 +44,8 @@ Public Class cWin32WindowsForms
                 Loop
 
                 ' When several processes match, the last one in the returned array is used.
-                Dim wndProcess As Process = Process.GetProcessesByName(strAppName)(Process.GetProcessesByName(strAppName).Length - 1)
+                Dim matchingProcesses As Process() = Process.GetProcessesByName(strAppName)
+                Dim wndProcess As Process = matchingProcesses(matchingProcesses.Length - 1)
 
                 AppActivate(wndProcess.Id)
                 ' Restore only when minimized, so a maximized window keeps its size.
