@@ -134,7 +134,6 @@ Public Class cRectCurvToPath
 
     Public Sub MergeRectCurv(ByVal RectCurvSource As cRectanglesAndCurvesCollection, _
                              ByRef RectCurvTarget As cRectanglesAndCurvesCollection)
-        Dim gp As New System.Drawing.Drawing2D.GraphicsPath
 
         Dim rect As Rectangle
         For Each rect In RectCurvSource.RectanglesCollection
