@@ -16,9 +16,9 @@ Public Class cSerialize
 
     Public Sub SerializeObject(ByVal filename As String, ByVal AR As Col)
         Dim Serializer As New BinaryFormatter
-        Dim Dest As New FileStream("MyFile.bin", FileMode.Create, FileAccess.Write, FileShare.ReadWrite)
-        Serializer.Serialize(Dest, AR)
-        Dest.Close()
+        Using Dest As New FileStream("MyFile.bin", FileMode.Create, FileAccess.Write, FileShare.ReadWrite)
+            Serializer.Serialize(Dest, AR)
+        End Using
     End Sub
 
     Public Sub SerializeRectCurv(ByVal filename As String, _
