@@ -81,7 +81,7 @@ Public Module modPub
         'Set the filename acording to language
         pubEortologioFile = New FileInfo(PubAppPath & "\Eortologio." & ISOLang & ".xml")
 
-        Return filEort
+        Return pubEortologioFile
     End Function
 
     Public Function CreateSettingsFile() As FileInfo
@@ -93,7 +93,7 @@ Public Module modPub
         dirApp = New IO.DirectoryInfo(PubAppPath)
         pubSettingsFile = New FileInfo(PubAppPath & "\Settings.xml")
 
-        Return filSettings
+        Return pubSettingsFile
     End Function
 #End Region
 
