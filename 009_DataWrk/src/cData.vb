@@ -347,6 +347,7 @@
                 Return CType(P.Value, String)
             End Using
         Catch ex As System.Exception
+            If transaction IsNot Nothing Then Throw
             Me.RetryAndRepairConnection(ex, strSQL)
             Return GetNewID()
         End Try
