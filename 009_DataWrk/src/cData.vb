@@ -327,6 +327,7 @@
             Me.ConnectionAttemptsCounter = 0
             Return DataReader
         Catch ex As System.Exception
+            Cmd.Dispose()
             Me.RetryAndRepairConnection(ex, strSQL)
             Return GetDataReader(strSQL, Cmd)
         End Try
