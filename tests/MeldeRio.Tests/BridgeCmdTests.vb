@@ -34,6 +34,14 @@ Public Class BridgeCmdTests
     End Sub
 
     <Fact>
+    Public Sub DBSWinBridgeWritesANameBeginningWithOuInGreeklish()
+        Dim target As String = Path.Combine(Path.GetTempPath(), "dbswin-" & Guid.NewGuid.ToString("N") & ".txt")
+        Assert.Equal(0, RunBridgeCmd("-dbswin", target, "greeklish", "Ουζουνίδης", "Ουρανία", "1980-03-05", "o@mail.example", "1", "2", "x"))
+        Assert.Equal("Ouzounidis;Ourania;5.3.1980;o@mail.example;1;2;x;", File.ReadAllText(target))
+        File.Delete(target)
+    End Sub
+
+    <Fact>
     Public Sub VisiodentBridgeWritesThePatientIntoTheViewersIniFile()
         Dim ini As String = Path.Combine(Path.GetTempPath(), "athena-" & Guid.NewGuid.ToString("N") & ".ini")
         File.WriteAllText(ini, "; viewer settings" & vbCrLf & "[PATIENT]" & vbCrLf & "Number=1" & vbCrLf & "Name=Old" & vbCrLf &
