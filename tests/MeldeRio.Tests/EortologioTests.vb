@@ -44,4 +44,29 @@ Public Class EortologioTests
         Assert.True(again.Onomastiki.LipsiStoixeiwn(New Date(2030, 1, 7)))
         IO.File.Delete(file)
     End Sub
+
+    <Fact>
+    Public Sub ListsTheLanguagesAndDataFilesWhenNoLanguageIsChosen()
+        ' The settings file as shipped (Data\Settings.xml), with Active -1 for the language.
+        Dim file As String = Path.Combine(Path.GetTempPath(), "Settings-" & Guid.NewGuid.ToString("N") & ".xml")
+        IO.File.WriteAllText(file,
+            "<?xml version=""1.0"" standalone=""yes""?><DSEortologio>" &
+            "<Database><Filename>Eortologio.el.xml,Eortologio.en.xml</Filename><Description>Ελληνικό#Αγγλικό~Greek#English</Description><Active>1</Active></Database>" &
+            "<Languages><Available>el,en</Available><Description>Ελληνικά#Αγγλικά~Greek#English</Description><Active>-1</Active><FirstRun>False</FirstRun></Languages>" &
+            "</DSEortologio>")
+        Dim saved As Eortologio.cSettingsControler = Eortologio.modPub.PubSettings
+        Eortologio.modPub.PubSettings = New Eortologio.cSettingsControler With {.DatabaseFile = New FileInfo(file)}
+        Try
+            Using cboLang As New System.Windows.Forms.ComboBox, cboData As New System.Windows.Forms.ComboBox
+                Eortologio.modPub.LoadLangAndDataCombos(cboLang, cboData)
+                Assert.Equal(2, cboLang.Items.Count)
+                Assert.Null(cboLang.SelectedItem)
+                Assert.Equal(2, cboData.Items.Count)
+                Assert.Same(cboData.Items(1), cboData.SelectedItem)
+            End Using
+        Finally
+            Eortologio.modPub.PubSettings = saved
+            IO.File.Delete(file)
+        End Try
+    End Sub
 End Class
