@@ -132,6 +132,14 @@ Public Class MainWrkTests
     End Sub
 
     <Fact>
+    Public Sub AQueryErrorClosesTheConnectionsItReplaces()
+        Dim objOld As IDbConnection = db.objDB.Connection
+        Assert.Throws(Of FbException)(Sub() db.objDB.GetDataSet("SELECT NO_SUCH_COLUMN FROM RDB$DATABASE"))
+        Assert.Equal(ConnectionState.Closed, objOld.State)
+        Assert.Equal(ConnectionState.Open, db.objDB.Connection.State)
+    End Sub
+
+    <Fact>
     Public Sub ChargeAndPaymentChangeTheBalance()
         Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Λογαριασμού")
 
