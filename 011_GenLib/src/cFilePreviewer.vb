@@ -11,6 +11,9 @@ Public Class cFilePreviewer
 
         Dim sBaseFileName As String = sFileName & sCurrentTime & sFileExtension
         Dim sFullPath As String = Combine(path.FullName, sBaseFileName)
+        If System.IO.File.Exists(sFullPath) Then
+            System.IO.File.SetAttributes(sFullPath, System.IO.File.GetAttributes(sFullPath) And Not System.IO.FileAttributes.ReadOnly)
+        End If
         image.Save(sFullPath)
 
         If ReadOnlyFile Then
