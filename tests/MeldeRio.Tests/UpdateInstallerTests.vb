@@ -41,4 +41,28 @@ Public Class UpdateInstallerTests
         Assert.Equal("1.0.0.0", startXml.GetSetting("Run", "Directory", "EXEPath", ""))
         Directory.Delete(root, True)
     End Sub
+
+    ' A copy that fails reports an error (-1), which the updater tells apart from a user's cancel (1).
+    <Fact>
+    Public Sub AMissingNewVersionFolderEndsWithTheErrorCode()
+        Dim root As String = Path.Combine(Path.GetTempPath(), "inst-" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(Path.Combine(root, "Install"))
+        Dim exe As String = New Uri(Assembly.Load("UpdateInstaller").CodeBase).LocalPath
+        Dim args As String = String.Format("/lang en-US /sourcepath ""{0}"" /destinationpath ""{1}"" /newversion 2.0.0.0 /assemblyname MeldeRio.exe",
+                                           Path.Combine(root, "Update", "2.0.0.0"), Path.Combine(root, "Install", "2.0.0.0"))
+        Dim info As New ProcessStartInfo With {.UseShellExecute = False}
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            info.FileName = "mono"
+            info.Arguments = """" & exe & """ " & args
+        Else
+            info.FileName = exe
+            info.Arguments = args
+        End If
+        Using p As Process = Process.Start(info)
+            Assert.True(p.WaitForExit(60000))
+            ' Compared on the low byte, the whole status that a Unix process returns.
+            Assert.Equal(-1 And &HFF, p.ExitCode And &HFF)
+        End Using
+        Directory.Delete(root, True)
+    End Sub
 End Class
