@@ -63,7 +63,7 @@ Public Class cOdontotexnitiParageliaParalavi
         Catch exc As Exception
             Throw exc
         Finally
-            dtrData.Close()
+            If dtrData IsNot Nothing Then dtrData.Close()
         End Try
     End Sub
 
@@ -109,7 +109,7 @@ Public Class cOdontotexnitiParageliaParalavi
         Catch exc As Exception
             Throw exc
         Finally
-            dtrData.Close()
+            If dtrData IsNot Nothing Then dtrData.Close()
         End Try
         Return strSum
     End Function
@@ -164,7 +164,7 @@ Public Class cOdontotexnitiPlirwmi
         Catch exc As Exception
             Throw exc
         Finally
-            dtrData.Close()
+            If dtrData IsNot Nothing Then dtrData.Close()
         End Try
     End Sub
 
@@ -191,7 +191,7 @@ Public Class cOdontotexnitiPlirwmi
         Catch exc As Exception
             Throw exc
         Finally
-            dtrData.Close()
+            If dtrData IsNot Nothing Then dtrData.Close()
         End Try
         Return strSum
     End Function
