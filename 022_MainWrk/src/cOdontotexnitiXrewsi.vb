@@ -52,7 +52,7 @@ Public Class cOdontotexnitiXrewsi
 
     Public Sub Delete(ByVal strID As String) Implements IObjectDataWorks.Delete
         Dim strSQL As String
-        strSQL = "DELETE FROM OdontotexnitiXrewseis WHERE ID = " & strID
+        strSQL = "DELETE FROM OdontotexnitiXrewseis WHERE ID = " & SqlId(strID)
         ExecuteSQL(strSQL)
     End Sub
 
@@ -60,7 +60,7 @@ Public Class cOdontotexnitiXrewsi
         Dim strSQL As String
         Dim objDR As IDataReader
 
-        strSQL = "SELECT * FROM OdontotexnitiXrewseis WHERE ID = " & strID
+        strSQL = "SELECT * FROM OdontotexnitiXrewseis WHERE ID = " & SqlId(strID)
         Try
             objDR = objDB.GetDataReader(strSQL)
             objDR.Read()
@@ -83,7 +83,7 @@ Public Class cOdontotexnitiXrewsi
         Dim strSQL As String
         Dim objDR As IDataReader
 
-        strSQL = "SELECT * FROM OdontotexnitiXrewseis WHERE ParalaviID = " & strParalaviID
+        strSQL = "SELECT * FROM OdontotexnitiXrewseis WHERE ParalaviID = " & SqlId(strParalaviID)
         Try
             objDR = objDB.GetDataReader(strSQL)
             If objDR.Read() Then
@@ -113,13 +113,17 @@ Public Class cOdontotexnitiXrewsi
 
     End Sub
 
+    Private Shared Function SqlId(ByVal Value As String) As String
+        Return Long.Parse(Value, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture).ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
+
     Public Function Sum(ByVal strIDPromithefti As String) As String
 
         Dim strSQL As String
         Dim objDR As IDataReader
         Dim strValue As String
 
-        strSQL = "SELECT SUM(Poso) FROM OdontotexnitiXrewseis WHERE HostID = " & strIDPromithefti
+        strSQL = "SELECT SUM(Poso) FROM OdontotexnitiXrewseis WHERE HostID = " & SqlId(strIDPromithefti)
         Try
             objDR = objDB.GetDataReader(strSQL)
             objDR.Read()
@@ -145,7 +149,7 @@ Public Class cOdontotexnitiXrewsi
         Dim strSQL As String
         Dim objDR As IDataReader
 
-        strSQL = "SELECT Description FROM OdontotexnitiErgasies WHERE ID = (SELECT IDYlikou FROM OdontotexnitiParageliesParalave WHERE ID = " & strParalaviID & ")"
+        strSQL = "SELECT Description FROM OdontotexnitiErgasies WHERE ID = (SELECT IDYlikou FROM OdontotexnitiParageliesParalave WHERE ID = " & SqlId(strParalaviID) & ")"
         Try
             objDR = objDB.GetDataReader(strSQL)
             objDR.Read()
