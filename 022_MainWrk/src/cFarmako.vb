@@ -82,7 +82,7 @@ Public Class cFarmako
     End Sub
 
     Public Sub Delete(ByVal strID As String) Implements IObjectDataWorks.Delete
-        Dim strSQL As String = "DELETE FROM Farmaka WHERE ID = " & strID
+        Dim strSQL As String = "DELETE FROM Farmaka WHERE ID = " & SqlId(strID)
 
         ExecuteSQL(strSQL)
 
@@ -113,7 +113,7 @@ Public Class cFarmako
 
 
         Dim rs As IDataReader
-        Dim strSQL As String = "SELECT * FROM Farmaka WHERE ID = " & strID
+        Dim strSQL As String = "SELECT * FROM Farmaka WHERE ID = " & SqlId(strID)
 
         Try
             rs = objDB.GetDataReader(strSQL)
@@ -132,6 +132,10 @@ Public Class cFarmako
         End Try
 
     End Sub
+
+    Private Shared Function SqlId(ByVal Value As String) As String
+        Return Long.Parse(Value, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture).ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
 #End Region
 
 #Region "IObjectDataWorks Implementation"
