@@ -131,6 +131,17 @@ Public Class MainWrkTests
         Assert.False(New cAsthenis(db.objDB).LipsiStixeiwn("-5"))
     End Sub
 
+    ' The patient card lists every fund, also one whose comments column is empty (NULL).
+    <Fact>
+    Public Sub AFundWithoutCommentsIsLoadedWithTheOthers()
+        Dim strFundID As String = db.objDB.GetNewID()
+        db.Scalar("INSERT INTO ASFALISTIKATAMEIA (ID, DESCRIPTION, SXOLIA) VALUES (@p0, @p1, NULL)", CInt(strFundID), "Ταμείο Χωρίς Σχόλια")
+        Dim colTameia As New cAsfalistikaTameiaCollection With {.oDB = db.objDB}
+        colTameia.LoadAsfalistikaTameiaInCollection()
+        Assert.Equal(db.Count("SELECT COUNT(*) FROM ASFALISTIKATAMEIA"), colTameia.Count)
+        Assert.Contains(colTameia.Cast(Of cAsfalistikoTameio)(), Function(t) t.ID = strFundID AndAlso t.Sxolia = "")
+    End Sub
+
     <Fact>
     Public Sub AQueryErrorClosesTheConnectionsItReplaces()
         Dim objOld As IDbConnection = db.objDB.Connection
