@@ -42,6 +42,20 @@ Public Class LabJobsTests
         Assert.Equal(1, db.Count("SELECT COUNT(*) FROM ODONTOTEXNITES WHERE ODONTOTEXNITIS = @p0", "Εργαστήριο Άλφα"))
     End Sub
 
+    ' The lab's order lists look up each row's work; a work deleted since has no description.
+    <Fact>
+    Public Sub AnOrderOfADeletedWorkShowsNoWorkDescription()
+        Dim objErgasia As New MainWrk.cOdontotexnitiErgasia
+        objErgasia.objDB = db.objDB
+        objErgasia.IDPromithefti = "0"
+        objErgasia.Description = "Στεφάνη"
+        objErgasia.Price = "80"
+        objErgasia.Insert()
+        Assert.Equal("Στεφάνη", objErgasia.GetErgasiasDescription(objErgasia.ID, db.objDB))
+        objErgasia.Delete(objErgasia.ID)
+        Assert.Equal("", objErgasia.GetErgasiasDescription(objErgasia.ID, db.objDB))
+    End Sub
+
     <Fact>
     Public Sub ASupplierAddedFromTheSupplierListIsStoredAndListed()
         AddThroughList(Of frmPromitheftis)("BarPromitheftes", Function() PubFrmLstPromitheftes, "txtPromitheftis", "DGListPromitheftes", "Προμηθευτής Βήτα")
