@@ -157,8 +157,9 @@ Public Class cPromitheftiYliko
 
         Try
             rd = objDB.GetDataReader(strSQL)
-            ' An unknown material ID makes Read find no row, and reading Description then throws.
-            rd.Read()
+            If Not rd.Read() Then
+                Return String.Empty
+            End If
 
             Return rd.Item("Description") & ""
         Catch ex As Exception
