@@ -152,7 +152,9 @@ Public Class cOdontotexnitiXrewsi
         strSQL = "SELECT Description FROM OdontotexnitiErgasies WHERE ID = (SELECT IDYlikou FROM OdontotexnitiParageliesParalave WHERE ID = " & SqlId(strParalaviID) & ")"
         Try
             objDR = objDB.GetDataReader(strSQL)
-            objDR.Read()
+            If Not objDR.Read() Then
+                Return String.Empty
+            End If
 
             LipsiDescriptionYlikou = String.Concat(objDR("Description"))
         Catch ex As Exception
