@@ -38,7 +38,7 @@ Public Class cPromitheftiParageliaParalavi
     Public Sub Delete(ByVal strID As String) Implements IObjectDataWorks.Delete
         Dim strSQL As String
 
-        strSQL = "DELETE FROM PromitheftiParageliesParalaves WHERE ID = " & strID
+        strSQL = "DELETE FROM PromitheftiParageliesParalaves WHERE ID = " & SqlId(strID)
 
         ExecuteSQL(strSQL)
     End Sub
@@ -47,7 +47,7 @@ Public Class cPromitheftiParageliaParalavi
         Dim objDataReader As IDataReader = Nothing
         Dim strSQL As String
 
-        strSQL = "SELECT * FROM PromitheftiParageliesParalaves WHERE ID = " & strID
+        strSQL = "SELECT * FROM PromitheftiParageliesParalaves WHERE ID = " & SqlId(strID)
 
         Try
             objDataReader = objDB.GetDataReader(strSQL)
@@ -109,11 +109,15 @@ Public Class cPromitheftiParageliaParalavi
         End Try
     End Sub
 
+    Private Shared Function SqlId(ByVal Value As String) As String
+        Return Long.Parse(Value, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture).ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
+
     Public Function Sum(ByVal blnEgineParalavi As Boolean, ByVal strIDPromithefti As String) As String
         Dim objDataReader As IDataReader = Nothing
         Dim strSQL As String
 
-        strSQL = "SELECT SUM(Synolo) FROM PromitheftiParageliesParalaves WHERE IDPromithefti = " & strIDPromithefti & " AND EgineParalavi = " & objDB.DBFace.GetBool(blnEgineParalavi)
+        strSQL = "SELECT SUM(Synolo) FROM PromitheftiParageliesParalaves WHERE IDPromithefti = " & SqlId(strIDPromithefti) & " AND EgineParalavi = " & objDB.DBFace.GetBool(blnEgineParalavi)
 
 
         Try
