@@ -70,6 +70,7 @@ Public Class cPromitheftis
     Public Sub LipsiStixeiwn(ByVal strID As String)
         Dim objDataReader As IDataReader = Nothing
         Dim strSQL As String
+        strID = Long.Parse(strID, Globalization.NumberStyles.Integer, Globalization.CultureInfo.InvariantCulture).ToString(Globalization.CultureInfo.InvariantCulture)
         strSQL = "SELECT * FROM Promitheftes WHERE ID = " & strID
         Try
             objDataReader = objDB.GetDataReader(strSQL)
@@ -98,7 +99,7 @@ Public Class cPromitheftis
         Catch ex As Exception
             Throw ex
         Finally
-            objDataReader.Close()
+            If objDataReader IsNot Nothing Then objDataReader.Close()
         End Try
     End Sub
 
