@@ -14,7 +14,7 @@ Public Class cReportAsfalistikaTameiaSynolla
             ' Both bounds pass through MinDate and MaxDate and are wrapped in the provider's date
             ' delimiter. BETWEEN includes both ends.
             AmericanDateFrom = String.Format("{0}{1}{0}", objDB.DBFace.GetDateSQLChar, objAmericanDates.GetAmericanDate(objAmericanDates.MinDate(dtFrom)))
-            AmericanDateUntil = String.Format("{0}{1}{0}", objDB.DBFace.GetDateSQLChar, objAmericanDates.GetAmericanDate(objAmericanDates.MaxDate(dtUntil)))
+            AmericanDateUntil = String.Format("{0}{1}{0}", objDB.DBFace.GetDateSQLChar, objAmericanDates.GetAmericanDateAndTime(objAmericanDates.MaxDate(dtUntil)))
 
             ' Counts patients per insurance fund by registration date, most patients first. The
             ' inner join drops patients without a matching fund, so funds with no patients in the
