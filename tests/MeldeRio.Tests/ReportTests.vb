@@ -122,6 +122,7 @@ Public Class ReportTests
     <InlineData("patients")>
     <InlineData("account")>
     <InlineData("accounts")>
+    <InlineData("accounts of today")>
     <InlineData("doctor")>
     <InlineData("funds")>
     <InlineData("card plan")>
@@ -172,6 +173,22 @@ Public Class ReportTests
                 Case "accounts"
                     s.Click("BarAnaforaListAstheneisXrewseisPlirwmes")
                     AssertShows(s, Opened(Of frmReportListAsthenwnLogariasmoiX)(s), EPONIMO, Money(s, 85D), Money(s, 30D), Money(s, 55D))
+                Case "accounts of today"
+                    ' A period of today alone holds the charge and the payment made today after
+                    ' midnight.
+                    s.Click("BarAnaforaListAstheneisXrewseisPlirwmes")
+                    Dim frm = Opened(Of frmReportListAsthenwnLogariasmoiX)(s)
+                    AssertShows(s, frm, EPONIMO)
+                    Dim objPage As Object = s.OnUI(Function() frm.PrintingSystem.Pages(0))
+                    s.OnUI(Sub()
+                               MeldeRioSession.Named(Of RadioButton)(frm, "optPeriod").Checked = True
+                               MeldeRioSession.Named(Of DateTimePicker)(frm, "dateApo").Value = Today
+                               MeldeRioSession.Named(Of DateTimePicker)(frm, "dateEws").Value = Today
+                           End Sub)
+                    Press(s, frm, "btnRefresh")
+                    Assert.True(s.WaitFor(Function() frm.PrintingSystem.Pages.Count = 0 OrElse frm.PrintingSystem.Pages(0) IsNot objPage), String.Join(" | ", s.Errors))
+                    AssertShows(s, frm, EPONIMO, Money(s, 85D), Money(s, 30D), Money(s, 55D))
+                    s.OnUI(Sub() MeldeRioSession.Named(Of RadioButton)(frm, "optPliri").Checked = True)
                 Case "doctor"
                     s.Click("BarAnaforaErgasiwnAnaIatro")
                     AssertShows(s, Opened(Of frmReportErgasiesAnaIatro)(s), "Στεφάνη Αναφοράς", EPONIMO & " Ελένη")
