@@ -82,7 +82,7 @@ Public Class cPayment
         Catch ex As System.Exception
             Throw ex
         Finally
-            dataReader.Close()
+            If dataReader IsNot Nothing Then dataReader.Close()
         End Try
     End Function
 
@@ -102,7 +102,7 @@ Public Class cPayment
         Catch ex As System.Exception
             Throw ex
         Finally
-            dataReader.Close()
+            If dataReader IsNot Nothing Then dataReader.Close()
         End Try
     End Sub
 
