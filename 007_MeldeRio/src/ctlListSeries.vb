@@ -195,6 +195,7 @@ Public Class ctlListSeries
         e.ExceptionMode = ExceptionMode.NoAction
     End Sub
     Private Sub GridViewListData_KeyDown(ByVal sender As Object, ByVal e As Windows.Forms.KeyEventArgs) Handles GridViewListData.KeyDown
+        ClickCount = -1
         ' Escape discards the pending row edit, as the validation message tells the user.
         If e.KeyCode = Windows.Forms.Keys.Escape Then
             GridViewListData.CancelUpdateCurrentRow()
