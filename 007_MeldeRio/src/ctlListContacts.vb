@@ -210,6 +210,7 @@ Public Class ctlListContacts
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub GridViewListContacts_KeyDown(sender As Object, e As KeyEventArgs) Handles GridViewListContacts.KeyDown
+        ClickCount = -1
         If e.KeyCode = Keys.Escape Then
             ' This discards the edits on the current row, which the validation message tells the
             ' user to do with ESC.
