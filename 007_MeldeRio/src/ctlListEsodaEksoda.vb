@@ -333,6 +333,7 @@ Public Class ctlListEsodaEksoda
     End Sub
 
     Private Sub GridViewList_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles GridViewList.KeyDown
+        ClickCount = -1
         If e.KeyCode = Keys.Escape Then
             Me.GridViewList.CancelUpdateCurrentRow()
         End If
