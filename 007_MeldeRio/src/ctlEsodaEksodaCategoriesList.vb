@@ -338,6 +338,7 @@ Public Class ctlEsodaEksodaCategoriesList
     End Sub
 
     Private Sub ContainerForm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        ClickCount = -1
         If e.KeyCode = Keys.Escape Then GridViewEsodaEksodaCategories.CancelUpdateCurrentRow()
         ' Enter first commits an open edit on a data row, then reports the focused category as
         ' chosen.
