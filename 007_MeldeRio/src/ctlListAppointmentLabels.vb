@@ -97,7 +97,7 @@ Public Class ctlListAppointmentLabels
             If GridViewListAptLabels.FocusedRowHandle <> GridControl.AutoFilterRowHandle Then
                 GridViewListAptLabels.FocusedRowHandle = GridControl.AutoFilterRowHandle
                 GridViewListAptLabels.FocusedColumn = colNAME
-                If Me.ParentForm.Focused Then GridViewListAptLabels.ShowEditor()
+                If Me.ParentForm.ContainsFocus Then GridViewListAptLabels.ShowEditor()
             End If
 
 
