@@ -200,12 +200,12 @@ Public Class ctlListEsodaEksoda
                     'If ESODA_EKSODA_CAGEGORIES has not been loaded ,buffer ESODA_EKSODA until categories are loaded 
                     EsodaEksodaTableBuffer = TryCast(oDataset, dsEsodaEksoda).ESODA_EKSODA
                 End If
-                ' Focus goes to the auto-filter row, and the editor opens only if the parent form
-                ' has focus.
+                ' Focus goes to the auto-filter row, and the editor opens only if focus lies within
+                ' the parent form.
                 If GridViewList.FocusedRowHandle <> GridControl.AutoFilterRowHandle Then
                     GridViewList.FocusedRowHandle = GridControl.AutoFilterRowHandle
                     GridViewList.FocusedColumn = colCATEGORY
-                    If Me.ParentForm.Focused Then GridViewList.ShowEditor()
+                    If Me.ParentForm.ContainsFocus Then GridViewList.ShowEditor()
                 End If
                 Me.IsEsodaEksodaLoaded = True
             End If
@@ -222,7 +222,7 @@ Public Class ctlListEsodaEksoda
                 If GridViewList.FocusedRowHandle <> GridControl.AutoFilterRowHandle Then
                     GridViewList.FocusedRowHandle = GridControl.AutoFilterRowHandle
                     GridViewList.FocusedColumn = colCATEGORY
-                    If Me.ParentForm.Focused Then GridViewList.ShowEditor()
+                    If Me.ParentForm.ContainsFocus Then GridViewList.ShowEditor()
                 End If
                 Me.IsEsodaEksodaCategoriesLoaded = True
             End If
