@@ -123,7 +123,7 @@ Public Class ctlListAstheneis
                 If GridViewListAstheneis.FocusedRowHandle <> -999997 Then
                     GridViewListAstheneis.FocusedRowHandle = -999997
                     GridViewListAstheneis.FocusedColumn = colEPONIMO
-                    If Me.ParentForm.Focused Then GridViewListAstheneis.ShowEditor()
+                    If Me.ParentForm.ContainsFocus Then GridViewListAstheneis.ShowEditor()
                 End If
             End If
         Catch ex As Exception
