@@ -112,7 +112,7 @@ Public Class ctlEsodaEksodaCategoriesList
                 '' Την πρώτη φορά θα πέσει εδώ. Το βάζουμε στο -999997, ώστε να πέσει μέσα στην επόμενη ανανέωση (Θέλουμε με το που εμφανιστεί να κατεβαίνει κάτω το newitemrow)
                 GridViewEsodaEksodaCategories.FocusedRowHandle = -999997
                 GridViewEsodaEksodaCategories.FocusedColumn = colCATEGORY
-                If Me.ParentForm.Focused Then GridViewEsodaEksodaCategories.ShowEditor()
+                If Me.ParentForm.ContainsFocus Then GridViewEsodaEksodaCategories.ShowEditor()
             Else
             End If
         Catch ex As Exception
