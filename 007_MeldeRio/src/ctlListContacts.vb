@@ -421,6 +421,7 @@ Public Class ctlListContacts
                     GridViewListContacts.ExportToXls(s.FileName, opts)
                 End If
             End If
+            s.Dispose()
             opts = Nothing
 
         Catch ex As Exception
