@@ -241,6 +241,7 @@ Public Class ctlEsodaEksodaPivot
                     Grid.ExportToXls([OF].FileName, options)
                 End If
             End If
+            [OF].Dispose()
             options = Nothing
 
         Catch ex As Exception
