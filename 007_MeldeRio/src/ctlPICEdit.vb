@@ -202,7 +202,7 @@ Public Class ctlPicEdit
 
                 oImageFormatter = Nothing
             End If
-            ofDlg = Nothing
+            ofDlg.Dispose()
         Catch ex As Exception
             PubObjErr.ShowBadError(ex, "")
         End Try
