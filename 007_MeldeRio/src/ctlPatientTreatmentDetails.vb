@@ -372,7 +372,10 @@ Public Class ctlPatientTreatmentDetails
             .DrawToothFaces()
             .FillToothFaces()
         End With
+        Dim oldImage As Image = picToothFaces.Image
         picToothFaces.Image = myBitmap
+        myGraphics.Dispose()
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
     Private Sub FillObjectWithFrmData()
         With objPatientTreatment
@@ -667,7 +670,10 @@ Public Class ctlPatientTreatmentDetails
             .MouseUp(sender, e)
             .FillToothFaces()
         End With
+        Dim oldImage As Image = picToothFaces.Image
         picToothFaces.Image = myBitmap
+        myGraphics.Dispose()
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     Private Sub ctlPatientTreatmentDetails_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
