@@ -449,7 +449,7 @@ Public Class frmAstheniRandevouDialog
     Private Sub frmAstheniRandevouDialog_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Dim intResponse As Microsoft.VisualBasic.MsgBoxResult
         ' DefaultButton2 makes No the default, so pressing Enter keeps the dialog open.
-        Const intMesgBoxStyle As Microsoft.VisualBasic.MsgBoxStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Critical
+        Const intMesgBoxStyle As Microsoft.VisualBasic.MsgBoxStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
 
         If Me.DataSaved = False Then
             intResponse = MsgBox(rm.Getstring("Q_SAVE_CLOSE_WINDOW"), intMesgBoxStyle, "MeldeRio")
