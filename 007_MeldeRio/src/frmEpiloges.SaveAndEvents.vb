@@ -350,7 +350,7 @@ Partial Public Class frmEpiloges
     Private Sub frmEpiloges_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
         ' DefaultButton2 makes No the default answer, so pressing Enter keeps the window open.
-        Dim msgboxStyle As MsgBoxStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
+        Dim msgboxStyle As MsgBoxStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
 
         If btnSave.Enabled Then
 
