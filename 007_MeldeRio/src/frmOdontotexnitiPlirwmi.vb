@@ -139,7 +139,7 @@ Public Class frmOdontotexnitiPlirwmi
     End Sub
 
     Private Sub frmOdontotexnitiPlirwmi_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        Dim d As MsgBoxStyle = MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2
+        Dim d As MsgBoxStyle = MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2
         Dim r As MsgBoxResult
 
         If DataSaved = False Then
