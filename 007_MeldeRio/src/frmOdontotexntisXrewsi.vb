@@ -137,7 +137,7 @@ Public Class frmOdontotexntisXrewsi
     Private Sub frmOdontotexnitisXrewsi_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Dim intStyle As MsgBoxStyle 'kratame to Style tou Msgbox
 
-        intStyle = MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2
+        intStyle = MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2
 
         If DataSaved = False Then
 
