@@ -116,7 +116,7 @@ Public Class frmPayment
     Private Sub frmPayment_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Dim style As MsgBoxStyle
 
-        style = MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
+        style = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
         ' Yes lets the close go ahead and discards the edits; No keeps the dialog open.
         If DataSaved = False Then
             Select Case MsgBox(rm.GetString("Q_SAVE_CLOSE_WINDOW"), style, PubAppName)
