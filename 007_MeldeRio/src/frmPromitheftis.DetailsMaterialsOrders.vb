@@ -287,7 +287,7 @@ Partial Public Class frmPromitheftis
 
     Private Sub frmPromitheftis_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         Dim iStyle As MsgBoxStyle
-        iStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Critical
+        iStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
         ' The prompt appears only while there are unsaved changes, and No is the default button.
         ' No cancels the close. Yes lets the form close, and no save is made here.
         If DataSaved = False Then
