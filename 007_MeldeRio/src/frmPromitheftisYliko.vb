@@ -127,7 +127,7 @@ Public Class frmPromitheftisYliko
     Private Sub frmPromitheftisYliko_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) _
         Handles Me.Closing
         Dim msgBoxFlags As MsgBoxStyle
-        msgBoxFlags = MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2
+        msgBoxFlags = MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2
         ' Yes closes and discards the edits, No keeps the window open. Save and Delete set
         ' DataSaved first, so they close without this prompt.
         If Me.DataSaved = False Then
