@@ -112,7 +112,7 @@ Public Class frmRecall
     Private Sub frmRecall_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Dim Answer As MsgBoxResult
         Dim MyStyle As MsgBoxStyle
-        MyStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
+        MyStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
         ' No keeps the window open. Yes closes it without saving the edits.
         If Not Me.DataSaved Then
             Answer = MsgBox(rm.GetString("Q_SAVE_CLOSE_WINDOW"), MyStyle, PubAppName)
