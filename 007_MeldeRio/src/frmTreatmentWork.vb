@@ -572,7 +572,7 @@ Public Class frmTreatmentWork
         Dim msgResult As MsgBoxResult
         Dim msgStyle As MsgBoxStyle
 
-        msgStyle = vbYesNo Or vbCritical Or vbQuestion Or vbDefaultButton2
+        msgStyle = vbYesNo Or vbQuestion Or vbDefaultButton2
 
         If Not DataSaved Then
             msgResult = MsgBox(rm.GetString("Q_SAVE_CLOSE_WINDOW"), msgStyle, PubAppName)
