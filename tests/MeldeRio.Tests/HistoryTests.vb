@@ -43,4 +43,27 @@ Public Class HistoryTests
         Assert.Equal(3, CInt(Field(Of DevExpress.XtraEditors.RadioGroup)(objAgain, "RadioGroup").EditValue))
         objAgain.FindForm().Close()
     End Sub
+
+    ' The history of a patient whose memo is empty shows it empty, also right after a patient who has one, and keeps it so on save.
+    <Fact>
+    Public Sub TheDentalHistoryOfTheNextPatientDoesNotKeepTheMemoOfTheLast()
+        PubObjDB = db.objDB
+        Dim objWithMemo As MainWrk.cAsthenis = db.NewPatient("Σημείωσης")
+        Dim objWithout As MainWrk.cAsthenis = db.NewPatient("Χωρίς Σημείωση")
+        Dim ctl As ctlIstorikoOdontiatrikoVold = Shown(objWithout)
+        Field(Of DevExpress.XtraEditors.CheckEdit)(Field(Of Control)(ctl, "CtlYesNoLabelRadioDynamic1"), "chYes").Checked = True
+        Assert.True(ctl.Save())
+        ctl.Asthenis = objWithMemo
+        Dim Memo = Function(objParent As Control) Field(Of DevExpress.XtraEditors.MemoEdit)(Field(Of Control)(objParent, "CtlLabelMemo1"), "MemoEdit")
+        Memo(ctl).EditValue = "Αλλεργία στην πενικιλίνη"
+        Assert.True(ctl.Save())
+
+        ctl.Asthenis = objWithout
+        Assert.Equal("", Memo(ctl).Text)
+        Assert.True(ctl.Save())
+        ctl.FindForm().Close()
+        Dim ctlAgain As ctlIstorikoOdontiatrikoVold = Shown(objWithout)
+        Assert.Equal("", Memo(ctlAgain).Text)
+        ctlAgain.FindForm().Close()
+    End Sub
 End Class
