@@ -107,6 +107,36 @@ Public Class LicensedDialogsTests
         End Using
     End Sub
     <Fact>
+    Public Sub ATreatmentWithoutAutomaticChargeKeepsItsPriceWhenItsNotesAreEditedAndSaved()
+        Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Τιμής Θεραπείας")
+        Dim objWork As New MainWrk.cTreatmentWork(db.objDB) With {.Description = "Καθαρισμός Δοκιμής", .DesignStyle = "0", .Price = "35", .XrwmaYparxousa = "0", .XrwmaPlano = "0", .XrwmaAllou = "0",
+            .TransparentGemismatos = "0", .TransparentPerigrammatos = "0", .SxedioBrushDashColor = "0", .YparxousaBrushDashColor = "0", .AllouBrushDashColor = "0",
+            .SxedioPerigrammaColor = "0", .YparxousaPerigrammaColor = "0", .AllouPerigrammaColor = "0", .BrushDashColorTrancparency = "0"}
+        objWork.Prosthiki()
+        Dim objTreatment As New MainWrk.cPatientTreatment With {.oDB = db.objDB, .PatientID = objAsthenis.ID, .ToothNumber = "11", .TreatmentWork = objWork.ID,
+            .Price = "35", .DateAdded = Now, .Notes = "", .Xrwma = "", .GefyraApo = "-1", .GefyraEws = "-1", .z_order = "1"}
+        objTreatment.Insert()
+        Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
+            Dim frm As frmAsthenis = OpenCard(s, "Τιμής Θεραπείας", "TabPage6")
+            Dim ctlTreatments As Control = s.OnUI(Function() MeldeRioSession.Named(Of Control)(frm, "GridCtlTreat"))
+            Assert.True(s.WaitFor(Function() MeldeRioSession.RowOf(ctlTreatments, "Καθαρισμός Δοκιμής") IsNot Nothing), String.Join(" | ", s.Errors))
+            ' The user double-clicks the treatment's row, which opens the treatment.
+            s.Post(Sub()
+                       Dim objRow As DataGridViewRow = MeldeRioSession.RowOf(ctlTreatments, "Καθαρισμός Δοκιμής")
+                       Dim rct As Drawing.Rectangle = objRow.DataGridView.GetCellDisplayRectangle(0, objRow.Index, False)
+                       Cursor.Position = objRow.DataGridView.PointToScreen(New Drawing.Point(rct.Left + 5, rct.Top + rct.Height \ 2))
+                       GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(objRow.DataGridView, {EventArgs.Empty})
+                   End Sub)
+            Dim frmTreatment As frmPatientTreatment2 = MeldeRioSession.Shown(s, Function() Application.OpenForms.OfType(Of frmPatientTreatment2)().FirstOrDefault())
+            s.OnUI(Sub() MeldeRioSession.Named(Of Control)(frmTreatment, "txtNotes").Text = "Ξανά σε έξι μήνες")
+            s.Post(Sub() MeldeRioSession.Named(Of Button)(frmTreatment, "btnSave").PerformClick())
+            Assert.True(s.WaitFor(Function() "Ξανά σε έξι μήνες".Equals(db.Scalar("SELECT CAST(NOTES AS VARCHAR(100)) FROM PATIENTTREATMENT WHERE ID = @p0", CInt(objTreatment.ID))) OrElse s.Errors.Any()), String.Join(" | ", s.Errors))
+            Assert.Equal(35D, Convert.ToDecimal(db.Scalar("SELECT PRICE FROM PATIENTTREATMENT WHERE ID = @p0", CInt(objTreatment.ID))))
+            s.OnUI(Sub() frmTreatment.Close())
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+    <Fact>
     Public Sub AnAppointmentMadeFromThePatientCardIsStoredForThePatient()
         Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Ραντεβού")
         Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
