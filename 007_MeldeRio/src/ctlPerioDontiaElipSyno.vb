@@ -16,14 +16,10 @@ Public Class ctlPerioDontiaElipSyno
         MyBase.LoadData(record)
 
         ' Column names come from the control's Name, so renaming it changes the columns read. A
-        ' DBNull column leaves the current selection untouched.
-        If Not record.IsDBNull(record.GetOrdinal(Me.Name & "_ELEIPONTA")) Then
-            Me.CtlCboTeethSelectorEleiponta.SetSelectedTeeth(record(Me.Name & "_ELEIPONTA"), True)
-        End If
+        ' DBNull column clears the selection.
+        Me.CtlCboTeethSelectorEleiponta.SetSelectedTeeth(record(Me.Name & "_ELEIPONTA"), True)
 
-        If Not record.IsDBNull(record.GetOrdinal(Me.Name & "_SYNOSTISMENA")) Then
-            Me.CtlCboTeethSelectorSynostismena.SetSelectedTeeth(record(Me.Name & "_SYNOSTISMENA"), True)
-        End If
+        Me.CtlCboTeethSelectorSynostismena.SetSelectedTeeth(record(Me.Name & "_SYNOSTISMENA"), True)
     End Sub
 
     Public Overrides Function GetDataParameters() As List(Of IDbDataParameter)
