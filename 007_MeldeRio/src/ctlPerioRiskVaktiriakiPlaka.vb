@@ -24,9 +24,9 @@ Public Class ctlPerioRiskVaktiriakiPlaka
         MyBase.LoadData(record)
         ' Column names are the control's Name plus a suffix, so renaming the control changes which
         ' columns are read, and GetOrdinal fails if one is absent.
-        If Not record.IsDBNull(record.GetOrdinal(Name & "_ELAFRES")) Then CtlCboTeethSelectorElafres.SetSelectedTeeth(record(Name & "_ELAFRES"), True)
-        If Not record.IsDBNull(record.GetOrdinal(Name & "_METRIES")) Then CtlCboTeethSelectorMetries.SetSelectedTeeth(record(Name & "_METRIES"), True)
-        If Not record.IsDBNull(record.GetOrdinal(Name & "_MEGALES")) Then CtlCboTeethSelectorMegales.SetSelectedTeeth(record(Name & "_MEGALES"), True)
+        CtlCboTeethSelectorElafres.SetSelectedTeeth(record(Name & "_ELAFRES"), True)
+        CtlCboTeethSelectorMetries.SetSelectedTeeth(record(Name & "_METRIES"), True)
+        CtlCboTeethSelectorMegales.SetSelectedTeeth(record(Name & "_MEGALES"), True)
         SpinEditDeiktis.EditValue = If(record.IsDBNull(record.GetOrdinal(Name & "_INTEGER1")), _
                                        Nothing, _
                                        record(Name & "_INTEGER1"))
