@@ -19,12 +19,9 @@ Public Class ctlPerioXwrosPerioriziou
     MyBase.LoadData(record)
     ' Column names are the control's Name plus a suffix, so renaming the control changes the
     ' columns it reads and writes. GetOrdinal fails if a column is absent.
-    If Not record.IsDBNull(record.GetOrdinal(Me.Name & "_HANOID")) Then
-      CtlCboTeethSelectorHanoidis.SetSelectedTeeth(CStr(record.Item(Me.Name & "_HANOID")), True)
-    End If
-    If Not record.IsDBNull(record.GetOrdinal(Me.Name & "_OLIKI")) Then
-      CtlCboTeethSelectorOliki.SetSelectedTeeth(CStr(record.Item(Me.Name & "_OLIKI")), True)
-    End If
+    ' A NULL column clears the selection.
+    CtlCboTeethSelectorHanoidis.SetSelectedTeeth(record.Item(Me.Name & "_HANOID"), True)
+    CtlCboTeethSelectorOliki.SetSelectedTeeth(record.Item(Me.Name & "_OLIKI"), True)
     ' A NULL column loads as unchecked.
     CheckEditFysiologikos.Checked = If(record.IsDBNull(record.GetOrdinal(Me.Name & "_FYSBOOL1")), False,
                                        CBool(record.Item(Me.Name & "_FYSBOOL1")))
