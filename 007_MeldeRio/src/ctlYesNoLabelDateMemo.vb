@@ -14,9 +14,11 @@ Public Class ctlYesNoLabelDateMemo
     Public Overrides Sub LoadData(record As System.Data.IDataReader)
         MyBase.LoadData(record)
 
-        ' A NULL date leaves the editor's current value untouched.
+        ' A NULL date clears the editor.
         If Not record.IsDBNull(record.GetOrdinal(Name & "_DATE1")) Then
             DateEditMain.EditValue = CDate(record(Name & "_DATE1"))
+        Else
+            DateEditMain.EditValue = Nothing
         End If
     End Sub
 
