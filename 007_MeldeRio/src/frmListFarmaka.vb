@@ -197,11 +197,10 @@ Public Class frmListFarmaka
         ' when the sorting of the grid changes, the column sort indicators must change as well
         Dim objColumn As Infragistics.Win.UltraWinGrid.UltraGridColumn
 
+        ' The list's sort is cleared once, then every sort column is copied across in order.
+        Me.DGListFarmaka.DisplayLayout.Bands(0).SortedColumns.Clear()
         For Each objColumn In e.Band.SortedColumns
 
-            ' Clearing inside the loop leaves only the last sorted column's indicator on the list
-            ' grid. The search grid's header click sorts a single column.
-            Me.DGListFarmaka.DisplayLayout.Bands(0).SortedColumns.Clear()
             Me.DGListFarmaka.DisplayLayout.Bands(0).Columns(objColumn.Key).SortIndicator = objColumn.SortIndicator
 
             ' save sorting for the next time the user opens the screen
