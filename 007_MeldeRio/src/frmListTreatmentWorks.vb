@@ -180,6 +180,9 @@ Public Class frmListTreatmentWorks
             DGListTreatmentWorks.Refresh()
             LoadGridData()
             RefreshButtonStates()
+            btnAdd.Enabled = True
+            DGListTreatmentWorks.Enabled = True
+            DGSearchTreatmentWorks.Enabled = True
             SelectUltraGridRow(DGListTreatmentWorks, "ID", strID)
         Catch ex As Exception
             PubObjErr.ShowBadError(ex, "")
