@@ -142,6 +142,9 @@ Public Class frmListPromitheftes
 
             'Refresh add delete show buttons
             RefreshButtonStates()
+            btnAdd.Enabled = True
+            DGListPromitheftes.Enabled = True
+            DGSearchPromitheftes.Enabled = True
 
             ' --- Set the active row to the previously active row
             SelectUltraGridRow(DGListPromitheftes, "ID", StrActivePromitheftesID)
@@ -419,14 +422,13 @@ Public Class frmListPromitheftes
 
     ''' <summary>
     ''' The list grid's headers are hidden, so sorting is done on the search grid's headers and
-    ''' copied here by column key. The search grid sorts one column at a time, so clearing inside
-    ''' the loop leaves only that key's indicator on the list grid. The sort is saved on every
-    ''' change.
+    ''' copied here by column key. The list's sort is cleared once, then every sort column is
+    ''' copied across in order. The sort is saved on every change.
     ''' </summary>
     Private Sub DGSearchPromitheftes_AfterSortChange(sender As Object, e As Infragistics.Win.UltraWinGrid.BandEventArgs) Handles DGSearchPromitheftes.AfterSortChange
         Dim SortedColumn As Infragistics.Win.UltraWinGrid.UltraGridColumn
+        DGListPromitheftes.DisplayLayout.Bands(0).SortedColumns.Clear()
         For Each SortedColumn In e.Band.SortedColumns
-            DGListPromitheftes.DisplayLayout.Bands(0).SortedColumns.Clear()
             DGListPromitheftes.DisplayLayout.Bands(0).Columns(SortedColumn.Key).SortIndicator = SortedColumn.SortIndicator
             SaveGridSort(Me, DGSearchPromitheftes, 0)
         Next
