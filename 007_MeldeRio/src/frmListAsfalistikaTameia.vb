@@ -29,6 +29,7 @@ Public Class frmListAsfalistikaTameia
         frmAT.objAsfalistikoTameio = objAT
         frmAT.CallerForm = Me
         frmAT.ShowDialog()
+        frmAT.Dispose()
     End Sub
 
 
