@@ -38,6 +38,7 @@ Public Class frmListFarmaka
             frmFarmako.objFarmako = objFarmako
             frmFarmako.CallerForm = Me
             frmFarmako.ShowDialog()
+            frmFarmako.Dispose()
 
         Catch ex As Exception
             PubObjErr.ShowBadError(ex, "")
@@ -93,6 +94,7 @@ Public Class frmListFarmaka
             frmFarmako.FillFormWithObjectData()
             frmFarmako.DataSaved = True
             frmFarmako.ShowDialog()
+            frmFarmako.Dispose()
 
         Catch ex As Exception
             PubObjErr.ShowBadError(ex, "")
