@@ -498,6 +498,7 @@ Partial Public Class frmAsthenis
                     frmRecall.CallerForm = Me
                     frmRecall.StartPosition = FormStartPosition.CenterScreen
                     frmRecall.ShowDialog()
+                    frmRecall.Dispose()
                 End If
             End If
 
@@ -521,6 +522,7 @@ Partial Public Class frmAsthenis
         frmRecall.objRecall = objRecall
         frmRecall.CallerForm = Me
         frmRecall.ShowDialog()
+        frmRecall.Dispose()
 
     End Sub
 
