@@ -554,6 +554,7 @@ Partial Public Class frmAsthenis
             Forma.CtlPatientTreatmentDetails1.DataSaved = True
             Forma.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
             Forma.ShowDialog()
+            Forma.Dispose()
 
 
         Catch ex As Exception
