@@ -263,6 +263,7 @@ Public Class ctlImageScanAndBrowse
                 oFrm.CtlPatientTreatmentDetails1.mblnDataSaved = True
                 oFrm.StartPosition = FormStartPosition.CenterScreen
                 oFrm.ShowDialog()
+                oFrm.Dispose()
             Else
                 Dim oFull As New cDocument
                 oFull.objDB = PubObjDB
