@@ -150,7 +150,7 @@ Public Class frmCharge
   End Property
 
   Private Sub frmCharge_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-    Dim MsgBoxStyle As MsgBoxStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
+    Dim MsgBoxStyle As MsgBoxStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
     If Me.DataSaved = False Then
       ' Yes lets the window close and No keeps it open; nothing is saved here.
       Select Case MsgBox(rm.GetString("Q_SAVE_CLOSE_WINDOW"), MsgBoxStyle, PubAppName)
