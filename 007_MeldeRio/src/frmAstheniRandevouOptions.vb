@@ -152,7 +152,7 @@ Public Class frmAstheniRandevouOptions
 
     Private Sub frmAstheniRandevouOptions_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Dim intAn As MsgBoxStyle
-        intAn = MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2
+        intAn = MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2
 
 
         If Me.DataSaved = False Then
