@@ -31,7 +31,6 @@ Partial Public Class frmAsthenis
     Private Sub frmAsthenis_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         ' DefaultButton2 makes No the default, so pressing Enter keeps the window open.
         Dim p1 As Microsoft.VisualBasic.MsgBoxStyle = MsgBoxStyle.YesNo Or _
-        MsgBoxStyle.Critical Or _
         MsgBoxStyle.Question Or _
         MsgBoxStyle.DefaultButton2
         ' Yes lets the close go ahead and No cancels it. When DataSaved is True the form closes
