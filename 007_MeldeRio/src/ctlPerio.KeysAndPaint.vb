@@ -245,7 +245,9 @@ Partial Public Class ctlPerio
                 FirstRowRecordBounds = FirstRow(ColIndex, 0).Bounds
                 LastRowRecordBounds = LastRow(ColIndex, 0).Bounds
                 ' color LeftBorder
-                e.Graphics.DrawLine(New Pen(Color.FromArgb(102, 147, 207)), FirstRowRecordBounds.Left - 1, FirstRowRecordBounds.Top, LastRowRecordBounds.Left - 1, LastRowRecordBounds.Bottom)
+                Using p As New Pen(Color.FromArgb(102, 147, 207))
+                    e.Graphics.DrawLine(p, FirstRowRecordBounds.Left - 1, FirstRowRecordBounds.Top, LastRowRecordBounds.Left - 1, LastRowRecordBounds.Bottom)
+                End Using
             End If
             ColIndex += 1
         Loop While ColIndex <= 15
@@ -259,14 +261,18 @@ Partial Public Class ctlPerio
             PreviousRecordBounds = FirstRow(8, 0).Bounds
             CurrentRecordBounds = LastRow(8, 0).Bounds
             ' draw border around column  - change color to orange
-            e.Graphics.DrawLine(New Pen(Color.Orange, 1), PreviousRecordBounds.Left - 1, PreviousRecordBounds.Top, CurrentRecordBounds.Left - 1, CurrentRecordBounds.Bottom)
+            Using p As New Pen(Color.Orange, 1)
+                e.Graphics.DrawLine(p, PreviousRecordBounds.Left - 1, PreviousRecordBounds.Top, CurrentRecordBounds.Left - 1, CurrentRecordBounds.Bottom)
+            End Using
         End If
 
         'draw border under the upper lingual row
         If BaseViewInfo(PD_ANW_GLWS) IsNot Nothing Then
             Dim PreviousRowBounds As Rectangle
             PreviousRowBounds = BaseViewInfo(PD_ANW_GLWS).RowRect
-            e.Graphics.DrawLine(New Pen(Color.Orange, 1), PreviousRowBounds.Left, PreviousRowBounds.Bottom, PreviousRowBounds.Right - 1, PreviousRowBounds.Bottom)
+            Using p As New Pen(Color.Orange, 1)
+                e.Graphics.DrawLine(p, PreviousRowBounds.Left, PreviousRowBounds.Bottom, PreviousRowBounds.Right - 1, PreviousRowBounds.Bottom)
+            End Using
         End If
 #End Region
 
