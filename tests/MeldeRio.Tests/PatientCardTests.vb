@@ -31,6 +31,22 @@ Public Class PatientCardTests
     End Sub
 
     <Fact>
+    Public Sub ThePatientCardShowsTheAgeInCompletedYears()
+        ' Born on the last day of the year 30 years ago: 29 until that day comes.
+        Dim dtGenisi As New Date(Today.Year - 30, 12, 31)
+        Dim objAsthenis As New MainWrk.cAsthenis(db.objDB) With {.Onoma = "Ελένη", .Eponimo = "Ηλικίας", .AsfalistikoTameioID = "0", .AMKA = "",
+            .RemindDays = "180", .PaymentRemindDays = "180", .Genisi = dtGenisi.ToString()}
+        objAsthenis.Prosthiki()
+        Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
+            Dim frm As frmAsthenis = MeldeRioSession.ShowPatient(s, "Ηλικίας")
+            Dim strAge As String = If(Today = dtGenisi.AddYears(30), "30", "29")
+            Assert.True(s.WaitFor(Function() MeldeRioSession.Named(Of TextBox)(frm, "txtHlikiaAstheni").Text.StartsWith(strAge & rm.GetString("YEAR_OLD_MORE"))),
+                        s.OnUI(Function() MeldeRioSession.Named(Of TextBox)(frm, "txtHlikiaAstheni").Text))
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub APatientsTreatmentShowsWithItsDescriptionInTheCardsTreatmentsTab()
         Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Θεραπειών")
         Dim objWork As New MainWrk.cTreatmentWork(db.objDB) With {.Description = "Απονεύρωση", .DesignStyle = "0", .Price = "10", .XrwmaYparxousa = "0", .XrwmaPlano = "0", .XrwmaAllou = "0",
