@@ -407,6 +407,7 @@ Partial Public Class ctlPerio
                 .CallerControl = Me
                 .ShowDialog()
             End With
+            frmPerioExamAllaxeGiatrou.Dispose()
 
             ' This is raised whenever the dialog closes, whether or not anything changed.
             RaiseEvent PerioGridModified()
