@@ -58,6 +58,16 @@ Public Class BackupScreensTests
                         Assert.Equal({"DataVersion.txt", "Database.fbk", "Eortologio.el.xml", "Eortologio.en.xml", "Settings.xml"},
                                      objZip.Entries.Select(Function(z) z.FullName).OrderBy(Function(n) n, StringComparer.Ordinal).ToArray())
                     End Using
+                    ' A second backup into the same folder asks before it replaces the first (once the
+                    ' closed message box has left its modal loop, see CloseWindow).
+                    Assert.True(s.WaitFor(Function()
+                                              PubFrmMain.Invalidate()
+                                              Return MeldeRioSession.Named(Of Button)(PubFrmBackup, "cmdCreateBackup").Enabled
+                                          End Function), Said(s))
+                    s.AnswerYes = True
+                    s.Post(Sub() MeldeRioSession.Named(Of Button)(PubFrmBackup, "cmdCreateBackup").PerformClick())
+                    Assert.True(s.WaitFor(Function() s.Messages.Any(Function(m) m.StartsWith(String.Format(rm.GetString("FILE_EXIST"), "DBackup.zip")))), Said(s))
+                    Assert.True(s.WaitFor(Function() s.Messages.Where(Function(m) m = rm.GetString("BACKUP_SUCCESS")).Count() = 2, 60), Said(s))
                     objAsthenis.DiagrafiAstheniKaiSxetikwnEgrafwn(objAsthenis.ID)
 
                     ' The backup window is still open.
