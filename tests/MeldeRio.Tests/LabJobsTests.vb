@@ -56,6 +56,31 @@ Public Class LabJobsTests
         Assert.Equal("", objErgasia.GetErgasiasDescription(objErgasia.ID, db.objDB))
     End Sub
 
+    ' A lab registered on an earlier day, opened from its row in the list (Show), renamed and
+    ' saved: the new name is stored and the day it was registered on stays.
+    <Fact>
+    Public Sub ALabEditedFromTheLabListKeepsItsRegistrationDate()
+        Dim strID As String = db.objDB.GetNewID()
+        db.Count("INSERT INTO ODONTOTEXNITES (ID, ODONTOTEXNITIS, IMEROMINIAKATAXORISIS) VALUES (@p0, @p1, @p2) RETURNING ID", CInt(strID), "Εργαστήριο Ζήτα", New Date(2020, 1, 15))
+        Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
+            s.Click("BarOdontotexnites")
+            Assert.True(s.WaitFor(Function() PubFrmLstOdontotexnites IsNot Nothing AndAlso MeldeRioSession.Shows(PubFrmLstOdontotexnites, "Εργαστήριο Ζήτα")), String.Join(" | ", s.Errors))
+            s.Post(Sub()
+                       Dim objList = MeldeRioSession.Named(Of Infragistics.Win.UltraWinGrid.UltraGrid)(PubFrmLstOdontotexnites, "DGListOdontotexnites")
+                       objList.ActiveRow = objList.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().First(Function(r) r.Cells("ID").Text = strID)
+                       MeldeRioSession.Named(Of Button)(PubFrmLstOdontotexnites, "btnShow").PerformClick()
+                   End Sub)
+            Dim frm As frmOdontotexitis = MeldeRioSession.Shown(s, Function() PubFrmMain.MdiChildren.OfType(Of frmOdontotexitis)().FirstOrDefault())
+            s.OnUI(Sub()
+                       MeldeRioSession.Named(Of TextBox)(frm, "txtOdontotexnitis").Text = "Εργαστήριο Ήτα"
+                       MeldeRioSession.Named(Of Button)(frm, "btnSave").PerformClick()
+                   End Sub)
+            Assert.True(s.WaitFor(Function() db.Count("SELECT COUNT(*) FROM ODONTOTEXNITES WHERE ID = @p0 AND ODONTOTEXNITIS = @p1", CInt(strID), "Εργαστήριο Ήτα") = 1), String.Join(" | ", s.Errors.Concat(s.Messages)))
+            Assert.Equal(New Date(2020, 1, 15), CDate(db.Scalar("SELECT IMEROMINIAKATAXORISIS FROM ODONTOTEXNITES WHERE ID = @p0", CInt(strID))))
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ASupplierAddedFromTheSupplierListIsStoredAndListed()
         AddThroughList(Of frmPromitheftis)("BarPromitheftes", Function() PubFrmLstPromitheftes, "txtPromitheftis", "DGListPromitheftes", "Προμηθευτής Βήτα")
