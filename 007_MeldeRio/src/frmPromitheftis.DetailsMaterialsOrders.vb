@@ -139,8 +139,9 @@ Partial Public Class frmPromitheftis
             .Promitheftis = txtPromitheftis.Text
             .Dieftinsi = txtDieftinsi.Text
             .EMail = txtEMail.Text
-            ' The registration date is set to today on every save, updates included.
-            .ImerominiaKataxorisis = getMySQLDate(Now.Date)
+            ' The registration date is set to today only when a new record is saved. Edits keep
+            ' the date loaded with the record.
+            If NewRecord Then .ImerominiaKataxorisis = getMySQLDate(Now.Date)
             .Istoselida = txtIstoselida.Text
             .NomosPerioxi = txtNomosPerioxi.Text
             .PerTil1 = lblPerTil1.Text
