@@ -289,7 +289,7 @@ Partial Public Class frmOdontotexitis
         ' This handler never saves. Yes closes and discards the edits, and No cancels the close.
         ' DefaultButton2 makes No the default answer.
         If Not DataSaved Then
-            Select Case MsgBox(rm.GetString("Q_SAVE_CLOSE_WINDOW"), MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, PubAppName)
+            Select Case MsgBox(rm.GetString("Q_SAVE_CLOSE_WINDOW"), MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, PubAppName)
                 Case MsgBoxResult.No
                     e.Cancel = True
                 Case MsgBoxResult.Yes
@@ -370,7 +370,7 @@ Partial Public Class frmOdontotexitis
             ' Any failure in this block ends in the same cannot-delete message. That includes the
             ' case where no row is active and ActiveRow is Nothing.
             IDYliko = DGErgasies.ActiveRow.Cells("ID").Text
-            If MsgBox(rm.GetString("Q_DELETE_ACTIVITY"), MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, rm.GetString("DELETE_ACTIVITY")) = MsgBoxResult.No Then
+            If MsgBox(rm.GetString("Q_DELETE_ACTIVITY"), MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, rm.GetString("DELETE_ACTIVITY")) = MsgBoxResult.No Then
                 objCollection = Nothing
                 Exit Sub
             End If
@@ -587,7 +587,7 @@ Partial Public Class frmOdontotexitis
 
             ' A missing active row throws here, and the error is shown by ShowBadError.
             IDParagelia = Me.DGParagelies.ActiveRow.Cells("ID").Text
-            If MsgBox(rm.GetString("Q_DELETE_ORDER"), MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, rm.GetString("DELETE_ORDER")) = MsgBoxResult.No Then
+            If MsgBox(rm.GetString("Q_DELETE_ORDER"), MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, rm.GetString("DELETE_ORDER")) = MsgBoxResult.No Then
                 objDeleteParagelia = Nothing
                 DeleteParagelia = False
                 Exit Function
