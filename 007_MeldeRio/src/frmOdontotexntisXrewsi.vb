@@ -205,7 +205,7 @@ Public Class frmOdontotexntisXrewsi
                 Exit Sub
             End If
 
-            intStyle = MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2
+            intStyle = MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2
 
             If MsgBox(rm.GetString("Q_DELETE_CHARGE"), intStyle, rm.GetString("DEL_CHARGE")) = MsgBoxResult.No Then
                 Exit Sub
