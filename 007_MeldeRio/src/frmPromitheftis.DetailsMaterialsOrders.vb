@@ -372,7 +372,7 @@ Partial Public Class frmPromitheftis
         Try
             strYlikoID = DGYlika.ActiveRow.Cells("ID").Text
             Dim iStyle As MsgBoxStyle
-            iStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Critical
+            iStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
             If MsgBox(rm.GetString("Q_DELETE_PRODUCT"), _
                       iStyle, _
                       rm.GetString("DELETE_PRODUCT")) = MsgBoxResult.No Then obj = Nothing : Exit Sub
@@ -569,7 +569,7 @@ Partial Public Class frmPromitheftis
         Try
             strID = DGParagelies.ActiveRow.Cells("ID").Text
             Dim iStyle As MsgBoxStyle
-            iStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Critical
+            iStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
             If MsgBox(rm.GetString("Q_DELETE_ORDER"), _
                       iStyle, _
                       rm.GetString("DELETE_ORDER")) = MsgBoxResult.No Then obj = Nothing : Return False
