@@ -106,7 +106,7 @@ Partial Public Class frmPromitheftis
             Dim ParalavesValue As Decimal = DGParalaves.ActiveRow.Cells("Synolo").Value
 
             ' DefaultButton2 makes No the default answer, so pressing Enter does not delete.
-            Dim msgStyle As MsgBoxStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
+            Dim msgStyle As MsgBoxStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
 
             Dim Message_Title As String = ""
             Dim FirstQuestionText As String = ""
@@ -419,7 +419,7 @@ Partial Public Class frmPromitheftis
                 MsgBox(msgText, msgStyle, msgTitle)
             Else
                 Dim msgStyle As MsgBoxStyle
-                msgStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or _
+                msgStyle = MsgBoxStyle.YesNo Or _
                             MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
                 If MsgBox(rm.GetString("Q_DELETE_CHARGE"), msgStyle, rm.GetString("DEL_CHARGE")) = MsgBoxResult.No Then
                     objXrewsi = Nothing
@@ -442,7 +442,7 @@ Partial Public Class frmPromitheftis
             ID = DGPayments.ActiveRow.Cells("ID").Text
 
             Dim msgStyle As MsgBoxStyle
-            msgStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or _
+            msgStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or _
                         MsgBoxStyle.DefaultButton2
             If MsgBox(rm.GetString("Q_DELETE_PAYMENT"), msgStyle, rm.GetString("DELETE_PAYMENT")) = MsgBoxResult.No Then
                 objPlirwmes = Nothing
