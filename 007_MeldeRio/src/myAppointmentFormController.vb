@@ -206,7 +206,7 @@ Public Class MyAppointmentFormController : Inherits AppointmentFormController
    End Property
    ''' <summary>
    ''' Same rules as CustomAsthenis: a missing or non-positive IDASTHENI reads as Nothing, and
-   ''' setting Nothing writes "-1" and clears the phone fields.
+   ''' setting Nothing writes "-1" and clears the name and phone fields.
    ''' </summary>
    Public Property SourceCustomAsthenis() As cAsthenis
       Get
@@ -233,6 +233,8 @@ Public Class MyAppointmentFormController : Inherits AppointmentFormController
       Set(ByVal value As cAsthenis)
          If value Is Nothing Then
             SourceAppointment.CustomFields.Item("IDASTHENI") = "-1"
+            SourceAppointment.CustomFields.Item("ONOMA") = ""
+            SourceAppointment.CustomFields.Item("EPONIMO") = ""
             SourceAppointment.CustomFields.Item("PERTIL1") = ""
             SourceAppointment.CustomFields.Item("PERTIL2") = ""
             SourceAppointment.CustomFields.Item("PERTIL3") = ""
