@@ -114,8 +114,9 @@ Public Class frmReportListAsthenwnLogariasmoiX : Inherits DevExpress.XtraPrintin
     Private Function ValidateFields() As GenLib.modEnums.Validation
 
         ' This compares the pickers' dates, so the time of day is dropped. For example,
-        ' start 5/3 10:00 and end 5/3 09:00 show the same date and pass.
-        If Me.dateEws.Value.Date < Me.dateApo.Value.Date Then
+        ' start 5/3 10:00 and end 5/3 09:00 show the same date and pass. It is skipped when the
+        ' whole history is chosen, since the disabled pickers play no part then.
+        If Not Me.optPliri.Checked AndAlso Me.dateEws.Value.Date < Me.dateApo.Value.Date Then
             MsgBox(rm.GetString("END_BIG_EQUAL_THAN_START_DATE"), MsgBoxStyle.Exclamation, PubAppName)
             Return GenLib.modEnums.Validation.Error
         End If
