@@ -100,9 +100,9 @@ Public Class frmReportOdontiatrikesErgasiesSynola
 
     Private Function ValidateFields() As Validation
 
-        ' Equal dates pass. The range is checked even when the dates are disabled for the whole
-        ' history, so a reversed hidden range still blocks the report.
-        If CDate(dateEws.Text) < CDate(dateApo.Text) Then
+        ' Equal dates pass. The range is not checked when the dates are disabled for the whole
+        ' history, since they play no part then.
+        If Not optPliri.Checked AndAlso CDate(dateEws.Text) < CDate(dateApo.Text) Then
             MsgBox(rm.GetString("END_BIG_EQUAL_THAN_START_DATE"), MsgBoxStyle.Exclamation, PubAppName)
             Return Validation.GenError
         Else
