@@ -230,9 +230,9 @@ Public Class frmReportProteinomenoSxedioTherapeias
             Return Validation.Failed
         End If
 
-        ' Both dates are parsed from the picker text. The check runs even when the full-history
+        ' Both dates are parsed from the picker text. The check is skipped when the full-history
         ' option has disabled the pickers.
-        If CDate(dateEws.Text) < CDate(dateApo.Text) Then
+        If Not optPliri.Checked AndAlso CDate(dateEws.Text) < CDate(dateApo.Text) Then
             MsgBox(rm.GetString("END_BIG_EQUAL_THAN_START_DATE"), vbExclamation, PubAppName)
             Return Validation.Failed
         End If
