@@ -102,8 +102,9 @@ Public Class frmReportAsfalistikaTameiaSynolla
     Private Function ValidateFields() As GenLib.modEnums.Validation
 
         ' This compares the parsed picker text, not Value. With the Short format the time of day
-        ' takes no part in the check.
-        If CDate(dateEws.Text) < CDate(dateApo.Text) Then
+        ' takes no part in the check. It is skipped for the whole history, where the pickers are
+        ' disabled and unused.
+        If Not optPliri.Checked AndAlso CDate(dateEws.Text) < CDate(dateApo.Text) Then
             MsgBox(rm.GetString("END_BIG_EQUAL_THAN_START_DATE"), MsgBoxStyle.Exclamation, PubAppName)
             Return GenLib.modEnums.Validation.FieldMissed
         End If
