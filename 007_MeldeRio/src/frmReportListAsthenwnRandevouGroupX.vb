@@ -35,8 +35,8 @@ Public Class frmReportListAsthenwnRandevouGroupX
         Report.ReportAstheneisRandevouDataset1.Clear()
 
         If optPliri.Checked = True Then
-            ' All dates is sent as the widest possible range. The pickers are ignored here but are
-            ' still checked by ValidateFields.
+            ' All dates is sent as the widest possible range. The pickers are ignored here, and
+            ' ValidateFields skips them.
             objData.GetAsthenisRandevou(Date.MinValue, Date.MaxValue, cboKatastRandev.Value, Report.ReportAstheneisRandevouDataset1, "-1")
         Else
             objData.GetAsthenisRandevou(dateApo.Value, dateEws.Value, cboKatastRandev.Value, Report.ReportAstheneisRandevouDataset1, "-1")
@@ -141,8 +141,9 @@ Public Class frmReportListAsthenwnRandevouGroupX
 
     Private Function ValidateFields() As Validation
         ' The Short-format text holds no time, so only the day parts are compared. For example,
-        ' the same day at 10:00 and at 09:00 counts as equal and passes.
-        If CDate(dateEws.Text) < CDate(dateApo.Text) Then
+        ' the same day at 10:00 and at 09:00 counts as equal and passes. It is skipped for the
+        ' whole history, where the pickers are disabled and unused.
+        If Not optPliri.Checked AndAlso CDate(dateEws.Text) < CDate(dateApo.Text) Then
             MsgBox(rm.GetString("END_BIG_EQUAL_THAN_START_DATE"), MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, PubAppName)
             Return Validation.Invalid
         End If
