@@ -88,6 +88,12 @@ Public Class BackupScreensTests
                     s.Post(Sub() MeldeRioSession.Named(Of Button)(PubFrmRestore, "btnRestore").PerformClick())
                     Assert.True(Shown(s, rm.GetString("RESTORE_SUCCESSFUL")), Said(s))
                     Assert.True(s.WaitFor(Function() PubObjDB.Connection.State = ConnectionState.Open AndAlso New MainWrk.cAsthenis(PubObjDB).LipsiStixeiwn(objAsthenis.ID)))
+
+                    ' Restored once more from the same screen, which still names the backup file.
+                    s.AnswerYes = True
+                    s.Post(Sub() MeldeRioSession.Named(Of Button)(PubFrmRestore, "btnRestore").PerformClick())
+                    Assert.True(s.WaitFor(Function() s.Messages.Where(Function(m) m = rm.GetString("RESTORE_SUCCESSFUL")).Count() = 2), Said(s))
+                    Assert.True(s.WaitFor(Function() PubObjDB.Connection.State = ConnectionState.Open))
                     Assert.Empty(s.Errors)
                 End Using
             Finally
