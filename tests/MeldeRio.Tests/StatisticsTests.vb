@@ -229,6 +229,43 @@ Public Class StatisticsTests
         End Using
     End Sub
 
+    ' The dental works report over a period counts the treatments of the category chosen in its
+    ' combo: a work planned twice in April 2024 shows under the treatment plan, 100 in all.
+    <Fact>
+    Public Sub TheWorksReportOverAPeriodCountsTheChosenCategory()
+        Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Σχεδίου Περιόδου")
+        Dim objWork As New MainWrk.cTreatmentWork(db.objDB) With {.Description = "Όψη Σχεδίου Περιόδου", .DesignStyle = "0", .Price = "10", .XrwmaYparxousa = "0", .XrwmaPlano = "0", .XrwmaAllou = "0",
+            .TransparentGemismatos = "0", .TransparentPerigrammatos = "0", .SxedioBrushDashColor = "0", .YparxousaBrushDashColor = "0", .AllouBrushDashColor = "0",
+            .SxedioPerigrammaColor = "0", .YparxousaPerigrammaColor = "0", .AllouPerigrammaColor = "0", .BrushDashColorTrancparency = "0"}
+        objWork.Prosthiki()
+        For Each strPrice As String In {"40", "60"}
+            Dim objTreatment As New MainWrk.cPatientTreatment With {.oDB = db.objDB, .PatientID = objAsthenis.ID, .ToothNumber = "11", .TreatmentWork = objWork.ID,
+                .TreatmentCategory = MainWrk.modEnums.TreatmentCategory.TreatmentPlan, .Price = strPrice, .DateAdded = New Date(2024, 4, 2), .Notes = "", .Xrwma = "",
+                .GefyraApo = "-1", .GefyraEws = "-1", .z_order = "1"}
+            objTreatment.Insert()
+        Next
+
+        Using s As New MeldeRioSession(db, AddressOf MeldeRioSession.NoStartupScreens)
+            s.OnUI(Sub() MeldeRioSession.FindBarStripItem(PubFrmMain, "BarAnaforaOdontiatrikesErgasiesSynola").PerformClick())
+            Dim frm As Form = Nothing
+            Assert.True(s.WaitFor(Function()
+                                      frm = PubFrmMain.MdiChildren.FirstOrDefault(Function(f) f.Name = "frmReportOdontiatrikesErgasiesSynola")
+                                      Return frm IsNot Nothing AndAlso frm.Visible
+                                  End Function), String.Join(" | ", s.Errors))
+            ' The period, April 2024, and the treatment plan; then the report is asked for.
+            s.OnUI(Sub()
+                       MeldeRioSession.Named(Of RadioButton)(frm, "optPeriod").Checked = True
+                       MeldeRioSession.Named(Of DateTimePicker)(frm, "dateApo").Value = New Date(2024, 4, 1)
+                       MeldeRioSession.Named(Of DateTimePicker)(frm, "dateEws").Value = New Date(2024, 4, 30)
+                       Pick(MeldeRioSession.Named(Of Infragistics.Win.UltraWinEditors.UltraComboEditor)(frm, "cboKatigoria"), CInt(MainWrk.modEnums.TreatmentCategory.TreatmentPlan))
+                       MeldeRioSession.Named(Of Button)(frm, "cmdReport").PerformClick()
+                   End Sub)
+            Assert.True(s.WaitFor(Function() PreviewTexts(frm).Contains(objWork.Description)), String.Join(" | ", s.Errors) & " / " & String.Join(" ~ ", s.OnUI(Function() PreviewTexts(frm))))
+            Assert.Contains(s.OnUI(Function() (100D).ToString("C")), s.OnUI(Function() PreviewTexts(frm)))
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+
     ' Without the session's licence context (as the program runs for a user, with no compiled
     ' licences) the licensed controls are refused: the chart of 020 and an editor of 021.
     <Fact>
