@@ -529,7 +529,6 @@ Partial Public Class frmAsthenis
         Dim objRecall As New cRecall(PubObjDB)
         Dim strTemp As String
         Dim p1 As Microsoft.VisualBasic.MsgBoxStyle = MsgBoxStyle.YesNo Or _
-            MsgBoxStyle.Critical Or _
             MsgBoxStyle.Question Or _
             MsgBoxStyle.DefaultButton2
 
@@ -551,7 +550,6 @@ Partial Public Class frmAsthenis
         Try
             Dim strTemp As String
             Dim p1 As Microsoft.VisualBasic.MsgBoxStyle = MsgBoxStyle.YesNo Or _
-                        MsgBoxStyle.Critical Or _
                         MsgBoxStyle.Question Or _
                         MsgBoxStyle.DefaultButton2
 
