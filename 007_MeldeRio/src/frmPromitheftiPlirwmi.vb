@@ -155,7 +155,7 @@ Public Class frmPromitheftiPlirwmi
 
     Private Sub frmPromitheftiPlirwmi_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
 
-        Const STYLE As MsgBoxStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or _
+        Const STYLE As MsgBoxStyle = MsgBoxStyle.YesNo Or _
         MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
         ' Yes lets the window close without saving anything; No cancels the close and keeps the
         ' dialog open.
