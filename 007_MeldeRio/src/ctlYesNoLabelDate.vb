@@ -14,9 +14,11 @@ Public Class ctlYesNoLabelDate
     Public Overrides Sub LoadData(record As System.Data.IDataReader)
         MyBase.LoadData(record)
 
-        ' Column is Name plus "_DATE1"; a NULL keeps the current date.
+        ' Column is Name plus "_DATE1"; a NULL clears the date.
         If Not record.IsDBNull(record.GetOrdinal(Name & "_DATE1")) Then
             DateEditMain.EditValue = CDate(record(Name & "_DATE1"))
+        Else
+            DateEditMain.EditValue = Nothing
         End If
     End Sub
 
