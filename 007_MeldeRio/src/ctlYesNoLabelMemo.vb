@@ -14,9 +14,11 @@ Public Class ctlYesNoLabelMemo
     Public Overrides Sub LoadData(record As System.Data.IDataReader)
         MyBase.LoadData(record)
 
-        ' The column is the control Name plus "_MEMO1"; a NULL leaves the memo text as it was.
+        ' The column is the control Name plus "_MEMO1"; a NULL clears the memo text.
         If Not record.IsDBNull(record.GetOrdinal(Name & "_MEMO1")) Then
             MemoEdit.EditValue = CType(record(Name & "_MEMO1"), String)
+        Else
+            MemoEdit.EditValue = Nothing
         End If
     End Sub
 
