@@ -81,6 +81,16 @@ Public Class cRectCurvToPath
             gp.StartFigure()
             gp.AddLine(line.startPoint, line.endPoint)
         Next
+
+        Dim arc As cArc
+        For Each arc In oRectCurv1.ArcsCollection
+            gp.StartFigure()
+            gp.AddArc(arc.Rectangle, arc.Radius, arc.SweepAngle)
+        Next
+        For Each arc In oRectCurv2.ArcsCollection
+            gp.StartFigure()
+            gp.AddArc(arc.Rectangle, arc.Radius, arc.SweepAngle)
+        Next
         Return gp
     End Function
 
@@ -112,13 +122,18 @@ Public Class cRectCurvToPath
                 gp.StartFigure()
                 gp.AddLine(line.startPoint, line.endPoint)
             Next
+
+            Dim arc As cArc
+            For Each arc In oRectCurv.ArcsCollection
+                gp.StartFigure()
+                gp.AddArc(arc.Rectangle, arc.Radius, arc.SweepAngle)
+            Next
         Next
         Return gp
     End Function
 
     Public Sub MergeRectCurv(ByVal RectCurvSource As cRectanglesAndCurvesCollection, _
                              ByRef RectCurvTarget As cRectanglesAndCurvesCollection)
-        Dim gp As New System.Drawing.Drawing2D.GraphicsPath
 
         Dim rect As Rectangle
         For Each rect In RectCurvSource.RectanglesCollection
@@ -137,6 +152,11 @@ Public Class cRectCurvToPath
         Dim line As cLine
         For Each line In RectCurvSource.LinesCollection
             RectCurvTarget.LinesCollection.Add(line)
+        Next
+
+        Dim arc As cArc
+        For Each arc In RectCurvSource.ArcsCollection
+            RectCurvTarget.ArcsCollection.Add(arc)
         Next
     End Sub
 

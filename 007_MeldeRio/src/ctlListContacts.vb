@@ -136,9 +136,9 @@ Public Class ctlListContacts
             If GridViewListContacts.FocusedRowHandle <> GridControl.AutoFilterRowHandle Then
                 GridViewListContacts.FocusedRowHandle = GridControl.AutoFilterRowHandle
                 GridViewListContacts.FocusedColumn = colLASTNAME
-                ' The editor is opened only when the parent form has focus, so a background load
+                ' The editor is opened only when focus lies within the parent form, so a background load
                 ' does not open a cell for editing while the user is elsewhere.
-                If Me.ParentForm.Focused Then
+                If Me.ParentForm.ContainsFocus Then
                     GridViewListContacts.ShowEditor()
                 End If
             End If
@@ -210,6 +210,7 @@ Public Class ctlListContacts
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub GridViewListContacts_KeyDown(sender As Object, e As KeyEventArgs) Handles GridViewListContacts.KeyDown
+        ClickCount = -1
         If e.KeyCode = Keys.Escape Then
             ' This discards the edits on the current row, which the validation message tells the
             ' user to do with ESC.
@@ -420,6 +421,7 @@ Public Class ctlListContacts
                     GridViewListContacts.ExportToXls(s.FileName, opts)
                 End If
             End If
+            s.Dispose()
             opts = Nothing
 
         Catch ex As Exception

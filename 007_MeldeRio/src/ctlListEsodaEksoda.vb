@@ -200,12 +200,12 @@ Public Class ctlListEsodaEksoda
                     'If ESODA_EKSODA_CAGEGORIES has not been loaded ,buffer ESODA_EKSODA until categories are loaded 
                     EsodaEksodaTableBuffer = TryCast(oDataset, dsEsodaEksoda).ESODA_EKSODA
                 End If
-                ' Focus goes to the auto-filter row, and the editor opens only if the parent form
-                ' has focus.
+                ' Focus goes to the auto-filter row, and the editor opens only if focus lies within
+                ' the parent form.
                 If GridViewList.FocusedRowHandle <> GridControl.AutoFilterRowHandle Then
                     GridViewList.FocusedRowHandle = GridControl.AutoFilterRowHandle
                     GridViewList.FocusedColumn = colCATEGORY
-                    If Me.ParentForm.Focused Then GridViewList.ShowEditor()
+                    If Me.ParentForm.ContainsFocus Then GridViewList.ShowEditor()
                 End If
                 Me.IsEsodaEksodaLoaded = True
             End If
@@ -222,7 +222,7 @@ Public Class ctlListEsodaEksoda
                 If GridViewList.FocusedRowHandle <> GridControl.AutoFilterRowHandle Then
                     GridViewList.FocusedRowHandle = GridControl.AutoFilterRowHandle
                     GridViewList.FocusedColumn = colCATEGORY
-                    If Me.ParentForm.Focused Then GridViewList.ShowEditor()
+                    If Me.ParentForm.ContainsFocus Then GridViewList.ShowEditor()
                 End If
                 Me.IsEsodaEksodaCategoriesLoaded = True
             End If
@@ -235,7 +235,7 @@ Public Class ctlListEsodaEksoda
             ' LoadingData stays True until both flags are set. The flags are cleared at the start
             ' of every LoadGridData call, so a second load cannot start while either query is
             ' outstanding.
-            Me.LoadingData = Not (Me.IsEsodaEksodaCategoriesLoaded And Me.IsEsodaEksodaLoaded)
+            If Me.LoadingData Then Me.LoadingData = Not (Me.IsEsodaEksodaCategoriesLoaded And Me.IsEsodaEksodaLoaded)
             If Not Me.LoadingData Then SelectRow()
         End Try
     End Sub
@@ -333,6 +333,7 @@ Public Class ctlListEsodaEksoda
     End Sub
 
     Private Sub GridViewList_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles GridViewList.KeyDown
+        ClickCount = -1
         If e.KeyCode = Keys.Escape Then
             Me.GridViewList.CancelUpdateCurrentRow()
         End If
@@ -559,12 +560,13 @@ Public Class ctlListEsodaEksoda
             Dim optionsXls As New DevExpress.XtraPrinting.XlsExportOptions()
             optionsXls.ShowGridLines = True
             optionsXls.TextExportMode = TextExportMode.Text
-            Dim sfdXls As New SaveFileDialog
-            sfdXls.FileName = "ExpensesAndIncomes.xls"
-            ' A blank file name writes nothing.
-            If sfdXls.ShowDialog = DialogResult.OK AndAlso sfdXls.FileName.Trim <> "" Then
-                Me.GridViewList.ExportToXls(sfdXls.FileName, optionsXls)
-            End If
+            Using sfdXls As New SaveFileDialog
+                sfdXls.FileName = "ExpensesAndIncomes.xls"
+                ' A blank file name writes nothing.
+                If sfdXls.ShowDialog = DialogResult.OK AndAlso sfdXls.FileName.Trim <> "" Then
+                    Me.GridViewList.ExportToXls(sfdXls.FileName, optionsXls)
+                End If
+            End Using
             optionsXls = Nothing
         Catch ex As Exception
             PubObjErr.ShowBadError(ex, "")
@@ -667,7 +669,7 @@ Public Class ctlListEsodaEksoda
         Else
             Me.PanelTop.Width = Me.btnPrint.Right - Me.btnExport.Left
         End If
-        Me.PanelTop.Left = Me.Right - Me.PanelTop.Width - 5
+        Me.PanelTop.Left = Me.Width - Me.PanelTop.Width - 5
     End Sub
 
     Private Sub GridViewList_ShownEditor(sender As System.Object, e As System.EventArgs) Handles GridViewList.ShownEditor

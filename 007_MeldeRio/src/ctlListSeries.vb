@@ -128,9 +128,9 @@ Public Class ctlListSeries
             If GridViewListData.FocusedRowHandle <> DevExpress.XtraGrid.GridControl.AutoFilterRowHandle Then
                 GridViewListData.FocusedRowHandle = DevExpress.XtraGrid.GridControl.AutoFilterRowHandle
                 GridViewListData.FocusedColumn = colNAME
-                ' The editor is opened only when the parent form has focus, so a background load
-                ' does not pull input into the grid.
-                If Me.ParentForm.Focused = True Then
+                ' The editor is opened only when the parent form or one of its controls has focus,
+                ' so a background load does not pull input into the grid.
+                If Me.ParentForm.ContainsFocus = True Then
                     GridViewListData.ShowEditor()
                 End If
             End If
@@ -195,6 +195,7 @@ Public Class ctlListSeries
         e.ExceptionMode = ExceptionMode.NoAction
     End Sub
     Private Sub GridViewListData_KeyDown(ByVal sender As Object, ByVal e As Windows.Forms.KeyEventArgs) Handles GridViewListData.KeyDown
+        ClickCount = -1
         ' Escape discards the pending row edit, as the validation message tells the user.
         If e.KeyCode = Windows.Forms.Keys.Escape Then
             GridViewListData.CancelUpdateCurrentRow()

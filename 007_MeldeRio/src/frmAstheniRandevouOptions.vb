@@ -105,6 +105,7 @@ Public Class frmAstheniRandevouOptions
             PubObjNINI.Configs("Randevou").Set("WorkDayThursday", IIf(chThursday.Checked = True, 16, 0))
             PubObjNINI.Configs("Randevou").Set("WorkDayFriday", IIf(chFriday.Checked = True, 32, 0))
             PubObjNINI.Configs("Randevou").Set("WorkDaySaturday", IIf(chSaturday.Checked = True, 64, 0))
+            PubObjNINI.Save()
 
             ofrmAstheneisRandevou.LoadWorkDays() 'from frmAstheneisRandevou
 
@@ -151,7 +152,7 @@ Public Class frmAstheniRandevouOptions
 
     Private Sub frmAstheniRandevouOptions_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Dim intAn As MsgBoxStyle
-        intAn = MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2
+        intAn = MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2
 
 
         If Me.DataSaved = False Then

@@ -31,7 +31,6 @@ Partial Public Class frmAsthenis
     Private Sub frmAsthenis_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         ' DefaultButton2 makes No the default, so pressing Enter keeps the window open.
         Dim p1 As Microsoft.VisualBasic.MsgBoxStyle = MsgBoxStyle.YesNo Or _
-        MsgBoxStyle.Critical Or _
         MsgBoxStyle.Question Or _
         MsgBoxStyle.DefaultButton2
         ' Yes lets the close go ahead and No cancels it. When DataSaved is True the form closes
@@ -210,8 +209,11 @@ Partial Public Class frmAsthenis
             ToolTip.SetToolTip(txtHlikiaAstheni, CDate(txtGenisi.Text).ToLongDateString())
             Dim lngHlikiaAstheni As Long
             ' DateDiff with DateInterval.Year counts calendar year boundaries crossed, not
-            ' completed years. A birth on the last day of a year already gives 1 on the next day.
+            ' completed years, so one year is taken off while this year's birthday is still ahead.
             lngHlikiaAstheni = DateDiff(DateInterval.Year, CDate(txtGenisi.Text), Now())
+            If CDate(txtGenisi.Text).AddYears(CInt(lngHlikiaAstheni)) > Now() Then
+                lngHlikiaAstheni -= 1
+            End If
             If lngHlikiaAstheni > 1 Then
                 txtHlikiaAstheni.Text = CStr(lngHlikiaAstheni) & rm.GetString("YEAR_OLD_MORE")   'ετών"
             End If
@@ -495,6 +497,7 @@ Partial Public Class frmAsthenis
                     frmRecall.CallerForm = Me
                     frmRecall.StartPosition = FormStartPosition.CenterScreen
                     frmRecall.ShowDialog()
+                    frmRecall.Dispose()
                 End If
             End If
 
@@ -518,6 +521,7 @@ Partial Public Class frmAsthenis
         frmRecall.objRecall = objRecall
         frmRecall.CallerForm = Me
         frmRecall.ShowDialog()
+        frmRecall.Dispose()
 
     End Sub
 
@@ -525,7 +529,6 @@ Partial Public Class frmAsthenis
         Dim objRecall As New cRecall(PubObjDB)
         Dim strTemp As String
         Dim p1 As Microsoft.VisualBasic.MsgBoxStyle = MsgBoxStyle.YesNo Or _
-            MsgBoxStyle.Critical Or _
             MsgBoxStyle.Question Or _
             MsgBoxStyle.DefaultButton2
 
@@ -547,7 +550,6 @@ Partial Public Class frmAsthenis
         Try
             Dim strTemp As String
             Dim p1 As Microsoft.VisualBasic.MsgBoxStyle = MsgBoxStyle.YesNo Or _
-                        MsgBoxStyle.Critical Or _
                         MsgBoxStyle.Question Or _
                         MsgBoxStyle.DefaultButton2
 

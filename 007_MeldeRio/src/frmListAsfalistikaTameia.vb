@@ -29,6 +29,7 @@ Public Class frmListAsfalistikaTameia
         frmAT.objAsfalistikoTameio = objAT
         frmAT.CallerForm = Me
         frmAT.ShowDialog()
+        frmAT.Dispose()
     End Sub
 
 
@@ -71,6 +72,7 @@ Public Class frmListAsfalistikaTameia
             frmAT.FillFormWithObjectData()
             frmAT.DataSaved = True
             frmAT.ShowDialog()
+            frmAT.Dispose()
         Catch ex As Exception
             PubObjErr.ShowBadError(ex, "")
         Finally

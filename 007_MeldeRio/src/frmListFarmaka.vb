@@ -38,6 +38,7 @@ Public Class frmListFarmaka
             frmFarmako.objFarmako = objFarmako
             frmFarmako.CallerForm = Me
             frmFarmako.ShowDialog()
+            frmFarmako.Dispose()
 
         Catch ex As Exception
             PubObjErr.ShowBadError(ex, "")
@@ -93,6 +94,7 @@ Public Class frmListFarmaka
             frmFarmako.FillFormWithObjectData()
             frmFarmako.DataSaved = True
             frmFarmako.ShowDialog()
+            frmFarmako.Dispose()
 
         Catch ex As Exception
             PubObjErr.ShowBadError(ex, "")
@@ -197,11 +199,10 @@ Public Class frmListFarmaka
         ' when the sorting of the grid changes, the column sort indicators must change as well
         Dim objColumn As Infragistics.Win.UltraWinGrid.UltraGridColumn
 
+        ' The list's sort is cleared once, then every sort column is copied across in order.
+        Me.DGListFarmaka.DisplayLayout.Bands(0).SortedColumns.Clear()
         For Each objColumn In e.Band.SortedColumns
 
-            ' Clearing inside the loop leaves only the last sorted column's indicator on the list
-            ' grid. The search grid's header click sorts a single column.
-            Me.DGListFarmaka.DisplayLayout.Bands(0).SortedColumns.Clear()
             Me.DGListFarmaka.DisplayLayout.Bands(0).Columns(objColumn.Key).SortIndicator = objColumn.SortIndicator
 
             ' save sorting for the next time the user opens the screen
@@ -278,14 +279,24 @@ Public Class frmListFarmaka
         Dim intRow As Integer
         Dim objRow As Infragistics.Win.UltraWinGrid.UltraGridRow
         Dim drRow As DataRow
+        Dim intOldStates(,) As Integer = _intArrayListGridCheckBoxStates
+        Dim intOldRow As Integer
 
         If Me.ListFarmakaDataSet1.Tables(0).Rows.Count > 0 Then
-            ' ReDim without Preserve zeroes every state. An ID whose row the grid is not showing
-            ' is therefore stored as unticked.
+            ' ReDim without Preserve zeroes every state, so each ID first takes its state from
+            ' the previous array, which keeps ticks on rows the grid is not showing.
             ReDim _intArrayListGridCheckBoxStates(Me.ListFarmakaDataSet1.Tables(0).Rows.Count - 1, 1)
             intRow = 0
             For Each drRow In Me.ListFarmakaDataSet1.Tables(0).Rows
                 _intArrayListGridCheckBoxStates(intRow, 0) = drRow("ID")
+                If intOldStates.GetUpperBound(1) >= 1 Then
+                    For intOldRow = 0 To intOldStates.GetUpperBound(0)
+                        If intOldStates(intOldRow, 0) = _intArrayListGridCheckBoxStates(intRow, 0) Then
+                            _intArrayListGridCheckBoxStates(intRow, 1) = intOldStates(intOldRow, 1)
+                            Exit For
+                        End If
+                    Next
+                End If
 
                 intRow = intRow + 1
             Next

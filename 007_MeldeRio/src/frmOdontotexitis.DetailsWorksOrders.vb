@@ -134,9 +134,9 @@ Partial Public Class frmOdontotexitis
             .Odontotexnitis = Me.txtOdontotexnitis.Text
             .Dieftinsi = Me.txtDieftinsi.Text
             .EMail = Me.txtEMail.Text
-            ' The registration date is overwritten with today's date on every save, including
-            ' edits.
-            .ImerominiaKataxorisis = DataWrk.DataFunctions.getMySQLDate(Date.Now.Date)
+            ' The registration date is set to today's date only when a new record is saved.
+            ' Edits keep the date loaded with the record.
+            If NewRecord Then .ImerominiaKataxorisis = DataWrk.DataFunctions.getMySQLDate(Date.Now.Date)
             .Istoselida = Me.txtIstoselida.Text
             .NomosPerioxi = Me.txtNomosPerioxi.Text
             .PerTil1 = Me.lblPerTil1.Text
@@ -289,7 +289,7 @@ Partial Public Class frmOdontotexitis
         ' This handler never saves. Yes closes and discards the edits, and No cancels the close.
         ' DefaultButton2 makes No the default answer.
         If Not DataSaved Then
-            Select Case MsgBox(rm.GetString("Q_SAVE_CLOSE_WINDOW"), MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, PubAppName)
+            Select Case MsgBox(rm.GetString("Q_SAVE_CLOSE_WINDOW"), MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, PubAppName)
                 Case MsgBoxResult.No
                     e.Cancel = True
                 Case MsgBoxResult.Yes
@@ -370,7 +370,7 @@ Partial Public Class frmOdontotexitis
             ' Any failure in this block ends in the same cannot-delete message. That includes the
             ' case where no row is active and ActiveRow is Nothing.
             IDYliko = DGErgasies.ActiveRow.Cells("ID").Text
-            If MsgBox(rm.GetString("Q_DELETE_ACTIVITY"), MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, rm.GetString("DELETE_ACTIVITY")) = MsgBoxResult.No Then
+            If MsgBox(rm.GetString("Q_DELETE_ACTIVITY"), MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, rm.GetString("DELETE_ACTIVITY")) = MsgBoxResult.No Then
                 objCollection = Nothing
                 Exit Sub
             End If
@@ -587,7 +587,7 @@ Partial Public Class frmOdontotexitis
 
             ' A missing active row throws here, and the error is shown by ShowBadError.
             IDParagelia = Me.DGParagelies.ActiveRow.Cells("ID").Text
-            If MsgBox(rm.GetString("Q_DELETE_ORDER"), MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, rm.GetString("DELETE_ORDER")) = MsgBoxResult.No Then
+            If MsgBox(rm.GetString("Q_DELETE_ORDER"), MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, rm.GetString("DELETE_ORDER")) = MsgBoxResult.No Then
                 objDeleteParagelia = Nothing
                 DeleteParagelia = False
                 Exit Function

@@ -139,8 +139,9 @@ Partial Public Class frmPromitheftis
             .Promitheftis = txtPromitheftis.Text
             .Dieftinsi = txtDieftinsi.Text
             .EMail = txtEMail.Text
-            ' The registration date is set to today on every save, updates included.
-            .ImerominiaKataxorisis = getMySQLDate(Now.Date)
+            ' The registration date is set to today only when a new record is saved. Edits keep
+            ' the date loaded with the record.
+            If NewRecord Then .ImerominiaKataxorisis = getMySQLDate(Now.Date)
             .Istoselida = txtIstoselida.Text
             .NomosPerioxi = txtNomosPerioxi.Text
             .PerTil1 = lblPerTil1.Text
@@ -287,7 +288,7 @@ Partial Public Class frmPromitheftis
 
     Private Sub frmPromitheftis_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         Dim iStyle As MsgBoxStyle
-        iStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Critical
+        iStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
         ' The prompt appears only while there are unsaved changes, and No is the default button.
         ' No cancels the close. Yes lets the form close, and no save is made here.
         If DataSaved = False Then
@@ -371,7 +372,7 @@ Partial Public Class frmPromitheftis
         Try
             strYlikoID = DGYlika.ActiveRow.Cells("ID").Text
             Dim iStyle As MsgBoxStyle
-            iStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Critical
+            iStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
             If MsgBox(rm.GetString("Q_DELETE_PRODUCT"), _
                       iStyle, _
                       rm.GetString("DELETE_PRODUCT")) = MsgBoxResult.No Then obj = Nothing : Exit Sub
@@ -568,7 +569,7 @@ Partial Public Class frmPromitheftis
         Try
             strID = DGParagelies.ActiveRow.Cells("ID").Text
             Dim iStyle As MsgBoxStyle
-            iStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Critical
+            iStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
             If MsgBox(rm.GetString("Q_DELETE_ORDER"), _
                       iStyle, _
                       rm.GetString("DELETE_ORDER")) = MsgBoxResult.No Then obj = Nothing : Return False

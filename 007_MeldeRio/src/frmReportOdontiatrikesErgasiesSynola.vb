@@ -37,7 +37,7 @@ Public Class frmReportOdontiatrikesErgasiesSynola
                 Me.Report.txtPeriodos.Text = rm.GetString("RPT_PERIOD_FROM") & " " & Me.dateApo.Value.ToLongDateString _
                                             & " " & rm.GetString("RPT_PERIOD_UNTIL") & " " & Me.dateEws.Value.ToLongDateString & ", " _
                                             & rm.GetString("CATEGORY") & " : " & Me.cboKatigoria.SelectedItem.ToString
-                objData.GetOdontiatrikesErgasiesSynola(TreatmentCategory.NotFinished, dateApo.Value, dateEws.Value, Report.ReportOdontiatrikesErgasiesSynolaDataset1)
+                objData.GetOdontiatrikesErgasiesSynola(CShort(cboKatigoria.SelectedItem.DataValue), dateApo.Value, dateEws.Value, Report.ReportOdontiatrikesErgasiesSynolaDataset1)
                 Report.txtPeriodos.ForeColor = cboKatigoria.SelectedItem.Appearance.ForeColor
             End If
 
@@ -100,9 +100,9 @@ Public Class frmReportOdontiatrikesErgasiesSynola
 
     Private Function ValidateFields() As Validation
 
-        ' Equal dates pass. The range is checked even when the dates are disabled for the whole
-        ' history, so a reversed hidden range still blocks the report.
-        If CDate(dateEws.Text) < CDate(dateApo.Text) Then
+        ' Equal dates pass. The range is not checked when the dates are disabled for the whole
+        ' history, since they play no part then.
+        If Not optPliri.Checked AndAlso CDate(dateEws.Text) < CDate(dateApo.Text) Then
             MsgBox(rm.GetString("END_BIG_EQUAL_THAN_START_DATE"), MsgBoxStyle.Exclamation, PubAppName)
             Return Validation.GenError
         Else

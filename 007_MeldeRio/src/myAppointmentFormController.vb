@@ -90,10 +90,12 @@ Public Class MyAppointmentFormController : Inherits AppointmentFormController
       End Get
       Set(ByVal value As cAsthenis)
          ' Clearing writes "-1" as a string. The getter converts it to -1, which is <= 0, so a
-         ' cleared appointment reads back as having no patient. ONOMA and EPONIMO are not written
-         ' on this branch.
+         ' cleared appointment reads back as having no patient. ONOMA and EPONIMO are cleared
+         ' on this branch too.
          If value Is Nothing Then
             EditedAppointmentCopy.CustomFields.Item("IDASTHENI") = "-1"
+            EditedAppointmentCopy.CustomFields.Item("ONOMA") = ""
+            EditedAppointmentCopy.CustomFields.Item("EPONIMO") = ""
             EditedAppointmentCopy.CustomFields.Item("PERTIL1") = ""
             EditedAppointmentCopy.CustomFields.Item("PERTIL2") = ""
             EditedAppointmentCopy.CustomFields.Item("PERTIL3") = ""
@@ -204,7 +206,7 @@ Public Class MyAppointmentFormController : Inherits AppointmentFormController
    End Property
    ''' <summary>
    ''' Same rules as CustomAsthenis: a missing or non-positive IDASTHENI reads as Nothing, and
-   ''' setting Nothing writes "-1" and clears the phone fields.
+   ''' setting Nothing writes "-1" and clears the name and phone fields.
    ''' </summary>
    Public Property SourceCustomAsthenis() As cAsthenis
       Get
@@ -231,6 +233,8 @@ Public Class MyAppointmentFormController : Inherits AppointmentFormController
       Set(ByVal value As cAsthenis)
          If value Is Nothing Then
             SourceAppointment.CustomFields.Item("IDASTHENI") = "-1"
+            SourceAppointment.CustomFields.Item("ONOMA") = ""
+            SourceAppointment.CustomFields.Item("EPONIMO") = ""
             SourceAppointment.CustomFields.Item("PERTIL1") = ""
             SourceAppointment.CustomFields.Item("PERTIL2") = ""
             SourceAppointment.CustomFields.Item("PERTIL3") = ""

@@ -52,7 +52,7 @@ Public Class cOdontotexnitiXrewsi
 
     Public Sub Delete(ByVal strID As String) Implements IObjectDataWorks.Delete
         Dim strSQL As String
-        strSQL = "DELETE FROM OdontotexnitiXrewseis WHERE ID = " & strID
+        strSQL = "DELETE FROM OdontotexnitiXrewseis WHERE ID = " & SqlId(strID)
         ExecuteSQL(strSQL)
     End Sub
 
@@ -60,7 +60,7 @@ Public Class cOdontotexnitiXrewsi
         Dim strSQL As String
         Dim objDR As IDataReader
 
-        strSQL = "SELECT * FROM OdontotexnitiXrewseis WHERE ID = " & strID
+        strSQL = "SELECT * FROM OdontotexnitiXrewseis WHERE ID = " & SqlId(strID)
         Try
             objDR = objDB.GetDataReader(strSQL)
             objDR.Read()
@@ -75,7 +75,7 @@ Public Class cOdontotexnitiXrewsi
         Catch ex As Exception
             Throw ex
         Finally
-            objDR.Close()
+            If objDR IsNot Nothing Then objDR.Close()
         End Try
     End Sub
 
@@ -83,22 +83,23 @@ Public Class cOdontotexnitiXrewsi
         Dim strSQL As String
         Dim objDR As IDataReader
 
-        strSQL = "SELECT * FROM OdontotexnitiXrewseis WHERE ParalaviID = " & strParalaviID
+        strSQL = "SELECT * FROM OdontotexnitiXrewseis WHERE ParalaviID = " & SqlId(strParalaviID)
         Try
             objDR = objDB.GetDataReader(strSQL)
-            objDR.Read()
+            If objDR.Read() Then
 
-            ID = String.Concat(objDR("ID"))
-            HostID = String.Concat(objDR("HostID"))
-            ParalaviID = String.Concat(objDR("ParalaviID"))
-            ImerominiaKataxwrisis = String.Concat(objDR("ImerominiaKataxwrisis"))
-            Poso = String.Concat(objDR("Poso"))
-            Notes = String.Concat(objDR("Notes"))
+                ID = String.Concat(objDR("ID"))
+                HostID = String.Concat(objDR("HostID"))
+                ParalaviID = String.Concat(objDR("ParalaviID"))
+                ImerominiaKataxwrisis = String.Concat(objDR("ImerominiaKataxwrisis"))
+                Poso = String.Concat(objDR("Poso"))
+                Notes = String.Concat(objDR("Notes"))
+            End If
 
         Catch ex As Exception
             Throw ex
         Finally
-            objDR.Close()
+            If objDR IsNot Nothing Then objDR.Close()
         End Try
     End Sub
 
@@ -112,13 +113,17 @@ Public Class cOdontotexnitiXrewsi
 
     End Sub
 
+    Private Shared Function SqlId(ByVal Value As String) As String
+        Return Long.Parse(Value, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture).ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
+
     Public Function Sum(ByVal strIDPromithefti As String) As String
 
         Dim strSQL As String
         Dim objDR As IDataReader
         Dim strValue As String
 
-        strSQL = "SELECT SUM(Poso) FROM OdontotexnitiXrewseis WHERE HostID = " & strIDPromithefti
+        strSQL = "SELECT SUM(Poso) FROM OdontotexnitiXrewseis WHERE HostID = " & SqlId(strIDPromithefti)
         Try
             objDR = objDB.GetDataReader(strSQL)
             objDR.Read()
@@ -133,7 +138,7 @@ Public Class cOdontotexnitiXrewsi
         Catch ex As Exception
             Throw ex
         Finally
-            objDR.Close()
+            If objDR IsNot Nothing Then objDR.Close()
         End Try
 
     End Function
@@ -144,16 +149,18 @@ Public Class cOdontotexnitiXrewsi
         Dim strSQL As String
         Dim objDR As IDataReader
 
-        strSQL = "SELECT Description FROM OdontotexnitiErgasies WHERE ID = (SELECT IDYlikou FROM OdontotexnitiParageliesParalave WHERE ID = " & strParalaviID & ")"
+        strSQL = "SELECT Description FROM OdontotexnitiErgasies WHERE ID = (SELECT IDYlikou FROM OdontotexnitiParageliesParalave WHERE ID = " & SqlId(strParalaviID) & ")"
         Try
             objDR = objDB.GetDataReader(strSQL)
-            objDR.Read()
+            If Not objDR.Read() Then
+                Return String.Empty
+            End If
 
             LipsiDescriptionYlikou = String.Concat(objDR("Description"))
         Catch ex As Exception
             Throw ex
         Finally
-            objDR.Close()
+            If objDR IsNot Nothing Then objDR.Close()
         End Try
 
     End Function

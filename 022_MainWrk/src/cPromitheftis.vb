@@ -46,6 +46,7 @@ Public Class cPromitheftis
     Public Sub DiagrafiPromitheftiKaiSxetikwnEgrafwn(ByVal strPromitheftiID As String)
         Dim strSQL(4) As String
         Try
+            strPromitheftiID = Long.Parse(strPromitheftiID, Globalization.NumberStyles.Integer, Globalization.CultureInfo.InvariantCulture).ToString(Globalization.CultureInfo.InvariantCulture)
             strSQL(0) = "DELETE FROM PromitheftiPlirwmes WHERE HostID = " & strPromitheftiID
             strSQL(1) = "DELETE FROM PromitheftiXrewseis WHERE HostID = " & strPromitheftiID
             strSQL(2) = "DELETE FROM PromitheftiParageliesParalaves WHERE IDPromithefti = " & strPromitheftiID
@@ -69,6 +70,7 @@ Public Class cPromitheftis
     Public Sub LipsiStixeiwn(ByVal strID As String)
         Dim objDataReader As IDataReader = Nothing
         Dim strSQL As String
+        strID = Long.Parse(strID, Globalization.NumberStyles.Integer, Globalization.CultureInfo.InvariantCulture).ToString(Globalization.CultureInfo.InvariantCulture)
         strSQL = "SELECT * FROM Promitheftes WHERE ID = " & strID
         Try
             objDataReader = objDB.GetDataReader(strSQL)
@@ -97,7 +99,7 @@ Public Class cPromitheftis
         Catch ex As Exception
             Throw ex
         Finally
-            objDataReader.Close()
+            If objDataReader IsNot Nothing Then objDataReader.Close()
         End Try
     End Sub
 

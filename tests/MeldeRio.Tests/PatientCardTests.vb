@@ -31,6 +31,22 @@ Public Class PatientCardTests
     End Sub
 
     <Fact>
+    Public Sub ThePatientCardShowsTheAgeInCompletedYears()
+        ' Born on the last day of the year 30 years ago: 29 until that day comes.
+        Dim dtGenisi As New Date(Today.Year - 30, 12, 31)
+        Dim objAsthenis As New MainWrk.cAsthenis(db.objDB) With {.Onoma = "Ελένη", .Eponimo = "Ηλικίας", .AsfalistikoTameioID = "0", .AMKA = "",
+            .RemindDays = "180", .PaymentRemindDays = "180", .Genisi = dtGenisi.ToString()}
+        objAsthenis.Prosthiki()
+        Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
+            Dim frm As frmAsthenis = MeldeRioSession.ShowPatient(s, "Ηλικίας")
+            Dim strAge As String = If(Today = dtGenisi.AddYears(30), "30", "29")
+            Assert.True(s.WaitFor(Function() MeldeRioSession.Named(Of TextBox)(frm, "txtHlikiaAstheni").Text.StartsWith(strAge & rm.GetString("YEAR_OLD_MORE"))),
+                        s.OnUI(Function() MeldeRioSession.Named(Of TextBox)(frm, "txtHlikiaAstheni").Text))
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub APatientsTreatmentShowsWithItsDescriptionInTheCardsTreatmentsTab()
         Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Θεραπειών")
         Dim objWork As New MainWrk.cTreatmentWork(db.objDB) With {.Description = "Απονεύρωση", .DesignStyle = "0", .Price = "10", .XrwmaYparxousa = "0", .XrwmaPlano = "0", .XrwmaAllou = "0",
@@ -46,6 +62,31 @@ Public Class PatientCardTests
             Dim ctlTreatments As Control = s.OnUI(Function() MeldeRioSession.Named(Of Control)(frm, "GridCtlTreat"))
             s.OnUI(Sub() MeldeRioSession.Named(Of TabControl)(frm, "TabControl1").SelectedTab = MeldeRioSession.Named(Of TabPage)(frm, "TabPage6"))
             Assert.True(s.WaitFor(Function() MeldeRioSession.RowOf(ctlTreatments, "Απονεύρωση") IsNot Nothing), "no row shows the description " & String.Join(" | ", s.Errors))
+            Assert.Empty(s.Errors)
+        End Using
+    End Sub
+
+    ' A click on a treatment's own row, not on its group, picks the treatment without an error.
+    <Fact>
+    Public Sub AClickOnATreatmentsRowInTheCardsTreatmentsTabRaisesNoError()
+        Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Επιλογής Θεραπείας")
+        Dim objWork As New MainWrk.cTreatmentWork(db.objDB) With {.Description = "Όψη Πορσελάνης", .DesignStyle = "0", .Price = "10", .XrwmaYparxousa = "0", .XrwmaPlano = "0", .XrwmaAllou = "0",
+            .TransparentGemismatos = "0", .TransparentPerigrammatos = "0", .SxedioBrushDashColor = "0", .YparxousaBrushDashColor = "0", .AllouBrushDashColor = "0",
+            .SxedioPerigrammaColor = "0", .YparxousaPerigrammaColor = "0", .AllouPerigrammaColor = "0", .BrushDashColorTrancparency = "0"}
+        objWork.Prosthiki()
+        Dim objTreatment As New MainWrk.cPatientTreatment With {.oDB = db.objDB, .PatientID = objAsthenis.ID, .ToothNumber = "11", .TreatmentWork = objWork.ID,
+            .Price = "10", .DateAdded = Now, .Notes = "", .Xrwma = "", .GefyraApo = "-1", .GefyraEws = "-1", .z_order = "1"}
+        objTreatment.Insert()
+        Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
+            Dim frm As frmAsthenis = MeldeRioSession.ShowPatient(s, "Επιλογής Θεραπείας")
+            Dim ctlTreatments As Control = s.OnUI(Function() MeldeRioSession.Named(Of Control)(frm, "GridCtlTreat"))
+            s.OnUI(Sub() MeldeRioSession.Named(Of TabControl)(frm, "TabControl1").SelectedTab = MeldeRioSession.Named(Of TabPage)(frm, "TabPage6"))
+            Assert.True(s.WaitFor(Function() MeldeRioSession.RowOf(ctlTreatments, "Όψη Πορσελάνης") IsNot Nothing), "no row shows the description " & String.Join(" | ", s.Errors))
+            s.OnUI(Sub()
+                       Dim objRow As DataGridViewRow = MeldeRioSession.RowOf(ctlTreatments, "Όψη Πορσελάνης")
+                       GetType(DataGridView).GetMethod("OnCellMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+                           Invoke(objRow.DataGridView, {New DataGridViewCellMouseEventArgs(0, objRow.Index, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
+                   End Sub)
             Assert.Empty(s.Errors)
         End Using
     End Sub
