@@ -57,13 +57,6 @@ Public Module modPub
 
 #Region "Files/Dirs"
     Public Function CreateEortologioFile() As FileInfo
-        'Name and path of xml file
-        Dim filEort As FileInfo
-        'Dir object
-        Dim dirApp As IO.DirectoryInfo
-
-        dirApp = New IO.DirectoryInfo(PubAppPath)
-
         'Set the filename according to the active data file
         pubEortologioFile = New FileInfo(PubAppPath & "\" & GetEortologioFilename)
 
@@ -71,13 +64,6 @@ Public Module modPub
     End Function
 
     Public Function CreateEortologioFileByISOLang(ByVal ISOLang As String) As FileInfo
-        'Name and path of xml file
-        Dim filEort As FileInfo
-        'Dir object
-        Dim dirApp As IO.DirectoryInfo
-
-        dirApp = New IO.DirectoryInfo(PubAppPath)
-
         'Set the filename acording to language
         pubEortologioFile = New FileInfo(PubAppPath & "\Eortologio." & ISOLang & ".xml")
 
@@ -85,12 +71,6 @@ Public Module modPub
     End Function
 
     Public Function CreateSettingsFile() As FileInfo
-        'Name and path of xml file
-        Dim filSettings As FileInfo
-        'Dir object
-        Dim dirApp As IO.DirectoryInfo
-
-        dirApp = New IO.DirectoryInfo(PubAppPath)
         pubSettingsFile = New FileInfo(PubAppPath & "\Settings.xml")
 
         Return pubSettingsFile
