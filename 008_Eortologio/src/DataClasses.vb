@@ -624,8 +624,6 @@ Public Class cSettingsDatabase
     End Property
 
     Public Sub SetOption(ByVal sKey As iKey, ByVal Value As String)
-        Dim Key As String = pKey(sKey)
-
         Dim row As DSEortologio.DatabaseRow
         ' The table holds a single row, and each key is a column of it. The first SetOption
         ' creates that row, and later calls update row 0.
@@ -643,8 +641,6 @@ Public Class cSettingsDatabase
     End Sub
 
     Public Function GetOption(ByVal sKey As iKey, ByVal sDefault As String) As String
-        Dim Key As String = pKey(sKey)
-
         If Me.Modified Then
             ClearTableRows()
             DBDataset.ReadXml(DatabaseFile.FullName)
@@ -681,8 +677,6 @@ Public Class csettingsLanguages
     End Property
 
     Public Sub SetOption(ByVal sKey As iKey, ByVal Value As String)
-        Dim Key As String = pKey(sKey)
-
         Dim row As DSEortologio.LanguagesRow
         If DBDataset.Languages.Rows.Count <= 0 Then
             row = DBDataset.Languages.NewRow
@@ -698,8 +692,6 @@ Public Class csettingsLanguages
     End Sub
 
     Public Function GetOption(ByVal sKey As iKey, ByVal sDefault As String) As String
-        Dim Key As String = pKey(sKey)
-
         If Me.Modified Then
             ClearTableRows()
             DBDataset.ReadXml(DatabaseFile.FullName)
