@@ -93,11 +93,11 @@ Module modMain
 
 
     ' Commands are separated by "|", and blank pieces are skipped.
-    Dim j() As String = strCommand.Split("|"c)
-    For Each st In j
-      If st.Trim = "" Then Continue For
+    Dim strCommands() As String = strCommand.Split("|"c)
+    For Each strCmd In strCommands
+      If strCmd.Trim = "" Then Continue For
 
-      modUnmanaged.ExecCmd(st, "MjLinkWndClass")
+      modUnmanaged.ExecCmd(strCmd, "MjLinkWndClass")
     Next
 
   End Sub
