@@ -411,7 +411,6 @@ Public Class cEortiKiniti
         ' same day repeats when two feasts fall on it.
         Dim myEorti(31) As Integer
         Dim i As Integer
-        Dim j As Integer
         If Modified = True Then
             ClearTableRows()
             DBDataset.ReadXml(DatabaseFile.FullName)
