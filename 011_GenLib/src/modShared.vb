@@ -37,19 +37,19 @@ Public Module modShared
 
         Dim ScaledRectangle As New System.Drawing.Rectangle
 
-        Dim WidthRatio As New System.Drawing.Rectangle
+        Dim FirstScaledRectangle As New System.Drawing.Rectangle
 
-        Dim WidthTemp As Integer
-        Dim HeightTemp As Integer
+        Dim WidthExcess As Integer
+        Dim HeightExcess As Integer
 
         Dim Ratio As Double
 
 
-        WidthTemp = SourceRectangle.Width - DestinationRectangle.Width
-        HeightTemp = SourceRectangle.Height - DestinationRectangle.Height
+        WidthExcess = SourceRectangle.Width - DestinationRectangle.Width
+        HeightExcess = SourceRectangle.Height - DestinationRectangle.Height
 
         ' The side that exceeds the destination by more decides the ratio.
-        If WidthTemp > HeightTemp Then
+        If WidthExcess > HeightExcess Then
 
             Ratio = SourceRectangle.Width / DestinationRectangle.Width
 
@@ -59,24 +59,24 @@ Public Module modShared
 
         End If
 
-        WidthRatio.Width = CType(SourceRectangle.Width / Ratio, Integer)
-        WidthRatio.Height = CType(SourceRectangle.Height / Ratio, Integer)
+        FirstScaledRectangle.Width = CType(SourceRectangle.Width / Ratio, Integer)
+        FirstScaledRectangle.Height = CType(SourceRectangle.Height / Ratio, Integer)
 
-        WidthTemp = WidthRatio.Width - DestinationRectangle.Width
-        HeightTemp = WidthRatio.Height - DestinationRectangle.Height
+        WidthExcess = FirstScaledRectangle.Width - DestinationRectangle.Width
+        HeightExcess = FirstScaledRectangle.Height - DestinationRectangle.Height
 
-        If WidthTemp > HeightTemp Then
+        If WidthExcess > HeightExcess Then
 
-            Ratio = WidthRatio.Width / DestinationRectangle.Width
+            Ratio = FirstScaledRectangle.Width / DestinationRectangle.Width
 
         Else
 
-            Ratio = WidthRatio.Height / DestinationRectangle.Height
+            Ratio = FirstScaledRectangle.Height / DestinationRectangle.Height
 
         End If
 
-        ScaledRectangle.Width = CType(WidthRatio.Width / Ratio, Integer)
-        ScaledRectangle.Height = CType(WidthRatio.Height / Ratio, Integer)
+        ScaledRectangle.Width = CType(FirstScaledRectangle.Width / Ratio, Integer)
+        ScaledRectangle.Height = CType(FirstScaledRectangle.Height / Ratio, Integer)
 
         Return ScaledRectangle
 
