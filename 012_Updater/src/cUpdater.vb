@@ -190,7 +190,7 @@ Public Class cUpdater
 
     Private Sub KillStartexe()
         Try
-            Dim localProcess As New Process()
+            Dim localProcess As Process
             For Each localProcess In Process.GetProcessesByName("start")
                 If localProcess.MainWindowTitle.Trim() = "" Then
                     Try
