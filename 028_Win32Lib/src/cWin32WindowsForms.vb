@@ -23,7 +23,7 @@ Public Class cWin32WindowsForms
     Public Sub SetFocus(ByVal strAppName As String, ByVal timeout As Integer, ByVal errorsAllowed As Integer, ByVal ErrorSleepDuration As Integer)
 
         ' Started once and never reset, so the timeout also covers time spent in error retries.
-        Dim timer As Date = Date.Now
+        Dim startTime As Date = Date.Now
         Dim errors As Integer = 0
 
         Do
@@ -35,7 +35,7 @@ Public Class cWin32WindowsForms
 
                     System.Threading.Thread.Sleep(50)
 
-                    If Date.Now.Subtract(timer).TotalMilliseconds > timeout Then
+                    If Date.Now.Subtract(startTime).TotalMilliseconds > timeout Then
                         MsgBox("Timeout")
                         Exit Sub
 
