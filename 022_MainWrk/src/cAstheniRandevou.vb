@@ -195,7 +195,7 @@ Public Class cAstheniRandevou
         ' Affects every patient's rows, not only this object's. Only rows still at Katastasi 0
         ' whose start has passed and that have AutoKatastasi set move to 1, so running it again
         ' changes nothing new.
-        strSQL = "UPDATE AsthenwnRandevou SET Katastasi=" & 1 & ", LastModificationTime=" & ObjDB.DBFace.GetDateSQLChar & DataWrk.DataFunctions.getMySQLDateAndTime(LastModificationTime) & ObjDB.DBFace.GetDateSQLChar & " WHERE Enarksi < '" & objDateFuncs.GetAmericanDateAndTime(Now) & "' AND AutoKatastasi=" & ObjDB.DBFace.GetBool(True) & " AND Katastasi=" & 0
+        strSQL = "UPDATE AsthenwnRandevou SET Katastasi=" & KatastasiRandevou.Checked & ", LastModificationTime=" & ObjDB.DBFace.GetDateSQLChar & DataWrk.DataFunctions.getMySQLDateAndTime(LastModificationTime) & ObjDB.DBFace.GetDateSQLChar & " WHERE Enarksi < '" & objDateFuncs.GetAmericanDateAndTime(Now) & "' AND AutoKatastasi=" & ObjDB.DBFace.GetBool(True) & " AND Katastasi=" & KatastasiRandevou.UnChecked
         ExecuteSQL(strSQL)
     End Sub
     Public Sub DeleteAutoDelete()
@@ -256,7 +256,7 @@ Public Class cAstheniRandevou
         Dim strStatus As String
         ' MIN over no matching rows still returns one row holding NULL, so Read always succeeds
         ' here.
-        Dim strSQL As String = "SELECT MIN(Enarksi) as MIN_Enarksi FROM AsthenwnRandevou WHERE IDAstheni = '" & DataWrk.DataFunctions.GetStrForSQL(IDAstheni) & "' AND Katastasi=" & 1
+        Dim strSQL As String = "SELECT MIN(Enarksi) as MIN_Enarksi FROM AsthenwnRandevou WHERE IDAstheni = '" & DataWrk.DataFunctions.GetStrForSQL(IDAstheni) & "' AND Katastasi=" & KatastasiRandevou.Checked
         Try
             dr = ObjDB.GetDataReader(strSQL)
             dr.Read()
