@@ -162,7 +162,7 @@ Public Class cEpixirisi
         Dim strSQL As String
 
         strSQL = "INSERT INTO Members(MemberID,MemberType,HostID,HostType) VALUES (" + _
-                strMemberID + "," + CStr(enumHost) + "," + ID + "," + "3" + ")"
+                strMemberID + "," + CStr(enumHost) + "," + ID + "," + CStr(modEnums.Hosts.Epixirisi) + ")"
 
         objDB.ExecuteSQL(strSQL)
 
