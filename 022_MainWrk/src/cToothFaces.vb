@@ -154,8 +154,7 @@ Public Class cToothFaces
     ''' look darker.
     ''' </summary>
     Public Sub FillPathPanw()
-        Dim Color1 As Color = New Color
-        Color1 = Color.FromArgb(110, Color.GreenYellow.R, Color.GreenYellow.G, Color.GreenYellow.B)
+        Dim Color1 As Color = Color.FromArgb(110, Color.GreenYellow.R, Color.GreenYellow.G, Color.GreenYellow.B)
 
         Using Brush1 As New SolidBrush(Color1)
             mGraphics.FillPath(Brush1, mPathPanw)
@@ -163,8 +162,7 @@ Public Class cToothFaces
     End Sub
 
     Public Sub FillPathKatw()
-        Dim Color1 As Color = New Color
-        Color1 = Color.FromArgb(110, Color.GreenYellow.R, Color.GreenYellow.G, Color.GreenYellow.B)
+        Dim Color1 As Color = Color.FromArgb(110, Color.GreenYellow.R, Color.GreenYellow.G, Color.GreenYellow.B)
 
         Using Brush1 As New SolidBrush(Color1)
             mGraphics.FillPath(Brush1, mPathKatw)
@@ -172,8 +170,7 @@ Public Class cToothFaces
     End Sub
 
     Public Sub FillPathAristera()
-        Dim Color1 As Color = New Color
-        Color1 = Color.FromArgb(110, Color.GreenYellow.R, Color.GreenYellow.G, Color.GreenYellow.B)
+        Dim Color1 As Color = Color.FromArgb(110, Color.GreenYellow.R, Color.GreenYellow.G, Color.GreenYellow.B)
         Using Brush1 As New SolidBrush(Color1)
             mGraphics.FillPath(Brush1, mPathAristera)
         End Using
@@ -181,24 +178,21 @@ Public Class cToothFaces
 
 
     Public Sub FillPathDeksia()
-        Dim Color1 As Color = New Color
-        Color1 = Color.FromArgb(110, Color.GreenYellow.R, Color.GreenYellow.G, Color.GreenYellow.B)
+        Dim Color1 As Color = Color.FromArgb(110, Color.GreenYellow.R, Color.GreenYellow.G, Color.GreenYellow.B)
         Using Brush1 As New SolidBrush(Color1)
             mGraphics.FillPath(Brush1, mPathDeksia)
         End Using
     End Sub
 
     Public Sub FillPathKentroA()
-        Dim Color1 As Color = New Color
-        Color1 = Color.FromArgb(110, Color.GreenYellow.R, Color.GreenYellow.G, Color.GreenYellow.B)
+        Dim Color1 As Color = Color.FromArgb(110, Color.GreenYellow.R, Color.GreenYellow.G, Color.GreenYellow.B)
         Using Brush1 As New SolidBrush(Color1)
             mGraphics.FillPath(Brush1, mPathKentroA)
         End Using
     End Sub
 
     Public Sub FillPathKentroD()
-        Dim Color1 As Color = New Color
-        Color1 = Color.FromArgb(110, Color.GreenYellow.R, Color.GreenYellow.G, Color.GreenYellow.B)
+        Dim Color1 As Color = Color.FromArgb(110, Color.GreenYellow.R, Color.GreenYellow.G, Color.GreenYellow.B)
         Using Brush1 As New SolidBrush(Color1)
             mGraphics.FillPath(Brush1, mPathKentroD)
         End Using
