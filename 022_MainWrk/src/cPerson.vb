@@ -449,13 +449,13 @@ Public Class cPerson
             ' mPhoto, so PhotoBLOB still returns the previous bytes.
             imgPhoto = value
             If Not value Is Nothing Then
-                Dim m As New MemoryStream
-                value.Save(m, System.Drawing.Imaging.ImageFormat.Jpeg)
-                Dim bm As New Bitmap(m)
+                Dim jpegStream As New MemoryStream
+                value.Save(jpegStream, System.Drawing.Imaging.ImageFormat.Jpeg)
+                Dim jpegBitmap As New Bitmap(jpegStream)
                 mPhoto = New MemoryStream
-                bPhoto.Serialize(mPhoto, bm)
-                bm.Dispose()
-                m.Dispose()
+                bPhoto.Serialize(mPhoto, jpegBitmap)
+                jpegBitmap.Dispose()
+                jpegStream.Dispose()
             End If
         End Set
     End Property
