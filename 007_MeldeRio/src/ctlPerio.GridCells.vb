@@ -27,7 +27,7 @@ Partial Public Class ctlPerio
     ''' run backwards, so record 0 is tooth 32 and record 15 is tooth 17.
     ''' </summary>
     Public Function GetToothObject(ByVal RecordIndex As Integer, ByVal ColumnName As String) As cTooth
-        Dim ToothObj As New cTooth
+        Dim ToothObj As cTooth
         If ColumnName.Contains("_ANW_") Then
             ToothObj = PubToothCollection.GetToothFromUniversalNumber(CStr(RecordIndex + 1))
         Else
@@ -40,7 +40,6 @@ Partial Public Class ctlPerio
     ''' together.
     ''' </summary>
     Public Function GetUniversalNumberFromRow(ByVal RecordIndex As Integer, ByVal ColumnName As String) As Integer
-        Dim ToothObj As New cTooth
         If ColumnName.Contains("_ANW") Then
             Return RecordIndex + 1
         Else
@@ -104,37 +103,37 @@ Partial Public Class ctlPerio
         Dim getPainterFld As FieldInfo = GetType(VGridControlBase).GetField("painter", BindingFlags.Instance Or BindingFlags.NonPublic)
         Dim painter As VGridPainter = TryCast(getPainterFld.GetValue(sender), VGridPainter)
         painter.PaintStyle.DrawRowHeaderCellBackground(e)
-        Dim s As String
+        Dim sCaption As String
         ' The caption comes from the row name prefix. Rows with any other prefix get an empty
         ' caption.
         If e.Row.Name.StartsWith("RECESSION_") Then
-            s = rm.GetString("PER_RECESSION")
+            sCaption = rm.GetString("PER_RECESSION")
         ElseIf e.Row.Name.StartsWith("PD_") Then
-            s = rm.GetString("PER_PD")
+            sCaption = rm.GetString("PER_PD")
         ElseIf e.Row.Name.StartsWith("AUTOCAL_") Then
-            s = rm.GetString("PER_AUTOCAL")
+            sCaption = rm.GetString("PER_AUTOCAL")
         ElseIf e.Row.Name.StartsWith("FURC_") Then
-            s = rm.GetString("PERIO_FURCATION")
+            sCaption = rm.GetString("PERIO_FURCATION")
         ElseIf e.Row.Name.StartsWith("MOBILITY_") Then
-            s = rm.GetString("PERIO_MOBILITY")
+            sCaption = rm.GetString("PERIO_MOBILITY")
         ElseIf e.Row.Name.StartsWith("DIAGNWSI_") Then
-            s = rm.GetString("PERIO_DIAGNWSI")
+            sCaption = rm.GetString("PERIO_DIAGNWSI")
         ElseIf e.Row.Name.StartsWith("PROGNWSI_") Then
-            s = rm.GetString("PERIO_PROGNWSI")
+            sCaption = rm.GetString("PERIO_PROGNWSI")
         Else
-            s = ""
+            sCaption = ""
         End If
-        Dim textSize As SizeF = New SizeF
+        Dim textSize As SizeF
         Dim f As Font
 
         Dim mesoRwp As Integer
         f = e.Appearance.GetFont
-        textSize = e.Graphics.MeasureString(s, f)
+        textSize = e.Graphics.MeasureString(sCaption, f)
         ' The caption is right-aligned within the header width. For example, a width of 120 and
         ' text 45 wide give an offset of 75 from the indent.
         mesoRwp = CInt(VPerioGrid.RowHeaderWidth - textSize.Width)
 
-        e.Appearance.DrawString(e.Cache, s, New Rectangle(e.Row.HeaderInfo.IndentBounds.X + mesoRwp, e.Bounds.Top, CInt(textSize.Width), e.Bounds.Height), e.Appearance.TextOptions.GetStringFormat)
+        e.Appearance.DrawString(e.Cache, sCaption, New Rectangle(e.Row.HeaderInfo.IndentBounds.X + mesoRwp, e.Bounds.Top, CInt(textSize.Width), e.Bounds.Height), e.Appearance.TextOptions.GetStringFormat)
         ' Setting Handled stops the grid from drawing its own caption over this one.
         e.Handled = True
     End Sub
