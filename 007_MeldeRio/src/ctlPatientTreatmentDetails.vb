@@ -318,7 +318,6 @@ Public Class ctlPatientTreatmentDetails
         Dim myBitmap As Bitmap
         Dim myGraphics As Graphics
 
-        myBitmap = New Bitmap(picToothFaces.Width + 1, picToothFaces.Height + 1)
         myBitmap = New Bitmap(picToothFaces.Width, picToothFaces.Height)
         picToothFaces.Image = myBitmap
         myGraphics = Graphics.FromImage(myBitmap)
