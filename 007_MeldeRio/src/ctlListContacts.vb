@@ -413,15 +413,15 @@ Public Class ctlListContacts
             opts.ShowGridLines = True
             ' Text mode exports the displayed cell text rather than the raw values.
             opts.TextExportMode = DevExpress.XtraPrinting.TextExportMode.Text
-            Dim s As New SaveFileDialog
-            s.FileName = "Contacts.xls"
-            If s.ShowDialog() = DialogResult.OK Then
+            Dim sfdXls As New SaveFileDialog
+            sfdXls.FileName = "Contacts.xls"
+            If sfdXls.ShowDialog() = DialogResult.OK Then
                 ' A blank file name is skipped so no export is attempted.
-                If s.FileName.Trim <> "" Then
-                    GridViewListContacts.ExportToXls(s.FileName, opts)
+                If sfdXls.FileName.Trim <> "" Then
+                    GridViewListContacts.ExportToXls(sfdXls.FileName, opts)
                 End If
             End If
-            s.Dispose()
+            sfdXls.Dispose()
             opts = Nothing
 
         Catch ex As Exception
