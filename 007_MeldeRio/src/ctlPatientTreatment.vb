@@ -287,9 +287,9 @@ Public Class ctlPatientTreatment
         Dim PatTreatRow As dsPatientTreatment.PatientTreatmentRow
         PatTreatRow = CType(drv, dsPatientTreatment.PatientTreatmentRow)
         Select Case PatTreatRow.TreatmentCategory
-            Case 0 : e.Appearance.ForeColor = Color.Blue
-            Case 1 : e.Appearance.ForeColor = Color.Red
-            Case 2 : e.Appearance.ForeColor = Color.Green
+            Case TreatmentCategory.ExistingTreatment : e.Appearance.ForeColor = Color.Blue
+            Case TreatmentCategory.RecommendedTreatment : e.Appearance.ForeColor = Color.Red
+            Case TreatmentCategory.OtherDoctorTreatment : e.Appearance.ForeColor = Color.Green
         End Select
     End Sub
     Private Sub GridViewTreat_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridViewTreat.DoubleClick
