@@ -774,11 +774,11 @@ Public Class ReportListAstheneis
 
     Private Sub lblFylo_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles lblFylo.BeforePrint
         Select Case CInt(Report.GetCurrentColumnValue("Fylo"))
-            Case 0
+            Case Fylo.Hidden
                 lblFylo.Text = rm.GetString("WITHOUT_SELECTION")
-            Case 2
+            Case Fylo.Male
                 lblFylo.Text = rm.GetString("MALE")
-            Case 1
+            Case Fylo.Female
                 lblFylo.Text = rm.GetString("FEMALE")
         End Select
     End Sub
