@@ -7,12 +7,12 @@ Public Class frmBackup
     ''' With no destination shown, the folder picker opens instead and the click ends. The user must
     ''' press Create again.
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As System.Object, _
+    Private Sub cmdCreateBackup_Click(ByVal sender As System.Object, _
             ByVal e As System.EventArgs) Handles cmdCreateBackup.Click
 
         Try
             If txtSelectedPath.Text.Trim = "" Then
-                Button1_Click(sender, e)
+                cmdChooseDestination_Click(sender, e)
                 Exit Sub
             End If
             If File.Exists(System.IO.Path.Combine(FolderBrowserDialog1.SelectedPath, "DBackup.zip")) Then
@@ -21,7 +21,7 @@ Public Class frmBackup
                                    rm.GetString("BACKUP"), _
                                    MessageBoxButtons.YesNo, _
                                    MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
-                    Button1_Click(sender, e)
+                    cmdChooseDestination_Click(sender, e)
                     Exit Sub
                 End If
             End If
@@ -89,7 +89,7 @@ Public Class frmBackup
         End Try
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, _
+    Private Sub cmdChooseDestination_Click(ByVal sender As System.Object, _
         ByVal e As System.EventArgs) Handles cmdChooseDestination.Click
 
         Try
