@@ -1,7 +1,7 @@
 Public Class ctlYesNoLabelDateMemo
 
 
-    Private Sub DateEdit1_EditValueChanged(sender As Object, e As System.EventArgs) Handles DateEditMain.EditValueChanged
+    Private Sub DateEditMain_EditValueChanged(sender As Object, e As System.EventArgs) Handles DateEditMain.EditValueChanged
         Highlighted = ShouldHighlightControl()
         NotifyParentForDataChanged(Me, e)
     End Sub
