@@ -151,14 +151,14 @@ Public Class frmAstheniRandevouOptions
 
 
     Private Sub frmAstheniRandevouOptions_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        Dim intAn As MsgBoxStyle
-        intAn = MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2
+        Dim MsgStyle As MsgBoxStyle
+        MsgStyle = MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2
 
 
         If Me.DataSaved = False Then
             ' Yes lets the window close without saving. No cancels the close and keeps the window
             ' open.
-            Select Case MsgBox(rm.GetString("Q_SAVE_CLOSE_WINDOW"), intAn, PubAppName)
+            Select Case MsgBox(rm.GetString("Q_SAVE_CLOSE_WINDOW"), MsgStyle, PubAppName)
                 Case MsgBoxResult.Yes
                     e.Cancel = False
 
