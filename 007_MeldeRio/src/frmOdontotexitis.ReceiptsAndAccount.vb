@@ -700,7 +700,7 @@ Partial Public Class frmOdontotexitis
         lblPerTil4.Text = rm.GetString("FAX")
     End Sub
 
-    Private Sub frmPromitheftis_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmOdontotexitis_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The form is added to PubFormsCollection on Load and removed on Closed. Keep the two
         ' steps paired.
         PubObjFrm.LoadFormPosition(Me)

@@ -157,7 +157,7 @@ Public Class frmPromitheftiXrewseis
     End Sub
 
 
-    Private Sub frmPromitheftisParagelia_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub frmPromitheftiXrewseis_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Yes lets the close go ahead without saving and No cancels it. DefaultButton2 makes No
         ' the default answer.
         Dim msgStyles As MsgBoxStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2

@@ -254,7 +254,7 @@ Public Class frmReportListAstheniRandevouX
             Me.dateEws.Enabled = True
         End If
     End Sub
-    Private Sub frmReportListAsthenwnRandevouX_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmReportListAstheniRandevouX_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         PrintBarManager.MainMenu.Visible = False
         PubObjFrm.LoadFormPosition(Me)
         LoadOptionsButtons()
@@ -276,7 +276,7 @@ Public Class frmReportListAstheniRandevouX
         My.Settings.frmReportListAsthenwnRandevouXPliri = Me.optPliri.Checked
         My.Settings.frmReportListAsthenwnRandevouPeriod = Me.optPeriod.Checked
     End Sub
-    Private Sub frmReportListAsthenwnRandevouX_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+    Private Sub frmReportListAstheniRandevouX_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         PubObjFrm.SaveFormPosition(Me)
     End Sub
     Private Sub Report_DetailBeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Report.DetailBeforePrint

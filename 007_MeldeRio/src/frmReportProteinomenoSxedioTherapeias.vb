@@ -354,7 +354,7 @@ Public Class frmReportProteinomenoSxedioTherapeias
         PubObjFrm.SaveSettings()
     End Sub
 
-    Private Sub frmReportAsthenisLogTreatX_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
+    Private Sub frmReportProteinomenoSxedioTherapeias_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
         PubObjFrm.SaveFormPosition(CType(Me, Form))
     End Sub
 
