@@ -205,10 +205,10 @@ Public Class frmPatientTreatment
 
         ' The same tooth objects are shared by both combos. Entries with an empty description are
         ' skipped.
-        For Each tool As MainWrk.cTooth In listInternational
-            If tool.ToothDescription <> "" Then
-                cboGefyraApo.Items.Add(tool)
-                cboGefyraEws.Items.Add(tool)
+        For Each tooth As MainWrk.cTooth In listInternational
+            If tooth.ToothDescription <> "" Then
+                cboGefyraApo.Items.Add(tooth)
+                cboGefyraEws.Items.Add(tooth)
             End If
         Next
         cboGefyraEws.EndUpdate()
