@@ -62,28 +62,9 @@ Public Class PatientCardTests
             Dim ctlTreatments As Control = s.OnUI(Function() MeldeRioSession.Named(Of Control)(frm, "GridCtlTreat"))
             s.OnUI(Sub() MeldeRioSession.Named(Of TabControl)(frm, "TabControl1").SelectedTab = MeldeRioSession.Named(Of TabPage)(frm, "TabPage6"))
             Assert.True(s.WaitFor(Function() MeldeRioSession.RowOf(ctlTreatments, "Απονεύρωση") IsNot Nothing), "no row shows the description " & String.Join(" | ", s.Errors))
-            Assert.Empty(s.Errors)
-        End Using
-    End Sub
-
-    ' A click on a treatment's own row, not on its group, picks the treatment without an error.
-    <Fact>
-    Public Sub AClickOnATreatmentsRowInTheCardsTreatmentsTabRaisesNoError()
-        Dim objAsthenis As MainWrk.cAsthenis = db.NewPatient("Επιλογής Θεραπείας")
-        Dim objWork As New MainWrk.cTreatmentWork(db.objDB) With {.Description = "Όψη Πορσελάνης", .DesignStyle = "0", .Price = "10", .XrwmaYparxousa = "0", .XrwmaPlano = "0", .XrwmaAllou = "0",
-            .TransparentGemismatos = "0", .TransparentPerigrammatos = "0", .SxedioBrushDashColor = "0", .YparxousaBrushDashColor = "0", .AllouBrushDashColor = "0",
-            .SxedioPerigrammaColor = "0", .YparxousaPerigrammaColor = "0", .AllouPerigrammaColor = "0", .BrushDashColorTrancparency = "0"}
-        objWork.Prosthiki()
-        Dim objTreatment As New MainWrk.cPatientTreatment With {.oDB = db.objDB, .PatientID = objAsthenis.ID, .ToothNumber = "11", .TreatmentWork = objWork.ID,
-            .Price = "10", .DateAdded = Now, .Notes = "", .Xrwma = "", .GefyraApo = "-1", .GefyraEws = "-1", .z_order = "1"}
-        objTreatment.Insert()
-        Using s As New MeldeRioSession(db, Sub() PubObjNINI.Configs("Settings").Set("LoadPatientListOnStartup", False))
-            Dim frm As frmAsthenis = MeldeRioSession.ShowPatient(s, "Επιλογής Θεραπείας")
-            Dim ctlTreatments As Control = s.OnUI(Function() MeldeRioSession.Named(Of Control)(frm, "GridCtlTreat"))
-            s.OnUI(Sub() MeldeRioSession.Named(Of TabControl)(frm, "TabControl1").SelectedTab = MeldeRioSession.Named(Of TabPage)(frm, "TabPage6"))
-            Assert.True(s.WaitFor(Function() MeldeRioSession.RowOf(ctlTreatments, "Όψη Πορσελάνης") IsNot Nothing), "no row shows the description " & String.Join(" | ", s.Errors))
+            ' A click on the treatment's own row, not on its group, picks it without an error.
             s.OnUI(Sub()
-                       Dim objRow As DataGridViewRow = MeldeRioSession.RowOf(ctlTreatments, "Όψη Πορσελάνης")
+                       Dim objRow As DataGridViewRow = MeldeRioSession.RowOf(ctlTreatments, "Απονεύρωση")
                        GetType(DataGridView).GetMethod("OnCellMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
                            Invoke(objRow.DataGridView, {New DataGridViewCellMouseEventArgs(0, objRow.Index, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
                    End Sub)

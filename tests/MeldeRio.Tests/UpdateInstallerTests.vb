@@ -16,21 +16,7 @@ Public Class UpdateInstallerTests
         Directory.CreateDirectory(Path.Combine(install, "1.0.0.0"))
         File.WriteAllText(Path.Combine(install, "Start.xms"), "<?xml version=""1.0"" encoding=""utf-8""?><root><Run><Directory EXEPath=""1.0.0.0"" EXEFilename=""MeldeRio.exe"" /></Run></root>")
 
-        Dim exe As String = New Uri(Assembly.Load("UpdateInstaller").CodeBase).LocalPath
-        Dim args As String = String.Format("/lang en-US /sourcepath ""{0}"" /destinationpath ""{1}"" /newversion 2.0.0.0 /assemblyname MeldeRio.exe",
-                                           source, Path.Combine(install, "2.0.0.0"))
-        Dim info As New ProcessStartInfo With {.UseShellExecute = False}
-        If Type.GetType("Mono.Runtime") IsNot Nothing Then
-            info.FileName = "mono"
-            info.Arguments = """" & exe & """ " & args
-        Else
-            info.FileName = exe
-            info.Arguments = args
-        End If
-        Using p As Process = Process.Start(info)
-            Assert.True(p.WaitForExit(60000))
-            Assert.Equal(0, p.ExitCode)
-        End Using
+        Assert.Equal(0, RunInstaller(source, Path.Combine(install, "2.0.0.0")))
 
         Assert.Equal("new build", File.ReadAllText(Path.Combine(install, "2.0.0.0", "MeldeRio.exe")))
         Assert.True(File.Exists(Path.Combine(install, "2.0.0.0", "Data", "Eortologio.el.xml")))
@@ -47,9 +33,16 @@ Public Class UpdateInstallerTests
     Public Sub AMissingNewVersionFolderEndsWithTheErrorCode()
         Dim root As String = Path.Combine(Path.GetTempPath(), "inst-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(Path.Combine(root, "Install"))
+        ' Compared on the low byte, the whole status that a Unix process returns.
+        Assert.Equal(-1 And &HFF, RunInstaller(Path.Combine(root, "Update", "2.0.0.0"), Path.Combine(root, "Install", "2.0.0.0")) And &HFF)
+        Directory.Delete(root, True)
+    End Sub
+
+    ' Runs UpdateInstaller.exe for version 2.0.0.0 of MeldeRio.exe and returns its exit code.
+    Private Function RunInstaller(source As String, destination As String) As Integer
         Dim exe As String = New Uri(Assembly.Load("UpdateInstaller").CodeBase).LocalPath
         Dim args As String = String.Format("/lang en-US /sourcepath ""{0}"" /destinationpath ""{1}"" /newversion 2.0.0.0 /assemblyname MeldeRio.exe",
-                                           Path.Combine(root, "Update", "2.0.0.0"), Path.Combine(root, "Install", "2.0.0.0"))
+                                           source, destination)
         Dim info As New ProcessStartInfo With {.UseShellExecute = False}
         If Type.GetType("Mono.Runtime") IsNot Nothing Then
             info.FileName = "mono"
@@ -60,9 +53,7 @@ Public Class UpdateInstallerTests
         End If
         Using p As Process = Process.Start(info)
             Assert.True(p.WaitForExit(60000))
-            ' Compared on the low byte, the whole status that a Unix process returns.
-            Assert.Equal(-1 And &HFF, p.ExitCode And &HFF)
+            Return p.ExitCode
         End Using
-        Directory.Delete(root, True)
-    End Sub
+    End Function
 End Class
