@@ -634,54 +634,54 @@ Partial Public Class frmMain
                             prc.StartInfo.Arguments = String.Format("/lang {0} /timeout 180000 /showmarquee", Thread.CurrentThread.CurrentUICulture.Name)
                             prc.Start()
                             Try
-                            Dim oColAstheneis As cColAstheneis = New cColAstheneis
-                            oColAstheneis.oDB = PubObjDB
-                            Dim objDT As DataTable
-                            ' Only a role whose EsodaEksoda right is CANNOT_VIEW_ACCESS_RIGHT gets
-                            ' the False variant of the mail-merge query. Every other right level
-                            ' gets True.
-                            If PubActiveUserRole.EsodaEksoda = cUserRole.EsodaEksodaRights.CANNOT_VIEW_ACCESS_RIGHT Then
+                                Dim oColAstheneis As cColAstheneis = New cColAstheneis
+                                oColAstheneis.oDB = PubObjDB
+                                Dim objDT As DataTable
+                                ' Only a role whose EsodaEksoda right is CANNOT_VIEW_ACCESS_RIGHT gets
+                                ' the False variant of the mail-merge query. Every other right level
+                                ' gets True.
+                                If PubActiveUserRole.EsodaEksoda = cUserRole.EsodaEksodaRights.CANNOT_VIEW_ACCESS_RIGHT Then
 
-                                objDT = oColAstheneis.GetAstheneisMailMerge(False)
+                                    objDT = oColAstheneis.GetAstheneisMailMerge(False)
 
-                            Else
+                                Else
 
-                                objDT = oColAstheneis.GetAstheneisMailMerge(True)
-                            End If
-                            'Create column names equivalents
-                            Dim columsTranslation As New Generic.Dictionary(Of String, String)
-                            columsTranslation.Add("Onoma", "FirstName")
-                            columsTranslation.Add("Eponimo", "LastName")
-                            columsTranslation.Add("Patronimo", "MiddleName")
-                            columsTranslation.Add("Dieftinsi", "Address")
-                            columsTranslation.Add("NomosPerioxi", "StateOrRegion")
-                            columsTranslation.Add("Poli", "City")
-                            columsTranslation.Add("TK", "PostalCode")
-                            columsTranslation.Add("Fylo", "Sex")
-                            columsTranslation.Add("Epagelma", "Profession")
-                            columsTranslation.Add("Taftotita", "IdentityNumber")
-                            columsTranslation.Add("Genisi", "BirthDate")
-                            columsTranslation.Add("PerTil1", "PhoneDescription1")
-                            columsTranslation.Add("PerTil2", "PhoneDescription2")
-                            columsTranslation.Add("PerTil3", "PhoneDescription3")
-                            columsTranslation.Add("PerTil4", "PhoneDescription4")
-                            columsTranslation.Add("Til1", "PhoneNumber1")
-                            columsTranslation.Add("Til2", "PhoneNumber2")
-                            columsTranslation.Add("Til3", "PhoneNumber3")
-                            columsTranslation.Add("Til4", "PhoneNumber4")
-                            columsTranslation.Add("Istoselida", "WebPage")
-                            columsTranslation.Add("Sistisas", "Referrer")
-                            columsTranslation.Add("Remind", "Recall")
+                                    objDT = oColAstheneis.GetAstheneisMailMerge(True)
+                                End If
+                                'Create column names equivalents
+                                Dim columsTranslation As New Generic.Dictionary(Of String, String)
+                                columsTranslation.Add("Onoma", "FirstName")
+                                columsTranslation.Add("Eponimo", "LastName")
+                                columsTranslation.Add("Patronimo", "MiddleName")
+                                columsTranslation.Add("Dieftinsi", "Address")
+                                columsTranslation.Add("NomosPerioxi", "StateOrRegion")
+                                columsTranslation.Add("Poli", "City")
+                                columsTranslation.Add("TK", "PostalCode")
+                                columsTranslation.Add("Fylo", "Sex")
+                                columsTranslation.Add("Epagelma", "Profession")
+                                columsTranslation.Add("Taftotita", "IdentityNumber")
+                                columsTranslation.Add("Genisi", "BirthDate")
+                                columsTranslation.Add("PerTil1", "PhoneDescription1")
+                                columsTranslation.Add("PerTil2", "PhoneDescription2")
+                                columsTranslation.Add("PerTil3", "PhoneDescription3")
+                                columsTranslation.Add("PerTil4", "PhoneDescription4")
+                                columsTranslation.Add("Til1", "PhoneNumber1")
+                                columsTranslation.Add("Til2", "PhoneNumber2")
+                                columsTranslation.Add("Til3", "PhoneNumber3")
+                                columsTranslation.Add("Til4", "PhoneNumber4")
+                                columsTranslation.Add("Istoselida", "WebPage")
+                                columsTranslation.Add("Sistisas", "Referrer")
+                                columsTranslation.Add("Remind", "Recall")
 
-                            'convert datatable to csv file
-                            CreateCSVFile(objDT, .FileName, columsTranslation)
+                                'convert datatable to csv file
+                                CreateCSVFile(objDT, .FileName, columsTranslation)
 
                             Finally
-                            'kill progress bar if not already exited
-                            If Not prc.HasExited Then
-                                prc.Kill()
-                            End If
-                            prc.Dispose()
+                                'kill progress bar if not already exited
+                                If Not prc.HasExited Then
+                                    prc.Kill()
+                                End If
+                                prc.Dispose()
                             End Try
                             ' Focus is brought back to the main window, away from the external
                             ' progress process, before the completion message is shown.

@@ -20,7 +20,7 @@ Public Module modShared
 
         ' Date.Parse reads the day before the month and throws FormatException if the text is not
         ' a date.
-        Dim dt As Date = Date.Parse(strDate, New System.Globalization.CultureInfo("vi-VN"))
+        Dim dt As Date = Date.Parse(strDate, New System.Globalization.CultureInfo("el-GR"))
         ' Month and day are written without leading zeros, and the year is written in full.
         Return dt.Month & Slash & dt.Day & Slash & dt.Year
     End Function

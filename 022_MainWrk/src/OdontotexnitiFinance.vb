@@ -34,12 +34,12 @@ Public Class cOdontotexnitiParageliaParalavi
     End Sub
 
     Public Sub Delete(ByVal strID As String) Implements IObjectDataWorks.Delete
-        Dim strSQL As String = "DELETE FROM OdontotexnitiParageliesParalave WHERE ID = " & Decimal.Parse(strID, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture).ToString(System.Globalization.CultureInfo.InvariantCulture)
+        Dim strSQL As String = "DELETE FROM OdontotexnitiParageliesParalave WHERE ID = " & SqlId(strID)
         ExecuteSQL(strSQL)
     End Sub
 
     Public Sub LoadObjectWithData(ByVal strID As String) Implements IObjectDataWorks.LoadObjectWithData
-        Dim strSQL As String = "SELECT * FROM OdontotexnitiParageliesParalave WHERE ID = " & Decimal.Parse(strID, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture).ToString(System.Globalization.CultureInfo.InvariantCulture)
+        Dim strSQL As String = "SELECT * FROM OdontotexnitiParageliesParalave WHERE ID = " & SqlId(strID)
         Dim dtrData As IDataReader
         Try
             dtrData = objDB.GetDataReader(strSQL, Nothing)
@@ -94,8 +94,12 @@ Public Class cOdontotexnitiParageliaParalavi
         End Try
     End Sub
 
+    Private Shared Function SqlId(ByVal Value As String) As String
+        Return Long.Parse(Value, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture).ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
+
     Public Function Sum(ByVal blnEgineParalavi As Boolean, ByVal strIDPromithefti As String) As String
-        Dim strSQL As String = "SELECT SUM(Synolo) FROM OdontotexnitiParageliesParalave WHERE IDPromithefti = " & Decimal.Parse(strIDPromithefti, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture).ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND EgineParalavi = " & objDB.DBFace.GetBool(blnEgineParalavi)
+        Dim strSQL As String = "SELECT SUM(Synolo) FROM OdontotexnitiParageliesParalave WHERE IDPromithefti = " & SqlId(strIDPromithefti) & " AND EgineParalavi = " & objDB.DBFace.GetBool(blnEgineParalavi)
         Dim dtrData As IDataReader
         Dim strSum As String
         Try
@@ -146,12 +150,12 @@ Public Class cOdontotexnitiPlirwmi
     End Sub
 
     Public Sub Delete(ByVal strID As String) Implements IObjectDataWorks.Delete
-        Dim strSQL As String = "DELETE FROM OdontotexnitiPlirwmes WHERE ID = " & Decimal.Parse(strID, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture).ToString(System.Globalization.CultureInfo.InvariantCulture)
+        Dim strSQL As String = "DELETE FROM OdontotexnitiPlirwmes WHERE ID = " & SqlId(strID)
         ExecuteSQL(strSQL)
     End Sub
 
     Public Sub LoadObjectWithData(ByVal strID As String) Implements IObjectDataWorks.LoadObjectWithData
-        Dim strSQL As String = "SELECT * FROM OdontotexnitiPlirwmes WHERE ID = " & Decimal.Parse(strID, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture).ToString(System.Globalization.CultureInfo.InvariantCulture)
+        Dim strSQL As String = "SELECT * FROM OdontotexnitiPlirwmes WHERE ID = " & SqlId(strID)
         Dim dtrData As IDataReader
         Try
             dtrData = objDB.GetDataReader(strSQL, Nothing)
@@ -176,8 +180,12 @@ Public Class cOdontotexnitiPlirwmi
         End Try
     End Sub
 
+    Private Shared Function SqlId(ByVal Value As String) As String
+        Return Long.Parse(Value, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture).ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
+
     Public Function Sum(ByVal strIDPromithefti As String) As String
-        Dim strSQL As String = "SELECT SUM(Poso) FROM OdontotexnitiPlirwmes WHERE HostID = " & Decimal.Parse(strIDPromithefti, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture).ToString(System.Globalization.CultureInfo.InvariantCulture)
+        Dim strSQL As String = "SELECT SUM(Poso) FROM OdontotexnitiPlirwmes WHERE HostID = " & SqlId(strIDPromithefti)
         Dim dtrData As IDataReader
         Dim strSum As String
         Try

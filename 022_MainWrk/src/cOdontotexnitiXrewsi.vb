@@ -87,7 +87,6 @@ Public Class cOdontotexnitiXrewsi
         Try
             objDR = objDB.GetDataReader(strSQL)
             If objDR.Read() Then
-
                 ID = String.Concat(objDR("ID"))
                 HostID = String.Concat(objDR("HostID"))
                 ParalaviID = String.Concat(objDR("ParalaviID"))

@@ -46,7 +46,7 @@ Public Class cPromitheftis
     Public Sub DiagrafiPromitheftiKaiSxetikwnEgrafwn(ByVal strPromitheftiID As String)
         Dim strSQL(4) As String
         Try
-            strPromitheftiID = Long.Parse(strPromitheftiID, Globalization.NumberStyles.Integer, Globalization.CultureInfo.InvariantCulture).ToString(Globalization.CultureInfo.InvariantCulture)
+            strPromitheftiID = SqlId(strPromitheftiID)
             strSQL(0) = "DELETE FROM PromitheftiPlirwmes WHERE HostID = " & strPromitheftiID
             strSQL(1) = "DELETE FROM PromitheftiXrewseis WHERE HostID = " & strPromitheftiID
             strSQL(2) = "DELETE FROM PromitheftiParageliesParalaves WHERE IDPromithefti = " & strPromitheftiID
@@ -67,11 +67,14 @@ Public Class cPromitheftis
         End Try
     End Sub
 
+    Private Shared Function SqlId(ByVal Value As String) As String
+        Return Long.Parse(Value, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture).ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
+
     Public Sub LipsiStixeiwn(ByVal strID As String)
         Dim objDataReader As IDataReader = Nothing
         Dim strSQL As String
-        strID = Long.Parse(strID, Globalization.NumberStyles.Integer, Globalization.CultureInfo.InvariantCulture).ToString(Globalization.CultureInfo.InvariantCulture)
-        strSQL = "SELECT * FROM Promitheftes WHERE ID = " & strID
+        strSQL = "SELECT * FROM Promitheftes WHERE ID = " & SqlId(strID)
         Try
             objDataReader = objDB.GetDataReader(strSQL)
             objDataReader.Read()
