@@ -237,8 +237,10 @@ Public Class MeldeRioSession
             Next
             objUICulture = Thread.CurrentThread.CurrentUICulture
             objCulture = Thread.CurrentThread.CurrentCulture
-            ctlUI = New Control
-            ctlUI.CreateControl()
+            ' Published only once its handle exists: objAtStart invokes on it from the test's thread.
+            Dim ctlStartUI As New Control
+            ctlStartUI.CreateControl()
+            Volatile.Write(ctlUI, ctlStartUI)
             If objSettings IsNot Nothing Then objSettings()
             DevExpress.UserSkins.OfficeSkins.Register()
             CallProgram("modMain", "LoadEortologio")
