@@ -53,7 +53,9 @@ Public Class BackupScreensTests
                     s.Click("BarBackup")
                     Assert.True(s.WaitFor(Function() PubFrmBackup IsNot Nothing AndAlso PubFrmBackup.Visible), Said(s))
                     s.Post(Sub() MeldeRioSession.Named(Of Button)(PubFrmBackup, "cmdCreateBackup").PerformClick())
-                    Assert.True(Shown(s, rm.GetString("BACKUP_SUCCESS")), Said(s))
+                    ' The screens show each line of the server's backup and restore output (some
+                    ' 3,000) as it comes, which takes about 15 seconds here, more on a busy machine.
+                    Assert.True(s.WaitFor(Function() s.Messages.Contains(rm.GetString("BACKUP_SUCCESS")), 60), Said(s))
                     Using objZip As New ZipArchive(File.OpenRead(Path.Combine(strFolder, "DBackup.zip")))
                         Assert.Equal({"DataVersion.txt", "Database.fbk", "Eortologio.el.xml", "Eortologio.en.xml", "Settings.xml"},
                                      objZip.Entries.Select(Function(z) z.FullName).OrderBy(Function(n) n, StringComparer.Ordinal).ToArray())
@@ -86,13 +88,13 @@ Public Class BackupScreensTests
                     dbRestore.objDB.CloseConnection()
                     s.AnswerYes = True
                     s.Post(Sub() MeldeRioSession.Named(Of Button)(PubFrmRestore, "btnRestore").PerformClick())
-                    Assert.True(Shown(s, rm.GetString("RESTORE_SUCCESSFUL")), Said(s))
+                    Assert.True(s.WaitFor(Function() s.Messages.Contains(rm.GetString("RESTORE_SUCCESSFUL")), 60), Said(s))
                     Assert.True(s.WaitFor(Function() PubObjDB.Connection.State = ConnectionState.Open AndAlso New MainWrk.cAsthenis(PubObjDB).LipsiStixeiwn(objAsthenis.ID)))
 
                     ' Restored once more from the same screen, which still names the backup file.
                     s.AnswerYes = True
                     s.Post(Sub() MeldeRioSession.Named(Of Button)(PubFrmRestore, "btnRestore").PerformClick())
-                    Assert.True(s.WaitFor(Function() s.Messages.Where(Function(m) m = rm.GetString("RESTORE_SUCCESSFUL")).Count() = 2), Said(s))
+                    Assert.True(s.WaitFor(Function() s.Messages.Where(Function(m) m = rm.GetString("RESTORE_SUCCESSFUL")).Count() = 2, 60), Said(s))
                     Assert.True(s.WaitFor(Function() PubObjDB.Connection.State = ConnectionState.Open))
                     Assert.Empty(s.Errors)
                 End Using
