@@ -46,11 +46,15 @@ Public Class cCollRecalls
 
         Dim strSQL As String = "SELECT * FROM Recalls WHERE " + _
                                 objDB.DBFace.UseReservedKeywordForSQL("HOST") + _
-                                "=" + CStr(Host) + " AND HostID=" + strHostID
+                                "=" + CStr(Host) + " AND HostID=@HOST_ID"
+        Dim cmd As IDbCommand
 
         Try
 
-            rs = objDB.GetDataReader(strSQL)
+            cmd = objDB.Connection.CreateCommand()
+            cmd.CommandText = strSQL
+            objDB.DBFace.AddParameter(cmd, "@HOST_ID", CLng(strHostID))
+            rs = cmd.ExecuteReader()
 
             With rs
                 Do While .Read
@@ -75,6 +79,7 @@ Public Class cCollRecalls
             Throw ex
         Finally
             If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
+            If cmd IsNot Nothing Then cmd.Dispose()
         End Try
 
     End Sub
