@@ -48,12 +48,6 @@ Public Class cTreatmentWorkBrushCollection
         Me.Add(clsWorkBrush)
 
         clsWorkBrush = New cTreatmentWorkBrush()
-        clsWorkBrush.Description = "Horizontal"
-        clsWorkBrush.ID = TreatmentBrush.Horizontal
-        clsWorkBrush.LoadSampleBrush(New System.Drawing.Drawing2D.HatchBrush(System.Drawing.Drawing2D.HatchStyle.DarkHorizontal, clrWorkBrushSurface, MaIntensive))
-        Me.Add(clsWorkBrush)
-
-        clsWorkBrush = New cTreatmentWorkBrush()
         clsWorkBrush.Description = "BackwardDiagonal"
         clsWorkBrush.ID = TreatmentBrush.BackwardDiagonal
         clsWorkBrush.LoadSampleBrush(New System.Drawing.Drawing2D.HatchBrush(System.Drawing.Drawing2D.HatchStyle.BackwardDiagonal, clrWorkBrushSurface, MaIntensive))

@@ -227,4 +227,13 @@ Public Class MainWrkTests
         ' The recall not yet made (September) does not count.
         Assert.Equal(Format(New Date(2024, 6, 20, 11, 0, 0), "ddd, d MMM yyy, HH:mm"), objRecall.LastRecall(objAsthenis.ID))
     End Sub
+
+    ' The treatment form's pattern list offers each TreatmentBrush once, in the order of its values.
+    <Fact>
+    Public Sub EachTreatmentPatternIsListedOnce()
+        Dim colBrushes As New cTreatmentWorkBrushCollection
+        colBrushes.LoadCollection()
+        Dim arrIDs = [Enum].GetValues(GetType(modEnums.TreatmentBrush)).Cast(Of modEnums.TreatmentBrush)().ToArray()
+        Assert.Equal(arrIDs, colBrushes.Cast(Of cTreatmentWorkBrush)().Select(Function(b) b.ID).ToArray())
+    End Sub
 End Class
