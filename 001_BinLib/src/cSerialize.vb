@@ -36,6 +36,7 @@ Public Class cSerialize
     Public Function DeserializeRectCurv(ByVal Filename As String) As cRectanglesAndCurvesCollection
         Try
             Dim Deserializer As New BinaryFormatter()
+            Deserializer.Binder = New cDrawingBinder
             Dim obj As Object
             Using Source As New FileStream(Filename, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
                 obj = Deserializer.Deserialize(Source)
@@ -51,6 +52,7 @@ Public Class cSerialize
     Public Function DeserializeRectCurvMID(ByVal Filename As String) As cRectanglesAndCurvesCollectionMID
         Try
             Dim Deserializer As New BinaryFormatter()
+            Deserializer.Binder = New cDrawingBinder
             Dim obj As Object
             Using Source As New FileStream(Filename, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
                 obj = Deserializer.Deserialize(Source)

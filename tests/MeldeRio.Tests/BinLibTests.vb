@@ -1,0 +1,67 @@
+Imports System.Drawing
+Imports System.Runtime.Serialization
+
+' The drawing files of 001 (BinLib): the tooth outlines that the treatment chart reads from the
+' Maps folder (the .map files and maps.col), read through 022's cMap and cTreatmentDesigner as the
+' program calls them, and BinLib's own handling of outline sets and point collections.
+Public Class BinLibTests
+
+    ' A plain serializable type that no drawing file holds; Built tells whether a read made one.
+    <Serializable>
+    Public Class NoDrawing
+        Public Shared Built As Boolean
+
+        <OnDeserialized>
+        Private Sub Deserialized(ByVal context As StreamingContext)
+            Built = True
+        End Sub
+    End Class
+
+    ' One outline set with a shape of each kind inside objBox.
+    Private Shared Function Outline(ByVal strName As String, ByVal objBox As Rectangle) As BinLib.cRectanglesAndCurvesCollection
+        Dim objOutline As New BinLib.cRectanglesAndCurvesCollection With {.Name = strName}
+        objOutline.RectanglesCollection.Add(objBox)
+        objOutline.ClosedCurvesCollection.Add(New BinLib.cCurve With {.PointsArray = {objBox.Location, New Point(objBox.Right, objBox.Top), New Point(objBox.Left + objBox.Width \ 2, objBox.Bottom)}, .Tension = 0.5F})
+        objOutline.CurvesCollection.Add(New BinLib.cCurve With {.PointsArray = {objBox.Location, New Point(objBox.Right, objBox.Bottom)}, .Tension = 0.5F})
+        objOutline.LinesCollection.Add(New BinLib.cLine With {.startPoint = New Point(objBox.Left, objBox.Bottom), .endPoint = New Point(objBox.Right, objBox.Top)})
+        objOutline.ArcsCollection.Add(New BinLib.cArc With {.Rectangle = objBox, .Radius = 0, .SweepAngle = 180})
+        objOutline.BlobsCollection.Add(New BinLib.cBlob With {.Bytes = New Byte() {1, 2, 3}, .BytesType = 1})
+        Return objOutline
+    End Function
+
+    Private Shared Function NewFolder() As String
+        Dim strDir As String = Path.Combine(Path.GetTempPath(), "melderio-maps-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(strDir)
+        Return strDir
+    End Function
+
+    ' A tooth's .map file loads into its outline; a file in its place that holds another type is
+    ' refused before that type is made.
+    <Fact>
+    Public Sub AToothMapFileLoadsAndAFileOfAnotherTypeIsRefused()
+        Dim strDir As String = NewFolder()
+        Try
+            Dim objSerialize As New BinLib.cSerialize
+            Dim objOutline As BinLib.cRectanglesAndCurvesCollection = Outline("Whole@11.map", New Rectangle(10, 20, 30, 40))
+            Dim strFile As String = Path.Combine(strDir, "Whole@11.map")
+            objSerialize.SerializeRectCurv(strFile, objOutline)
+
+            Dim objMap As New MainWrk.cMap
+            objMap.FillMe("11", strFile)
+            Dim objExpected As Drawing2D.GraphicsPath = New BinLib.cRectCurvToPath().GetPathFromRectCurv(objOutline)
+            Assert.Equal("11", objMap.ToothNumber)
+            Assert.Equal(objExpected.PointCount, objMap.Path.PointCount)
+            Assert.Equal(objExpected.GetBounds(), objMap.Path.GetBounds())
+
+            Dim strOther As String = Path.Combine(strDir, "Whole@12.map")
+            objSerialize.SerializeObject(strOther, New NoDrawing)
+            NoDrawing.Built = False
+            Assert.Throws(Of SerializationException)(Sub() objMap.FillMe("12", strOther))
+            Assert.Throws(Of SerializationException)(Sub() objSerialize.DeserializeRectCurvMID(strOther))
+            Assert.False(NoDrawing.Built)
+            Assert.Equal("11", objMap.ToothNumber)
+        Finally
+            Directory.Delete(strDir, True)
+        End Try
+    End Sub
+End Class
