@@ -3,6 +3,7 @@ Imports System.Runtime.Serialization.Formatters.Binary
 Public Class cSerialize
     Public Function DeserializeObject() As Col
         Dim Deserializer As New BinaryFormatter()
+        Deserializer.Binder = New cDrawingBinder
         Dim AR As Col
         Dim Source As New FileStream("MyFile.bin", FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
         Try
@@ -79,6 +80,7 @@ Public Class cSerialize
     Public Function DeserializeObject(ByVal Filename As String) As Object
         Try
             Dim Deserializer As New BinaryFormatter()
+            Deserializer.Binder = New cDrawingBinder
             Dim obj As Object
             Using Source As New FileStream(Filename, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
                 obj = Deserializer.Deserialize(Source)

@@ -64,4 +64,42 @@ Public Class BinLibTests
             Directory.Delete(strDir, True)
         End Try
     End Sub
+
+    ' The chart loads the outlines of all 32 teeth from maps.col; a maps.col that holds another
+    ' type is refused before that type is made.
+    <Fact>
+    Public Sub TheChartLoadsMapsColAndRefusesAFileOfAnotherType()
+        Dim strDir As String = NewFolder()
+        Try
+            Dim objSerialize As New BinLib.cSerialize
+            Dim objAll As New BinLib.cCollOfRectCurvColl
+            For Each intTooth As Integer In {18, 17, 16, 15, 14, 13, 12, 11, 21, 22, 23, 24, 25, 26, 27, 28}
+                objAll.Add(Outline("Whole@" & intTooth & ".map", New Rectangle(50 * (intTooth Mod 10) + 400 * (intTooth \ 10 - 1), 30, 40, 100)))
+                objAll.Add(Outline("Whole@" & (intTooth + 20) & ".map", New Rectangle(50 * (intTooth Mod 10) + 400 * (intTooth \ 10 - 1), 200, 40, 100)))
+            Next
+            objSerialize.SerializeObject(Path.Combine(strDir, "maps.col"), objAll)
+            BinLib.cShared.HashLoaded = False
+            BinLib.cShared.HashRectCurv.Clear()
+
+            Dim objTreat As New MainWrk.cTreatmentDesigner(Nothing) With {.MapsPath = strDir}
+            objTreat.LoadAllWhole()
+            Assert.Equal(32, BinLib.cShared.HashRectCurv.Count)
+            Dim objToPath As New BinLib.cRectCurvToPath
+            Assert.Equal(objToPath.GetPathFromRectCurv(Outline("", New Rectangle(50, 30, 40, 100))).GetBounds(), objTreat.WholeColl.GetMap("11").Path.GetBounds())
+            Assert.Equal(objToPath.GetPathFromRectCurv(Outline("", New Rectangle(50, 200, 40, 100))).GetBounds(), objTreat.WholeColl.GetMap("31").Path.GetBounds())
+
+            File.Delete(Path.Combine(strDir, "maps.col"))
+            objSerialize.SerializeObject(Path.Combine(strDir, "maps.col"), New NoDrawing)
+            BinLib.cShared.HashLoaded = False
+            BinLib.cShared.HashRectCurv.Clear()
+            NoDrawing.Built = False
+            Dim objOtherTreat As New MainWrk.cTreatmentDesigner(Nothing) With {.MapsPath = strDir}
+            Assert.Throws(Of SerializationException)(Sub() objOtherTreat.LoadAllWhole())
+            Assert.False(NoDrawing.Built)
+        Finally
+            BinLib.cShared.HashLoaded = False
+            BinLib.cShared.HashRectCurv.Clear()
+            Directory.Delete(strDir, True)
+        End Try
+    End Sub
 End Class
