@@ -17,7 +17,7 @@ Public Class cSerialize
 
     Public Sub SerializeObject(ByVal filename As String, ByVal AR As Col)
         Dim Serializer As New BinaryFormatter
-        Using Dest As New FileStream("MyFile.bin", FileMode.Create, FileAccess.Write, FileShare.ReadWrite)
+        Using Dest As New FileStream(filename, FileMode.Create, FileAccess.Write, FileShare.ReadWrite)
             Serializer.Serialize(Dest, AR)
         End Using
     End Sub

@@ -102,4 +102,25 @@ Public Class BinLibTests
             Directory.Delete(strDir, True)
         End Try
     End Sub
+
+    ' A point collection is written to the file that the caller names and reads back from it.
+    <Fact>
+    Public Sub APointCollectionIsWrittenToTheFileNamed()
+        Dim strDir As String = NewFolder()
+        Try
+            Dim objSerialize As New BinLib.cSerialize
+            Dim objPoints As New BinLib.Col
+            objPoints.add(New Point(3, 4))
+            objPoints.add(New Point(5, 6))
+            Dim strFile As String = Path.Combine(strDir, "points.bin")
+            objSerialize.SerializeObject(strFile, objPoints)
+
+            Assert.True(File.Exists(strFile))
+            Dim objRead As BinLib.Col = CType(objSerialize.DeserializeObject(strFile), BinLib.Col)
+            Assert.Equal(2, objRead.Count)
+            Assert.Equal(New Point(5, 6), objRead.Item(1))
+        Finally
+            Directory.Delete(strDir, True)
+        End Try
+    End Sub
 End Class
