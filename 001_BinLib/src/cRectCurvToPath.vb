@@ -158,6 +158,11 @@ Public Class cRectCurvToPath
         For Each arc In RectCurvSource.ArcsCollection
             RectCurvTarget.ArcsCollection.Add(arc)
         Next
+
+        Dim blob As cBlob
+        For Each blob In RectCurvSource.BlobsCollection
+            RectCurvTarget.BlobsCollection.Add(blob)
+        Next
     End Sub
 
 End Class

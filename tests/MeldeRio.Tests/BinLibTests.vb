@@ -123,4 +123,21 @@ Public Class BinLibTests
             Directory.Delete(strDir, True)
         End Try
     End Sub
+
+    ' Merging one outline set into another copies every kind of shape, the blobs too.
+    <Fact>
+    Public Sub MergingOutlineSetsKeepsEveryShape()
+        Dim objTarget As BinLib.cRectanglesAndCurvesCollection = Outline("Whole@11.map", New Rectangle(10, 20, 30, 40))
+        Dim objSource As BinLib.cRectanglesAndCurvesCollection = Outline("Whole@12.map", New Rectangle(60, 20, 30, 40))
+        objSource.BlobsCollection(0).Bytes = New Byte() {7, 8}
+        Call New BinLib.cRectCurvToPath().MergeRectCurv(objSource, objTarget)
+
+        Assert.Equal(2, objTarget.RectanglesCollection.Count)
+        Assert.Equal(2, objTarget.ClosedCurvesCollection.Count)
+        Assert.Equal(2, objTarget.CurvesCollection.Count)
+        Assert.Equal(2, objTarget.LinesCollection.Count)
+        Assert.Equal(2, objTarget.ArcsCollection.Count)
+        Assert.Equal(2, objTarget.BlobsCollection.Count)
+        Assert.Equal(New Byte() {7, 8}, objTarget.BlobsCollection(1).Bytes)
+    End Sub
 End Class
