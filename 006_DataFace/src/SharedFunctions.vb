@@ -36,7 +36,7 @@ Public Module SharedFunctions
          Next
 
       Catch ex As Exception
-
+         Throw ex
       End Try
 
    End Sub

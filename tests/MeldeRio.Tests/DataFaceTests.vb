@@ -11,4 +11,14 @@ Public Class DataFaceTests
         Assert.Equal("0", face.GetBool(False))
         Assert.Equal("""ORDER""", face.UseReservedKeywordForSQL("ORDER"))
     End Sub
+
+    ' A table that cannot be copied stops the move from the old database with its error, rather
+    ' than returning as if every table had been copied (here the old engine can't be opened).
+    <Fact>
+    Public Sub ATableCopyThatFailsReportsItsError()
+        Dim objSource As New DataWrk.cData With {.Connection = New VistaDB.Provider.VistaDBConnection("Data Source=old.vdb3")}
+        Dim objTarget As New DataWrk.cData
+        Dim objTables As New System.Collections.ArrayList From {"PATIENTS"}
+        Assert.Throws(Of NotSupportedException)(Sub() DataFace.SharedFunctions.CopyTablesFromVistaDB_To_Firebird_Dataset(objSource, objTarget, objTables, objTables))
+    End Sub
 End Class
