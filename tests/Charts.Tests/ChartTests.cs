@@ -170,6 +170,21 @@ namespace Charts.Tests
             chart.Axis.Y.Labels.ItemFormatString = "<DATA_VALUE:D>";
             Assert.Contains("3000000000", Texts(chart.Draw()));
         }
+
+        [Fact]
+        public void AxisLabels_SetOnOneChart_LeaveTheNextChartsLabelsAtTheirDefaults()
+        {
+            // The bar chart turns its value labels, as the appointment statistics' bar chart does.
+            ChartHost bar = SetUp(ChartType.BarChart);
+            bar.Axis.X.Labels.Font = new Font("Arial", 12, FontStyle.Bold, GraphicsUnit.Pixel);
+            Assert.Equal(TextOrientation.Horizontal, new ChartHost(800, 500).Axis.Y.Labels.Orientation);
+            Assert.False(new ChartHost(800, 500).Axis.X.Labels.Font.Bold);
+            // Drawn, its axes take the labels' settings.
+            bar.Draw();
+            ChartHost column = SetUp(ChartType.ColumnChart);
+            Assert.Equal(TextOrientation.Horizontal, column.Axis.Y.Labels.Orientation);
+            Assert.False(column.Axis.X.Labels.Font.Bold);
+        }
     }
 
     /// <summary>

@@ -36,9 +36,9 @@ namespace Infragistics.UltraChart.Core.Layers
 
 			// initialize the label style and format based on axis type
 			if (this.axisNumber == AxisNumber.X_Axis)
-				this.labelStyle = DefaultConstants.DefaultAxisXLabelStyle;
+				this.labelStyle = DefaultConstants.DefaultAxisXLabelStyle.Copy();
 			else
-				this.labelStyle = DefaultConstants.DefaultAxisYLabelStyle;
+				this.labelStyle = DefaultConstants.DefaultAxisYLabelStyle.Copy();
 
 			// Item axes label each tick with a row or column label, so they take a different
 			// default format from numeric axes.
@@ -437,7 +437,7 @@ namespace Infragistics.UltraChart.Core.Layers
 							else if ( this.axisType == LinearAxisType.ItemColumnLabeling)
 								ChartCore.Environment[DefaultConstants.EnvItemLabel] = (string)data.GetColumnLabel(data_idx);
 
-							// The alignment is set on the shared label style before the Text is
+							// The alignment is set on the axis's label style before the Text is
 							// built from it.
 							labelStyle.HorizontalAlign = StringAlignment.Far;
 							labelStyle.VerticalAlign = StringAlignment.Center;

@@ -26,11 +26,11 @@ namespace Infragistics.UltraChart.Core.Layers
 			this.axisType = LinearAxisType.NumericData;
 			if (this.axisNumber == AxisNumber.X_Axis)
 			{
-				this.labelStyle = DefaultConstants.DefaultAxisXLabelStyle;
+				this.labelStyle = DefaultConstants.DefaultAxisXLabelStyle.Copy();
 			}
 			else
 			{
-				this.labelStyle = DefaultConstants.DefaultAxisYLabelStyle;
+				this.labelStyle = DefaultConstants.DefaultAxisYLabelStyle.Copy();
 			}
 			
 			if (this.axisType == LinearAxisType.ItemRowLabeling || this.axisType == LinearAxisType.ItemColumnLabeling)

@@ -23,9 +23,9 @@ namespace Infragistics.UltraChart.Core.Layers
 			
 			// The X axis and the other axes start from different default label styles.
 			if ( this.axisNumber == AxisNumber.X_Axis )
-				labelStyle = DefaultConstants.DefaultAxisXLabelStyle;
+				labelStyle = DefaultConstants.DefaultAxisXLabelStyle.Copy();
 			else
-				labelStyle = DefaultConstants.DefaultAxisYLabelStyle;
+				labelStyle = DefaultConstants.DefaultAxisYLabelStyle.Copy();
 
 			// Continuous data has a single unnamed series, so its series label format is left
 			// empty.

@@ -79,23 +79,23 @@ namespace Infragistics.UltraChart.Resources.Appearance
 			this.axisNumber = axisNumber;
 			if ( axisNumber == AxisNumber.X_Axis )
 			{
-				// The shared default style object is used here without a copy, so setting Font,
-				// WrapText, alignment, ClipText, Orientation or FontSizeBestFit on this label
-				// writes into that default instance as well.
-				this.labelStyle = DefaultConstants.DefaultAxisXLabelStyle;
+				// Works on a copy of the shared default style, so setting Font, WrapText,
+				// alignment, ClipText, Orientation or FontSizeBestFit on this label leaves the
+				// default, and every other chart's labels, unchanged.
+				this.labelStyle = DefaultConstants.DefaultAxisXLabelStyle.Copy();
 				// The font colour is held in its own field, so it is read out of the style once at
 				// construction and later changes to FontColor never reach the style.
 				this.fontColor = DefaultConstants.DefaultAxisXLabelStyle.FontColor;
 			}
 			else if ( axisNumber == AxisNumber.Y_Axis )
 			{
-				this.labelStyle = DefaultConstants.DefaultAxisYLabelStyle;
+				this.labelStyle = DefaultConstants.DefaultAxisYLabelStyle.Copy();
 				this.fontColor = DefaultConstants.DefaultAxisYLabelStyle.FontColor;
 			}
 			else
 			{
 				// Any axis number other than X or Y takes the Z defaults.
-				this.labelStyle = DefaultConstants.DefaultAxisZLabelStyle;
+				this.labelStyle = DefaultConstants.DefaultAxisZLabelStyle.Copy();
 				this.fontColor = DefaultConstants.DefaultAxisZLabelStyle.FontColor;
 			}
 		}
