@@ -65,6 +65,11 @@ namespace Charts.Tests
             return scene.Cast<Primitive>().OfType<Text>().Select(t => t.GetTextString()).ToArray();
         }
 
+        static string[] Texts3D(SceneGraph scene)
+        {
+            return scene.Cast<Primitive>().OfType<Text3D>().Select(t => t.GetTextString()).ToArray();
+        }
+
         [Fact]
         public void ColumnChart_DrawsOneColumnPerMonthAndStatus_WithLegendAndTitle()
         {
@@ -185,6 +190,13 @@ namespace Charts.Tests
             Assert.Equal(TextOrientation.Horizontal, column.Axis.Y.Labels.Orientation);
             Assert.False(column.Axis.X.Labels.Font.Bold);
         }
+
+        [Fact]
+        public void ColumnChart3D_DrawsItsGridAxesWithTheirLabels()
+        {
+            SceneGraph scene = SetUp(ChartType.ColumnChart3D).Draw();
+            Assert.Subset(Texts3D(scene).ToHashSet(), Legenda.ToHashSet());
+        }
     }
 
     /// <summary>
@@ -212,6 +224,7 @@ namespace Charts.Tests
             types[(int)ChartType.ColumnChart] = new ColumnChartAppearance(this);
             types[(int)ChartType.BarChart] = new BarChartAppearance(this);
             types[(int)ChartType.LineChart] = new LineChartAppearance(this);
+            types[(int)ChartType.ColumnChart3D] = new ColumnChart3DAppearance(this);
             core = new ChartCore(this);
             core.SetSize(width, height);
             render = new ChartRender(this);
@@ -248,6 +261,7 @@ namespace Charts.Tests
                 case ChartAppearanceTypes.ColumnChart: return types[(int)ChartType.ColumnChart];
                 case ChartAppearanceTypes.BarChart: return types[(int)ChartType.BarChart];
                 case ChartAppearanceTypes.LineChart: return types[(int)ChartType.LineChart];
+                case ChartAppearanceTypes.ColumnChart3D: return types[(int)ChartType.ColumnChart3D];
                 case ChartAppearanceTypes.Border: return border;
                 case ChartAppearanceTypes.ColorModel: return ColorModel;
                 case ChartAppearanceTypes.Data: return Data;
