@@ -197,6 +197,15 @@ namespace Charts.Tests
             SceneGraph scene = SetUp(ChartType.ColumnChart3D).Draw();
             Assert.Subset(Texts3D(scene).ToHashSet(), Legenda.ToHashSet());
         }
+
+        [Fact]
+        public void ThreeDCharts_OtherThanPointStackedOrColumn_GetTheirGridAxes()
+        {
+            ChartHost pie = new ChartHost(800, 500);
+            pie.ChartType = ChartType.PieChart3D;
+            SceneGraph scene = SetUp(ChartType.HeatMapChart3D).Draw();
+            Assert.Subset(Texts3D(scene).ToHashSet(), Mines.ToHashSet());
+        }
     }
 
     /// <summary>
@@ -225,6 +234,7 @@ namespace Charts.Tests
             types[(int)ChartType.BarChart] = new BarChartAppearance(this);
             types[(int)ChartType.LineChart] = new LineChartAppearance(this);
             types[(int)ChartType.ColumnChart3D] = new ColumnChart3DAppearance(this);
+            types[(int)ChartType.HeatMapChart] = new HeatMapChartAppearance(this);
             core = new ChartCore(this);
             core.SetSize(width, height);
             render = new ChartRender(this);
@@ -262,6 +272,7 @@ namespace Charts.Tests
                 case ChartAppearanceTypes.BarChart: return types[(int)ChartType.BarChart];
                 case ChartAppearanceTypes.LineChart: return types[(int)ChartType.LineChart];
                 case ChartAppearanceTypes.ColumnChart3D: return types[(int)ChartType.ColumnChart3D];
+                case ChartAppearanceTypes.HeatMapChart: return types[(int)ChartType.HeatMapChart];
                 case ChartAppearanceTypes.Border: return border;
                 case ChartAppearanceTypes.ColorModel: return ColorModel;
                 case ChartAppearanceTypes.Data: return Data;

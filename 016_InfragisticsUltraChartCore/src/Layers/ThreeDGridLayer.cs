@@ -67,6 +67,9 @@ namespace Infragistics.UltraChart.Core.Layers
 
 			switch (charttype)
 			{
+				// Any other 3D type (the pie and the heat map) takes the point layout: two set
+				// axes and a vertical linear axis, as the bar-style branch of FillSceneGraph reads.
+				default:
 				case ChartType.PointChart:
 					this.AX[1]=new LinearAxis3D(this.component,this.Core,AxisNumber.Z);
 					this.AX[0]=new SetAxis3D(this.component,this.Core,AxisNumber.Y,SetLabelAxisType.GroupBySeries);
