@@ -49,10 +49,12 @@ namespace Elvovex.Charts
         /// </summary>
         public string GetArgumentWithValue()
         {
-            // Argument is used as the format string and Value fills {0}, e.g. "Speed {0:F1}" with
-            // 3.14 gives "Speed 3.1". With no placeholder, Value is dropped. ValueFormat is not
-            // applied here.
-            return DisplayArgumentWithValue ? string.Format(Argument, Value) : Argument;
+            // An argument with a {0} placeholder is the format string and Value fills it, e.g.
+            // "Speed {0:F1}" with 3.14 gives "Speed 3.1". Any other argument is followed by Value
+            // in ValueFormat, e.g. "Speed 3", and a null or empty one gives Value alone.
+            if (!DisplayArgumentWithValue) return Argument;
+            if (string.IsNullOrEmpty(Argument)) return Value.ToString(ValueFormat);
+            return Argument.Contains("{0") ? string.Format(Argument, Value) : Argument + " " + Value.ToString(ValueFormat);
         }
     }
 }

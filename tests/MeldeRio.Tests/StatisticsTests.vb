@@ -274,3 +274,20 @@ Public Class StatisticsTests
         Assert.Throws(Of System.ComponentModel.LicenseException)(Function() New Infragistics.Win.UltraWinEditors.UltraComboEditor())
     End Sub
 End Class
+
+' The periodontal risk radar's labels: a point shown with its value gives its argument and its
+' value whatever the argument holds.
+Public Class RadarPointTests
+    <Fact>
+    Public Sub APointShownWithItsValueGivesItsArgumentAndItsValue()
+        Dim objPoint As New Elvovex.Charts.RadarSeriesPoint() With {.Argument = "BOP% = {0}%", .Value = 22, .DisplayArgumentWithValue = True}
+        Assert.Equal("BOP% = 22%", objPoint.GetArgumentWithValue())
+        objPoint.Argument = "PD >= 5mm"
+        objPoint.Value = 4
+        Assert.Equal("PD >= 5mm 4", objPoint.GetArgumentWithValue())
+        objPoint.Argument = "PD {mm}"
+        Assert.Equal("PD {mm} 4", objPoint.GetArgumentWithValue())
+        objPoint.Argument = Nothing
+        Assert.Equal("4", objPoint.GetArgumentWithValue())
+    End Sub
+End Class
