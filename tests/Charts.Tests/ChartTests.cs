@@ -206,6 +206,31 @@ namespace Charts.Tests
             SceneGraph scene = SetUp(ChartType.HeatMapChart3D).Draw();
             Assert.Subset(Texts3D(scene).ToHashSet(), Mines.ToHashSet());
         }
+
+        [Fact]
+        public void ScatterChart_SwappedAndGroupedByARow_PutsEachPointInItsRowsGroup()
+        {
+            // One column per patient, one row per measure: two measures and the group they fall in.
+            DataTable t = new DataTable();
+            t.Columns.Add("METRO", typeof(string));
+            foreach (string c in new[] { "P1", "P2", "P3", "P4", "P5" }) t.Columns.Add(c, typeof(double));
+            t.Rows.Add("X", 1, 2, 3, 4, 5);
+            t.Rows.Add("Y", 10, 20, 30, 40, 50);
+            t.Rows.Add("OMADA", 10, 10, 20, 20, 10);
+            ChartHost chart = new ChartHost(800, 500);
+            chart.ResetData();
+            chart.ChartType = ChartType.ScatterChart;
+            chart.Data.SwapRowsAndColumns = true;
+            ScatterChartAppearance scatter = (ScatterChartAppearance)((IChartComponent)chart).GetChartAppearance(ChartAppearanceTypes.ScatterChart);
+            scatter.ColumnX = 0;
+            scatter.ColumnY = 1;
+            scatter.UseGroupByColumn = true;
+            scatter.GroupByColumn = 2;
+            chart.Data.DataSource = t;
+            chart.Data.DataBind();
+            PointSet[] groups = chart.Draw().Cast<Primitive>().OfType<PointSet>().ToArray();
+            Assert.Equal(new[] { "0,1,4", "2,3" }, groups.Select(g => string.Join(",", g.points.Select(p => p.row))).OrderBy(r => r).ToArray());
+        }
     }
 
     /// <summary>
@@ -235,6 +260,7 @@ namespace Charts.Tests
             types[(int)ChartType.LineChart] = new LineChartAppearance(this);
             types[(int)ChartType.ColumnChart3D] = new ColumnChart3DAppearance(this);
             types[(int)ChartType.HeatMapChart] = new HeatMapChartAppearance(this);
+            types[(int)ChartType.ScatterChart] = new ScatterChartAppearance(this);
             core = new ChartCore(this);
             core.SetSize(width, height);
             render = new ChartRender(this);
@@ -273,6 +299,7 @@ namespace Charts.Tests
                 case ChartAppearanceTypes.LineChart: return types[(int)ChartType.LineChart];
                 case ChartAppearanceTypes.ColumnChart3D: return types[(int)ChartType.ColumnChart3D];
                 case ChartAppearanceTypes.HeatMapChart: return types[(int)ChartType.HeatMapChart];
+                case ChartAppearanceTypes.ScatterChart: return types[(int)ChartType.ScatterChart];
                 case ChartAppearanceTypes.Border: return border;
                 case ChartAppearanceTypes.ColorModel: return ColorModel;
                 case ChartAppearanceTypes.Data: return Data;

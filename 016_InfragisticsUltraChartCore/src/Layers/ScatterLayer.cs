@@ -219,7 +219,9 @@ namespace Infragistics.UltraChart.Core.Layers
 					if (appearance.UseGroupByColumn)
 					{
 						IChartDataFilter filter = (IChartDataFilter)this.data;
-						IChartData dataset = filter.GetRawData();
+						// Swapped, the filter's rows are the source's columns, so the group is read
+						// through the filter, where GroupByColumn names a source row as ColumnX does.
+						IChartData dataset = ((DataAppearance)component.GetChartAppearance(ChartAppearanceTypes.Data)).SwapRowsAndColumns ? filter : filter.GetRawData();
 						cellValue = dataset.GetStringValue(row, appearance.GroupByColumn).ToString();
 						if (((String)cellValue).Length == 0)
 							cellValue = "_empty";
@@ -324,7 +326,8 @@ namespace Infragistics.UltraChart.Core.Layers
 			for(int i=0; i<data.GetRowCount(); i++)
 			{
 				IChartDataFilter filter = (IChartDataFilter)this.data;
-				IChartData dataset = filter.GetRawData();
+				// The rows and the group are read as FillSceneGraph reads them.
+				IChartData dataset = ((DataAppearance)component.GetChartAppearance(ChartAppearanceTypes.Data)).SwapRowsAndColumns ? filter : filter.GetRawData();
 				string value = dataset.GetStringValue(i, appearance.GroupByColumn).ToString();
 
 				if (value == null)
