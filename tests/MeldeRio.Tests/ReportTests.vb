@@ -161,8 +161,15 @@ Public Class ReportTests
                     Press(s, frm, "btnCreateReport")
                     AssertShows(s, frm, "Ελένη " & EPONIMO, "778899", "Περιοδοντίτιδα", "Στοματικό διάλυμα")
                 Case "patients"
+                    ' The patient has a photo, saved as the card saves it; the list prints it.
+                    Dim objAsthenis As New MainWrk.cAsthenis(db.objDB)
+                    objAsthenis.LipsiStixeiwn(CStr(db.Scalar("SELECT ID FROM ASTHENEIS WHERE EPONIMO = @p0", EPONIMO)))
+                    objAsthenis.Photo = New Drawing.Bitmap(40, 30)
+                    objAsthenis.Metavoli()
                     s.Click("BarAnaforaListaAsthenwn")
-                    AssertShows(s, Opened(Of frmReportListAstheneisX)(s), EPONIMO, "Ελένη")
+                    Dim frm = Opened(Of frmReportListAstheneisX)(s)
+                    AssertShows(s, frm, EPONIMO, "Ελένη")
+                    Assert.True(s.OnUI(Function() frm.PrintingSystem.Pages.SelectMany(Function(p) p.Items).Any(Function(i) i.Image IsNot Nothing AndAlso i.Image.Size = New Drawing.Size(40, 30))), String.Join(" | ", s.Errors))
                 Case "account"
                     ' The patient list is closed; the report opens the patient picker at once, and
                     ' the patient picked there gets the account: charges, payments, balance and the
