@@ -209,7 +209,7 @@ Public Class cIRCEvents
     Public Sub PART(ByVal IRCMessage As cIRCMessage, ByVal userInfo As UserInfo, ByVal Channel As String) Handles IRC.PART
         ChangeCulture(CultureName)
         ChanMonColl.RemoveUser(userInfo, Channel)
-        ChanMonColl.AddChannelText(vbNewLine & String.Format(rm.GetString("IRC_USER_QUIT"), userInfo.NickWithPrivileges), ChatColors.PartText, Channel)
+        ChanMonColl.AddChannelText(vbNewLine & String.Format(rm.GetString("IRC_USER_QUIT"), userInfo.NickWithPrivileges, IRCMessage.Params.Trailing), ChatColors.PartText, Channel)
         RaiseEvent UsersCountChange(Channel)
     End Sub
 

@@ -155,6 +155,10 @@ Public Class SettingsJobsTests
                 While Not strLine.Contains("PRIVMSG #MeldeRio :Kalimera")
                     strLine = objReader.ReadLine()
                 End While
+                ' The other user leaves the channel: its line is written and the channel's tab counts
+                ' one user. (Under Mono the text pane itself stays empty, its user32 calls fail.)
+                objWriter.Write("PART #MeldeRio :Kalinixta" & vbCrLf)
+                Assert.True(s.WaitFor(Function() objPage.Text = "#MeldeRio [1]"), s.OnUI(Function() objPage.Text))
                 s.Click("BarSyndesiSyzitiseis")
                 Assert.True(s.WaitFor(Function() MeldeRioSession.Named(Of Button)(PubFrmMain, "btnStatusDisconnect").Text = rm.GetString("CONNECT")))
                 Assert.Empty(s.Errors)
