@@ -98,10 +98,10 @@ Partial Public Class ctlPerio
 			End If
 		Next objTooth
 
-		' The divisor is a fixed 96 and does not shrink when teeth are skipped, so skipping a
-		' tooth drops its sites from the count but not from the total. For example, 24 bleeding
-		' sites give 24 / 96 = 25%.
-		Dim NumOfRecords As Integer = 96
+		' The divisor is the chart's 192 sites (32 teeth, three points on each of two surfaces)
+		' and does not shrink when teeth are skipped, so skipping a tooth drops its sites from the
+		' count but not from the total. For example, 48 bleeding sites give 48 / 192 = 25%.
+		Dim NumOfRecords As Integer = 192
 		txtIndexPlaque.Text = FormatPercent(Plaque / NumOfRecords)
 		txtIndexBleeding.Text = FormatPercent(Bleeding / NumOfRecords)
 		txtIndexCalculus.Text = FormatPercent(Calculus / NumOfRecords)
