@@ -99,9 +99,9 @@ Partial Public Class ctlPerio
 		Next objTooth
 
 		' The divisor is the chart's 192 sites (32 teeth, three points on each of two surfaces)
-		' and does not shrink when teeth are skipped, so skipping a tooth drops its sites from the
-		' count but not from the total. For example, 48 bleeding sites give 48 / 192 = 25%.
-		Dim NumOfRecords As Integer = 192
+		' less the six sites of each skipped tooth, which the count leaves out too. For example,
+		' 48 bleeding sites give 48 / 192 = 25%.
+		Dim NumOfRecords As Integer = 192 - SkipTeeth.Count * 6
 		txtIndexPlaque.Text = FormatPercent(Plaque / NumOfRecords)
 		txtIndexBleeding.Text = FormatPercent(Bleeding / NumOfRecords)
 		txtIndexCalculus.Text = FormatPercent(Calculus / NumOfRecords)

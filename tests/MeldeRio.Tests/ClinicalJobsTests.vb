@@ -55,11 +55,18 @@ Public Class ClinicalJobsTests
                        MeldeRioSession.Button(ctl, "3").PerformClick()
                    End Sub)
             Assert.Equal(1, db.Count("SELECT COUNT(*) FROM PERIOMEASURES m JOIN PERIOEXAMS e ON e.ID = m.PERIOEXAMID WHERE e.ASTHENIID = @p0 AND m.METRISIVALUE = 3", objAsthenis.ID))
-            ' The user marks that site as bleeding: the bleeding index is the one site over the
-            ' chart's 192 sites (32 teeth, three points on each of two surfaces).
+            ' The user marks that site as bleeding, then skips another tooth: the bleeding index is
+            ' the one site over the chart's 192 sites (32 teeth, three points on each of two
+            ' surfaces), then over the 186 sites of the teeth not skipped.
             Dim txtIndex = CType(GetType(ctlPerio).GetProperty("txtIndexBleeding", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(ctl), Control)
             s.OnUI(Sub() MeldeRioSession.Button(ctl, rm.GetString("PERIO_BLEEDING")).PerformClick())
             Assert.Equal(s.OnUI(Function() FormatPercent(1 / 192)), s.OnUI(Function() txtIndex.Text))
+            s.OnUI(Sub()
+                       Dim objGrid = MeldeRioSession.Named(Of DevExpress.XtraVerticalGrid.VGridControl)(ctl, "VPerioGrid")
+                       objGrid.FocusedRecord = 5
+                       MeldeRioSession.Button(ctl, "X").PerformClick()
+                   End Sub)
+            Assert.Equal(s.OnUI(Function() FormatPercent(1 / 186)), s.OnUI(Function() txtIndex.Text))
             Assert.Empty(s.Errors)
         End Using
     End Sub
