@@ -766,21 +766,12 @@ Public Class ReportListAstheneis
 
     Private Sub imgPhoto_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles imgPhoto.BeforePrint
         If Not GetCurrentColumnValue("Photo") Is DBNull.Value Then
-            ' The patient's card stores the photo as a serialized Bitmap, the one type the binder admits.
-            Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter With {.Binder = New PhotoBinder}
+            ' The patient's card stores the photo as a serialized Bitmap, the one type the treatments' photo binder admits.
+            Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter With {.Binder = New cPatientTreatment.PhotoBinder}
             Dim ms As New System.IO.MemoryStream(CType(GetCurrentColumnValue("Photo"), Byte()))
             CType(sender, XRPictureBox).Image = CType(bf.Deserialize(ms), System.Drawing.Image)
         End If
     End Sub
-
-    Private Class PhotoBinder
-        Inherits System.Runtime.Serialization.SerializationBinder
-
-        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
-            If typeName = GetType(System.Drawing.Bitmap).FullName Then Return GetType(System.Drawing.Bitmap)
-            Throw New System.Runtime.Serialization.SerializationException("Unexpected type in photo data: " & typeName)
-        End Function
-    End Class
 
     Private Sub lblFylo_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles lblFylo.BeforePrint
         Select Case CInt(Report.GetCurrentColumnValue("Fylo"))

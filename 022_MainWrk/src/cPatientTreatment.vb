@@ -38,7 +38,7 @@ Public Class cPatientTreatment
     Dim mPhotoByteArray() As Byte
     Dim mPerioxiFragmou As modEnums.PerioxiFragmou = modEnums.PerioxiFragmou.XwrisEpilogi
 
-    Private Class PhotoBinder
+    Public Class PhotoBinder
         Inherits System.Runtime.Serialization.SerializationBinder
 
         Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type

@@ -201,6 +201,7 @@ namespace Charts.Tests
         [Fact]
         public void ThreeDCharts_OtherThanPointStackedOrColumn_GetTheirGridAxes()
         {
+            // Setting the type builds the pie's grid layer and formats its axis labels.
             ChartHost pie = new ChartHost(800, 500);
             pie.ChartType = ChartType.PieChart3D;
             SceneGraph scene = SetUp(ChartType.HeatMapChart3D).Draw();
